@@ -1,0 +1,777 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class uiMstUmr
+        Inherits uiBase
+
+        'UserControl overrides dispose to clean up the component list.
+        <System.Diagnostics.DebuggerNonUserCode()> _
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+            MyBase.Dispose(disposing)
+        End Sub
+
+        'Required by the Windows Form Designer
+        Private components As System.ComponentModel.IContainer
+
+        'NOTE: The following procedure is required by the Windows Form Designer
+        'It can be modified using the Windows Form Designer.  
+        'Do not modify it using the code editor.
+        <System.Diagnostics.DebuggerStepThrough()> _
+        Private Sub InitializeComponent()
+            Me.components = New System.ComponentModel.Container()
+            Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(uiMstUmr))
+            Me.ftabMain = New FlatTabControl.FlatTabControl()
+            Me.ftabMain_List = New System.Windows.Forms.TabPage()
+            Me.PnlDfMain = New System.Windows.Forms.Panel()
+            Me.DgvMstUmr = New System.Windows.Forms.DataGridView()
+            Me.PnlDfFooter = New System.Windows.Forms.Panel()
+            Me.bnList = New System.Windows.Forms.BindingNavigator(Me.components)
+            Me.bntotalPages = New System.Windows.Forms.ToolStripLabel()
+            Me.bnMoveFirstItem = New System.Windows.Forms.ToolStripButton()
+            Me.bnMovePreviousItem = New System.Windows.Forms.ToolStripButton()
+            Me.bnSeparator = New System.Windows.Forms.ToolStripSeparator()
+            Me.bnpage = New System.Windows.Forms.ToolStripTextBox()
+            Me.lbof = New System.Windows.Forms.ToolStripLabel()
+            Me.bnSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+            Me.bnMoveNextItem = New System.Windows.Forms.ToolStripButton()
+            Me.bnMoveLastItem = New System.Windows.Forms.ToolStripButton()
+            Me.bnSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+            Me.bnRefresh = New System.Windows.Forms.ToolStripButton()
+            Me.lbrow = New System.Windows.Forms.ToolStripLabel()
+            Me.bnSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+            Me.bnrow = New System.Windows.Forms.ToolStripTextBox()
+            Me.PnlDfSearch = New System.Windows.Forms.Panel()
+            Me.lnkQueryBuilder = New System.Windows.Forms.LinkLabel()
+            Me.txtSearchAdv = New System.Windows.Forms.TextBox()
+            Me.lnkClear = New System.Windows.Forms.LinkLabel()
+            Me.chkSearchAdv = New System.Windows.Forms.CheckBox()
+            Me.txtSearchID = New System.Windows.Forms.TextBox()
+            Me.chkSearchID = New System.Windows.Forms.CheckBox()
+            Me.cboSearchChannel = New System.Windows.Forms.ComboBox()
+            Me.chkSearchChannel = New System.Windows.Forms.CheckBox()
+            Me.ftabMain_Data = New System.Windows.Forms.TabPage()
+            Me.ftabDataDetil = New FlatTabControl.FlatTabControl()
+            Me.ftabDataDetil_Record = New System.Windows.Forms.TabPage()
+            Me.lbl_Createby = New System.Windows.Forms.Label()
+            Me.lbl_Modifydate = New System.Windows.Forms.Label()
+            Me.obj_Modifydate = New System.Windows.Forms.TextBox()
+            Me.lbl_Modifyby = New System.Windows.Forms.Label()
+            Me.obj_Modifyby = New System.Windows.Forms.TextBox()
+            Me.lbl_Createdate = New System.Windows.Forms.Label()
+            Me.obj_Createdate = New System.Windows.Forms.TextBox()
+            Me.obj_Createby = New System.Windows.Forms.TextBox()
+            Me.PnlDataMaster = New System.Windows.Forms.Panel()
+            Me.obj_Umr_id = New System.Windows.Forms.TextBox()
+            Me.lbl_Umr_id = New System.Windows.Forms.Label()
+            Me.obj_Umr_city = New System.Windows.Forms.TextBox()
+            Me.lbl_Umr_city = New System.Windows.Forms.Label()
+            Me.obj_umr_year = New System.Windows.Forms.TextBox()
+            Me.lbl_umr_year = New System.Windows.Forms.Label()
+            Me.obj_Umr_amount = New System.Windows.Forms.TextBox()
+            Me.lbl_Umr_amount = New System.Windows.Forms.Label()
+            Me.PnlDataFooter = New System.Windows.Forms.Panel()
+            Me.obj_Isdisabled = New System.Windows.Forms.CheckBox()
+            Me.lbl_Isdisabled = New System.Windows.Forms.Label()
+            Me.obj_Isgroup = New System.Windows.Forms.CheckBox()
+            Me.lbl_Isgroup = New System.Windows.Forms.Label()
+            Me.lbl_Company_id = New System.Windows.Forms.Label()
+            Me.obj_Company_id = New System.Windows.Forms.TextBox()
+            Me.ftabDataDetil_Detil = New System.Windows.Forms.TabPage()
+            Me.DgvMstUmrdetail = New System.Windows.Forms.DataGridView()
+            Me.cboCategories = New System.Windows.Forms.ComboBox()
+            Me.chkCategories = New System.Windows.Forms.CheckBox()
+            CType(Me.tbl_MstSetting, System.ComponentModel.ISupportInitialize).BeginInit()
+            CType(Me.tbl_MstSettingProgram, System.ComponentModel.ISupportInitialize).BeginInit()
+            Me.ftabMain.SuspendLayout()
+            Me.ftabMain_List.SuspendLayout()
+            Me.PnlDfMain.SuspendLayout()
+            CType(Me.DgvMstUmr, System.ComponentModel.ISupportInitialize).BeginInit()
+            Me.PnlDfFooter.SuspendLayout()
+            CType(Me.bnList, System.ComponentModel.ISupportInitialize).BeginInit()
+            Me.bnList.SuspendLayout()
+            Me.PnlDfSearch.SuspendLayout()
+            Me.ftabMain_Data.SuspendLayout()
+            CType(Me.ftabDataDetil, System.Windows.Forms.Control).SuspendLayout()
+            Me.ftabDataDetil_Record.SuspendLayout()
+            Me.PnlDataMaster.SuspendLayout()
+            Me.ftabDataDetil_Detil.SuspendLayout()
+            CType(Me.DgvMstUmrdetail, System.ComponentModel.ISupportInitialize).BeginInit()
+            Me.SuspendLayout()
+            '
+            'ftabMain
+            '
+            Me.ftabMain.Controls.Add(Me.ftabMain_List)
+            Me.ftabMain.Controls.Add(Me.ftabMain_Data)
+            Me.ftabMain.Location = New System.Drawing.Point(3, 28)
+            Me.ftabMain.myBackColor = System.Drawing.Color.White
+            Me.ftabMain.Name = "ftabMain"
+            Me.ftabMain.SelectedIndex = 0
+            Me.ftabMain.Size = New System.Drawing.Size(751, 517)
+            Me.ftabMain.TabIndex = 1
+            '
+            'ftabMain_List
+            '
+            Me.ftabMain_List.BackColor = System.Drawing.Color.WhiteSmoke
+            Me.ftabMain_List.Controls.Add(Me.PnlDfMain)
+            Me.ftabMain_List.Controls.Add(Me.PnlDfFooter)
+            Me.ftabMain_List.Controls.Add(Me.PnlDfSearch)
+            Me.ftabMain_List.Location = New System.Drawing.Point(4, 25)
+            Me.ftabMain_List.Name = "ftabMain_List"
+            Me.ftabMain_List.Padding = New System.Windows.Forms.Padding(3)
+            Me.ftabMain_List.Size = New System.Drawing.Size(743, 488)
+            Me.ftabMain_List.TabIndex = 0
+            Me.ftabMain_List.Text = "List"
+            '
+            'PnlDfMain
+            '
+            Me.PnlDfMain.Controls.Add(Me.DgvMstUmr)
+            Me.PnlDfMain.Location = New System.Drawing.Point(20, 131)
+            Me.PnlDfMain.Name = "PnlDfMain"
+            Me.PnlDfMain.Size = New System.Drawing.Size(704, 296)
+            Me.PnlDfMain.TabIndex = 1
+            '
+            'DgvMstUmr
+            '
+            Me.DgvMstUmr.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+            Me.DgvMstUmr.Dock = System.Windows.Forms.DockStyle.Fill
+            Me.DgvMstUmr.Location = New System.Drawing.Point(0, 0)
+            Me.DgvMstUmr.Name = "DgvMstUmr"
+            Me.DgvMstUmr.Size = New System.Drawing.Size(704, 296)
+            Me.DgvMstUmr.TabIndex = 0
+            '
+            'PnlDfFooter
+            '
+            Me.PnlDfFooter.Controls.Add(Me.bnList)
+            Me.PnlDfFooter.Dock = System.Windows.Forms.DockStyle.Bottom
+            Me.PnlDfFooter.Location = New System.Drawing.Point(3, 446)
+            Me.PnlDfFooter.Name = "PnlDfFooter"
+            Me.PnlDfFooter.Size = New System.Drawing.Size(737, 39)
+            Me.PnlDfFooter.TabIndex = 2
+            '
+            'bnList
+            '
+            Me.bnList.AddNewItem = Nothing
+            Me.bnList.CountItem = Me.bntotalPages
+            Me.bnList.CountItemFormat = "1"
+            Me.bnList.DeleteItem = Nothing
+            Me.bnList.Dock = System.Windows.Forms.DockStyle.Bottom
+            Me.bnList.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.bnMoveFirstItem, Me.bnMovePreviousItem, Me.bnSeparator, Me.bnpage, Me.lbof, Me.bntotalPages, Me.bnSeparator1, Me.bnMoveNextItem, Me.bnMoveLastItem, Me.bnSeparator2, Me.bnRefresh, Me.lbrow, Me.bnSeparator3, Me.bnrow})
+            Me.bnList.Location = New System.Drawing.Point(0, 14)
+            Me.bnList.MoveFirstItem = Me.bnMoveFirstItem
+            Me.bnList.MoveLastItem = Me.bnMoveLastItem
+            Me.bnList.MoveNextItem = Me.bnMoveNextItem
+            Me.bnList.MovePreviousItem = Me.bnMovePreviousItem
+            Me.bnList.Name = "bnList"
+            Me.bnList.PositionItem = Me.bnpage
+            Me.bnList.Size = New System.Drawing.Size(737, 25)
+            Me.bnList.TabIndex = 15
+            Me.bnList.Text = "BindingNavigator1"
+            Me.bnList.Visible = False
+            '
+            'bntotalPages
+            '
+            Me.bntotalPages.Name = "bntotalPages"
+            Me.bntotalPages.Size = New System.Drawing.Size(13, 22)
+            Me.bntotalPages.Text = "1"
+            Me.bntotalPages.ToolTipText = "Total number of Pages"
+            '
+            'bnMoveFirstItem
+            '
+            Me.bnMoveFirstItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+            Me.bnMoveFirstItem.Image = CType(resources.GetObject("bnMoveFirstItem.Image"), System.Drawing.Image)
+            Me.bnMoveFirstItem.Name = "bnMoveFirstItem"
+            Me.bnMoveFirstItem.RightToLeftAutoMirrorImage = True
+            Me.bnMoveFirstItem.Size = New System.Drawing.Size(23, 22)
+            Me.bnMoveFirstItem.Text = "Move first"
+            '
+            'bnMovePreviousItem
+            '
+            Me.bnMovePreviousItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+            Me.bnMovePreviousItem.Image = CType(resources.GetObject("bnMovePreviousItem.Image"), System.Drawing.Image)
+            Me.bnMovePreviousItem.Name = "bnMovePreviousItem"
+            Me.bnMovePreviousItem.RightToLeftAutoMirrorImage = True
+            Me.bnMovePreviousItem.Size = New System.Drawing.Size(23, 22)
+            Me.bnMovePreviousItem.Text = "Move previous"
+            '
+            'bnSeparator
+            '
+            Me.bnSeparator.Name = "bnSeparator"
+            Me.bnSeparator.Size = New System.Drawing.Size(6, 25)
+            '
+            'bnpage
+            '
+            Me.bnpage.AccessibleName = "Position"
+            Me.bnpage.AutoSize = False
+            Me.bnpage.MaxLength = 5
+            Me.bnpage.Name = "bnpage"
+            Me.bnpage.Size = New System.Drawing.Size(50, 21)
+            Me.bnpage.Text = "0"
+            Me.bnpage.ToolTipText = "Current Page"
+            '
+            'lbof
+            '
+            Me.lbof.Name = "lbof"
+            Me.lbof.Size = New System.Drawing.Size(17, 22)
+            Me.lbof.Text = "of"
+            '
+            'bnSeparator1
+            '
+            Me.bnSeparator1.Name = "bnSeparator1"
+            Me.bnSeparator1.Size = New System.Drawing.Size(6, 25)
+            '
+            'bnMoveNextItem
+            '
+            Me.bnMoveNextItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+            Me.bnMoveNextItem.Image = CType(resources.GetObject("bnMoveNextItem.Image"), System.Drawing.Image)
+            Me.bnMoveNextItem.Name = "bnMoveNextItem"
+            Me.bnMoveNextItem.RightToLeftAutoMirrorImage = True
+            Me.bnMoveNextItem.Size = New System.Drawing.Size(23, 22)
+            Me.bnMoveNextItem.Text = "Move next"
+            '
+            'bnMoveLastItem
+            '
+            Me.bnMoveLastItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+            Me.bnMoveLastItem.Image = CType(resources.GetObject("bnMoveLastItem.Image"), System.Drawing.Image)
+            Me.bnMoveLastItem.Name = "bnMoveLastItem"
+            Me.bnMoveLastItem.RightToLeftAutoMirrorImage = True
+            Me.bnMoveLastItem.Size = New System.Drawing.Size(23, 22)
+            Me.bnMoveLastItem.Text = "Move last"
+            '
+            'bnSeparator2
+            '
+            Me.bnSeparator2.Name = "bnSeparator2"
+            Me.bnSeparator2.Size = New System.Drawing.Size(6, 25)
+            '
+            'bnRefresh
+            '
+            Me.bnRefresh.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+            Me.bnRefresh.Enabled = False
+            Me.bnRefresh.Image = CType(resources.GetObject("bnRefresh.Image"), System.Drawing.Image)
+            Me.bnRefresh.ImageTransparentColor = System.Drawing.Color.Magenta
+            Me.bnRefresh.Name = "bnRefresh"
+            Me.bnRefresh.Size = New System.Drawing.Size(23, 22)
+            Me.bnRefresh.Text = "Refresh"
+            '
+            'lbrow
+            '
+            Me.lbrow.Name = "lbrow"
+            Me.lbrow.Size = New System.Drawing.Size(33, 22)
+            Me.lbrow.Text = "Rows"
+            '
+            'bnSeparator3
+            '
+            Me.bnSeparator3.Name = "bnSeparator3"
+            Me.bnSeparator3.Size = New System.Drawing.Size(6, 25)
+            '
+            'bnrow
+            '
+            Me.bnrow.AccessibleName = "Position"
+            Me.bnrow.AutoSize = False
+            Me.bnrow.MaxLength = 5
+            Me.bnrow.Name = "bnrow"
+            Me.bnrow.Size = New System.Drawing.Size(50, 21)
+            Me.bnrow.Text = "0"
+            Me.bnrow.ToolTipText = "Current position"
+            '
+            'PnlDfSearch
+            '
+            Me.PnlDfSearch.Controls.Add(Me.cboCategories)
+            Me.PnlDfSearch.Controls.Add(Me.chkCategories)
+            Me.PnlDfSearch.Controls.Add(Me.lnkQueryBuilder)
+            Me.PnlDfSearch.Controls.Add(Me.txtSearchAdv)
+            Me.PnlDfSearch.Controls.Add(Me.lnkClear)
+            Me.PnlDfSearch.Controls.Add(Me.chkSearchAdv)
+            Me.PnlDfSearch.Controls.Add(Me.txtSearchID)
+            Me.PnlDfSearch.Controls.Add(Me.chkSearchID)
+            Me.PnlDfSearch.Controls.Add(Me.cboSearchChannel)
+            Me.PnlDfSearch.Controls.Add(Me.chkSearchChannel)
+            Me.PnlDfSearch.Dock = System.Windows.Forms.DockStyle.Top
+            Me.PnlDfSearch.Location = New System.Drawing.Point(3, 3)
+            Me.PnlDfSearch.Name = "PnlDfSearch"
+            Me.PnlDfSearch.Size = New System.Drawing.Size(737, 111)
+            Me.PnlDfSearch.TabIndex = 0
+            '
+            'lnkQueryBuilder
+            '
+            Me.lnkQueryBuilder.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.lnkQueryBuilder.AutoSize = True
+            Me.lnkQueryBuilder.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+            Me.lnkQueryBuilder.Location = New System.Drawing.Point(503, 42)
+            Me.lnkQueryBuilder.Name = "lnkQueryBuilder"
+            Me.lnkQueryBuilder.Size = New System.Drawing.Size(70, 13)
+            Me.lnkQueryBuilder.TabIndex = 117
+            Me.lnkQueryBuilder.TabStop = True
+            Me.lnkQueryBuilder.Text = "Query Builder"
+            Me.lnkQueryBuilder.Visible = False
+            '
+            'txtSearchAdv
+            '
+            Me.txtSearchAdv.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.txtSearchAdv.Location = New System.Drawing.Point(459, 14)
+            Me.txtSearchAdv.Name = "txtSearchAdv"
+            Me.txtSearchAdv.Size = New System.Drawing.Size(261, 20)
+            Me.txtSearchAdv.TabIndex = 115
+            Me.txtSearchAdv.Visible = False
+            '
+            'lnkClear
+            '
+            Me.lnkClear.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.lnkClear.AutoSize = True
+            Me.lnkClear.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+            Me.lnkClear.Location = New System.Drawing.Point(463, 42)
+            Me.lnkClear.Name = "lnkClear"
+            Me.lnkClear.Size = New System.Drawing.Size(31, 13)
+            Me.lnkClear.TabIndex = 116
+            Me.lnkClear.TabStop = True
+            Me.lnkClear.Text = "Clear"
+            Me.lnkClear.Visible = False
+            '
+            'chkSearchAdv
+            '
+            Me.chkSearchAdv.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.chkSearchAdv.AutoSize = True
+            Me.chkSearchAdv.Location = New System.Drawing.Point(374, 14)
+            Me.chkSearchAdv.Name = "chkSearchAdv"
+            Me.chkSearchAdv.Size = New System.Drawing.Size(79, 17)
+            Me.chkSearchAdv.TabIndex = 114
+            Me.chkSearchAdv.Text = "Adv.Seach"
+            Me.chkSearchAdv.UseVisualStyleBackColor = True
+            Me.chkSearchAdv.Visible = False
+            '
+            'txtSearchID
+            '
+            Me.txtSearchID.Location = New System.Drawing.Point(92, 39)
+            Me.txtSearchID.Multiline = True
+            Me.txtSearchID.Name = "txtSearchID"
+            Me.txtSearchID.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+            Me.txtSearchID.Size = New System.Drawing.Size(261, 57)
+            Me.txtSearchID.TabIndex = 113
+            '
+            'chkSearchID
+            '
+            Me.chkSearchID.AutoSize = True
+            Me.chkSearchID.Location = New System.Drawing.Point(16, 38)
+            Me.chkSearchID.Name = "chkSearchID"
+            Me.chkSearchID.Size = New System.Drawing.Size(48, 17)
+            Me.chkSearchID.TabIndex = 112
+            Me.chkSearchID.Text = "ID(s)"
+            Me.chkSearchID.UseVisualStyleBackColor = True
+            Me.chkSearchID.Visible = False
+            '
+            'cboSearchChannel
+            '
+            Me.cboSearchChannel.FormattingEnabled = True
+            Me.cboSearchChannel.Location = New System.Drawing.Point(459, 58)
+            Me.cboSearchChannel.Name = "cboSearchChannel"
+            Me.cboSearchChannel.Size = New System.Drawing.Size(121, 21)
+            Me.cboSearchChannel.TabIndex = 1
+            Me.cboSearchChannel.Visible = False
+            '
+            'chkSearchChannel
+            '
+            Me.chkSearchChannel.AutoSize = True
+            Me.chkSearchChannel.Location = New System.Drawing.Point(372, 60)
+            Me.chkSearchChannel.Name = "chkSearchChannel"
+            Me.chkSearchChannel.Size = New System.Drawing.Size(65, 17)
+            Me.chkSearchChannel.TabIndex = 0
+            Me.chkSearchChannel.Text = "Channel"
+            Me.chkSearchChannel.UseVisualStyleBackColor = True
+            Me.chkSearchChannel.Visible = False
+            '
+            'ftabMain_Data
+            '
+            Me.ftabMain_Data.BackColor = System.Drawing.Color.WhiteSmoke
+            Me.ftabMain_Data.Controls.Add(Me.ftabDataDetil)
+            Me.ftabMain_Data.Controls.Add(Me.PnlDataMaster)
+            Me.ftabMain_Data.Controls.Add(Me.PnlDataFooter)
+            Me.ftabMain_Data.Location = New System.Drawing.Point(4, 25)
+            Me.ftabMain_Data.Name = "ftabMain_Data"
+            Me.ftabMain_Data.Padding = New System.Windows.Forms.Padding(3)
+            Me.ftabMain_Data.Size = New System.Drawing.Size(743, 488)
+            Me.ftabMain_Data.TabIndex = 1
+            Me.ftabMain_Data.Text = "Data"
+            '
+            'ftabDataDetil
+            '
+            Me.ftabDataDetil.Controls.Add(Me.ftabDataDetil_Record)
+            Me.ftabDataDetil.Location = New System.Drawing.Point(6, 216)
+            Me.ftabDataDetil.myBackColor = System.Drawing.Color.WhiteSmoke
+            Me.ftabDataDetil.Name = "ftabDataDetil"
+            Me.ftabDataDetil.SelectedIndex = 0
+            Me.ftabDataDetil.Size = New System.Drawing.Size(727, 182)
+            Me.ftabDataDetil.TabIndex = 3
+            '
+            'ftabDataDetil_Record
+            '
+            Me.ftabDataDetil_Record.BackColor = System.Drawing.Color.Gainsboro
+            Me.ftabDataDetil_Record.Controls.Add(Me.lbl_Createby)
+            Me.ftabDataDetil_Record.Controls.Add(Me.lbl_Modifydate)
+            Me.ftabDataDetil_Record.Controls.Add(Me.obj_Modifydate)
+            Me.ftabDataDetil_Record.Controls.Add(Me.lbl_Modifyby)
+            Me.ftabDataDetil_Record.Controls.Add(Me.obj_Modifyby)
+            Me.ftabDataDetil_Record.Controls.Add(Me.lbl_Createdate)
+            Me.ftabDataDetil_Record.Controls.Add(Me.obj_Createdate)
+            Me.ftabDataDetil_Record.Controls.Add(Me.obj_Createby)
+            Me.ftabDataDetil_Record.Location = New System.Drawing.Point(4, 25)
+            Me.ftabDataDetil_Record.Name = "ftabDataDetil_Record"
+            Me.ftabDataDetil_Record.Padding = New System.Windows.Forms.Padding(3)
+            Me.ftabDataDetil_Record.Size = New System.Drawing.Size(719, 153)
+            Me.ftabDataDetil_Record.TabIndex = 0
+            Me.ftabDataDetil_Record.Text = "Record"
+            '
+            'lbl_Createby
+            '
+            Me.lbl_Createby.Location = New System.Drawing.Point(56, 30)
+            Me.lbl_Createby.Name = "lbl_Createby"
+            Me.lbl_Createby.Size = New System.Drawing.Size(125, 13)
+            Me.lbl_Createby.TabIndex = 0
+            Me.lbl_Createby.Text = "Create By"
+            Me.lbl_Createby.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            '
+            'lbl_Modifydate
+            '
+            Me.lbl_Modifydate.Location = New System.Drawing.Point(56, 108)
+            Me.lbl_Modifydate.Name = "lbl_Modifydate"
+            Me.lbl_Modifydate.Size = New System.Drawing.Size(125, 13)
+            Me.lbl_Modifydate.TabIndex = 0
+            Me.lbl_Modifydate.Text = "Modify Date"
+            Me.lbl_Modifydate.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            '
+            'obj_Modifydate
+            '
+            Me.obj_Modifydate.BackColor = System.Drawing.Color.Gainsboro
+            Me.obj_Modifydate.Location = New System.Drawing.Point(193, 108)
+            Me.obj_Modifydate.Name = "obj_Modifydate"
+            Me.obj_Modifydate.ReadOnly = True
+            Me.obj_Modifydate.Size = New System.Drawing.Size(123, 20)
+            Me.obj_Modifydate.TabIndex = 7
+            '
+            'lbl_Modifyby
+            '
+            Me.lbl_Modifyby.Location = New System.Drawing.Point(56, 82)
+            Me.lbl_Modifyby.Name = "lbl_Modifyby"
+            Me.lbl_Modifyby.Size = New System.Drawing.Size(125, 13)
+            Me.lbl_Modifyby.TabIndex = 0
+            Me.lbl_Modifyby.Text = "Modify By"
+            Me.lbl_Modifyby.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            '
+            'obj_Modifyby
+            '
+            Me.obj_Modifyby.BackColor = System.Drawing.Color.Gainsboro
+            Me.obj_Modifyby.Location = New System.Drawing.Point(193, 82)
+            Me.obj_Modifyby.Name = "obj_Modifyby"
+            Me.obj_Modifyby.ReadOnly = True
+            Me.obj_Modifyby.Size = New System.Drawing.Size(123, 20)
+            Me.obj_Modifyby.TabIndex = 6
+            '
+            'lbl_Createdate
+            '
+            Me.lbl_Createdate.Location = New System.Drawing.Point(56, 56)
+            Me.lbl_Createdate.Name = "lbl_Createdate"
+            Me.lbl_Createdate.Size = New System.Drawing.Size(125, 13)
+            Me.lbl_Createdate.TabIndex = 0
+            Me.lbl_Createdate.Text = "Create Date"
+            Me.lbl_Createdate.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            '
+            'obj_Createdate
+            '
+            Me.obj_Createdate.BackColor = System.Drawing.Color.Gainsboro
+            Me.obj_Createdate.Location = New System.Drawing.Point(193, 56)
+            Me.obj_Createdate.Name = "obj_Createdate"
+            Me.obj_Createdate.ReadOnly = True
+            Me.obj_Createdate.Size = New System.Drawing.Size(123, 20)
+            Me.obj_Createdate.TabIndex = 5
+            '
+            'obj_Createby
+            '
+            Me.obj_Createby.BackColor = System.Drawing.Color.Gainsboro
+            Me.obj_Createby.Location = New System.Drawing.Point(193, 30)
+            Me.obj_Createby.Name = "obj_Createby"
+            Me.obj_Createby.ReadOnly = True
+            Me.obj_Createby.Size = New System.Drawing.Size(123, 20)
+            Me.obj_Createby.TabIndex = 4
+            '
+            'PnlDataMaster
+            '
+            Me.PnlDataMaster.AutoScroll = True
+            Me.PnlDataMaster.Controls.Add(Me.obj_Umr_id)
+            Me.PnlDataMaster.Controls.Add(Me.lbl_Umr_id)
+            Me.PnlDataMaster.Controls.Add(Me.obj_Umr_city)
+            Me.PnlDataMaster.Controls.Add(Me.lbl_Umr_city)
+            Me.PnlDataMaster.Controls.Add(Me.obj_umr_year)
+            Me.PnlDataMaster.Controls.Add(Me.lbl_umr_year)
+            Me.PnlDataMaster.Controls.Add(Me.obj_Umr_amount)
+            Me.PnlDataMaster.Controls.Add(Me.lbl_Umr_amount)
+            Me.PnlDataMaster.Dock = System.Windows.Forms.DockStyle.Top
+            Me.PnlDataMaster.Location = New System.Drawing.Point(3, 3)
+            Me.PnlDataMaster.Name = "PnlDataMaster"
+            Me.PnlDataMaster.Size = New System.Drawing.Size(737, 207)
+            Me.PnlDataMaster.TabIndex = 0
+            '
+            'obj_Umr_id
+            '
+            Me.obj_Umr_id.BackColor = System.Drawing.Color.Gainsboro
+            Me.obj_Umr_id.Location = New System.Drawing.Point(166, 51)
+            Me.obj_Umr_id.Name = "obj_Umr_id"
+            Me.obj_Umr_id.Size = New System.Drawing.Size(86, 20)
+            Me.obj_Umr_id.TabIndex = 0
+            '
+            'lbl_Umr_id
+            '
+            Me.lbl_Umr_id.Location = New System.Drawing.Point(29, 51)
+            Me.lbl_Umr_id.Name = "lbl_Umr_id"
+            Me.lbl_Umr_id.Size = New System.Drawing.Size(125, 13)
+            Me.lbl_Umr_id.TabIndex = 0
+            Me.lbl_Umr_id.Text = "ID"
+            Me.lbl_Umr_id.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            '
+            'obj_Umr_city
+            '
+            Me.obj_Umr_city.Location = New System.Drawing.Point(166, 77)
+            Me.obj_Umr_city.Name = "obj_Umr_city"
+            Me.obj_Umr_city.Size = New System.Drawing.Size(174, 20)
+            Me.obj_Umr_city.TabIndex = 1
+            '
+            'lbl_Umr_city
+            '
+            Me.lbl_Umr_city.Location = New System.Drawing.Point(29, 77)
+            Me.lbl_Umr_city.Name = "lbl_Umr_city"
+            Me.lbl_Umr_city.Size = New System.Drawing.Size(125, 13)
+            Me.lbl_Umr_city.TabIndex = 0
+            Me.lbl_Umr_city.Text = "City"
+            Me.lbl_Umr_city.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            '
+            'obj_umr_year
+            '
+            Me.obj_umr_year.Location = New System.Drawing.Point(166, 103)
+            Me.obj_umr_year.Name = "obj_umr_year"
+            Me.obj_umr_year.Size = New System.Drawing.Size(56, 20)
+            Me.obj_umr_year.TabIndex = 2
+            '
+            'lbl_umr_year
+            '
+            Me.lbl_umr_year.Location = New System.Drawing.Point(29, 103)
+            Me.lbl_umr_year.Name = "lbl_umr_year"
+            Me.lbl_umr_year.Size = New System.Drawing.Size(125, 13)
+            Me.lbl_umr_year.TabIndex = 0
+            Me.lbl_umr_year.Text = "Tahun"
+            Me.lbl_umr_year.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            '
+            'obj_Umr_amount
+            '
+            Me.obj_Umr_amount.Location = New System.Drawing.Point(166, 129)
+            Me.obj_Umr_amount.Name = "obj_Umr_amount"
+            Me.obj_Umr_amount.Size = New System.Drawing.Size(86, 20)
+            Me.obj_Umr_amount.TabIndex = 3
+            '
+            'lbl_Umr_amount
+            '
+            Me.lbl_Umr_amount.Location = New System.Drawing.Point(29, 129)
+            Me.lbl_Umr_amount.Name = "lbl_Umr_amount"
+            Me.lbl_Umr_amount.Size = New System.Drawing.Size(125, 13)
+            Me.lbl_Umr_amount.TabIndex = 0
+            Me.lbl_Umr_amount.Text = "Amount"
+            Me.lbl_Umr_amount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            '
+            'PnlDataFooter
+            '
+            Me.PnlDataFooter.Dock = System.Windows.Forms.DockStyle.Bottom
+            Me.PnlDataFooter.Location = New System.Drawing.Point(3, 404)
+            Me.PnlDataFooter.Name = "PnlDataFooter"
+            Me.PnlDataFooter.Size = New System.Drawing.Size(737, 81)
+            Me.PnlDataFooter.TabIndex = 2
+            '
+            'obj_Isdisabled
+            '
+            Me.obj_Isdisabled.AutoSize = True
+            Me.obj_Isdisabled.Location = New System.Drawing.Point(160, 127)
+            Me.obj_Isdisabled.Name = "obj_Isdisabled"
+            Me.obj_Isdisabled.Size = New System.Drawing.Size(73, 17)
+            Me.obj_Isdisabled.TabIndex = 2
+            Me.obj_Isdisabled.Text = "Isdisabled"
+            Me.obj_Isdisabled.UseVisualStyleBackColor = True
+            Me.obj_Isdisabled.Visible = False
+            '
+            'lbl_Isdisabled
+            '
+            Me.lbl_Isdisabled.Location = New System.Drawing.Point(23, 127)
+            Me.lbl_Isdisabled.Name = "lbl_Isdisabled"
+            Me.lbl_Isdisabled.Size = New System.Drawing.Size(125, 13)
+            Me.lbl_Isdisabled.TabIndex = 0
+            Me.lbl_Isdisabled.Text = "Is disabled"
+            Me.lbl_Isdisabled.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            Me.lbl_Isdisabled.Visible = False
+            '
+            'obj_Isgroup
+            '
+            Me.obj_Isgroup.AutoSize = True
+            Me.obj_Isgroup.Location = New System.Drawing.Point(160, 153)
+            Me.obj_Isgroup.Name = "obj_Isgroup"
+            Me.obj_Isgroup.Size = New System.Drawing.Size(61, 17)
+            Me.obj_Isgroup.TabIndex = 2
+            Me.obj_Isgroup.Text = "Isgroup"
+            Me.obj_Isgroup.UseVisualStyleBackColor = True
+            Me.obj_Isgroup.Visible = False
+            '
+            'lbl_Isgroup
+            '
+            Me.lbl_Isgroup.Location = New System.Drawing.Point(23, 153)
+            Me.lbl_Isgroup.Name = "lbl_Isgroup"
+            Me.lbl_Isgroup.Size = New System.Drawing.Size(125, 13)
+            Me.lbl_Isgroup.TabIndex = 0
+            Me.lbl_Isgroup.Text = "Isgroup"
+            Me.lbl_Isgroup.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            Me.lbl_Isgroup.Visible = False
+            '
+            'lbl_Company_id
+            '
+            Me.lbl_Company_id.Location = New System.Drawing.Point(57, 125)
+            Me.lbl_Company_id.Name = "lbl_Company_id"
+            Me.lbl_Company_id.Size = New System.Drawing.Size(125, 13)
+            Me.lbl_Company_id.TabIndex = 0
+            Me.lbl_Company_id.Text = "Company_id"
+            Me.lbl_Company_id.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            Me.lbl_Company_id.Visible = False
+            '
+            'obj_Company_id
+            '
+            Me.obj_Company_id.BackColor = System.Drawing.Color.Gainsboro
+            Me.obj_Company_id.Location = New System.Drawing.Point(194, 125)
+            Me.obj_Company_id.Name = "obj_Company_id"
+            Me.obj_Company_id.Size = New System.Drawing.Size(123, 20)
+            Me.obj_Company_id.TabIndex = 1
+            Me.obj_Company_id.Visible = False
+            '
+            'ftabDataDetil_Detil
+            '
+            Me.ftabDataDetil_Detil.BackColor = System.Drawing.Color.White
+            Me.ftabDataDetil_Detil.Controls.Add(Me.DgvMstUmrdetail)
+            Me.ftabDataDetil_Detil.Location = New System.Drawing.Point(4, 25)
+            Me.ftabDataDetil_Detil.Name = "ftabDataDetil_Detil"
+            Me.ftabDataDetil_Detil.Padding = New System.Windows.Forms.Padding(3)
+            Me.ftabDataDetil_Detil.Size = New System.Drawing.Size(719, 153)
+            Me.ftabDataDetil_Detil.TabIndex = 0
+            Me.ftabDataDetil_Detil.Text = "Detil"
+            '
+            'DgvMstUmrdetail
+            '
+            Me.DgvMstUmrdetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+            Me.DgvMstUmrdetail.Location = New System.Drawing.Point(6, 6)
+            Me.DgvMstUmrdetail.Name = "DgvMstUmrdetail"
+            Me.DgvMstUmrdetail.Size = New System.Drawing.Size(707, 141)
+            Me.DgvMstUmrdetail.TabIndex = 0
+            '
+            'cboCategories
+            '
+            Me.cboCategories.BackColor = System.Drawing.Color.White
+            Me.cboCategories.FormattingEnabled = True
+            Me.cboCategories.Items.AddRange(New Object() {"ID", "NAME", "DESCRIPTION"})
+            Me.cboCategories.Location = New System.Drawing.Point(92, 10)
+            Me.cboCategories.Name = "cboCategories"
+            Me.cboCategories.Size = New System.Drawing.Size(177, 21)
+            Me.cboCategories.TabIndex = 151
+            '
+            'chkCategories
+            '
+            Me.chkCategories.AutoSize = True
+            Me.chkCategories.ImeMode = System.Windows.Forms.ImeMode.NoControl
+            Me.chkCategories.Location = New System.Drawing.Point(16, 12)
+            Me.chkCategories.Name = "chkCategories"
+            Me.chkCategories.Size = New System.Drawing.Size(76, 17)
+            Me.chkCategories.TabIndex = 150
+            Me.chkCategories.Text = "Categories"
+            Me.chkCategories.UseVisualStyleBackColor = True
+            '
+            'uiMstUmr
+            '
+            Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+            Me.Controls.Add(Me.ftabMain)
+            Me.Name = "uiMstUmr"
+            Me.Controls.SetChildIndex(Me.ftabMain, 0)
+            CType(Me.tbl_MstSetting, System.ComponentModel.ISupportInitialize).EndInit()
+            CType(Me.tbl_MstSettingProgram, System.ComponentModel.ISupportInitialize).EndInit()
+            Me.ftabMain.ResumeLayout(False)
+            Me.ftabMain_List.ResumeLayout(False)
+            Me.PnlDfMain.ResumeLayout(False)
+            CType(Me.DgvMstUmr, System.ComponentModel.ISupportInitialize).EndInit()
+            Me.PnlDfFooter.ResumeLayout(False)
+            Me.PnlDfFooter.PerformLayout()
+            CType(Me.bnList, System.ComponentModel.ISupportInitialize).EndInit()
+            Me.bnList.ResumeLayout(False)
+            Me.bnList.PerformLayout()
+            Me.PnlDfSearch.ResumeLayout(False)
+            Me.PnlDfSearch.PerformLayout()
+            Me.ftabMain_Data.ResumeLayout(False)
+            CType(Me.ftabDataDetil, System.Windows.Forms.Control).ResumeLayout(False)
+            Me.ftabDataDetil_Record.ResumeLayout(False)
+            Me.ftabDataDetil_Record.PerformLayout()
+            Me.PnlDataMaster.ResumeLayout(False)
+            Me.PnlDataMaster.PerformLayout()
+            Me.ftabDataDetil_Detil.ResumeLayout(False)
+            CType(Me.DgvMstUmrdetail, System.ComponentModel.ISupportInitialize).EndInit()
+            Me.ResumeLayout(False)
+            Me.PerformLayout()
+
+        End Sub
+    Friend WithEvents ftabMain As FlatTabControl.FlatTabControl
+    Friend WithEvents ftabMain_List As System.Windows.Forms.TabPage
+    Friend WithEvents ftabMain_Data As System.Windows.Forms.TabPage
+    Friend WithEvents PnlDfSearch As System.Windows.Forms.Panel
+    Friend WithEvents PnlDfMain As System.Windows.Forms.Panel
+    Friend WithEvents PnlDfFooter As System.Windows.Forms.Panel
+    Friend WithEvents PnlDataMaster As System.Windows.Forms.Panel
+    Friend WithEvents PnlDataFooter As System.Windows.Forms.Panel
+    Friend WithEvents ftabDataDetil As FlatTabControl.FlatTabControl
+    Friend WithEvents ftabDataDetil_Detil As System.Windows.Forms.TabPage
+    Friend WithEvents ftabDataDetil_Record As System.Windows.Forms.TabPage
+    Friend WithEvents DgvMstUmrdetail As System.Windows.Forms.DataGridView
+    Friend WithEvents DgvMstUmr As System.Windows.Forms.DataGridView
+    Friend WithEvents chkSearchChannel As System.Windows.Forms.CheckBox
+    Friend WithEvents cboSearchChannel As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Umr_id As System.Windows.Forms.Label
+    Friend WithEvents obj_Umr_id As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Umr_city As System.Windows.Forms.Label
+    Friend WithEvents obj_Umr_city As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_umr_year As System.Windows.Forms.Label
+    Friend WithEvents obj_umr_year As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Umr_amount As System.Windows.Forms.Label
+    Friend WithEvents obj_Umr_amount As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Isdisabled As System.Windows.Forms.Label
+    Friend WithEvents obj_Isdisabled As System.Windows.Forms.CheckBox
+    Friend WithEvents lbl_Isgroup As System.Windows.Forms.Label
+    Friend WithEvents obj_Isgroup As System.Windows.Forms.CheckBox
+    Friend WithEvents lbl_Createby As System.Windows.Forms.Label
+    Friend WithEvents obj_Createby As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Createdate As System.Windows.Forms.Label
+    Friend WithEvents obj_Createdate As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Modifyby As System.Windows.Forms.Label
+    Friend WithEvents obj_Modifyby As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Modifydate As System.Windows.Forms.Label
+    Friend WithEvents obj_Modifydate As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Company_id As System.Windows.Forms.Label
+    Friend WithEvents obj_Company_id As System.Windows.Forms.TextBox
+    Friend WithEvents bnList As System.Windows.Forms.BindingNavigator
+    Friend WithEvents bntotalPages As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents bnMoveFirstItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents bnMovePreviousItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents bnSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents bnpage As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents lbof As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents bnSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents bnMoveNextItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents bnMoveLastItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents bnSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents bnRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lbrow As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents bnSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents bnrow As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents lnkQueryBuilder As System.Windows.Forms.LinkLabel
+    Friend WithEvents txtSearchAdv As System.Windows.Forms.TextBox
+    Friend WithEvents lnkClear As System.Windows.Forms.LinkLabel
+    Friend WithEvents chkSearchAdv As System.Windows.Forms.CheckBox
+    Friend WithEvents txtSearchID As System.Windows.Forms.TextBox
+    Friend WithEvents chkSearchID As System.Windows.Forms.CheckBox
+    Friend WithEvents cboCategories As System.Windows.Forms.ComboBox
+    Friend WithEvents chkCategories As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,256 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class uiMstCurrency
+    Inherits SELTETOR.uiBase
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.ftabMain = New FlatTabControl.FlatTabControl
+        Me.ftabMain_List = New System.Windows.Forms.TabPage
+        Me.PnlDfMain = New System.Windows.Forms.Panel
+        Me.DgvMstCurrency = New System.Windows.Forms.DataGridView
+        Me.PnlDfFooter = New System.Windows.Forms.Panel
+        Me.PnlDfSearch = New System.Windows.Forms.Panel
+        Me.ftabMain_Data = New System.Windows.Forms.TabPage
+        Me.PnlDataMaster = New System.Windows.Forms.Panel
+        Me.obj_Currency_id = New System.Windows.Forms.TextBox
+        Me.lbl_Currency_id = New System.Windows.Forms.Label
+        Me.obj_Currency_name = New System.Windows.Forms.TextBox
+        Me.lbl_Currency_name = New System.Windows.Forms.Label
+        Me.obj_Currency_shortname = New System.Windows.Forms.TextBox
+        Me.lbl_Currency_shortname = New System.Windows.Forms.Label
+        Me.obj_Currency_defaultrate = New System.Windows.Forms.TextBox
+        Me.lbl_Currency_defaultrate = New System.Windows.Forms.Label
+        Me.obj_Currency_isdisabled = New System.Windows.Forms.CheckBox
+        Me.PnlDataFooter = New System.Windows.Forms.Panel
+        Me.ftabMain.SuspendLayout()
+        Me.ftabMain_List.SuspendLayout()
+        Me.PnlDfMain.SuspendLayout()
+        CType(Me.DgvMstCurrency, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ftabMain_Data.SuspendLayout()
+        Me.PnlDataMaster.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ftabMain
+        '
+        Me.ftabMain.Controls.Add(Me.ftabMain_List)
+        Me.ftabMain.Controls.Add(Me.ftabMain_Data)
+        Me.ftabMain.Location = New System.Drawing.Point(3, 28)
+        Me.ftabMain.myBackColor = System.Drawing.Color.White
+        Me.ftabMain.Name = "ftabMain"
+        Me.ftabMain.SelectedIndex = 0
+        Me.ftabMain.Size = New System.Drawing.Size(747, 517)
+        Me.ftabMain.TabIndex = 1
+        '
+        'ftabMain_List
+        '
+        Me.ftabMain_List.BackColor = System.Drawing.Color.White
+        Me.ftabMain_List.Controls.Add(Me.PnlDfMain)
+        Me.ftabMain_List.Controls.Add(Me.PnlDfFooter)
+        Me.ftabMain_List.Controls.Add(Me.PnlDfSearch)
+        Me.ftabMain_List.Location = New System.Drawing.Point(4, 25)
+        Me.ftabMain_List.Name = "ftabMain_List"
+        Me.ftabMain_List.Padding = New System.Windows.Forms.Padding(3)
+        Me.ftabMain_List.Size = New System.Drawing.Size(739, 488)
+        Me.ftabMain_List.TabIndex = 0
+        Me.ftabMain_List.Text = "List"
+        '
+        'PnlDfMain
+        '
+        Me.PnlDfMain.Controls.Add(Me.DgvMstCurrency)
+        Me.PnlDfMain.Location = New System.Drawing.Point(20, 131)
+        Me.PnlDfMain.Name = "PnlDfMain"
+        Me.PnlDfMain.Size = New System.Drawing.Size(704, 296)
+        Me.PnlDfMain.TabIndex = 1
+        '
+        'DgvMstCurrency
+        '
+        Me.DgvMstCurrency.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DgvMstCurrency.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DgvMstCurrency.Location = New System.Drawing.Point(0, 0)
+        Me.DgvMstCurrency.Name = "DgvMstCurrency"
+        Me.DgvMstCurrency.Size = New System.Drawing.Size(704, 296)
+        Me.DgvMstCurrency.TabIndex = 0
+        '
+        'PnlDfFooter
+        '
+        Me.PnlDfFooter.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PnlDfFooter.Location = New System.Drawing.Point(3, 446)
+        Me.PnlDfFooter.Name = "PnlDfFooter"
+        Me.PnlDfFooter.Size = New System.Drawing.Size(733, 39)
+        Me.PnlDfFooter.TabIndex = 2
+        '
+        'PnlDfSearch
+        '
+        Me.PnlDfSearch.Dock = System.Windows.Forms.DockStyle.Top
+        Me.PnlDfSearch.Location = New System.Drawing.Point(3, 3)
+        Me.PnlDfSearch.Name = "PnlDfSearch"
+        Me.PnlDfSearch.Size = New System.Drawing.Size(733, 111)
+        Me.PnlDfSearch.TabIndex = 0
+        '
+        'ftabMain_Data
+        '
+        Me.ftabMain_Data.BackColor = System.Drawing.Color.White
+        Me.ftabMain_Data.Controls.Add(Me.PnlDataMaster)
+        Me.ftabMain_Data.Controls.Add(Me.PnlDataFooter)
+        Me.ftabMain_Data.Location = New System.Drawing.Point(4, 25)
+        Me.ftabMain_Data.Name = "ftabMain_Data"
+        Me.ftabMain_Data.Padding = New System.Windows.Forms.Padding(3)
+        Me.ftabMain_Data.Size = New System.Drawing.Size(739, 488)
+        Me.ftabMain_Data.TabIndex = 1
+        Me.ftabMain_Data.Text = "Data"
+        '
+        'PnlDataMaster
+        '
+        Me.PnlDataMaster.AutoScroll = True
+        Me.PnlDataMaster.Controls.Add(Me.obj_Currency_id)
+        Me.PnlDataMaster.Controls.Add(Me.lbl_Currency_id)
+        Me.PnlDataMaster.Controls.Add(Me.obj_Currency_name)
+        Me.PnlDataMaster.Controls.Add(Me.lbl_Currency_name)
+        Me.PnlDataMaster.Controls.Add(Me.obj_Currency_shortname)
+        Me.PnlDataMaster.Controls.Add(Me.lbl_Currency_shortname)
+        Me.PnlDataMaster.Controls.Add(Me.obj_Currency_defaultrate)
+        Me.PnlDataMaster.Controls.Add(Me.lbl_Currency_defaultrate)
+        Me.PnlDataMaster.Controls.Add(Me.obj_Currency_isdisabled)
+        Me.PnlDataMaster.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PnlDataMaster.Location = New System.Drawing.Point(3, 3)
+        Me.PnlDataMaster.Name = "PnlDataMaster"
+        Me.PnlDataMaster.Size = New System.Drawing.Size(733, 401)
+        Me.PnlDataMaster.TabIndex = 0
+        '
+        'obj_Currency_id
+        '
+        Me.obj_Currency_id.Location = New System.Drawing.Point(150, 23)
+        Me.obj_Currency_id.MaxLength = 30
+        Me.obj_Currency_id.Name = "obj_Currency_id"
+        Me.obj_Currency_id.Size = New System.Drawing.Size(125, 20)
+        Me.obj_Currency_id.TabIndex = 1
+        '
+        'lbl_Currency_id
+        '
+        Me.lbl_Currency_id.AutoSize = True
+        Me.lbl_Currency_id.Location = New System.Drawing.Point(23, 23)
+        Me.lbl_Currency_id.Name = "lbl_Currency_id"
+        Me.lbl_Currency_id.Size = New System.Drawing.Size(18, 13)
+        Me.lbl_Currency_id.TabIndex = 0
+        Me.lbl_Currency_id.Text = "ID"
+        '
+        'obj_Currency_name
+        '
+        Me.obj_Currency_name.Location = New System.Drawing.Point(150, 49)
+        Me.obj_Currency_name.MaxLength = 50
+        Me.obj_Currency_name.Name = "obj_Currency_name"
+        Me.obj_Currency_name.Size = New System.Drawing.Size(250, 20)
+        Me.obj_Currency_name.TabIndex = 1
+        '
+        'lbl_Currency_name
+        '
+        Me.lbl_Currency_name.AutoSize = True
+        Me.lbl_Currency_name.Location = New System.Drawing.Point(23, 49)
+        Me.lbl_Currency_name.Name = "lbl_Currency_name"
+        Me.lbl_Currency_name.Size = New System.Drawing.Size(35, 13)
+        Me.lbl_Currency_name.TabIndex = 0
+        Me.lbl_Currency_name.Text = "Name"
+        '
+        'obj_Currency_shortname
+        '
+        Me.obj_Currency_shortname.Location = New System.Drawing.Point(150, 75)
+        Me.obj_Currency_shortname.MaxLength = 50
+        Me.obj_Currency_shortname.Name = "obj_Currency_shortname"
+        Me.obj_Currency_shortname.Size = New System.Drawing.Size(250, 20)
+        Me.obj_Currency_shortname.TabIndex = 1
+        '
+        'lbl_Currency_shortname
+        '
+        Me.lbl_Currency_shortname.AutoSize = True
+        Me.lbl_Currency_shortname.Location = New System.Drawing.Point(23, 75)
+        Me.lbl_Currency_shortname.Name = "lbl_Currency_shortname"
+        Me.lbl_Currency_shortname.Size = New System.Drawing.Size(63, 13)
+        Me.lbl_Currency_shortname.TabIndex = 0
+        Me.lbl_Currency_shortname.Text = "Short Name"
+        '
+        'obj_Currency_defaultrate
+        '
+        Me.obj_Currency_defaultrate.Location = New System.Drawing.Point(150, 101)
+        Me.obj_Currency_defaultrate.Name = "obj_Currency_defaultrate"
+        Me.obj_Currency_defaultrate.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Currency_defaultrate.TabIndex = 1
+        '
+        'lbl_Currency_defaultrate
+        '
+        Me.lbl_Currency_defaultrate.AutoSize = True
+        Me.lbl_Currency_defaultrate.Location = New System.Drawing.Point(23, 101)
+        Me.lbl_Currency_defaultrate.Name = "lbl_Currency_defaultrate"
+        Me.lbl_Currency_defaultrate.Size = New System.Drawing.Size(67, 13)
+        Me.lbl_Currency_defaultrate.TabIndex = 0
+        Me.lbl_Currency_defaultrate.Text = "Default Rate"
+        '
+        'obj_Currency_isdisabled
+        '
+        Me.obj_Currency_isdisabled.AutoSize = True
+        Me.obj_Currency_isdisabled.Location = New System.Drawing.Point(333, 23)
+        Me.obj_Currency_isdisabled.Name = "obj_Currency_isdisabled"
+        Me.obj_Currency_isdisabled.Size = New System.Drawing.Size(67, 17)
+        Me.obj_Currency_isdisabled.TabIndex = 2
+        Me.obj_Currency_isdisabled.Text = "Disabled"
+        Me.obj_Currency_isdisabled.UseVisualStyleBackColor = True
+        '
+        'PnlDataFooter
+        '
+        Me.PnlDataFooter.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PnlDataFooter.Location = New System.Drawing.Point(3, 404)
+        Me.PnlDataFooter.Name = "PnlDataFooter"
+        Me.PnlDataFooter.Size = New System.Drawing.Size(733, 81)
+        Me.PnlDataFooter.TabIndex = 2
+        '
+        'uiMstCurrency
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.Controls.Add(Me.ftabMain)
+        Me.Name = "uiMstCurrency"
+        Me.Controls.SetChildIndex(Me.ftabMain, 0)
+        Me.ftabMain.ResumeLayout(False)
+        Me.ftabMain_List.ResumeLayout(False)
+        Me.PnlDfMain.ResumeLayout(False)
+        CType(Me.DgvMstCurrency, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ftabMain_Data.ResumeLayout(False)
+        Me.PnlDataMaster.ResumeLayout(False)
+        Me.PnlDataMaster.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents ftabMain As FlatTabControl.FlatTabControl
+    Friend WithEvents ftabMain_List As System.Windows.Forms.TabPage
+    Friend WithEvents ftabMain_Data As System.Windows.Forms.TabPage
+    Friend WithEvents PnlDfSearch As System.Windows.Forms.Panel
+    Friend WithEvents PnlDfMain As System.Windows.Forms.Panel
+    Friend WithEvents PnlDfFooter As System.Windows.Forms.Panel
+    Friend WithEvents PnlDataMaster As System.Windows.Forms.Panel
+    Friend WithEvents PnlDataFooter As System.Windows.Forms.Panel
+    Friend WithEvents DgvMstCurrency As System.Windows.Forms.DataGridView
+    Friend WithEvents lbl_Currency_id As System.Windows.Forms.Label
+    Friend WithEvents obj_Currency_id As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Currency_name As System.Windows.Forms.Label
+    Friend WithEvents obj_Currency_name As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Currency_shortname As System.Windows.Forms.Label
+    Friend WithEvents obj_Currency_shortname As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Currency_defaultrate As System.Windows.Forms.Label
+    Friend WithEvents obj_Currency_defaultrate As System.Windows.Forms.TextBox
+    Friend WithEvents obj_Currency_isdisabled As System.Windows.Forms.CheckBox
+
+End Class

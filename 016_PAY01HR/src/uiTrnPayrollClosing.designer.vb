@@ -1,0 +1,783 @@
+Partial Class uiTrnPayrollClosing
+    Inherits PAY01HR.uiBase
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(uiTrnPayrollClosing))
+        Me.ftabMain = New FlatTabControl.FlatTabControl
+        Me.ftabMain_Disabled = New System.Windows.Forms.TabPage
+        Me.ftabMain_List = New System.Windows.Forms.TabPage
+        Me.DgvMstProject = New C1.Win.C1FlexGrid.C1FlexGrid
+        Me.PnlDfMain = New System.Windows.Forms.Panel
+        Me.DgvTrnPayrollPosting = New System.Windows.Forms.DataGridView
+        Me.PnlDfFooter = New System.Windows.Forms.Panel
+        Me.PnlDfSearch = New System.Windows.Forms.Panel
+        Me.lnkClear = New System.Windows.Forms.LinkLabel
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.chkAdvSearch = New System.Windows.Forms.CheckBox
+        Me.lnkBuilder = New System.Windows.Forms.LinkLabel
+        Me.txtAdvSearch = New System.Windows.Forms.TextBox
+        Me.cboCategories = New System.Windows.Forms.ComboBox
+        Me.chkUnit = New System.Windows.Forms.CheckBox
+        Me.chkDepartment = New System.Windows.Forms.CheckBox
+        Me.chkDivision = New System.Windows.Forms.CheckBox
+        Me.chkOffice = New System.Windows.Forms.CheckBox
+        Me.cboUnit = New System.Windows.Forms.ComboBox
+        Me.cboDepartment = New System.Windows.Forms.ComboBox
+        Me.cboDivision = New System.Windows.Forms.ComboBox
+        Me.cboOffice = New System.Windows.Forms.ComboBox
+        Me.txtSearch = New System.Windows.Forms.TextBox
+        Me.chkCategories = New System.Windows.Forms.CheckBox
+        Me.ftabMain_Data = New System.Windows.Forms.TabPage
+        Me.ftabDataDetil = New FlatTabControl.FlatTabControl
+        Me.ftabDataDetil_Detil = New System.Windows.Forms.TabPage
+        Me.DgvTrnPayrollPostingDetil = New System.Windows.Forms.DataGridView
+        Me.ftabDataDetil_Record = New System.Windows.Forms.TabPage
+        Me.obj_Employee_createdate = New System.Windows.Forms.TextBox
+        Me.lbl_Employee_createby = New System.Windows.Forms.Label
+        Me.obj_Employee_createby = New System.Windows.Forms.TextBox
+        Me.lbl_Employee_modifydate = New System.Windows.Forms.Label
+        Me.obj_Employee_modifydate = New System.Windows.Forms.TextBox
+        Me.lbl_Employee_modifyby = New System.Windows.Forms.Label
+        Me.obj_Employee_modifyby = New System.Windows.Forms.TextBox
+        Me.lbl_Employee_createdate = New System.Windows.Forms.Label
+        Me.obj_Employee_jamsostekflag = New System.Windows.Forms.TextBox
+        Me.obj_Employeetypedetail_id = New System.Windows.Forms.TextBox
+        Me.obj_Employeetype_id = New System.Windows.Forms.TextBox
+        Me.obj_Ptkp_id = New System.Windows.Forms.TextBox
+        Me.obj_Employee_deleted = New System.Windows.Forms.TextBox
+        Me.obj_Employee_photo = New System.Windows.Forms.TextBox
+        Me.obj_Employee_gender = New System.Windows.Forms.TextBox
+        Me.obj_Employee_religion = New System.Windows.Forms.TextBox
+        Me.obj_Employee_maritalstatus = New System.Windows.Forms.TextBox
+        Me.obj_Employee_bloodtype = New System.Windows.Forms.TextBox
+        Me.obj_Race_id = New System.Windows.Forms.TextBox
+        Me.obj_Employee_npwp = New System.Windows.Forms.TextBox
+        Me.obj_Employee_notelp2 = New System.Windows.Forms.TextBox
+        Me.obj_Employee_notelp1 = New System.Windows.Forms.TextBox
+        Me.obj_Employee_address2 = New System.Windows.Forms.TextBox
+        Me.obj_Employee_address1 = New System.Windows.Forms.TextBox
+        Me.obj_Employee_jamsostek = New System.Windows.Forms.TextBox
+        Me.obj_Employee_weight = New System.Windows.Forms.TextBox
+        Me.obj_Employee_citizenship = New System.Windows.Forms.TextBox
+        Me.obj_Employee_height = New System.Windows.Forms.TextBox
+        Me.PnlDataMaster = New System.Windows.Forms.Panel
+        Me.obj_generate = New System.Windows.Forms.Button
+        Me.obj_Month = New System.Windows.Forms.ComboBox
+        Me.lbl_employeetype_id = New System.Windows.Forms.Label
+        Me.obj_Year = New System.Windows.Forms.ComboBox
+        Me.PnlDataFooter = New System.Windows.Forms.Panel
+        Me.bnList = New System.Windows.Forms.BindingNavigator(Me.components)
+        Me.bntotalPages = New System.Windows.Forms.ToolStripLabel
+        Me.bnMoveFirstItem = New System.Windows.Forms.ToolStripButton
+        Me.bnMovePreviousItem = New System.Windows.Forms.ToolStripButton
+        Me.bnSeparator = New System.Windows.Forms.ToolStripSeparator
+        Me.bnpage = New System.Windows.Forms.ToolStripTextBox
+        Me.lbof = New System.Windows.Forms.ToolStripLabel
+        Me.bnSeparator1 = New System.Windows.Forms.ToolStripSeparator
+        Me.bnMoveNextItem = New System.Windows.Forms.ToolStripButton
+        Me.bnMoveLastItem = New System.Windows.Forms.ToolStripButton
+        Me.bnSeparator2 = New System.Windows.Forms.ToolStripSeparator
+        Me.bnRefresh = New System.Windows.Forms.ToolStripButton
+        Me.lbrow = New System.Windows.Forms.ToolStripLabel
+        Me.bnSeparator3 = New System.Windows.Forms.ToolStripSeparator
+        Me.bnrow = New System.Windows.Forms.ToolStripTextBox
+        CType(Me.tbl_MstSetting, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.tbl_MstSettingProgram, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ftabMain.SuspendLayout()
+        Me.ftabMain_List.SuspendLayout()
+        CType(Me.DgvMstProject, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PnlDfMain.SuspendLayout()
+        CType(Me.DgvTrnPayrollPosting, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PnlDfSearch.SuspendLayout()
+        Me.ftabMain_Data.SuspendLayout()
+        Me.ftabDataDetil.SuspendLayout()
+        Me.ftabDataDetil_Detil.SuspendLayout()
+        CType(Me.DgvTrnPayrollPostingDetil, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ftabDataDetil_Record.SuspendLayout()
+        Me.PnlDataMaster.SuspendLayout()
+        CType(Me.bnList, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.bnList.SuspendLayout()
+        Me.SuspendLayout()
+        'ftabMain
+        Me.ftabMain.Controls.Add(Me.ftabMain_Disabled)
+        Me.ftabMain.Controls.Add(Me.ftabMain_List)
+        Me.ftabMain.Controls.Add(Me.ftabMain_Data)
+        Me.ftabMain.Location = New System.Drawing.Point(3, 28)
+        Me.ftabMain.myBackColor = System.Drawing.Color.White
+        Me.ftabMain.Name = "ftabMain"
+        Me.ftabMain.SelectedIndex = 0
+        Me.ftabMain.Size = New System.Drawing.Size(747, 517)
+        Me.ftabMain.TabIndex = 1
+        'ftabMain_Disabled
+        Me.ftabMain_Disabled.Location = New System.Drawing.Point(4, 25)
+        Me.ftabMain_Disabled.Name = "ftabMain_Disabled"
+        Me.ftabMain_Disabled.Size = New System.Drawing.Size(739, 488)
+        Me.ftabMain_Disabled.TabIndex = 2
+        Me.ftabMain_Disabled.Text = "Disabled"
+        'ftabMain_List
+        Me.ftabMain_List.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.ftabMain_List.Controls.Add(Me.DgvMstProject)
+        Me.ftabMain_List.Controls.Add(Me.PnlDfMain)
+        Me.ftabMain_List.Controls.Add(Me.PnlDfFooter)
+        Me.ftabMain_List.Controls.Add(Me.PnlDfSearch)
+        Me.ftabMain_List.Location = New System.Drawing.Point(4, 25)
+        Me.ftabMain_List.Name = "ftabMain_List"
+        Me.ftabMain_List.Padding = New System.Windows.Forms.Padding(3)
+        Me.ftabMain_List.Size = New System.Drawing.Size(739, 488)
+        Me.ftabMain_List.TabIndex = 0
+        Me.ftabMain_List.Text = "List"
+        'DgvMstProject
+        Me.DgvMstProject.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.DgvMstProject.ColumnInfo = "6,0,0,0,0,85,Columns:0{Width:54;}" & Global.Microsoft.VisualBasic.ChrW(9)
+        Me.DgvMstProject.Cursor = System.Windows.Forms.Cursors.Default
+        Me.DgvMstProject.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DgvMstProject.Location = New System.Drawing.Point(3, 13)
+        Me.DgvMstProject.Name = "DgvMstProject"
+        Me.DgvMstProject.Rows.Count = 1
+        Me.DgvMstProject.Rows.DefaultSize = 17
+        Me.DgvMstProject.Size = New System.Drawing.Size(733, 433)
+        Me.DgvMstProject.StyleInfo = resources.GetString("DgvMstProject.StyleInfo")
+        Me.DgvMstProject.TabIndex = 3
+        'PnlDfMain
+        Me.PnlDfMain.Controls.Add(Me.DgvTrnPayrollPosting)
+        Me.PnlDfMain.Location = New System.Drawing.Point(20, 131)
+        Me.PnlDfMain.Name = "PnlDfMain"
+        Me.PnlDfMain.Size = New System.Drawing.Size(704, 296)
+        Me.PnlDfMain.TabIndex = 1
+        'DgvTrnPayrollPosting
+        Me.DgvTrnPayrollPosting.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DgvTrnPayrollPosting.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DgvTrnPayrollPosting.Location = New System.Drawing.Point(0, 0)
+        Me.DgvTrnPayrollPosting.Name = "DgvTrnPayrollPosting"
+        Me.DgvTrnPayrollPosting.Size = New System.Drawing.Size(704, 296)
+        Me.DgvTrnPayrollPosting.TabIndex = 0
+        Me.DgvTrnPayrollPosting.Visible = False
+        'PnlDfFooter
+        Me.PnlDfFooter.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PnlDfFooter.Location = New System.Drawing.Point(3, 446)
+        Me.PnlDfFooter.Name = "PnlDfFooter"
+        Me.PnlDfFooter.Size = New System.Drawing.Size(733, 39)
+        Me.PnlDfFooter.TabIndex = 2
+        'PnlDfSearch
+        Me.PnlDfSearch.Controls.Add(Me.lnkClear)
+        Me.PnlDfSearch.Controls.Add(Me.Label4)
+        Me.PnlDfSearch.Controls.Add(Me.chkAdvSearch)
+        Me.PnlDfSearch.Controls.Add(Me.lnkBuilder)
+        Me.PnlDfSearch.Controls.Add(Me.txtAdvSearch)
+        Me.PnlDfSearch.Controls.Add(Me.cboCategories)
+        Me.PnlDfSearch.Controls.Add(Me.chkUnit)
+        Me.PnlDfSearch.Controls.Add(Me.chkDepartment)
+        Me.PnlDfSearch.Controls.Add(Me.chkDivision)
+        Me.PnlDfSearch.Controls.Add(Me.chkOffice)
+        Me.PnlDfSearch.Controls.Add(Me.cboUnit)
+        Me.PnlDfSearch.Controls.Add(Me.cboDepartment)
+        Me.PnlDfSearch.Controls.Add(Me.cboDivision)
+        Me.PnlDfSearch.Controls.Add(Me.cboOffice)
+        Me.PnlDfSearch.Controls.Add(Me.txtSearch)
+        Me.PnlDfSearch.Controls.Add(Me.chkCategories)
+        Me.PnlDfSearch.Dock = System.Windows.Forms.DockStyle.Top
+        Me.PnlDfSearch.Location = New System.Drawing.Point(3, 3)
+        Me.PnlDfSearch.Name = "PnlDfSearch"
+        Me.PnlDfSearch.Size = New System.Drawing.Size(733, 10)
+        Me.PnlDfSearch.TabIndex = 0
+        'lnkClear
+        Me.lnkClear.AutoSize = True
+        Me.lnkClear.Location = New System.Drawing.Point(144, 99)
+        Me.lnkClear.Name = "lnkClear"
+        Me.lnkClear.Size = New System.Drawing.Size(31, 13)
+        Me.lnkClear.TabIndex = 81
+        Me.lnkClear.TabStop = True
+        Me.lnkClear.Text = "Clear"
+        Me.lnkClear.Visible = False
+        'Label4
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.Location = New System.Drawing.Point(43, 62)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(263, 12)
+        Me.Label4.TabIndex = 80
+        Me.Label4.Text = "Use semicolone (;) to enter more than one references in textbox"
+        Me.Label4.Visible = False
+        'chkAdvSearch
+        Me.chkAdvSearch.AutoSize = True
+        Me.chkAdvSearch.Location = New System.Drawing.Point(46, 81)
+        Me.chkAdvSearch.Name = "chkAdvSearch"
+        Me.chkAdvSearch.Size = New System.Drawing.Size(82, 17)
+        Me.chkAdvSearch.TabIndex = 79
+        Me.chkAdvSearch.Text = "Adv Search"
+        Me.chkAdvSearch.UseVisualStyleBackColor = True
+        Me.chkAdvSearch.Visible = False
+        'lnkBuilder
+        Me.lnkBuilder.AutoSize = True
+        Me.lnkBuilder.Location = New System.Drawing.Point(189, 99)
+        Me.lnkBuilder.Name = "lnkBuilder"
+        Me.lnkBuilder.Size = New System.Drawing.Size(70, 13)
+        Me.lnkBuilder.TabIndex = 78
+        Me.lnkBuilder.TabStop = True
+        Me.lnkBuilder.Text = "Query Builder"
+        Me.lnkBuilder.Visible = False
+        'txtAdvSearch
+        Me.txtAdvSearch.BackColor = System.Drawing.Color.Gainsboro
+        Me.txtAdvSearch.Location = New System.Drawing.Point(147, 79)
+        Me.txtAdvSearch.Name = "txtAdvSearch"
+        Me.txtAdvSearch.Size = New System.Drawing.Size(159, 20)
+        Me.txtAdvSearch.TabIndex = 77
+        Me.txtAdvSearch.Visible = False
+        'cboCategories
+        Me.cboCategories.BackColor = System.Drawing.Color.Gainsboro
+        Me.cboCategories.FormattingEnabled = True
+        Me.cboCategories.Items.AddRange(New Object() {"ID", "NIK", "NAME"})
+        Me.cboCategories.Location = New System.Drawing.Point(129, 3)
+        Me.cboCategories.Name = "cboCategories"
+        Me.cboCategories.Size = New System.Drawing.Size(177, 21)
+        Me.cboCategories.TabIndex = 22
+        Me.cboCategories.Visible = False
+        'chkUnit
+        Me.chkUnit.AutoSize = True
+        Me.chkUnit.Location = New System.Drawing.Point(433, 83)
+        Me.chkUnit.Name = "chkUnit"
+        Me.chkUnit.Size = New System.Drawing.Size(45, 17)
+        Me.chkUnit.TabIndex = 21
+        Me.chkUnit.Text = "Unit"
+        Me.chkUnit.UseVisualStyleBackColor = True
+        Me.chkUnit.Visible = False
+        'chkDepartment
+        Me.chkDepartment.AutoSize = True
+        Me.chkDepartment.Location = New System.Drawing.Point(433, 59)
+        Me.chkDepartment.Name = "chkDepartment"
+        Me.chkDepartment.Size = New System.Drawing.Size(81, 17)
+        Me.chkDepartment.TabIndex = 20
+        Me.chkDepartment.Text = "Department"
+        Me.chkDepartment.UseVisualStyleBackColor = True
+        Me.chkDepartment.Visible = False
+        'chkDivision
+        Me.chkDivision.AutoSize = True
+        Me.chkDivision.Location = New System.Drawing.Point(433, 36)
+        Me.chkDivision.Name = "chkDivision"
+        Me.chkDivision.Size = New System.Drawing.Size(63, 17)
+        Me.chkDivision.TabIndex = 19
+        Me.chkDivision.Text = "Division"
+        Me.chkDivision.UseVisualStyleBackColor = True
+        Me.chkDivision.Visible = False
+        'chkOffice
+        Me.chkOffice.AutoSize = True
+        Me.chkOffice.Location = New System.Drawing.Point(433, 13)
+        Me.chkOffice.Name = "chkOffice"
+        Me.chkOffice.Size = New System.Drawing.Size(54, 17)
+        Me.chkOffice.TabIndex = 18
+        Me.chkOffice.Text = "Office"
+        Me.chkOffice.UseVisualStyleBackColor = True
+        Me.chkOffice.Visible = False
+        'cboUnit
+        Me.cboUnit.BackColor = System.Drawing.Color.Gainsboro
+        Me.cboUnit.Enabled = False
+        Me.cboUnit.FormattingEnabled = True
+        Me.cboUnit.Location = New System.Drawing.Point(525, 80)
+        Me.cboUnit.Name = "cboUnit"
+        Me.cboUnit.Size = New System.Drawing.Size(160, 21)
+        Me.cboUnit.TabIndex = 17
+        Me.cboUnit.Visible = False
+        'cboDepartment
+        Me.cboDepartment.BackColor = System.Drawing.Color.Gainsboro
+        Me.cboDepartment.Enabled = False
+        Me.cboDepartment.FormattingEnabled = True
+        Me.cboDepartment.Location = New System.Drawing.Point(525, 56)
+        Me.cboDepartment.Name = "cboDepartment"
+        Me.cboDepartment.Size = New System.Drawing.Size(160, 21)
+        Me.cboDepartment.TabIndex = 16
+        Me.cboDepartment.Visible = False
+        'cboDivision
+        Me.cboDivision.BackColor = System.Drawing.Color.Gainsboro
+        Me.cboDivision.Enabled = False
+        Me.cboDivision.FormattingEnabled = True
+        Me.cboDivision.Location = New System.Drawing.Point(525, 33)
+        Me.cboDivision.Name = "cboDivision"
+        Me.cboDivision.Size = New System.Drawing.Size(160, 21)
+        Me.cboDivision.TabIndex = 15
+        Me.cboDivision.Visible = False
+        'cboOffice
+        Me.cboOffice.BackColor = System.Drawing.Color.Gainsboro
+        Me.cboOffice.Enabled = False
+        Me.cboOffice.FormattingEnabled = True
+        Me.cboOffice.Location = New System.Drawing.Point(525, 11)
+        Me.cboOffice.Name = "cboOffice"
+        Me.cboOffice.Size = New System.Drawing.Size(160, 21)
+        Me.cboOffice.TabIndex = 14
+        Me.cboOffice.Visible = False
+        'txtSearch
+        Me.txtSearch.BackColor = System.Drawing.Color.Gainsboro
+        Me.txtSearch.Location = New System.Drawing.Point(47, 26)
+        Me.txtSearch.Multiline = True
+        Me.txtSearch.Name = "txtSearch"
+        Me.txtSearch.Size = New System.Drawing.Size(259, 33)
+        Me.txtSearch.TabIndex = 13
+        Me.txtSearch.Visible = False
+        'chkCategories
+        Me.chkCategories.AutoSize = True
+        Me.chkCategories.Location = New System.Drawing.Point(47, 5)
+        Me.chkCategories.Name = "chkCategories"
+        Me.chkCategories.Size = New System.Drawing.Size(76, 17)
+        Me.chkCategories.TabIndex = 12
+        Me.chkCategories.Text = "Categories"
+        Me.chkCategories.UseVisualStyleBackColor = True
+        Me.chkCategories.Visible = False
+        'ftabMain_Data
+        Me.ftabMain_Data.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.ftabMain_Data.Controls.Add(Me.ftabDataDetil)
+        Me.ftabMain_Data.Controls.Add(Me.PnlDataMaster)
+        Me.ftabMain_Data.Controls.Add(Me.PnlDataFooter)
+        Me.ftabMain_Data.Location = New System.Drawing.Point(4, 25)
+        Me.ftabMain_Data.Name = "ftabMain_Data"
+        Me.ftabMain_Data.Padding = New System.Windows.Forms.Padding(3)
+        Me.ftabMain_Data.Size = New System.Drawing.Size(739, 488)
+        Me.ftabMain_Data.TabIndex = 1
+        Me.ftabMain_Data.Text = "Data"
+        'ftabDataDetil
+        Me.ftabDataDetil.Controls.Add(Me.ftabDataDetil_Detil)
+        Me.ftabDataDetil.Controls.Add(Me.ftabDataDetil_Record)
+        Me.ftabDataDetil.Location = New System.Drawing.Point(6, 98)
+        Me.ftabDataDetil.myBackColor = System.Drawing.Color.WhiteSmoke
+        Me.ftabDataDetil.Name = "ftabDataDetil"
+        Me.ftabDataDetil.SelectedIndex = 0
+        Me.ftabDataDetil.Size = New System.Drawing.Size(727, 300)
+        Me.ftabDataDetil.TabIndex = 3
+        'ftabDataDetil_Detil
+        Me.ftabDataDetil_Detil.BackColor = System.Drawing.Color.White
+        Me.ftabDataDetil_Detil.Controls.Add(Me.DgvTrnPayrollPostingDetil)
+        Me.ftabDataDetil_Detil.Location = New System.Drawing.Point(4, 25)
+        Me.ftabDataDetil_Detil.Name = "ftabDataDetil_Detil"
+        Me.ftabDataDetil_Detil.Padding = New System.Windows.Forms.Padding(3)
+        Me.ftabDataDetil_Detil.Size = New System.Drawing.Size(719, 271)
+        Me.ftabDataDetil_Detil.TabIndex = 0
+        Me.ftabDataDetil_Detil.Text = "Detil"
+        'DgvTrnPayrollPostingDetil
+        Me.DgvTrnPayrollPostingDetil.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DgvTrnPayrollPostingDetil.Location = New System.Drawing.Point(6, 6)
+        Me.DgvTrnPayrollPostingDetil.Name = "DgvTrnPayrollPostingDetil"
+        Me.DgvTrnPayrollPostingDetil.Size = New System.Drawing.Size(707, 259)
+        Me.DgvTrnPayrollPostingDetil.TabIndex = 0
+        'ftabDataDetil_Record
+        Me.ftabDataDetil_Record.BackColor = System.Drawing.Color.Gainsboro
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_createdate)
+        Me.ftabDataDetil_Record.Controls.Add(Me.lbl_Employee_createby)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_createby)
+        Me.ftabDataDetil_Record.Controls.Add(Me.lbl_Employee_modifydate)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_modifydate)
+        Me.ftabDataDetil_Record.Controls.Add(Me.lbl_Employee_modifyby)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_modifyby)
+        Me.ftabDataDetil_Record.Controls.Add(Me.lbl_Employee_createdate)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_jamsostekflag)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employeetypedetail_id)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employeetype_id)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Ptkp_id)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_deleted)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_photo)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_gender)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_religion)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_maritalstatus)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_bloodtype)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Race_id)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_npwp)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_notelp2)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_notelp1)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_address2)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_address1)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_jamsostek)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_weight)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_citizenship)
+        Me.ftabDataDetil_Record.Controls.Add(Me.obj_Employee_height)
+        Me.ftabDataDetil_Record.Location = New System.Drawing.Point(4, 25)
+        Me.ftabDataDetil_Record.Name = "ftabDataDetil_Record"
+        Me.ftabDataDetil_Record.Padding = New System.Windows.Forms.Padding(3)
+        Me.ftabDataDetil_Record.Size = New System.Drawing.Size(719, 271)
+        Me.ftabDataDetil_Record.TabIndex = 0
+        Me.ftabDataDetil_Record.Text = "Record"
+        'obj_Employee_createdate
+        Me.obj_Employee_createdate.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_createdate.Location = New System.Drawing.Point(201, 22)
+        Me.obj_Employee_createdate.Name = "obj_Employee_createdate"
+        Me.obj_Employee_createdate.ReadOnly = True
+        Me.obj_Employee_createdate.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_createdate.TabIndex = 1
+        'lbl_Employee_createby
+        Me.lbl_Employee_createby.Location = New System.Drawing.Point(64, 100)
+        Me.lbl_Employee_createby.Name = "lbl_Employee_createby"
+        Me.lbl_Employee_createby.Size = New System.Drawing.Size(125, 13)
+        Me.lbl_Employee_createby.TabIndex = 0
+        Me.lbl_Employee_createby.Text = "Create by"
+        Me.lbl_Employee_createby.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        'obj_Employee_createby
+        Me.obj_Employee_createby.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_createby.Location = New System.Drawing.Point(201, 100)
+        Me.obj_Employee_createby.Name = "obj_Employee_createby"
+        Me.obj_Employee_createby.ReadOnly = True
+        Me.obj_Employee_createby.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_createby.TabIndex = 1
+        'lbl_Employee_modifydate
+        Me.lbl_Employee_modifydate.Location = New System.Drawing.Point(64, 74)
+        Me.lbl_Employee_modifydate.Name = "lbl_Employee_modifydate"
+        Me.lbl_Employee_modifydate.Size = New System.Drawing.Size(125, 13)
+        Me.lbl_Employee_modifydate.TabIndex = 0
+        Me.lbl_Employee_modifydate.Text = "Modify date"
+        Me.lbl_Employee_modifydate.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        'obj_Employee_modifydate
+        Me.obj_Employee_modifydate.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_modifydate.Location = New System.Drawing.Point(201, 74)
+        Me.obj_Employee_modifydate.Name = "obj_Employee_modifydate"
+        Me.obj_Employee_modifydate.ReadOnly = True
+        Me.obj_Employee_modifydate.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_modifydate.TabIndex = 1
+        'lbl_Employee_modifyby
+        Me.lbl_Employee_modifyby.Location = New System.Drawing.Point(64, 48)
+        Me.lbl_Employee_modifyby.Name = "lbl_Employee_modifyby"
+        Me.lbl_Employee_modifyby.Size = New System.Drawing.Size(125, 13)
+        Me.lbl_Employee_modifyby.TabIndex = 0
+        Me.lbl_Employee_modifyby.Text = "Modify by"
+        Me.lbl_Employee_modifyby.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        'obj_Employee_modifyby
+        Me.obj_Employee_modifyby.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_modifyby.Location = New System.Drawing.Point(201, 48)
+        Me.obj_Employee_modifyby.Name = "obj_Employee_modifyby"
+        Me.obj_Employee_modifyby.ReadOnly = True
+        Me.obj_Employee_modifyby.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_modifyby.TabIndex = 1
+        'lbl_Employee_createdate
+        Me.lbl_Employee_createdate.Location = New System.Drawing.Point(64, 22)
+        Me.lbl_Employee_createdate.Name = "lbl_Employee_createdate"
+        Me.lbl_Employee_createdate.Size = New System.Drawing.Size(125, 13)
+        Me.lbl_Employee_createdate.TabIndex = 0
+        Me.lbl_Employee_createdate.Text = "Create date"
+        Me.lbl_Employee_createdate.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        'obj_Employee_jamsostekflag
+        Me.obj_Employee_jamsostekflag.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_jamsostekflag.Location = New System.Drawing.Point(524, 20)
+        Me.obj_Employee_jamsostekflag.Name = "obj_Employee_jamsostekflag"
+        Me.obj_Employee_jamsostekflag.ReadOnly = True
+        Me.obj_Employee_jamsostekflag.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_jamsostekflag.TabIndex = 1
+        Me.obj_Employee_jamsostekflag.Visible = False
+        'obj_Employeetypedetail_id
+        Me.obj_Employeetypedetail_id.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employeetypedetail_id.Location = New System.Drawing.Point(524, 20)
+        Me.obj_Employeetypedetail_id.Name = "obj_Employeetypedetail_id"
+        Me.obj_Employeetypedetail_id.ReadOnly = True
+        Me.obj_Employeetypedetail_id.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employeetypedetail_id.TabIndex = 1
+        Me.obj_Employeetypedetail_id.Visible = False
+        'obj_Employeetype_id
+        Me.obj_Employeetype_id.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employeetype_id.Location = New System.Drawing.Point(524, 20)
+        Me.obj_Employeetype_id.Name = "obj_Employeetype_id"
+        Me.obj_Employeetype_id.ReadOnly = True
+        Me.obj_Employeetype_id.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employeetype_id.TabIndex = 1
+        Me.obj_Employeetype_id.Visible = False
+        'obj_Ptkp_id
+        Me.obj_Ptkp_id.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Ptkp_id.Location = New System.Drawing.Point(524, 20)
+        Me.obj_Ptkp_id.Name = "obj_Ptkp_id"
+        Me.obj_Ptkp_id.ReadOnly = True
+        Me.obj_Ptkp_id.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Ptkp_id.TabIndex = 1
+        Me.obj_Ptkp_id.Visible = False
+        'obj_Employee_deleted
+        Me.obj_Employee_deleted.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_deleted.Location = New System.Drawing.Point(524, 20)
+        Me.obj_Employee_deleted.Name = "obj_Employee_deleted"
+        Me.obj_Employee_deleted.ReadOnly = True
+        Me.obj_Employee_deleted.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_deleted.TabIndex = 1
+        Me.obj_Employee_deleted.Visible = False
+        'obj_Employee_photo
+        Me.obj_Employee_photo.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_photo.Location = New System.Drawing.Point(524, 20)
+        Me.obj_Employee_photo.Name = "obj_Employee_photo"
+        Me.obj_Employee_photo.ReadOnly = True
+        Me.obj_Employee_photo.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_photo.TabIndex = 1
+        Me.obj_Employee_photo.Visible = False
+        'obj_Employee_gender
+        Me.obj_Employee_gender.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_gender.Location = New System.Drawing.Point(524, 21)
+        Me.obj_Employee_gender.Name = "obj_Employee_gender"
+        Me.obj_Employee_gender.ReadOnly = True
+        Me.obj_Employee_gender.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_gender.TabIndex = 1
+        Me.obj_Employee_gender.Visible = False
+        'obj_Employee_religion
+        Me.obj_Employee_religion.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_religion.Location = New System.Drawing.Point(524, 21)
+        Me.obj_Employee_religion.Name = "obj_Employee_religion"
+        Me.obj_Employee_religion.ReadOnly = True
+        Me.obj_Employee_religion.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_religion.TabIndex = 1
+        Me.obj_Employee_religion.Visible = False
+        'obj_Employee_maritalstatus
+        Me.obj_Employee_maritalstatus.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_maritalstatus.Location = New System.Drawing.Point(524, 20)
+        Me.obj_Employee_maritalstatus.Name = "obj_Employee_maritalstatus"
+        Me.obj_Employee_maritalstatus.ReadOnly = True
+        Me.obj_Employee_maritalstatus.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_maritalstatus.TabIndex = 1
+        Me.obj_Employee_maritalstatus.Visible = False
+        'obj_Employee_bloodtype
+        Me.obj_Employee_bloodtype.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_bloodtype.Location = New System.Drawing.Point(524, 22)
+        Me.obj_Employee_bloodtype.Name = "obj_Employee_bloodtype"
+        Me.obj_Employee_bloodtype.ReadOnly = True
+        Me.obj_Employee_bloodtype.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_bloodtype.TabIndex = 1
+        Me.obj_Employee_bloodtype.Visible = False
+        'obj_Race_id
+        Me.obj_Race_id.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Race_id.Location = New System.Drawing.Point(524, 20)
+        Me.obj_Race_id.Name = "obj_Race_id"
+        Me.obj_Race_id.ReadOnly = True
+        Me.obj_Race_id.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Race_id.TabIndex = 1
+        Me.obj_Race_id.Visible = False
+        'obj_Employee_npwp
+        Me.obj_Employee_npwp.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_npwp.Location = New System.Drawing.Point(524, 21)
+        Me.obj_Employee_npwp.Name = "obj_Employee_npwp"
+        Me.obj_Employee_npwp.ReadOnly = True
+        Me.obj_Employee_npwp.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_npwp.TabIndex = 1
+        Me.obj_Employee_npwp.Visible = False
+        'obj_Employee_notelp2
+        Me.obj_Employee_notelp2.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_notelp2.Location = New System.Drawing.Point(524, 21)
+        Me.obj_Employee_notelp2.Name = "obj_Employee_notelp2"
+        Me.obj_Employee_notelp2.ReadOnly = True
+        Me.obj_Employee_notelp2.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_notelp2.TabIndex = 1
+        Me.obj_Employee_notelp2.Visible = False
+        'obj_Employee_notelp1
+        Me.obj_Employee_notelp1.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_notelp1.Location = New System.Drawing.Point(524, 21)
+        Me.obj_Employee_notelp1.Name = "obj_Employee_notelp1"
+        Me.obj_Employee_notelp1.ReadOnly = True
+        Me.obj_Employee_notelp1.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_notelp1.TabIndex = 1
+        Me.obj_Employee_notelp1.Visible = False
+        'obj_Employee_address2
+        Me.obj_Employee_address2.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_address2.Location = New System.Drawing.Point(524, 21)
+        Me.obj_Employee_address2.Name = "obj_Employee_address2"
+        Me.obj_Employee_address2.ReadOnly = True
+        Me.obj_Employee_address2.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_address2.TabIndex = 1
+        Me.obj_Employee_address2.Visible = False
+        'obj_Employee_address1
+        Me.obj_Employee_address1.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_address1.Location = New System.Drawing.Point(524, 21)
+        Me.obj_Employee_address1.Name = "obj_Employee_address1"
+        Me.obj_Employee_address1.ReadOnly = True
+        Me.obj_Employee_address1.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_address1.TabIndex = 1
+        Me.obj_Employee_address1.Visible = False
+        'obj_Employee_jamsostek
+        Me.obj_Employee_jamsostek.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_jamsostek.Location = New System.Drawing.Point(524, 21)
+        Me.obj_Employee_jamsostek.Name = "obj_Employee_jamsostek"
+        Me.obj_Employee_jamsostek.ReadOnly = True
+        Me.obj_Employee_jamsostek.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_jamsostek.TabIndex = 1
+        Me.obj_Employee_jamsostek.Visible = False
+        'obj_Employee_weight
+        Me.obj_Employee_weight.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_weight.Location = New System.Drawing.Point(524, 21)
+        Me.obj_Employee_weight.Name = "obj_Employee_weight"
+        Me.obj_Employee_weight.ReadOnly = True
+        Me.obj_Employee_weight.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_weight.TabIndex = 1
+        Me.obj_Employee_weight.Visible = False
+        'obj_Employee_citizenship
+        Me.obj_Employee_citizenship.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_citizenship.Location = New System.Drawing.Point(524, 21)
+        Me.obj_Employee_citizenship.Name = "obj_Employee_citizenship"
+        Me.obj_Employee_citizenship.ReadOnly = True
+        Me.obj_Employee_citizenship.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_citizenship.TabIndex = 1
+        Me.obj_Employee_citizenship.Visible = False
+        'obj_Employee_height
+        Me.obj_Employee_height.BackColor = System.Drawing.Color.Gainsboro
+        Me.obj_Employee_height.Location = New System.Drawing.Point(524, 21)
+        Me.obj_Employee_height.Name = "obj_Employee_height"
+        Me.obj_Employee_height.ReadOnly = True
+        Me.obj_Employee_height.Size = New System.Drawing.Size(100, 20)
+        Me.obj_Employee_height.TabIndex = 1
+        Me.obj_Employee_height.Visible = False
+        'PnlDataMaster
+        Me.PnlDataMaster.AutoScroll = True
+        Me.PnlDataMaster.Controls.Add(Me.obj_generate)
+        Me.PnlDataMaster.Controls.Add(Me.obj_Month)
+        Me.PnlDataMaster.Controls.Add(Me.lbl_employeetype_id)
+        Me.PnlDataMaster.Controls.Add(Me.obj_Year)
+        Me.PnlDataMaster.Dock = System.Windows.Forms.DockStyle.Top
+        Me.PnlDataMaster.Location = New System.Drawing.Point(3, 3)
+        Me.PnlDataMaster.Name = "PnlDataMaster"
+        Me.PnlDataMaster.Size = New System.Drawing.Size(733, 89)
+        Me.PnlDataMaster.TabIndex = 0
+        'obj_generate
+        Me.obj_generate.Location = New System.Drawing.Point(346, 36)
+        Me.obj_generate.Name = "obj_generate"
+        Me.obj_generate.Size = New System.Drawing.Size(81, 20)
+        Me.obj_generate.TabIndex = 11
+        Me.obj_generate.Text = "Generate"
+        Me.obj_generate.UseVisualStyleBackColor = True
+        'obj_Month
+        Me.obj_Month.Location = New System.Drawing.Point(82, 35)
+        Me.obj_Month.Name = "obj_Month"
+        Me.obj_Month.Size = New System.Drawing.Size(166, 21)
+        Me.obj_Month.TabIndex = 9
+        'lbl_employeetype_id
+        Me.lbl_employeetype_id.Location = New System.Drawing.Point(22, 33)
+        Me.lbl_employeetype_id.Name = "lbl_employeetype_id"
+        Me.lbl_employeetype_id.Size = New System.Drawing.Size(48, 21)
+        Me.lbl_employeetype_id.TabIndex = 8
+        Me.lbl_employeetype_id.Text = "Periode"
+        Me.lbl_employeetype_id.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        'obj_Year
+        Me.obj_Year.Location = New System.Drawing.Point(254, 35)
+        Me.obj_Year.Name = "obj_Year"
+        Me.obj_Year.Size = New System.Drawing.Size(80, 21)
+        Me.obj_Year.TabIndex = 10
+        'PnlDataFooter
+        Me.PnlDataFooter.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PnlDataFooter.Location = New System.Drawing.Point(3, 404)
+        Me.PnlDataFooter.Name = "PnlDataFooter"
+        Me.PnlDataFooter.Size = New System.Drawing.Size(733, 81)
+        Me.PnlDataFooter.TabIndex = 2
+        'bnList
+        Me.bnList.AddNewItem = Nothing
+        Me.bnList.CountItem = Me.bntotalPages
+        Me.bnList.CountItemFormat = "1"
+        Me.bnList.DeleteItem = Nothing
+        Me.bnList.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.bnList.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.bnMoveFirstItem, Me.bnMovePreviousItem, Me.bnSeparator, Me.bnpage, Me.lbof, Me.bntotalPages, Me.bnSeparator1, Me.bnMoveNextItem, Me.bnMoveLastItem, Me.bnSeparator2, Me.bnRefresh, Me.lbrow, Me.bnSeparator3, Me.bnrow})
+        Me.bnList.Location = New System.Drawing.Point(0, 523)
+        Me.bnList.MoveFirstItem = Me.bnMoveFirstItem
+        Me.bnList.MoveLastItem = Me.bnMoveLastItem
+        Me.bnList.MoveNextItem = Me.bnMoveNextItem
+        Me.bnList.MovePreviousItem = Me.bnMovePreviousItem
+        Me.bnList.Name = "bnList"
+        Me.bnList.PositionItem = Me.bnpage
+        Me.bnList.Size = New System.Drawing.Size(753, 25)
+        Me.bnList.TabIndex = 16
+        Me.bnList.Text = "BindingNavigator1"
+        Me.bnList.Visible = False
+        'bntotalPages
+        Me.bntotalPages.Name = "bntotalPages"
+        Me.bntotalPages.Size = New System.Drawing.Size(13, 22)
+        Me.bntotalPages.Text = "1"
+        Me.bntotalPages.ToolTipText = "Total number of Pages"
+        'bnMoveFirstItem
+        Me.bnMoveFirstItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.bnMoveFirstItem.Image = CType(resources.GetObject("bnMoveFirstItem.Image"), System.Drawing.Image)
+        Me.bnMoveFirstItem.Name = "bnMoveFirstItem"
+        Me.bnMoveFirstItem.RightToLeftAutoMirrorImage = True
+        Me.bnMoveFirstItem.Size = New System.Drawing.Size(23, 22)
+        Me.bnMoveFirstItem.Text = "Move first"
+        'bnMovePreviousItem
+        Me.bnMovePreviousItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.bnMovePreviousItem.Image = CType(resources.GetObject("bnMovePreviousItem.Image"), System.Drawing.Image)
+        Me.bnMovePreviousItem.Name = "bnMovePreviousItem"
+        Me.bnMovePreviousItem.RightToLeftAutoMirrorImage = True
+        Me.bnMovePreviousItem.Size = New System.Drawing.Size(23, 22)
+        Me.bnMovePreviousItem.Text = "Move previous"
+        'bnSeparator
+        Me.bnSeparator.Name = "bnSeparator"
+        Me.bnSeparator.Size = New System.Drawing.Size(6, 25)
+        'bnpage
+        Me.bnpage.AccessibleName = "Position"
+        Me.bnpage.AutoSize = False
+        Me.bnpage.MaxLength = 5
+        Me.bnpage.Name = "bnpage"
+        Me.bnpage.Size = New System.Drawing.Size(50, 21)
+        Me.bnpage.Text = "0"
+        Me.bnpage.ToolTipText = "Current Page"
+        'lbof
+        Me.lbof.Name = "lbof"
+        Me.lbof.Size = New System.Drawing.Size(17, 22)
+        Me.lbof.Text = "of"
+        'bnSeparator1
+        Me.bnSeparator1.Name = "bnSeparator1"
+        Me.bnSeparator1.Size = New System.Drawing.Size(6, 25)
+        'bnMoveNextItem
+        Me.bnMoveNextItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.bnMoveNextItem.Image = CType(resources.GetObject("bnMoveNextItem.Image"), System.Drawing.Image)
+        Me.bnMoveNextItem.Name = "bnMoveNextItem"
+        Me.bnMoveNextItem.RightToLeftAutoMirrorImage = True
+        Me.bnMoveNextItem.Size = New System.Drawing.Size(23, 22)
+        Me.bnMoveNextItem.Text = "Move next"
+        'bnMoveLastItem
+        Me.bnMoveLastItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.bnMoveLastItem.Image = CType(resources.GetObject("bnMoveLastItem.Image"), System.Drawing.Image)
+        Me.bnMoveLastItem.Name = "bnMoveLastItem"
+        Me.bnMoveLastItem.RightToLeftAutoMirrorImage = True
+        Me.bnMoveLastItem.Size = New System.Drawing.Size(23, 22)
+        Me.bnMoveLastItem.Text = "Move last"
+        'bnSeparator2
+        Me.bnSeparator2.Name = "bnSeparator2"
+        Me.bnSeparator2.Size = New System.Drawing.Size(6, 25)
+        'bnRefresh
+        Me.bnRefresh.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.bnRefresh.Enabled = False
+        Me.bnRefresh.Image = CType(resources.GetObject("bnRefresh.Image"), System.Drawing.Image)
+        Me.bnRefresh.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.bnRefresh.Name = "bnRefresh"
+        Me.bnRefresh.Size = New System.Drawing.Size(23, 22)
+        Me.bnRefresh.Text = "Refresh"
+        'lbrow
+        Me.lbrow.Name = "lbrow"
+        Me.lbrow.Size = New System.Drawing.Size(33, 22)
+        Me.lbrow.Text = "Rows"
+        'bnSeparator3
+        Me.bnSeparator3.Name = "bnSeparator3"
+        Me.bnSeparator3.Size = New System.Drawing.Size(6, 25)
+        'bnrow
+        Me.bnrow.AccessibleName = "Position"
+        Me.bnrow.AutoSize = False
+        Me.bnrow.MaxLength = 5
+        Me.bnrow.Name = "bnrow"
+        Me.bnrow.Size = New System.Drawing.Size(50, 21)
+        Me.bnrow.Text = "0"
+        Me.bnrow.ToolTipText = "Current position"
+        'uiTrnPayrollClosing
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.Controls.Add(Me.bnList)
+        Me.Controls.Add(Me.ftabMain)
+        Me.Name = "uiTrnPayrollClosing"
+        Me.Controls.SetChildIndex(Me.ftabMain, 0)
+        Me.Controls.SetChildIndex(Me.bnList, 0)
+        CType(Me.tbl_MstSetting, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.tbl_MstSettingProgram, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ftabMain.ResumeLayout(False)
+        Me.ftabMain_List.ResumeLayout(False)
+        CType(Me.DgvMstProject, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PnlDfMain.ResumeLayout(False)
+        CType(Me.DgvTrnPayrollPosting, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PnlDfSearch.ResumeLayout(False)
+        Me.PnlDfSearch.PerformLayout()
+        Me.ftabMain_Data.ResumeLayout(False)
+        Me.ftabDataDetil.ResumeLayout(False)
+        Me.ftabDataDetil_Detil.ResumeLayout(False)
+        CType(Me.DgvTrnPayrollPostingDetil, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ftabDataDetil_Record.ResumeLayout(False)
+        Me.ftabDataDetil_Record.PerformLayout()
+        Me.PnlDataMaster.ResumeLayout(False)
+        CType(Me.bnList, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.bnList.ResumeLayout(False)
+        Me.bnList.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+End Class

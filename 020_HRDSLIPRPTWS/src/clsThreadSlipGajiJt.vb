@@ -1,0 +1,89 @@
+Imports System.Threading
+Imports Microsoft.ReportingServices.RdlExpressions.ExpressionHostObjectModel
+
+''' <summary>
+''' Worker that fetches salary slip data for one month and year and hands the DataSet to its
+''' uiRptSlipGajiJt.
+''' </summary>
+Public Class clsThreadSlipGajiJt
+
+#Region "to notify a class"
+
+    Private m_MainWindow As uiRptSlipGajiJt
+    Private m_Args() As Object = New Object(1) {}
+
+#End Region
+
+#Region "send some notification to the main window"
+
+    Private Delegate Sub NotifyMainWindow(ByVal ds As DataSet, ByVal finish As Boolean, ByVal worker As Boolean)
+    Private m_NotifyMainWindow As NotifyMainWindow
+
+#End Region
+
+    'set proxy
+    Friend proxyObject As System.Net.WebProxy
+
+    Private wsDataset As wsReportSlipGaji.wsSlipGaji02 = New wsReportSlipGaji.wsSlipGaji02
+
+    Private ds As DataSet
+    Private limit As Integer
+    Private procedure, criteria, channel_id, musername, mpassword As String
+    Private ID As String
+    Private date_from, date_to As Date
+    Private department_id As String, iMonth, iYear As Integer
+    Private inik, unit_id As String
+    Private crit As String
+
+    ''' <summary>
+    ''' The parameter named criteria hides the field of the same name. Its value is kept in crit,
+    ''' which is what RetrieveReport sends.
+    ''' </summary>
+    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As uiRptSlipGajiJt, ByVal criteria As String, ByVal month As Integer, ByVal year As Integer, _
+       ByVal mchannel_id As String, ByVal mlimit As Integer, _
+       ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
+
+        m_MainWindow = mainwindow
+
+        wsDataset.Url = url
+
+        ' Only the exact text "noproxy" skips the proxy. Otherwise mproxyport must be numeric, or
+        ' CInt throws here.
+        If Not mproxy = "noproxy" Then
+            proxyObject = New System.Net.WebProxy(mproxyip, CInt(mproxyport))
+            proxyObject.BypassProxyOnLocal = True
+            wsDataset.Proxy = proxyObject
+        End If
+
+        Net.ServicePointManager.Expect100Continue = False
+
+        date_from = date_from : date_to = date_to : channel_id = mchannel_id : ds = mds : limit = mlimit
+
+        musername = username : mpassword = password
+        iMonth = month : iYear = year
+        crit = criteria
+    End Sub
+
+    Public Sub RetrieveReport()
+
+        Do
+            Try
+                ' The service takes year before month, the reverse of the constructor's order.
+                wsDataset.RetrieveReportSlipGaji(ds, crit, iYear, iMonth, musername, musername, mpassword)
+
+                m_MainWindow.ReceiveThread(ds, True, True)
+                Thread.Sleep(1000)
+            Catch ex As System.Exception
+                MessageBox.Show(ex.Message)
+                m_MainWindow.ReceiveThread(ds, True, True)
+            Finally
+                ' The abort in Finally ends the thread after one pass, on success or failure
+                ' alike.
+                If Thread.CurrentThread.IsAlive = True Then
+                    Thread.CurrentThread.Abort()
+                End If
+            End Try
+        Loop
+    End Sub
+
+End Class

@@ -1,0 +1,84 @@
+Imports System.Data.Sql
+Imports System.Data.SqlClient
+
+
+''' <summary>
+''' Base for modal dialogs. The owner must be a uiBase, and the lookup helpers pass straight through
+''' to it.
+''' </summary>
+Public Class dlgBase
+
+    Private mDSN As String
+    Private mDataFiller As clsDataFiller
+    Dim mChannel_id As String
+    Public myRetObj As Object
+    Private mFrmUi As uiBase
+    Public frmOwner As Object
+
+    Public ReadOnly Property DSN() As String
+        Get
+            Return mDSN
+        End Get
+    End Property
+    Public Property frmUI() As Object
+        Get
+            Return mFrmUi
+        End Get
+        Set(ByVal ui As Object)
+            ' Any object that is not a uiBase throws InvalidCastException. Nothing is kept as
+            ' Nothing.
+            mFrmUi = CType(ui, uiBase)
+
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' ShowDialog blocks until the dialog closes and Load runs inside it. So the channel and DSN
+    ''' are set before the call. The result is whatever myRetObj holds at close, Nothing if unset.
+    ''' </summary>
+    Public Function OpenDialog(ByVal owner As IWin32Window, ByVal ui As Object, ByVal channel_id As String) As Object
+        mChannel_id = channel_id
+        Me.frmUI = CType(owner, uiBase)
+        ' Needs a non-null owner, otherwise NullReferenceException.
+        mDSN = mFrmUi.DSN
+        Me.ShowDialog(owner)
+        Return Me.myRetObj
+    End Function
+
+    Public Function ComboFill(ByRef combobox As ComboBox, ByVal valuemember As String, ByVal displaymember As String, ByRef dt As DataTable, ByVal procedure As String, ByVal criteria As String, Optional ByVal channel_id As String = "") As Boolean
+        ' frmUI is typed Object, so these calls are resolved late, at run time, against uiBase.
+        ' This needs Option Strict Off.
+        Return frmUI.ComboFill(combobox, valuemember, displaymember, dt, procedure, criteria, channel_id)
+    End Function
+
+    Public Function ComboLink(ByRef combobox As ComboBox, ByVal valuemember As String, ByVal displaymember As String, ByRef datatable As DataTable, ByVal withOption As Boolean) As Boolean
+        Return frmUI.ComboLink(combobox, valuemember, displaymember, datatable, withOption)
+    End Function
+
+    Public Function getSetting(ByVal setting_id As String) As String
+        Return frmUI.GetSetting(setting_id)
+    End Function
+
+    Public Function CreateDataGridViewColumn(ByVal col As DataGridViewTextBoxColumn, ByVal name As String, ByVal headertext As String, ByVal datapropertyname As String, Optional ByVal width As Integer = 100) As DataGridViewTextBoxColumn
+        Return frmUI.CreateDataGridViewColumn(col, name, headertext, datapropertyname, width)
+    End Function
+    ''' <summary>
+    ''' The column type picks the matching uiBase overload at run time.
+    ''' </summary>
+    Public Function CreateDataGridViewColumn(ByVal col As DataGridViewComboBoxColumn, ByVal name As String, ByVal headertext As String, ByVal datapropertyname As String, Optional ByVal width As Integer = 100) As DataGridViewComboBoxColumn
+        Return frmUI.CreateDataGridViewColumn(col, name, headertext, datapropertyname, width)
+    End Function
+    Public Function CreateDataGridViewColumn(ByVal col As DataGridViewCheckBoxColumn, ByVal name As String, ByVal headertext As String, ByVal datapropertyname As String, Optional ByVal width As Integer = 100) As DataGridViewCheckBoxColumn
+        Return frmUI.CreateDataGridViewColumn(col, name, headertext, datapropertyname, width)
+    End Function
+    Public Function CreateDataGridViewComboBinding(ByRef objDgv As DataGridView, ByVal columnname As String, ByVal datavalue As String, ByVal datamember As String, ByVal dt As DataTable) As Boolean
+        frmUI.CreateDataGridViewComboBinding(objDgv, columnname, datavalue, datamember, dt)
+        ' Returns True whatever the uiBase call did.
+        Return True
+    End Function
+
+    Private Sub dlgBase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+
+End Class

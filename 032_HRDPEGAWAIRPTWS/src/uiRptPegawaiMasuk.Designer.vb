@@ -1,0 +1,91 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class uiRptPegawaiMasuk
+    Inherits HRDPEGAWAIRPTWS.uiRptBase
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.obj_bulan = New System.Windows.Forms.DateTimePicker
+        Me.obj_tahun = New System.Windows.Forms.DateTimePicker
+        Me.Label2 = New System.Windows.Forms.Label
+        CType(Me.tbl_MstSetting, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.tbl_MstSettingProgram, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(43, 82)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(34, 13)
+        Me.Label1.TabIndex = 36
+        Me.Label1.Text = "Bulan"
+        '
+        'obj_bulan
+        '
+        Me.obj_bulan.CustomFormat = "MMMM"
+        Me.obj_bulan.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.obj_bulan.Location = New System.Drawing.Point(96, 78)
+        Me.obj_bulan.Name = "obj_bulan"
+        Me.obj_bulan.ShowUpDown = True
+        Me.obj_bulan.Size = New System.Drawing.Size(106, 20)
+        Me.obj_bulan.TabIndex = 35
+        Me.obj_bulan.Value = New Date(2011, 11, 15, 12, 25, 53, 0)
+        '
+        'obj_tahun
+        '
+        Me.obj_tahun.CustomFormat = "yyyy"
+        Me.obj_tahun.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.obj_tahun.Location = New System.Drawing.Point(96, 104)
+        Me.obj_tahun.Name = "obj_tahun"
+        Me.obj_tahun.ShowUpDown = True
+        Me.obj_tahun.Size = New System.Drawing.Size(57, 20)
+        Me.obj_tahun.TabIndex = 38
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(39, 108)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(38, 13)
+        Me.Label2.TabIndex = 37
+        Me.Label2.Text = "Tahun"
+        '
+        'uiRptPegawaiMasuk
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.obj_bulan)
+        Me.Controls.Add(Me.obj_tahun)
+        Me.Controls.Add(Me.Label2)
+        Me.Name = "uiRptPegawaiMasuk"
+        Me.Controls.SetChildIndex(Me.Label2, 0)
+        Me.Controls.SetChildIndex(Me.obj_tahun, 0)
+        Me.Controls.SetChildIndex(Me.obj_bulan, 0)
+        Me.Controls.SetChildIndex(Me.Label1, 0)
+        CType(Me.tbl_MstSetting, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.tbl_MstSettingProgram, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents obj_bulan As System.Windows.Forms.DateTimePicker
+    Friend WithEvents obj_tahun As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,4 @@
+Partial Class uiMstEmployeepremi
+    Inherits CALBETIA.uiBase
+
+End Class

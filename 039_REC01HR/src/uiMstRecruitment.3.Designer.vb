@@ -1,0 +1,57 @@
+Partial Class uiMstRecruitment
+    Inherits REC01HR.uiBase
+
+    Friend WithEvents obj_Recruitmenttype_id As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_employeetypedetail_id As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitmenttypedetail_id As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Ptkp_id As System.Windows.Forms.Label
+    Friend WithEvents obj_Ptkp_id As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Office_id As System.Windows.Forms.Label
+    Friend WithEvents obj_Office_id As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Company_id As System.Windows.Forms.Label
+    Friend WithEvents obj_Company_id As System.Windows.Forms.ComboBox
+    Friend WithEvents obj_Recruitment_jamsostekflag As System.Windows.Forms.CheckBox
+    Friend WithEvents lbl_employee_createdate As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_createdate As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_employee_modifyby As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_modifyby As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_employee_modifydate As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_modifydate As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_employee_createby As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_createby As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_address1 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Employee_notelp1 As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_notelp1 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Employee_address2 As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_notelp2 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Employee_notelp2 As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_address2 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Employee_address1 As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_bloodtype As System.Windows.Forms.ComboBox
+    Friend WithEvents obj_Recruitment_placeofbirthid As System.Windows.Forms.Label
+    Friend WithEvents lbl_Employee_bloodtype As System.Windows.Forms.Label
+    Friend WithEvents lbl_Employee_maritalstatus As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_maritalstatus As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Employee_religion As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_religion As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Employee_gender As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_gender As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Employee_dateofbirth As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_citizenship As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Employee_citizenship As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_dateofbirth As System.Windows.Forms.DateTimePicker
+    Friend WithEvents obj_Recruitment_height As System.Windows.Forms.TextBox
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents btnPhoto As System.Windows.Forms.Button
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents btn_placeofbirth As System.Windows.Forms.Button
+    Friend WithEvents btn_race As System.Windows.Forms.Button
+    Friend WithEvents lbl_jamsostekflag As System.Windows.Forms.Label
+    Friend WithEvents obj_Recruitment_placeofbirthname As System.Windows.Forms.TextBox
+    Friend WithEvents obj_race_name As System.Windows.Forms.TextBox
+    Friend WithEvents txtSearch As System.Windows.Forms.TextBox
+    Friend WithEvents chkUnit As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDepartment As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDivision As System.Windows.Forms.CheckBox
+End Class
