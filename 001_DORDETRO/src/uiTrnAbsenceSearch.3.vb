@@ -273,8 +273,8 @@ Partial Public Class uiTrnAbsenceSearch
         Me.bntotalPages.Enabled = True
         Me.bnRefresh.Enabled = True
 
-        If Me.bnList.Items("bnPage").Text = 0 Then
-            Me.bnList.Items("bnPage").Text = 1
+        If Me.bnList.Items("bnpage").Text = 0 Then
+            Me.bnList.Items("bnpage").Text = 1
         End If
 
         If CInt(Me.bntotalPages.Text) = CInt(Me.bnpage.Text) Then

@@ -246,8 +246,8 @@ Partial Public Class uiTrnOvertime
 
         ' A page of 0 is reset to 1 before the comparisons below, so First and Previous stay
         ' disabled on the first page.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
 
         ' On the last page, Next and Last are disabled. When there are no results, the total is 0

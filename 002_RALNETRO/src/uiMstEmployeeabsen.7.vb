@@ -632,8 +632,8 @@ Partial Public Class uiMstEmployeeabsen
         bntotalPages.Enabled = True
         bnRefresh.Enabled = True
 
-        If (bnList.Items("bnPage").Text = 0) Then
-            bnList.Items("bnPage").Text = 1
+        If (bnList.Items("bnpage").Text = 0) Then
+            bnList.Items("bnpage").Text = 1
         End If
 
         If (CInt(bntotalPages.Text) = CInt(bnpage.Text)) Then

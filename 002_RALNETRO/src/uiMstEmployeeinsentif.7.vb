@@ -56,8 +56,8 @@ Partial Public Class uiMstEmployeeinsentif
 
         ' A page of 0 is shown as 1, so a list that has not been paged yet still reads as the
         ' first page.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
 
         ' Next and Last are disabled only when the page equals the total page count. Both labels

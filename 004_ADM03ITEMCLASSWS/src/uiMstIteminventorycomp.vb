@@ -26,7 +26,7 @@ Partial Public Class uiMstIteminventory
         Me.bnRefresh.Enabled = True
         ' A page of 0 is shown as 1 before the numeric checks below, so paging never starts from
         ' page zero. Both page texts must hold numbers, or CInt throws.
-        If Me.bnList.Items("bnPage").Text = 0 Then Me.bnList.Items("bnPage").Text = 1
+        If Me.bnList.Items("bnpage").Text = 0 Then Me.bnList.Items("bnpage").Text = 1
         ' On the last page, such as page 3 of 3, Next and Last are disabled. On any earlier page
         ' they are enabled.
         If CInt(Me.bntotalPages.Text) = CInt(Me.bnpage.Text) Then

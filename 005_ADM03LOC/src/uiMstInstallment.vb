@@ -1232,8 +1232,8 @@ Public Class uiMstInstallment
         bnRefresh.Enabled = True
 
         ' A page number of 0 is shown as 1.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
         ' On the last page Next and Last are disabled. On page 1 First and Previous are disabled.
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then

@@ -361,8 +361,8 @@ Partial Public Class uiMstAbsenceperiod
     End Function
 
     Private Function uiMstAbsencePeriod_Save() As Boolean
-        Dim SQLTRAN As System.Data.OleDb.OleDbCommand
-        Dim cn As New System.Data.OleDb.OleDbConnection(DSN)
+        Dim SQLTRAN As OleDb.OleDbCommand
+        Dim cn As New OleDb.OleDbConnection(DSN)
         Dim result As FormSaveResult
         Dim MasterID As Object = New Object
         Dim i As Integer = 0
@@ -450,12 +450,12 @@ Partial Public Class uiMstAbsenceperiod
     ''' command for Modified rows. No delete command is set, so a Deleted row would make Update
     ''' throw.
     ''' </summary>
-    Private Function uiMstAbsencePeriod_SaveMaster(ByRef dbConn As System.Data.OleDb.OleDbConnection, _
-                                                         ByRef dbTrans As System.Data.OleDb.OleDbTransaction, _
+    Private Function uiMstAbsencePeriod_SaveMaster(ByRef dbConn As OleDb.OleDbConnection, _
+                                                         ByRef dbTrans As OleDb.OleDbTransaction, _
                                                          ByRef AbsencePeriod_id As Object, ByVal objTbl As DataTable, ByVal MasterDataState As DataRowState) As Boolean
 
         '--- Header ---'
-        Dim SQLCom As New System.Data.OleDb.OleDbCommand("gcMstAbsencePeriod_Insert", dbConn)
+        Dim SQLCom As New OleDb.OleDbCommand("gcMstAbsencePeriod_Insert", dbConn)
         SQLCom.CommandType = CommandType.StoredProcedure
         SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_id", OleDb.OleDbType.VarWChar, 100, "AbsencePeriod_id"))
         SQLCom.Parameters.Add(New OleDb.OleDbParameter("@company_id", OleDb.OleDbType.VarWChar, 4, "company_id"))
@@ -467,7 +467,7 @@ Partial Public Class uiMstAbsenceperiod
         SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_modifydate", OleDb.OleDbType.DBTimeStamp, 8, "AbsencePeriod_modifydate"))
         SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_createby", OleDb.OleDbType.VarWChar, 40, "AbsencePeriod_createby"))
 
-        Dim SQLCom_UPD As New System.Data.OleDb.OleDbCommand("gcMstAbsencePeriod_Update", dbConn)
+        Dim SQLCom_UPD As New OleDb.OleDbCommand("gcMstAbsencePeriod_Update", dbConn)
         SQLCom_UPD.CommandType = CommandType.StoredProcedure
         SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_id", OleDb.OleDbType.VarWChar, 100, "AbsencePeriod_id"))
         SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@company_id", OleDb.OleDbType.VarWChar, 4, "company_id"))
@@ -483,7 +483,7 @@ Partial Public Class uiMstAbsenceperiod
         SQLCom_UPD.Transaction = dbTrans
 
         '--- Save Header ---'
-        Dim sda As New System.Data.OleDb.OleDbDataAdapter
+        Dim sda As New OleDb.OleDbDataAdapter
         sda.UpdateCommand = SQLCom_UPD
         sda.InsertCommand = SQLCom
 
@@ -570,7 +570,7 @@ Partial Public Class uiMstAbsenceperiod
     ''' </summary>
     Private Function uiMstAbsencePeriod_OpenRow(ByVal rowIndex As Integer) As Boolean
 
-        Dim cn As New System.Data.OleDb.OleDbConnection(DSN)
+        Dim cn As New OleDb.OleDbConnection(DSN)
 
         Dim MasterID As String = DgvMstAbsencePeriod.Rows(rowIndex).Cells("AbsencePeriod_id").Value
         Me.Cursor = Cursors.WaitCursor
@@ -741,9 +741,9 @@ Partial Public Class uiMstAbsenceperiod
     ''' save.
     ''' </summary>
     Private Function uiMstAbsencePeriod_ConfirmSaveBeforeMove(ByVal Message As String) As Boolean
-        Dim SQLTRAN As System.Data.OleDb.OleDbCommand
-        Dim dbTrans As System.Data.OleDb.OleDbTransaction
-        Dim cn As New System.Data.OleDb.OleDbConnection(DSN)
+        Dim SQLTRAN As OleDb.OleDbCommand
+        Dim dbTrans As OleDb.OleDbTransaction
+        Dim cn As New OleDb.OleDbConnection(DSN)
         Dim MasterID As Object = New Object
 
         Dim state As DataRowState
@@ -1083,8 +1083,8 @@ Partial Public Class uiMstAbsenceperiod
         bnRefresh.Enabled = True
         ' The key "bnPage" finds the item named "bnpage" because ToolStripItemCollection keys
         ' ignore case. A page of 0 is shown as 1.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
         ' Next and Last are disabled on the last page, and Previous and First on page 1.
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then

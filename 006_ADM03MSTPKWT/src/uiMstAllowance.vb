@@ -652,7 +652,7 @@ CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "allowance_modifydate", 
                 tbl_MstAllowance.Rows.RemoveAt(rowIndex)
             End If
 
-        Catch ex As System.Data.OleDb.OleDbException
+        Catch ex As OleDb.OleDbException
             MessageBox.Show(ex.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -717,7 +717,7 @@ CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "allowance_modifydate", 
                 tbl_MstAllowance.Rows.RemoveAt(rowIndex)
             End If
 
-        Catch ex As System.Data.OleDb.OleDbException
+        Catch ex As OleDb.OleDbException
             MessageBox.Show(ex.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -1225,8 +1225,8 @@ CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "allowance_modifydate", 
         bntotalPages.Enabled = True
         bnRefresh.Enabled = True
 
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
         '
         ' terhingga set disabled button paging untu next ketika page paling terakhir

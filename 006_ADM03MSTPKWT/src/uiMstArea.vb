@@ -1006,8 +1006,8 @@ Public Class uiMstArea
         bnRefresh.Enabled = True
         ' A key lookup in Items ignores case, so "bnPage" finds the item named bnpage. Load calls
         ' this before any retrieve, which turns the designer's "0" into page 1.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
 
         ' The click handlers recheck the bounds, so enabled buttons on a 0-page result do not move

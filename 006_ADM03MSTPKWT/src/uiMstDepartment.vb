@@ -745,7 +745,7 @@ Public Class uiMstDepartment
                 tbl_MstDepartment.Rows.RemoveAt(rowIndex)
             End If
 
-        Catch exOLE As System.Data.OleDb.OleDbException
+        Catch exOLE As OleDb.OleDbException
             MessageBox.Show(exOLE.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -1292,8 +1292,8 @@ Public Class uiMstDepartment
         bntotalPages.Enabled = True
         bnRefresh.Enabled = True
 
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
 
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then

@@ -1085,8 +1085,8 @@ L_NewData:
         bnRefresh.Enabled = True
 
         ' A page number of 0 is shown as 1.
-        If CDbl(bnList.Items("bnPage").Text) = 0 Then
-            bnList.Items("bnPage").Text = CStr(1)
+        If CDbl(bnList.Items("bnpage").Text) = 0 Then
+            bnList.Items("bnpage").Text = CStr(1)
         End If
 
         ' Next and Last are disabled on the last page. Previous and First are disabled on page 1

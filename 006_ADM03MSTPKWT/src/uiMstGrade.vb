@@ -1451,8 +1451,8 @@ Partial Public Class uiMstGrade
         Me.bnRefresh.Enabled = True
 
         ' bnpage starts at "0"; the first page shown is 1.
-        If Me.bnList.Items("bnPage").Text = 0 Then
-            Me.bnList.Items("bnPage").Text = 1
+        If Me.bnList.Items("bnpage").Text = 0 Then
+            Me.bnList.Items("bnpage").Text = 1
         End If
 
         ' On the last page Next and Last are disabled. With 3 pages and page 3 both are off; on

@@ -1081,8 +1081,8 @@ Public Class uiMstLocation
         bntotalPages.Enabled = True
         bnRefresh.Enabled = True
 
-        If Me.bnList.Items("bnPage").Text = 0 Then
-            Me.bnList.Items("bnPage").Text = 1
+        If Me.bnList.Items("bnpage").Text = 0 Then
+            Me.bnList.Items("bnpage").Text = 1
         End If
 
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then

@@ -1257,8 +1257,8 @@ Public Class uiMstPkp
         Me.bnRefresh.Enabled = True
 
         ' A page number of 0 is shown as 1.
-        If Me.bnList.Items.Item("bnPage").Text = 0 Then
-            Me.bnList.Items.Item("bnPage").Text = 1
+        If Me.bnList.Items.Item("bnpage").Text = 0 Then
+            Me.bnList.Items.Item("bnpage").Text = 1
         End If
 
         ' Next and Last are disabled on the last page. A total of 0 pages never equals page 1, so

@@ -911,8 +911,8 @@ Public Class uiMstPlaceofbirth
 
         bnRefresh.Enabled = True
 
-        If bnList.Items.Item("bnPage").Text = 0 Then
-            bnList.Items.Item("bnPage").Text = 1
+        If bnList.Items.Item("bnpage").Text = 0 Then
+            bnList.Items.Item("bnpage").Text = 1
         End If
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then
             bnMoveLastItem.Enabled = False

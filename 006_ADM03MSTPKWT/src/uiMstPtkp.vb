@@ -1025,8 +1025,8 @@ Public Class uiMstPtkp
         bnRefresh.Enabled = True
 
 
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
 
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then

@@ -924,8 +924,8 @@ Public Class uiMstRace
         bnRefresh.Enabled = True
 
         'Current Page
-        If bnList.Items.Item("bnPage").Text = 0 Then
-            bnList.Items.Item("bnPage").Text = 1
+        If bnList.Items.Item("bnpage").Text = 0 Then
+            bnList.Items.Item("bnpage").Text = 1
         End If
 
         'Total Pages

@@ -954,8 +954,8 @@ Public Class uiMstSalaryperiod
         bntotalPages.Enabled = True
         bnRefresh.Enabled = True
 
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
 
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then

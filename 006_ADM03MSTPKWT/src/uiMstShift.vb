@@ -1264,8 +1264,8 @@ Public Class uiMstShift
 
         ' ToolStripItemCollection matches keys regardless of case, so "bnPage" finds bnpage. A
         ' page of 0 is shown as 1.
-        If Me.bnList.Items("bnPage").Text = 0 Then
-            Me.bnList.Items("bnPage").Text = 1
+        If Me.bnList.Items("bnpage").Text = 0 Then
+            Me.bnList.Items("bnpage").Text = 1
         End If
 
         ' bntotalPages and bnpage must hold whole numbers, because CInt on other text throws.

@@ -1087,8 +1087,8 @@ Partial Public Class uiMstThr
         bnRefresh.Enabled = True
 
         ' The designer starts the page box at 0; page numbers shown begin at 1.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
 
         ' Next and Last are turned off on the final page, using the total from the last retrieve.

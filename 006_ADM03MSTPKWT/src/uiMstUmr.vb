@@ -939,8 +939,8 @@ Partial Public Class uiMstUmr
         bnpage.Enabled = True
         bntotalPages.Enabled = True
         bnRefresh.Enabled = True
-        If bnList.Items.Item("bnPage").Text = 0 Then
-            bnList.Items.Item("bnPage").Text = 1
+        If bnList.Items.Item("bnpage").Text = 0 Then
+            bnList.Items.Item("bnpage").Text = 1
         End If
         If CType(bntotalPages.Text, Integer) = CType(bnpage.Text, Integer) Then
             bnMoveLastItem.Enabled = False

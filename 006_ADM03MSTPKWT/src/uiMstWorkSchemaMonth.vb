@@ -1363,8 +1363,8 @@ Public Class uiMstWorkSchemaMonth
         bnRefresh.Enabled = True
         ' Items are looked up by name, and ToolStrip key lookup ignores case, so "bnPage" finds
         ' bnpage. A page of 0 is shown as 1.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
         ' Example: page 3 of 3 disables Next and Last, and page 1 disables Previous and First.
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then

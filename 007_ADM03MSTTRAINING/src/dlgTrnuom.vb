@@ -228,7 +228,7 @@ Public Class dlgTrnuom
     Private Sub DgvMstUnit_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvMstUnit.CellClick
     End Sub
 
-    Private Function uiMstDepartment_OpenRowDetil(ByVal company_id As String, ByVal department_id As String, ByVal dbConn As System.Data.OleDb.OleDbConnection) As Boolean
+    Private Function uiMstDepartment_OpenRowDetil(ByVal company_id As String, ByVal department_id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
         Dim dbDA As OleDbDataAdapter
         Dim dbDS As New DataSet
         Dim dbCmd As OleDbCommand

@@ -830,8 +830,8 @@ Public Class uiMstComponent
         bnRefresh.Enabled = True
 
         ' bnpage starts as "0" in the designer, and page 0 is shown as 1.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = CStr(1)
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = CStr(1)
         End If
         ' On the last page, Next and Last are disabled. For example, page 3 of 3.
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then

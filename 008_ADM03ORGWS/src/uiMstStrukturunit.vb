@@ -609,7 +609,7 @@ Public Class uiMstStrukturunit
                 tbl_MstStrukturunit_Temp.Clear()
                 tbl_MstStrukturunit.Rows.RemoveAt(rowIndex)
             End If
-        Catch ex As System.Data.OleDb.OleDbException
+        Catch ex As OleDb.OleDbException
             MessageBox.Show(ex.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
             MessageBox.Show(ex.Message)

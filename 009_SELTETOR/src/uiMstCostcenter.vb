@@ -244,7 +244,7 @@ Public Class uiMstCostcenter
         ByVal objTbl As DataTable, ByVal MasterDataState As DataRowState) As Boolean
 
         Dim cnString As String = DSN
-        Dim OleCn As New System.Data.OleDb.OleDbConnection(cnString)
+        Dim OleCn As New OleDb.OleDbConnection(cnString)
         Dim OleAdapCommand_Insert As New OleDb.OleDbCommand("ms_MstCostcenter_Insert", OleCn)
         ' OLE DB passes parameters by position, not by name. Their order must match the order of
         ' the stored procedure's parameters. The last argument maps each parameter to the row
@@ -321,11 +321,11 @@ Public Class uiMstCostcenter
     End Function
     Private Function uiMstCostcenter_DeleteRow(ByVal rowIndex As Integer) As Boolean
         Dim cnString As String = DSN
-        Dim OleCn As New System.Data.OleDb.OleDbConnection(cnString)
+        Dim OleCn As New OleDb.OleDbConnection(cnString)
         Dim costcenter_id As String = Me.DgvMstCostcenter.Rows(rowIndex).Cells("costcenter_id").Value
 
         Dim cmdString As String = "ms_MstCostcenter_Delete"
-        Dim OleCmd As New System.Data.OleDb.OleDbCommand(cmdString, OleCn)
+        Dim OleCmd As New OleDb.OleDbCommand(cmdString, OleCn)
         OleCmd.CommandType = CommandType.StoredProcedure
 
         ' The delete procedure takes the same two positional parameters as insert and update. The
@@ -372,7 +372,7 @@ Public Class uiMstCostcenter
     ''' </summary>
     Private Function uiMstCostcenter_OpenRow(ByVal rowIndex As Integer) As Boolean
         Dim cnString = DSN
-        Dim OleCn As New System.Data.OleDb.OleDbConnection(cnString)
+        Dim OleCn As New OleDb.OleDbConnection(cnString)
         Dim costcenter_id As String = Me.DgvMstCostcenter.Rows(rowIndex).Cells("costcenter_id").Value
 
         Me.Cursor = Cursors.WaitCursor
@@ -393,15 +393,15 @@ Public Class uiMstCostcenter
     End Function
 
     Private Function uiMstCostcenter_OpenRowMaster(ByVal costcenter_id As String, _
-        ByVal dbConn As System.Data.OleDb.OleDbConnection) As Boolean
-        Dim dbCmd As New System.Data.OleDb.OleDbCommand("ms_MstCostcenter_Select", dbConn)
+        ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        Dim dbCmd As New OleDb.OleDbCommand("ms_MstCostcenter_Select", dbConn)
         dbCmd.Parameters.Add("@Criteria", OleDb.OleDbType.VarChar)
         ' Single quotes are doubled so the id stays inside the quoted literal. For example, A'1
         ' becomes costcenter_id='A''1'.
         dbCmd.Parameters("@Criteria").Value = String.Format("costcenter_id='{0}'", Replace(costcenter_id, "'", "''"))
         dbCmd.CommandType = CommandType.StoredProcedure
 
-        Dim dbAdap As New System.Data.OleDb.OleDbDataAdapter(dbCmd)
+        Dim dbAdap As New OleDb.OleDbDataAdapter(dbCmd)
         Me.tbl_MstCostcenter_Temp.Clear()
         Try
             ' Adding a second binding to the same Text property raises an error, so the old

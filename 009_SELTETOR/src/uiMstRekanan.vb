@@ -874,7 +874,7 @@ Public Class uiMstRekanan
                     Me.tbl_MstRekanan.Rows.RemoveAt(rowIndex)
                 End If
 
-            Catch ex As System.Data.OleDb.OleDbException
+            Catch ex As OleDb.OleDbException
                 MessageBox.Show(ex.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)

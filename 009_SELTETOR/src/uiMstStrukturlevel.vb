@@ -448,8 +448,8 @@ Public Class uiMstStrukturlevel
         Return True
     End Function
 
-    Private Function uiMstStrukturlevel_OpenRowMaster(ByVal strukturlevel_id As String, ByVal dbConn As System.Data.OleDb.OleDbConnection) As Boolean
-        Dim oleCmd As New System.Data.OleDb.OleDbCommand("ms_MstStrukturlevel_Select", dbConn)
+    Private Function uiMstStrukturlevel_OpenRowMaster(ByVal strukturlevel_id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        Dim oleCmd As New OleDb.OleDbCommand("ms_MstStrukturlevel_Select", dbConn)
         ' Parameters are added before the command type is set. OleDb matches stored procedure
         ' parameters by position, not by name.
         oleCmd.Parameters.Add("@Criteria", OleDb.OleDbType.VarChar)

@@ -472,7 +472,7 @@ Partial Public Class uiMstEmployeeShift : Inherits uiBase
         bnpage.Enabled = True
         bntotalPages.Enabled = True
         bnRefresh.Enabled = True
-        If bnList.Items("bnPage").Text = 0 Then bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then bnList.Items("bnpage").Text = 1
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then
             bnMoveLastItem.Enabled = False
             bnMoveNextItem.Enabled = False

@@ -176,8 +176,8 @@ Partial Public Class uiEmpInstallment
         bntotalPages.Enabled = True
         bnRefresh.Enabled = True
         ' Page 0 is shown as 1 before the page comparisons below.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
         ' Next and last are disabled only when the current page equals the total page count.
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then

@@ -498,8 +498,8 @@ Partial Public Class uiTrnPayroll
 
 
         ' A page of 0 is shown as page 1.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
 
         End If
         ' CInt throws if either label holds non-numeric text. On the last page, Next and Last are

@@ -110,7 +110,7 @@ Partial Public Class uiTrnPayrollClosing
 
         ' Page numbers start at 1, so a page box showing 0 is moved to 1 before it is compared
         ' with the page count.
-        If bnList.Items.Item("bnPage").Text = 0 Then bnList.Items.Item("bnPage").Text = 1
+        If bnList.Items.Item("bnpage").Text = 0 Then bnList.Items.Item("bnpage").Text = 1
 
         ' On the last page, Next and Last are disabled; for example, page 3 of 3 turns both off.
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then

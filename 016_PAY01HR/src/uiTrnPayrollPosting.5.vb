@@ -471,8 +471,8 @@ Partial Public Class uiTrnPayrollPosting
         bnRefresh.Enabled = True
 
         ' A page of 0 is shown as 1.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
         ' Next and last are disabled on the final page.
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then

@@ -1211,8 +1211,8 @@ End Function
     bntotalPages.Enabled = True
     bnRefresh.Enabled = True
     ' A page number of 0 is shown as 1, so paging is 1-based.
-    If bnList.Items.Item("bnPage").Text = 0 Then
-      bnList.Items.Item("bnPage").Text = 1
+    If bnList.Items.Item("bnpage").Text = 0 Then
+      bnList.Items.Item("bnpage").Text = 1
     End If
 
 

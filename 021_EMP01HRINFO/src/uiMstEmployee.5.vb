@@ -8,13 +8,13 @@ Partial Public Class uiMstEmployee
     ''' on.
     ''' </summary>
     Private Function uiMstEmployee_DeleteRowDetil(ByVal rowIndex As Integer) As Boolean
-        Dim dbConn As New System.Data.OleDb.OleDbConnection(DSN)
+        Dim dbConn As New OleDb.OleDbConnection(DSN)
         Dim employee_id As String
-        Dim MyCommand As System.Data.OleDb.OleDbCommand
+        Dim MyCommand As OleDb.OleDbCommand
         ' This read sits outside the Try, so a failure here reaches the caller without a message
         ' box.
         employee_id = DgvMstEmployee.Rows(rowIndex).Cells("employee_id").Value()
-        MyCommand = New System.Data.OleDb.OleDbCommand("empMstEmployee_Delete", dbConn)
+        MyCommand = New OleDb.OleDbCommand("empMstEmployee_Delete", dbConn)
         MyCommand.CommandType = CommandType.StoredProcedure
 
         ' OLE DB binds stored procedure parameters by position, not by name. Every parameter must
@@ -183,7 +183,7 @@ Partial Public Class uiMstEmployee
     ''' are shown here and not passed on, and the function always returns True.
     ''' </summary>
     Private Function uiMstEmployee_OpenRow(ByVal rowIndex As Integer) As Boolean
-        Dim dbConn As New System.Data.OleDb.OleDbConnection(DSN)
+        Dim dbConn As New OleDb.OleDbConnection(DSN)
         Dim employee_id, company_id As String
 
         employee_id = DgvMstEmployee.Rows(rowIndex).Cells("employee_id").Value()

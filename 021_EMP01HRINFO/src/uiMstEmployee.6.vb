@@ -426,7 +426,7 @@ Partial Public Class uiMstEmployee
         bnRefresh.Enabled = True
 
         ' A page of 0 is shown as 1 so the checks below treat it as the first page.
-        If bnList.Items("bnPage").Text = 0 Then bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then bnList.Items("bnpage").Text = 1
 
         ' On page 3 of 3, Next and Last are disabled. On page 1, Previous and First are disabled.
         If CInt(bntotalPages.Text) = CInt(bnpage.Text) Then

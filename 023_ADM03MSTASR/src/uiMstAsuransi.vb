@@ -761,13 +761,15 @@ Partial Public Class uiMstAsuransi
                         dbTrans = dbConn.BeginTransaction()
                         Try
                             deMstAsuransiStat = tbl_MstAsuransi_Temp.Rows(0).RowState
-                            id = tbl_MstAsuransi_Temp.Rows(0).Item("trainingtype_id")
+                            id = tbl_MstAsuransi_Temp.Rows(0).Item("asuransi_id")
 
                             If Not dtChangeMaster Is Nothing Then
-                                saveSuccess = uiMstAsuransi_SaveMaster(dbConn, dbTrans, id, dtChangeMaster, deMstAsuransiStat)
-                                If saveSuccess = False Then
-                                    Throw New Exception("Cannot Save Master Data")
-                                End If
+                                Dim dsSave As New DataSet
+                                dsSave.Tables.Add(dtChangeMaster)
+                                dtChangeMaster.TableName = "tbl_MstAsuransi_Temp"
+                                wsDataset.uiMstAsuransi_Save(dsSave, CStr(id), UserName)
+                                tbl_MstAsuransi_Temp.Clear()
+                                tbl_MstAsuransi_Temp.Merge(dsSave.Tables("tbl_MstAsuransi_Temp"))
                                 tbl_MstAsuransi_Temp.AcceptChanges()
                             End If
 
@@ -967,6 +969,26 @@ Partial Public Class uiMstAsuransi
         ' Add any initialization after the InitializeComponent() call.
     End Sub
 
+    Private Function uiMstAsuransi_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowasuransi(id, mdataset, ServiceUrl, Me, proxy, proxyip, proxyport, UserName, UserNameweb, UserPassword)
+        objNewThread = New Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+        If Not worker Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstAsuransi_Temp.Clear()
+        tbl_MstAsuransi_Temp.Merge(mdataset.Tables("tbl_MstAsuransi_Temp"))
+        tbl_MstAsuransi_Temp.AcceptChanges()
+        tbl_MstAsuransi_Temp_Size = clsUtil.GetDataTableSize(tbl_MstAsuransi_Temp)
+        Return True
+    End Function
+
     Public Sub receiveThread(ByVal mds As DataSet, ByVal mfinish As Boolean, ByVal mworker As Boolean)
         mdataset = mds
         finish = mfinish
@@ -978,8 +1000,8 @@ Partial Public Class uiMstAsuransi
         bntotalPages.Enabled = True
         bnRefresh.Enabled = True
         ' A page number of 0 is shown as 1.
-        If bnList.Items.Item("bnPage").Text = 0 Then
-            bnList.Items.Item("bnPage").Text() = 1
+        If bnList.Items.Item("bnpage").Text = 0 Then
+            bnList.Items.Item("bnpage").Text() = 1
         End If
 
 

@@ -312,7 +312,7 @@ Partial Public Class uiMstEmployeeSalaryNew
             End If
 
 
-        Catch oleExcep As System.Data.OleDb.OleDbException
+        Catch oleExcep As OleDb.OleDbException
             MessageBox.Show(oleExcep.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -606,8 +606,8 @@ Partial Public Class uiMstEmployeeSalaryNew
 
 
         ' Page 0 is shown as 1, so the page tests below never see a page below 1.
-        If CDbl(bnList.Items.Item("bnPage").Text) = 0 Then
-            bnList.Items.Item("bnPage").Text = 1
+        If CDbl(bnList.Items.Item("bnpage").Text) = 0 Then
+            bnList.Items.Item("bnpage").Text = 1
         End If
 
         ' On the last page Next and Last are disabled. The CInt calls throw if either box holds

@@ -546,8 +546,8 @@ Partial Public Class uiMstEmpUpdate
         bnRefresh.Enabled = True
 
         ' A page of 0 is shown as 1, so the page checks below never compare against 0.
-        If bnList.Items.Item("bnPage").Text = 0 Then
-            bnList.Items.Item("bnPage").Text = 1
+        If bnList.Items.Item("bnpage").Text = 0 Then
+            bnList.Items.Item("bnpage").Text = 1
         End If
 
         ' On the last page, Next and Last are disabled. For example, page 3 of 3 disables them,

@@ -1232,8 +1232,8 @@ Public Class uiMstComponent
         Me.bnRefresh.Enabled = True
         ' A page of 0 is shown as 1. With Option Strict Off, the text is compared to 0 as a
         ' number.
-        If Me.bnList.Items.Item("bnPage").Text = 0 Then
-            Me.bnList.Items.Item("bnPage").Text = 1
+        If Me.bnList.Items.Item("bnpage").Text = 0 Then
+            Me.bnList.Items.Item("bnpage").Text = 1
         End If
         ' On the last page, Next and Last are disabled. An empty result shows 0 pages, so they
         ' stay enabled from page 1.

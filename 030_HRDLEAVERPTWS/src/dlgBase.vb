@@ -9,7 +9,6 @@ Imports System.Data.SqlClient
 Public Class dlgBase
 
     Private mDSN As String
-    Private mDataFiller As clsDataFiller
     Dim mChannel_id As String
     Public myRetObj As Object
     Private mFrmUi As uiBase

@@ -1054,8 +1054,8 @@ Partial Public Class uiMstleave
         bnpage.Enabled = True
         bntotalPages.Enabled = True
         bnRefresh.Enabled = True
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
 
         ' totalrecord

@@ -660,8 +660,8 @@ Partial Public Class uiTrnleave
 
 
         ' A page shown as 0 is displayed as 1.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
 
         ' On the last page Next and Last are disabled. On page 1 Previous and First are disabled.

@@ -516,8 +516,8 @@ Partial Public Class uiTrnleaveBersama : Inherits uiBase
         Me.bnRefresh.Enabled = True
 
         ' A page number of 0 is shown as 1, so the checks below never see page 0.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
 
         '-- Set Last to Position of Total Record

@@ -453,7 +453,7 @@ Public Class uiMstMedicalType
             'merge hasil proses save ke tbl_MstMedicaltype_Temp
             Me.tbl_MstMedicaltype_Temp.Clear()
             Me.tbl_MstMedicaltype_Temp.Merge(objTbl)
-        Catch ox As System.Data.OleDb.OleDbException
+        Catch ox As OleDb.OleDbException
             ' Both catches rethrow as a plain Exception carrying the message text. The caller's
             ' catch then rolls back and shows that text.
             Throw New Exception("Error Saving Data at Me.tcfMstMedicalType_SaveMaster(tbl_MstMedicaltype_Temp_Changes)" & Chr(13) & Chr(10) & "OLE DB Error: " & ox.Message)

@@ -1019,8 +1019,8 @@ Public Class uiRenroVex
         Me.bnRefresh.Enabled = True
 
         ' A page of 0 is shown as page 1.
-        If bnList.Items.Item("bnPage").Text = 0 Then
-            bnList.Items.Item("bnPage").Text = 1
+        If bnList.Items.Item("bnpage").Text = 0 Then
+            bnList.Items.Item("bnpage").Text = 1
         End If
 
         ' On the last page, Next and Last are disabled.

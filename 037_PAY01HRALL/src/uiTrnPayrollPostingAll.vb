@@ -395,8 +395,8 @@ Public Class uiTrnPayrollPostingAll
         bnRefresh.Enabled = True
         ' A page box showing 0 is set to 1, so the navigation checks below always start from page
         ' 1.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
         ' When the current page equals the total number of pages, Next and Last are disabled
         ' because there is no page further on.
@@ -495,7 +495,7 @@ Public Class uiTrnPayrollPostingAll
             MessageBox.Show("Payroll has been Posting", "Salary Posting", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Me.Cursor = Cursors.Default
-        Catch ex As System.Data.OleDb.OleDbException
+        Catch ex As OleDb.OleDbException
             MessageBox.Show(ex.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Cursor = Cursors.Default
             Exit Sub

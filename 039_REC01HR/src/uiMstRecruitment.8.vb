@@ -313,8 +313,8 @@ Partial Public Class uiMstRecruitment
         bnRefresh.Enabled = True
 
         ' A page of 0 is shown as 1 before the button states are worked out.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
 
 

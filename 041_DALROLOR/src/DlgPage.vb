@@ -133,8 +133,8 @@ Public Class dlgPage
             .bntotalPages.Enabled = True
             .bnRefresh.Enabled = True
             ' The designer starts the page box at 0, so the first query asks for page 1.
-            If bnList.Items("bnPage").Text = 0 Then
-                bnList.Items("bnPage").Text = 1
+            If bnList.Items("bnpage").Text = 0 Then
+                bnList.Items("bnpage").Text = 1
             End If
             If CInt(.bntotalPages.Text) = CInt(.bnpage.Text) Then
                 .bnMoveLastItem.Enabled = False

@@ -345,8 +345,8 @@ Public Class dlgSelect_ItemInventory
         bntotalPages.Enabled = True
         bnRefresh.Enabled = True
 
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
 
 

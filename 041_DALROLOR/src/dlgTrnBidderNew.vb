@@ -191,8 +191,8 @@ Public Class dlgTrnBidderNew
         bnRefresh.Enabled = True
         ' The item is looked up by key, and the string is compared to a number by numeric
         ' conversion. A non-numeric page text throws here and in the CInt calls below.
-        If bnList.Items("bnPage").Text = 0 Then
-            bnList.Items("bnPage").Text = 1
+        If bnList.Items("bnpage").Text = 0 Then
+            bnList.Items("bnpage").Text = 1
         End If
         ' With the designer defaults (total "1", page raised to 1), Next and Last are disabled.
         ' Previous and First are also disabled because the page is not above 1.

@@ -743,8 +743,8 @@ Partial Public Class uiTrnBidder
         bnRefresh.Enabled = True
 
         ' A page of 0 is shown as 1, so the first-page checks below start from a valid page.
-        If bnList.Items.Item("bnPage").Text = 0 Then
-            bnList.Items.Item("bnPage").Text = 1
+        If bnList.Items.Item("bnpage").Text = 0 Then
+            bnList.Items.Item("bnpage").Text = 1
         End If
 
         ' CInt throws if either text box is not numeric. On the last page the next and last

@@ -1,0 +1,307 @@
+Imports System.Net
+''' <summary>
+''' Base of every uiXxx screen: the toolbar that calls the Overridable btnXxx_Click functions,
+''' the values the shell (TransBrowser) hands in, program settings, and the data helpers that
+''' fill tables through the service's generic methods.
+''' </summary>
+Partial Public Class uiBase
+    Public Enum FormSaveResult
+        SaveSuccess
+        SaveError
+        Nochanges
+    End Enum
+
+    Public Property DSN As String = ""
+    Public Property UserName As String = ""
+    Public Property UserNameweb As String = ""
+    Public Property UserPassword As String = ""
+    Public Property ServiceUrl As String = ""
+    Public Property SptServer As String = ""
+    Public Property DllServer As String = ""
+    Public Property proxy As String = "noproxy"
+    Public Property proxyip As String = ""
+    Public Property proxyport As String = ""
+    Public Property Browser As Object
+    Public Property Parameter As String = ""
+    Public Property WarningMessage As String = ""
+
+#Region "Toolbar"
+    Public Overridable Function btnNew_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnSave_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnDel_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnLoad_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnQuery_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnPrint_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnPrintPreview_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnRefresh_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnRowAdd_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnRowDel_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnFirst_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnPrev_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnNext_Click() As Boolean
+        Return True
+    End Function
+    Public Overridable Function btnLast_Click() As Boolean
+        Return True
+    End Function
+
+    Private Sub tbtn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tbtnNew.Click, tbtnSave.Click, tbtnDel.Click, _
+            tbtnLoad.Click, tbtnQuery.Click, tbtnPrint.Click, tbtnPrintPreview.Click, tbtnRefresh.Click, tbtnRowAdd.Click, _
+            tbtnRowDel.Click, tbtnFirst.Click, tbtnPrev.Click, tbtnNext.Click, tbtnLast.Click
+        Select Case CType(sender, ToolStripItem).Name
+            Case "tbtnNew" : btnNew_Click()
+            Case "tbtnSave" : btnSave_Click()
+            Case "tbtnDel" : btnDel_Click()
+            Case "tbtnLoad" : btnLoad_Click()
+            Case "tbtnQuery" : btnQuery_Click()
+            Case "tbtnPrint" : btnPrint_Click()
+            Case "tbtnPrintPreview" : btnPrintPreview_Click()
+            Case "tbtnRefresh" : btnRefresh_Click()
+            Case "tbtnRowAdd" : btnRowAdd_Click()
+            Case "tbtnRowDel" : btnRowDel_Click()
+            Case "tbtnFirst" : btnFirst_Click()
+            Case "tbtnPrev" : btnPrev_Click()
+            Case "tbtnNext" : btnNext_Click()
+            Case "tbtnLast" : btnLast_Click()
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Mono's BindingNavigator resets its position and count items on every move click when it
+    ''' has no BindingSource; the screens page with their own handlers, so those roles are cleared.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        ClearNavigatorRoles(Me)
+        MyBase.OnLoad(e)
+    End Sub
+
+    Private Sub ClearNavigatorRoles(ByVal parent As Control)
+        For Each c As Control In parent.Controls
+            Dim nav As BindingNavigator = TryCast(c, BindingNavigator)
+            If nav IsNot Nothing AndAlso nav.BindingSource Is Nothing Then
+                nav.PositionItem = Nothing
+                nav.CountItem = Nothing
+            End If
+            ClearNavigatorRoles(c)
+        Next
+    End Sub
+#End Region
+
+#Region "Parameters and settings"
+    ''' <summary>
+    ''' Parameter holds KEY=value pairs separated by ";" (as TransBrowser hands them in).
+    ''' </summary>
+    Public Function GetParameterCollection(ByVal param As String) As Collection
+        Dim coll As New Collection
+        For Each pair As String In Split(param & "", ";")
+            Dim pos As Integer = InStr(pair, "=")
+            If pos > 1 Then
+                Dim key As String = Trim(Strings.Left(pair, pos - 1))
+                If Not coll.Contains(key) Then coll.Add(Trim(Mid(pair, pos + 1)), key)
+            End If
+        Next
+        Return coll
+    End Function
+
+    Public Function GetValueFromParameter(ByVal coll As Collection, ByVal key As String) As String
+        If coll.Contains(key) Then Return CStr(coll(key))
+        Return ""
+    End Function
+
+    Public Function GetBolValueFromParameter(ByVal coll As Collection, ByVal key As String) As Boolean
+        Dim value As String = GetValueFromParameter(coll, key).ToUpper
+        Return value = "TRUE" OrElse value = "1" OrElse value = "Y" OrElse value = "YES"
+    End Function
+
+    ''' <summary>
+    ''' Loads the global settings and lays the program's own settings over them.
+    ''' </summary>
+    Public Function MergeProgramSetting(ByVal program_id As String) As Boolean
+        tbl_MstSetting.Clear()
+        tbl_MstSettingProgram.Clear()
+        DataFill(tbl_MstSetting, "ms_MstSetting_Select", "")
+        DataFill(tbl_MstSettingProgram, "ms_MstSettingProgram_Select", "program_id = '" & Replace(program_id, "'", "''") & "'")
+        For Each prg As DataRow In tbl_MstSettingProgram.Rows
+            Dim found() As DataRow = tbl_MstSetting.Select("setting_id = '" & Replace(CStr(prg("setting_id")), "'", "''") & "'")
+            If found.Length > 0 Then
+                found(0)("setting_value") = prg("setting_value")
+            Else
+                tbl_MstSetting.Rows.Add(prg("setting_id"), prg("setting_value"))
+            End If
+        Next
+        tbl_MstSetting.AcceptChanges()
+        Return True
+    End Function
+
+    Public Function GetSetting(ByVal setting_id As String) As String
+        If Not tbl_MstSetting.Columns.Contains("setting_id") Then Return ""
+        Dim found() As DataRow = tbl_MstSetting.Select("setting_id = '" & Replace(setting_id, "'", "''") & "'")
+        If found.Length = 0 Then Return ""
+        Return found(0)("setting_value").ToString
+    End Function
+#End Region
+
+#Region "Data helpers"
+    Private Function CreateService() As wsBase
+        Dim ws As New wsBase
+        ws.Url = ServiceUrl
+        If proxy <> "noproxy" Then
+            Dim proxyObject As New WebProxy(proxyip, CInt(proxyport))
+            proxyObject.BypassProxyOnLocal = True
+            ws.Proxy = proxyObject
+        End If
+        Return ws
+    End Function
+
+    ''' <summary>
+    ''' Loads the first table the service returns into datatable, keeping its columns and rows
+    ''' (a combo's "-- PILIH --" row stays first).
+    ''' </summary>
+    Private Shared Sub LoadResult(ByVal datatable As DataTable, ByVal ds As DataSet)
+        If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
+            datatable.Load(ds.Tables(0).CreateDataReader())
+        End If
+    End Sub
+
+    Private Function RunWithLoading(ByVal message As String, ByVal work As Func(Of DataSet)) As DataSet
+        Dim fLoading As New frmLoading
+        Try
+            fLoading.Show()
+            fLoading.SetMessage(message)
+            fLoading.Refresh()
+            Application.DoEvents()
+            Return work()
+        Finally
+            fLoading.Hide()
+            fLoading.Dispose()
+        End Try
+    End Function
+
+    Public Function DataFill(ByRef datatable As DataTable, ByVal procedure As String, ByVal criteria As String, _
+                             Optional ByVal channel_id As String = "", Optional ByVal message As String = "") As Boolean
+        Dim ds As DataSet = RunWithLoading(message, Function()
+                                                        Dim mds As New DataSet
+                                                        CreateService().DataFill(mds, procedure, criteria, channel_id, UserName, UserNameweb, UserPassword)
+                                                        Return mds
+                                                    End Function)
+        LoadResult(datatable, ds)
+        Return True
+    End Function
+
+    Public Function DataFillPage(ByRef datatable As DataTable, ByVal procedure As String, ByVal criteria As String, _
+                                 ByVal currpage As Integer, ByVal pagesize As Integer, Optional ByVal channel_id As String = "", _
+                                 Optional ByVal message As String = "") As Boolean
+        Dim ds As DataSet = RunWithLoading(message, Function()
+                                                        Dim mds As New DataSet
+                                                        CreateService().DataFillPage(mds, procedure, criteria, currpage, pagesize, channel_id, UserName, UserNameweb, UserPassword)
+                                                        Return mds
+                                                    End Function)
+        LoadResult(datatable, ds)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Lookup tables that the screens read at Load; they are read from the service each time.
+    ''' </summary>
+    Public Function DataFillFromCache(ByRef datatable As DataTable, ByVal procedure As String, ByVal criteria As String, _
+                                      Optional ByVal message As String = "") As Boolean
+        Return DataFill(datatable, procedure, criteria, "", message)
+    End Function
+
+    Public Function DataFillUserParam(ByRef datatable As DataTable, ByVal procedure As String, ByVal user As String, _
+                                      ByVal criteria As String, Optional ByVal message As String = "") As Boolean
+        Dim ds As DataSet = RunWithLoading(message, Function()
+                                                        Dim mds As New DataSet
+                                                        CreateService().DataFillUserParam(mds, procedure, user, criteria, 0)
+                                                        Return mds
+                                                    End Function)
+        LoadResult(datatable, ds)
+        Return True
+    End Function
+
+    Private Shared Sub AddPlaceholder(ByVal datatable As DataTable, ByVal valuemember As String, ByVal displaymember As String)
+        If Not datatable.Columns.Contains(valuemember) Then datatable.Columns.Add(valuemember, GetType(String))
+        If Not datatable.Columns.Contains(displaymember) Then datatable.Columns.Add(displaymember, GetType(String))
+        Dim dr As DataRow = datatable.NewRow
+        dr(valuemember) = "0"
+        dr(displaymember) = " -- PILIH -- "
+        datatable.Rows.InsertAt(dr, 0)
+    End Sub
+
+    Public Function DataFillForCombo(ByVal valuemember As String, ByVal displaymember As String, ByRef datatable As DataTable, _
+                                     ByVal procedure As String, ByVal criteria As String, _
+                                     Optional ByVal channel_id As String = "", Optional ByVal message As String = "") As Boolean
+        datatable.Clear()
+        AddPlaceholder(datatable, valuemember, displaymember)
+        If procedure <> "" Then DataFill(datatable, procedure, criteria, channel_id, message)
+        Return True
+    End Function
+
+    Public Function ComboFill(ByRef combobox As ComboBox, ByVal valuemember As String, ByVal displaymember As String, _
+                              ByRef datatable As DataTable, ByVal procedure As String, ByVal criteria As String, _
+                              Optional ByVal channel_id As String = "", Optional ByVal message As String = "") As Boolean
+        DataFillForCombo(valuemember, displaymember, datatable, procedure, criteria, channel_id, message)
+        Return ComboLink(combobox, valuemember, displaymember, datatable, False)
+    End Function
+
+    Public Function ComboFillUserParam(ByRef combobox As ComboBox, ByVal valuemember As String, ByVal displaymember As String, _
+                                       ByRef datatable As DataTable, ByVal procedure As String, ByVal user As String, _
+                                       ByVal criteria As String, Optional ByVal message As String = "") As Boolean
+        datatable.Clear()
+        AddPlaceholder(datatable, valuemember, displaymember)
+        If procedure <> "" Then DataFillUserParam(datatable, procedure, user, criteria, message)
+        Return ComboLink(combobox, valuemember, displaymember, datatable, False)
+    End Function
+
+    Public Function ComboLink(ByRef combobox As ComboBox, ByVal valuemember As String, ByVal displaymember As String, _
+                              ByRef datatable As DataTable, ByVal withOption As Boolean) As Boolean
+        If withOption Then AddPlaceholder(datatable, valuemember, displaymember)
+        combobox.DataSource = datatable
+        combobox.ValueMember = valuemember
+        combobox.DisplayMember = displaymember
+        Return True
+    End Function
+
+    Public Function CreateDataGridViewColumn(ByVal column As DataGridViewColumn, ByVal name As String, ByVal header As String, _
+                                             ByVal dataPropertyName As String, Optional ByVal width As Integer = 100) As DataGridViewColumn
+        column.Name = name
+        column.HeaderText = header
+        column.DataPropertyName = dataPropertyName
+        column.Width = width
+        Return column
+    End Function
+
+    Public Function CreateDataGridViewComboBinding(ByVal dgv As DataGridView, ByVal columnName As String, ByVal valuemember As String, _
+                                                   ByVal displaymember As String, ByVal datatable As DataTable) As Boolean
+        Dim column As DataGridViewComboBoxColumn = CType(dgv.Columns(columnName), DataGridViewComboBoxColumn)
+        column.DataSource = datatable
+        column.ValueMember = valuemember
+        column.DisplayMember = displaymember
+        Return True
+    End Function
+#End Region
+End Class

@@ -1,0 +1,103 @@
+Imports System.Data.OleDb
+Imports System.Reflection
+
+''' <summary>
+''' Test helpers: open a screen as TransBrowser opens it, reach its controls and handlers, answer
+''' its message boxes, and read the database.
+''' </summary>
+Public Module Ui
+    Private mBrowser As TransBrowser.frmBrowser
+    ''' <summary>Text of every message box shown since the last Answer call.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly Answers As New Queue(Of DialogResult)
+    Private WithEvents AnswerTimer As Timer
+
+    Public Function Browser() As TransBrowser.frmBrowser
+        If mBrowser Is Nothing Then
+            mBrowser = New TransBrowser.frmBrowser
+            mBrowser.LoadPrograms()
+            Answer()
+        End If
+        Return mBrowser
+    End Function
+
+    ''' <summary>Creates a granted program's screen through TransBrowser and shows it (its Load runs).</summary>
+    Public Function Open(ByVal program As String) As Form
+        Dim screen As Form = Browser().CreateProgram(program)
+        If screen Is Nothing Then Throw New Exception(program & " is not granted")
+        screen.Show()
+        Application.DoEvents()
+        Return screen
+    End Function
+
+    ''' <summary>A control, toolstrip item, table or other member of the screen, by its name.</summary>
+    Public Function Member(ByVal screen As Object, ByVal name As String) As Object
+        Dim t As Type = screen.GetType
+        Const flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
+        While t IsNot Nothing
+            Dim p As PropertyInfo = t.GetProperty(name, flags Or BindingFlags.DeclaredOnly)
+            If p IsNot Nothing AndAlso p.GetIndexParameters.Length = 0 Then Return p.GetValue(screen, Nothing)
+            Dim f As FieldInfo = t.GetField(name, flags Or BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then Return f.GetValue(screen)
+            t = t.BaseType
+        End While
+        Throw New MissingMemberException(screen.GetType.Name, name)
+    End Function
+
+    ''' <summary>Calls a (private) method or handler of the screen.</summary>
+    Public Function Invoke(ByVal screen As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Dim t As Type = screen.GetType
+        While t IsNot Nothing
+            Dim m As MethodInfo = t.GetMethod(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+            If m IsNot Nothing Then Return m.Invoke(screen, args)
+            t = t.BaseType
+        End While
+        Throw New MissingMethodException(screen.GetType.Name, name)
+    End Function
+
+    ''' <summary>Clicks a toolbar or navigator button of the screen.</summary>
+    Public Sub Click(ByVal screen As Object, ByVal name As String)
+        CType(Member(screen, name), ToolStripItem).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' The next message boxes are answered, in turn, with these results (OK when the queue is
+    ''' empty); their texts are collected in Messages.
+    ''' </summary>
+    Public Sub Answer(ParamArray results() As DialogResult)
+        Messages.Clear()
+        Answers.Clear()
+        For Each r As DialogResult In results
+            Answers.Enqueue(r)
+        Next
+        If AnswerTimer Is Nothing Then
+            AnswerTimer = New Timer With {.Interval = 50}
+            AnswerTimer.Start()
+        End If
+    End Sub
+
+    Private Sub AnswerTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles AnswerTimer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
+                Dim text As FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                Messages.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue, DialogResult.OK)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs a query on the database (OleDb "?" parameters).</summary>
+    Public Function Query(ByVal sql As String, ParamArray args() As Object) As DataTable
+        Dim table As New DataTable
+        Using conn As New OleDbConnection(TransBrowser.frmBrowser.DSN())
+            Dim cmd As New OleDbCommand(sql, conn)
+            For i As Integer = 0 To args.Length - 1
+                cmd.Parameters.Add(New OleDbParameter("@p" & i, OleDbType.VarChar)).Value = args(i)
+            Next
+            Dim da As New OleDbDataAdapter(cmd)
+            da.Fill(table)
+        End Using
+        Return table
+    End Function
+End Module
