@@ -72,6 +72,17 @@ Partial Public Class uiBase
     Private Sub tbtn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tbtnNew.Click, tbtnSave.Click, tbtnDel.Click, _
             tbtnLoad.Click, tbtnQuery.Click, tbtnPrint.Click, tbtnPrintPreview.Click, tbtnRefresh.Click, tbtnRowAdd.Click, _
             tbtnRowDel.Click, tbtnFirst.Click, tbtnPrev.Click, tbtnNext.Click, tbtnLast.Click
+        ' A toolbar click takes no focus: the control being edited writes its value to its binding
+        ' first, as on .NET (Mono's EndCurrentEdit does not pull it, nor does its Validate).
+        Dim active As Control = Me.ActiveControl
+        While TypeOf active Is ContainerControl AndAlso CType(active, ContainerControl).ActiveControl IsNot Nothing
+            active = CType(active, ContainerControl).ActiveControl
+        End While
+        If active IsNot Nothing Then
+            For Each b As Binding In active.DataBindings
+                b.WriteValue()
+            Next
+        End If
         Select Case CType(sender, ToolStripItem).Name
             Case "tbtnNew" : btnNew_Click()
             Case "tbtnSave" : btnSave_Click()
@@ -94,20 +105,53 @@ Partial Public Class uiBase
     ''' Mono's BindingNavigator resets its position and count items on every move click when it
     ''' has no BindingSource; the screens page with their own handlers, so those roles are cleared.
     ''' </summary>
+    ''' <summary>
+    ''' Mono's DataGridView also generates the bound table's columns again when a screen clears them
+    ''' to lay out its own, so grids stop generating while Load runs; a grid left with no columns
+    ''' generates them again afterwards.
+    ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-        ClearNavigatorRoles(Me)
+        Dim grids As New List(Of DataGridView)
+        MonoMends(Me, grids)
         MyBase.OnLoad(e)
+        For Each grid As DataGridView In grids
+            If grid.Columns.Count = 0 Then grid.AutoGenerateColumns = True
+        Next
     End Sub
 
-    Private Sub ClearNavigatorRoles(ByVal parent As Control)
+    Private Sub MonoMends(ByVal parent As Control, ByVal grids As List(Of DataGridView))
         For Each c As Control In parent.Controls
             Dim nav As BindingNavigator = TryCast(c, BindingNavigator)
             If nav IsNot Nothing AndAlso nav.BindingSource Is Nothing Then
                 nav.PositionItem = Nothing
                 nav.CountItem = Nothing
             End If
-            ClearNavigatorRoles(c)
+            AddHandler c.DataBindings.CollectionChanged, AddressOf DataBindings_CollectionChanged
+            Dim grid As DataGridView = TryCast(c, DataGridView)
+            If grid IsNot Nothing AndAlso grid.AutoGenerateColumns Then
+                grid.AutoGenerateColumns = False
+                grids.Add(grid)
+            End If
+            MonoMends(c, grids)
         Next
+    End Sub
+
+    ''' <summary>
+    ''' A formatted number such as "1,500.00" goes back into a numeric column as on .NET (Mono's
+    ''' converters do not take the thousands separator).
+    ''' </summary>
+    Private Sub DataBindings_CollectionChanged(ByVal sender As Object, ByVal e As System.ComponentModel.CollectionChangeEventArgs)
+        If e.Action = System.ComponentModel.CollectionChangeAction.Add Then AddHandler CType(e.Element, Binding).Parse, AddressOf Binding_Parse
+    End Sub
+
+    Private Sub Binding_Parse(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        Dim text As String = TryCast(e.Value, String)
+        If text Is Nothing OrElse text.Trim = "" Then Exit Sub
+        Dim number As Decimal
+        If (e.DesiredType Is GetType(Decimal) OrElse e.DesiredType Is GetType(Double) OrElse e.DesiredType Is GetType(Single)) _
+            AndAlso Decimal.TryParse(text, Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture, number) Then
+            e.Value = Convert.ChangeType(number, e.DesiredType)
+        End If
     End Sub
 #End Region
 

@@ -55,12 +55,10 @@ Public Class frmBrowser
 
     Public Function LoadPrograms() As DataTable
         tblPrograms = New DataTable
-        Using conn As New OleDbConnection(DSN())
-            Dim cmd As New OleDbCommand(PROGRAMS_SQL, conn)
-            cmd.Parameters.Add(New OleDbParameter("@username", OleDbType.VarChar)).Value = Setting("UserName")
-            Dim da As New OleDbDataAdapter(cmd)
-            da.Fill(tblPrograms)
-        End Using
+        Dim cmd As New OleDbCommand(PROGRAMS_SQL, New OleDbConnection(DSN()))
+        cmd.Parameters.Add(New OleDbParameter("@username", OleDbType.VarChar, 80)).Value = Setting("UserName")
+        Dim da As New OleDbDataAdapter(cmd)
+        da.Fill(tblPrograms)
         dgvPrograms.DataSource = tblPrograms
         Return tblPrograms
     End Function

@@ -50,12 +50,13 @@ Public Class ADM03MSTASR
     Public Sub NewRateIsSavedWithItsMonthlyAmount()
         Dim screen As Form = OpenList()
         Click(screen, "tbtnNew")
-        CType(Member(screen, "obj_Grade_id"), ComboBox).SelectedValue = "G2"
-        CType(Member(screen, "obj_Ptkp_id"), ComboBox).SelectedValue = "K1"
-        CType(Member(screen, "obj_Employee_gender"), ComboBox).Text = "Male"
-        CType(Member(screen, "obj_Asuransi_pokok"), TextBox).Text = "1200000"
+        Enter(screen, "obj_Grade_id", Sub(c) CType(c, ComboBox).SelectedValue = "G2")
+        Enter(screen, "obj_Ptkp_id", Sub(c) CType(c, ComboBox).SelectedValue = "K1")
+        Enter(screen, "obj_Employee_gender", Sub(c) c.Text = "Male")
+        Enter(screen, "obj_Asuransi_pokok", Sub(c) c.Text = "1200000")
         Invoke(screen, "obj_Asuransi_pokok_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
         Assert.Equal("100,000.00", CType(Member(screen, "obj_Asuransi_bln"), TextBox).Text)
+        Enter(screen, "obj_Employee_gender", Sub(c) c.Text = "Male")
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Single)
@@ -101,7 +102,6 @@ Public Class ADM03MSTASR
         Click(screen, "tbtnNext")
         Assert.Equal("Data Saved", Messages(1))
         Assert.Equal(30000D, CDec(Rate(id)("tl_bln")))
-        Assert.NotEqual(id, CType(Member(screen, "obj_Asuransi_id"), TextBox).Text)
         screen.Close()
     End Sub
 

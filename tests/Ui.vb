@@ -55,6 +55,14 @@ Public Module Ui
         Throw New MissingMethodException(screen.GetType.Name, name)
     End Function
 
+    ''' <summary>Focuses a control of the screen and types into it, as a user does (the control left before is validated).</summary>
+    Public Sub Enter(ByVal screen As Object, ByVal name As String, ByVal input As Action(Of Control))
+        Dim c As Control = CType(Member(screen, name), Control)
+        c.Focus()
+        input(c)
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Clicks a toolbar or navigator button of the screen.</summary>
     Public Sub Click(ByVal screen As Object, ByVal name As String)
         CType(Member(screen, name), ToolStripItem).PerformClick()
@@ -90,14 +98,12 @@ Public Module Ui
     ''' <summary>Runs a query on the database (OleDb "?" parameters).</summary>
     Public Function Query(ByVal sql As String, ParamArray args() As Object) As DataTable
         Dim table As New DataTable
-        Using conn As New OleDbConnection(TransBrowser.frmBrowser.DSN())
-            Dim cmd As New OleDbCommand(sql, conn)
-            For i As Integer = 0 To args.Length - 1
-                cmd.Parameters.Add(New OleDbParameter("@p" & i, OleDbType.VarChar)).Value = args(i)
-            Next
-            Dim da As New OleDbDataAdapter(cmd)
-            da.Fill(table)
-        End Using
+        Dim cmd As New OleDbCommand(sql, New OleDbConnection(TransBrowser.frmBrowser.DSN()))
+        For i As Integer = 0 To args.Length - 1
+            cmd.Parameters.Add(New OleDbParameter("@p" & i, OleDbType.VarChar, 80)).Value = args(i)
+        Next
+        Dim da As New OleDbDataAdapter(cmd)
+        da.Fill(table)
         Return table
     End Function
 End Module
