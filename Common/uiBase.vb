@@ -72,15 +72,21 @@ Partial Public Class uiBase
     Private Sub tbtn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tbtnNew.Click, tbtnSave.Click, tbtnDel.Click, _
             tbtnLoad.Click, tbtnQuery.Click, tbtnPrint.Click, tbtnPrintPreview.Click, tbtnRefresh.Click, tbtnRowAdd.Click, _
             tbtnRowDel.Click, tbtnFirst.Click, tbtnPrev.Click, tbtnNext.Click, tbtnLast.Click
-        ' A toolbar click takes no focus: the control being edited writes its value to its binding
-        ' first, as on .NET (Mono's EndCurrentEdit does not pull it, nor does its Validate).
+        ' A toolbar click takes no focus: the control being edited writes a changed value to its
+        ' binding first, as on .NET (Mono's EndCurrentEdit does not pull it, nor does its Validate).
         Dim active As Control = Me.ActiveControl
         While TypeOf active Is ContainerControl AndAlso CType(active, ContainerControl).ActiveControl IsNot Nothing
             active = CType(active, ContainerControl).ActiveControl
         End While
         If active IsNot Nothing Then
             For Each b As Binding In active.DataBindings
-                b.WriteValue()
+                Dim view As DataRowView = TryCast(If(b.BindingManagerBase Is Nothing, Nothing, b.BindingManagerBase.Current), DataRowView)
+                If view Is Nothing Then Continue For
+                Dim data As Object = view(b.BindingMemberInfo.BindingField)
+                Dim shown As String = Convert.ToString(CallByName(active, b.PropertyName, CallType.Get))
+                Dim stored As String = If(b.FormattingEnabled AndAlso b.FormatString <> "" AndAlso TypeOf data Is IFormattable, _
+                                          CType(data, IFormattable).ToString(b.FormatString, Nothing), Convert.ToString(data))
+                If shown <> stored Then b.WriteValue()
             Next
         End If
         Select Case CType(sender, ToolStripItem).Name
@@ -269,10 +275,11 @@ Partial Public Class uiBase
     End Function
 
     ''' <summary>
-    ''' Lookup tables that the screens read at Load; they are read from the service each time.
+    ''' Lookup tables that the screens read at Load; they are read again from the service each time.
     ''' </summary>
     Public Function DataFillFromCache(ByRef datatable As DataTable, ByVal procedure As String, ByVal criteria As String, _
                                       Optional ByVal message As String = "") As Boolean
+        datatable.Clear()
         Return DataFill(datatable, procedure, criteria, "", message)
     End Function
 

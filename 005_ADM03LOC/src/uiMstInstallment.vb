@@ -528,9 +528,6 @@ Public Class uiMstInstallment
                 If Not tbl_MstInstallment_Temp_Changes Is Nothing Then
                     dsUpload.Tables.Add(tbl_MstInstallment_Temp_Changes)
                     dsUpload.Tables(dsUpload.Tables.Count - 1).TableName = "tbl_MstInstallment_Temp"
-                    ' The upload holds its own copy from GetChanges. Accepting here only resets
-                    ' the state of the edit table.
-                    tbl_MstInstallment_Temp.AcceptChanges()
                 End If
 
                 bolres = wsDataset.uiMstinstallment_Save(dsUpload, id, UserName)
@@ -583,6 +580,7 @@ Public Class uiMstInstallment
         ' Raised on every path, with SaveSuccess, SaveError or Nochanges.
         RaiseEvent FormAfterSave(id, result)
         Me.Cursor = Cursors.Arrow
+        Return result <> FormSaveResult.SaveError
     End Function
 
     Private Function uiMstSection_SaveMaster(ByRef dbConn As OleDbConnection, ByRef dbTrans As OleDbTransaction, ByRef installment_id As Object, ByVal objTbl As DataTable, ByVal MasterDataState As DataRowState) As Boolean
@@ -754,6 +752,26 @@ Public Class uiMstInstallment
         Me.Cursor = Cursors.Arrow
         Return True
 
+    End Function
+
+    Private Function uiMstSection_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowinstallment(id, mdataset, ServiceUrl, Me, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If Not worker Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstInstallment_Temp.Clear()
+        tbl_MstInstallment_Temp.Merge(mdataset.Tables("tbl_MstInstallment_Temp"))
+        tbl_MstInstallment_Temp.AcceptChanges()
+        tbl_MstInstallment_Temp_Size = clsUtil.GetDataTableSize(tbl_MstInstallment_Temp)
+        Return True
     End Function
 
     Private Function uiMstSection_RowDetilAdd() As Boolean
@@ -960,59 +978,13 @@ Public Class uiMstInstallment
             tbl_MstInstallment_Temp_Changes = tbl_MstInstallment_Temp.GetChanges
 
             If Not tbl_MstInstallment_Temp_Changes Is Nothing Or Not tbl_MstInstallment_Temp_Changes Is Nothing Then
-                ' Yes saves through a direct OleDb transaction on DSN rather than the web service.
+                ' Yes saves through uiMstSection_Save, as btnSave does.
                 ' No moves on without saving. Cancel keeps the user on the record.
                 Dim saveconfirm As DialogResult = MessageBox.Show(Message, mUiName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
 
                 Select Case saveconfirm
                     Case DialogResult.Yes
-                        RaiseEvent FormBeforeSave(id)
-                        dbConn.Open()
-                        dbTrans = dbConn.BeginTransaction
-                        Try
-                            ' Read before AcceptChanges for the same reason as in
-                            ' uiMstSection_Save.
-                            MasterDataState = tbl_MstInstallment_Temp.Rows(0).RowState
-                            id = tbl_MstInstallment_Temp.Rows(0)("installment_id")
-
-                            If Not tbl_MstInstallment_Temp_Changes Is Nothing Then
-                                bolres = uiMstSection_SaveMaster(dbConn, dbTrans, id, tbl_MstInstallment_Temp_Changes, MasterDataState)
-                                If Not bolres Then
-                                    Throw New Exception("Cannot Save Master Data")
-                                End If
-
-                                tbl_MstInstallment_Temp.AcceptChanges()
-
-                            End If
-
-                            ' Commit runs only after SaveMaster has succeeded. Any exception rolls
-                            ' back and returns False, and the connection is closed in every case.
-                            dbTrans.Commit()
-
-                            If MasterDataState = DataRowState.Added Then
-                                tbl_MstInstallment.Merge(tbl_MstInstallment_Temp)
-                                Me.BindingContext(tbl_MstInstallment).Position = Me.BindingContext(tbl_MstInstallment).Count
-
-                            ElseIf MasterDataState = DataRowState.Modified Then
-                                rowIndex = Me.BindingContext(tbl_MstInstallment).Position
-                                tbl_MstInstallment.Rows.RemoveAt(rowIndex)
-                                tbl_MstInstallment.Merge(tbl_MstInstallment_Temp)
-                                Me.BindingContext(tbl_MstInstallment).Position = Me.BindingContext(tbl_MstInstallment).Count
-
-                            End If
-                            result = FormSaveResult.SaveSuccess
-                            MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            Cancel = True
-                        Catch ex As Exception
-                            dbTrans.Rollback()
-                            result = FormSaveResult.SaveError
-                            MessageBox.Show("Data Cannot Be Saved" & vbCrLf & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                            Cancel = False
-                        Finally
-                            dbConn.Close()
-
-                        End Try
-                        RaiseEvent FormAfterSave(id, result)
+                        Cancel = uiMstSection_Save()
 
                     Case DialogResult.No
                         Cancel = True

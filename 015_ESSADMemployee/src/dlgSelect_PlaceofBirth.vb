@@ -1,5 +1,4 @@
 Public Class dlgSelect_PlaceofBirth
-    Private mDataFiller As clsDataFiller
     Dim tbl_MstPlaceofBirth As DataTable = clsDataset.CreateTblMstPlaceofbirth 'table data
     Dim tbl_MstPlaceofBirth_temp As DataTable = clsDataset.CreateTblMstPlaceofbirth
     Dim mRequirement As String

@@ -2,7 +2,6 @@ Public Class dlgSelect_Race
     Inherits dlgBase
 
     ' -- Private member --
-    Private mDataFiller As clsDataFiller
 
     Private tbl_MstRace As DataTable = clsDataset.CreateTblMstRace()
     Private tbl_MstRace_temp As DataTable = clsDataset.CreateTblMstRace()

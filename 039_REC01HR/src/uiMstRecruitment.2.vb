@@ -349,7 +349,7 @@ Partial Public Class uiMstRecruitment
                 End If
             End If
 
-            DataFillPage(tbl_MstRecruitment, "empMstRecruitment_SelectWS", srcC, CInt(bnpage.Text), Page, _CHANNEL)
+            DataFillPage(tbl_MstRecruitment, "empMstRecruitment_SelectWS", zfilter, CInt(bnpage.Text), Page, _CHANNEL)
 
             If tbl_MstRecruitment.Rows.Count > 0 Then rowc = tbl_MstRecruitment.Rows(0).Item("rows")
             DgvMstRecruitment.DataSource = tbl_MstRecruitment

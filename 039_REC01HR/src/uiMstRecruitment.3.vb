@@ -240,6 +240,7 @@ Partial Public Class uiMstRecruitment
                     tbl_MstRecruitment_Temp.Clear()
                     tbl_MstRecruitment_Temp.Merge(ds.Tables("tbl_MstRecruitment_Temp"))
                     tbl_MstRecruitment_Temp.AcceptChanges()
+                    KeyValue = tbl_MstRecruitment_Temp.Rows(0).Item("Recruitment_id")
                 End If
 
                 If RowState = DataRowState.Added Then

@@ -44,12 +44,12 @@
     '   Event      : AfterDelete and FormAfterDelete
     '   When Raised: After Delete process execution.
     '------------------------------------------------------------------------------
-    Public Event FormAfterDelete As FormAfterDeleteEventHandler
+    Private Event FormAfterDelete As FormAfterDeleteEventHandler
 
     '------------------------------------------------------------------------------
     '   Event      : AfterNew and FormAfterNew
     '------------------------------------------------------------------------------
-    Public Event FormAfterNew As FormAfterNewEventHandler
+    Private Event FormAfterNew As FormAfterNewEventHandler
 
     ''' <summary>
     ''' Friend, so other classes in the assembly can read and set it.

@@ -35,6 +35,7 @@ Public Module OleDb
     End Class
 
     Public Class OleDbConnection
+        Implements IDisposable
         ' Exactly one is set: the PostgreSQL connection, or the path of the workbook.
         Friend ReadOnly Pg As NpgsqlConnection
         Friend ReadOnly Workbook As String
@@ -75,6 +76,10 @@ Public Module OleDb
             If Pg IsNot Nothing Then Pg.Close()
         End Sub
 
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
+        End Sub
+
         Public Function BeginTransaction() As OleDbTransaction
             Dim t As NpgsqlTransaction = Nothing
             Run(Sub() t = Pg.BeginTransaction())
@@ -105,7 +110,7 @@ Public Module OleDb
         Friend ReadOnly SourceVersion As DataRowVersion = DataRowVersion.Current
         Public Property Value As Object
 
-        Public Sub New(name As String, dataType As OleDbType, size As Integer, Optional sourceColumn As String = "")
+        Public Sub New(name As String, dataType As OleDbType, Optional size As Integer = 0, Optional sourceColumn As String = "")
             ParameterName = name
             OleDbType = dataType
             Me.SourceColumn = sourceColumn
