@@ -6,7 +6,7 @@ Partial Class uiBase
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.tbMain = New System.Windows.Forms.ToolStrip
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
         Me.tbtnNew = New System.Windows.Forms.ToolStripButton
         Me.tbtnSave = New System.Windows.Forms.ToolStripButton
         Me.tbtnDel = New System.Windows.Forms.ToolStripButton
@@ -27,13 +27,14 @@ Partial Class uiBase
         Me.tbtnLast = New System.Windows.Forms.ToolStripButton
         Me.tbl_MstSetting = New System.Data.DataTable("tbl_MstSetting")
         Me.tbl_MstSettingProgram = New System.Data.DataTable("tbl_MstSettingProgram")
-        Me.tbMain.SuspendLayout()
+        Me.tbl_MstUser = New System.Data.DataTable("tbl_MstUser")
+        Me.ToolStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
-        'tbMain
+        'ToolStrip1
         '
-        Me.tbMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tbtnNew, Me.tbtnSave, Me.tbtnDel, Me.ToolStripSeparator1, Me.tbtnLoad, Me.tbtnQuery, Me.tbtnRefresh, Me.ToolStripSeparator2, Me.tbtnPrint, Me.tbtnPrintPreview, Me.ToolStripSeparator3, Me.tbtnRowAdd, Me.tbtnRowDel, Me.ToolStripSeparator4, Me.tbtnFirst, Me.tbtnPrev, Me.tbtnNext, Me.tbtnLast})
-        Me.tbMain.Name = "tbMain"
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tbtnNew, Me.tbtnSave, Me.tbtnDel, Me.ToolStripSeparator1, Me.tbtnLoad, Me.tbtnQuery, Me.tbtnRefresh, Me.ToolStripSeparator2, Me.tbtnPrint, Me.tbtnPrintPreview, Me.ToolStripSeparator3, Me.tbtnRowAdd, Me.tbtnRowDel, Me.ToolStripSeparator4, Me.tbtnFirst, Me.tbtnPrev, Me.tbtnNext, Me.tbtnLast})
+        Me.ToolStrip1.Name = "ToolStrip1"
         Me.tbtnNew.Name = "tbtnNew"
         Me.tbtnNew.Text = "New"
         Me.tbtnSave.Name = "tbtnSave"
@@ -77,11 +78,11 @@ Partial Class uiBase
         'uiBase
         '
         Me.ClientSize = New System.Drawing.Size(800, 600)
-        Me.Controls.Add(Me.tbMain)
+        Me.Controls.Add(Me.ToolStrip1)
         Me.Name = "uiBase"
         Me.Text = "uiBase"
-        Me.tbMain.ResumeLayout(False)
-        Me.tbMain.PerformLayout()
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
     End Sub
@@ -90,7 +91,7 @@ Partial Class uiBase
         InitializeComponent()
     End Sub
 
-    Friend WithEvents tbMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
     Friend WithEvents tbtnNew As System.Windows.Forms.ToolStripButton
     Friend WithEvents tbtnSave As System.Windows.Forms.ToolStripButton
     Friend WithEvents tbtnDel As System.Windows.Forms.ToolStripButton
@@ -111,4 +112,5 @@ Partial Class uiBase
     Friend WithEvents tbtnLast As System.Windows.Forms.ToolStripButton
     Friend WithEvents tbl_MstSetting As System.Data.DataTable
     Friend WithEvents tbl_MstSettingProgram As System.Data.DataTable
+    Friend WithEvents tbl_MstUser As System.Data.DataTable
 End Class

@@ -20,7 +20,7 @@ Partial Public Class uiBase
     Public Property DllServer As String = ""
     Public Property proxy As String = "noproxy"
     Public Property proxyip As String = ""
-    Public Property proxyport As String = ""
+    Public Property proxyport As Integer
     Public Property Browser As Object
     Public Property Parameter As String = ""
     Public Property WarningMessage As String = ""

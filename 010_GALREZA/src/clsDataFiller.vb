@@ -11,7 +11,6 @@ Partial Public Class clsDataFiller
     Dim WithEvents fLoadingIndicator As New frmLoading
     Dim worker As Boolean = True
     Dim finish As Boolean = False
-    Dim objThreadClass As clsThread
     Dim objNewThread As System.Threading.Thread
     Dim mproxy, mproxyip, mproxyport, musername, mpassword As String
 

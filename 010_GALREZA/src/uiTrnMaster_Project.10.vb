@@ -38,7 +38,7 @@ Partial Public Class uiTrnMaster_Project
         DgvMstProject(srow, col_Duration) = drow("projecttemplate_duration")
         ' Start and Duration must be set before this line, because the finish date is computed
         ' from them.
-        DgvMstProject(srow, col_Finish) = Finish_dateCalculate(srow)
+        Finish_dateCalculate(srow)
         DgvMstProject(srow, col_project_idr) = drow("projecttemplate_idr")
         DgvMstProject(srow, 16) = drow("projecttemplate_foreign")
         DgvMstProject(srow, col_project_foreignrate) = drow("projecttemplate_foreignrate")
@@ -227,7 +227,7 @@ Partial Public Class uiTrnMaster_Project
                         vflexGrid(e.Row, col_flag) = "update"
                     End If
                     If vflexGrid(e.Row, col_Requirement) <> "" Then
-                        vflexGrid(e.Row, col_Start) = StartdateRequirement(vflexGrid(e.Row, col_Start), vflexGrid(e.Row, e.Col), vflexGrid(e.Row, col_LeadTime))
+                        vflexGrid(e.Row, col_Start) = StartdateRequirement(vflexGrid(e.Row, col_Start), vflexGrid(e.Row, col_Requirement), vflexGrid(e.Row, col_LeadTime))
                     End If
                     Finish_dateCalculate(e.Row)
                 Case col_Progress

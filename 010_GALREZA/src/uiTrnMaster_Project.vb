@@ -362,7 +362,6 @@ Partial Public Class uiTrnMaster_Project
     Friend wsDataset As New GALREZA.WSServices.wsBGT03
     Friend proxyObject As System.Net.WebProxy
 
-    Dim objThreadClass As clsThread_OpenRow
     Dim objNewThread As Thread
     Private mdataset As DataSet
     Private worker As Boolean = True

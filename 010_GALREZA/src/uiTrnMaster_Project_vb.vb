@@ -3,7 +3,7 @@ Partial Public Class uiTrnMaster_Project
 
     Private Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
     Private Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
-    Friend Delegate Sub FormAfterRetriveEventHandler()
+    Public Delegate Sub FormAfterRetriveEventHandler()
     Private Delegate Sub FormAfterSaveEventHandler()
     Private Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
     Private Delegate Sub FormBeforeNewEventHandler()
@@ -91,7 +91,7 @@ Partial Public Class uiTrnMaster_Project
     ''' Rows.Count &gt; 1 means at least one data row exists below the header. The unit is stored on
     ''' the first data row.
     ''' </summary>
-    Private Sub Cbo_Strukturunit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Cbo_Strukturunit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles obj_Strukturunit_id.TextChanged
         If DgvMstProject.Rows.Count > 1 Then
             DgvMstProject.Item(1, col_strukturunit_id) = obj_Strukturunit_id.Text
             ' Rows flagged "new" keep that flag, and any other row becomes "update".
@@ -183,7 +183,7 @@ Partial Public Class uiTrnMaster_Project
         Dim SelectedRowCollection As DataGridViewSelectedRowCollection = Nothing
         If preview = True Then
             If objRpt Is Nothing And Not lLoad Then
-                ObjPrintForm = New clsPrintForm
+                ObjPrintForm = New PrnMain
                 ObjPrintForm.Prepare(Me, __Project_id)
                 ObjPrintForm.PreviewDocuments()
             Else
@@ -195,7 +195,7 @@ Partial Public Class uiTrnMaster_Project
             End If
         Else
             If objRpt Is Nothing And Not lLoad Then
-                ObjPrintForm = New clsPrintForm
+                ObjPrintForm = New PrnMain
                 ObjPrintForm.Prepare(Me, __Project_id)
                 ObjPrintForm.PrintDocuments()
             Else
@@ -224,9 +224,9 @@ Partial Public Class uiTrnMaster_Project
                 project_id = col("projecttemplate_id")
             End If
 
-            ' Only top-level templates are loaded. The view is then narrowed to the chosen one,
-            ' and its children are added by recursive_Template.
-            DataFill(projectVtemplate, "bgt03_MstProjectTemplate_Select", " projectTemplate_parent='0'", "")
+            ' All templates are loaded, so recursive_Template finds the children. The view is
+            ' narrowed to the chosen one.
+            DataFill(projectVtemplate, "bgt03_MstProjectTemplate_Select", "", "")
             projectVtemplate.DefaultView.RowFilter = String.Format("projecttemplate_id='{0}'", project_id)
             tdv = projectVtemplate.DefaultView
             For i As Integer = 0 To tdv.Count - 1

@@ -10,6 +10,8 @@ Public Class clsPrintForm
     Friend DSN, Username, DllServer, SptServer As String
     Friend DataRows As DataGridViewSelectedRowCollection
     Friend FRMui As Object
+    ''' <summary>The report's criteria, set by Prepare(sender, project_id): the project and its descendants.</summary>
+    Friend ID As String
     ''' <summary>
     ''' Both events pass this helper as sender, so handlers can read DataRows, DSN and FRMui.
     ''' </summary>
@@ -91,6 +93,12 @@ Public Class clsPrintForm
         ' Reads from FRMui, so the assignment on the line above must come first.
         SptServer = FRMui.SptServer
         DllServer = FRMui.DllServer
+    End Function
+
+    Public Overridable Function Prepare(ByVal sender As Object, ByVal project_id As String) As Boolean
+        Prepare(sender, CType(Nothing, DataGridViewSelectedRowCollection))
+        ID = "project_path LIKE '" & Replace(project_id, "'", "''") & "%'"
+        Return True
     End Function
 
     Public Overridable Function PrintDocuments() As Boolean

@@ -50,6 +50,10 @@ Public Class dlgBase
         Return frmUI.ComboFill(combobox, valuemember, displaymember, dt, procedure, criteria, channel_id)
     End Function
 
+    Public Function DataFill(ByRef datatable As DataTable, ByVal procedure As String, ByVal criteria As String, Optional ByVal channel_id As String = "") As Boolean
+        Return frmUI.DataFill(datatable, procedure, criteria, channel_id)
+    End Function
+
     Public Function ComboLink(ByRef combobox As ComboBox, ByVal valuemember As String, ByVal displaymember As String, ByRef datatable As DataTable, ByVal withOption As Boolean) As Boolean
         Return frmUI.ComboLink(combobox, valuemember, displaymember, datatable, withOption)
     End Function

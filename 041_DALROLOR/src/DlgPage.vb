@@ -178,7 +178,7 @@ Public Class dlgPage
         End Try
     End Function
 
-    Private Sub dlg_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub dlg_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load, bnRefresh.Click
         ' The page size must be read before dlg_Load divides by it. FormatDgv must run before the
         ' load so the columns exist when the data is bound.
         Page = getSetting("page")

@@ -1,7 +1,6 @@
 Public Class dlgSelect_ItemInventory
-    Inherits DALROLOR.dlgBase
+    Inherits dlgBase
     Private CloseButtonIsPressed As Boolean
-    Private retObj As New clsMstItem
     Private mDSN As String
     Private mChannel_id As String
     Private mpages As Integer

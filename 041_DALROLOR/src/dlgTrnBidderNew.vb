@@ -243,7 +243,7 @@ Public Class dlgTrnBidderNew
 
 #Region " Events Handle "
 
-    Private Sub btnLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoad.Click
+    Private Sub btnLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoad.Click, bnRefresh.Click
         Call dlgTrnBidderNew_LoadTender()
         If tbl_MstTender.Rows.Count = 0 Then
             DgvMstTender.DataSource = tbl_MstTender

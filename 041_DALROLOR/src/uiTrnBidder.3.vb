@@ -66,6 +66,10 @@ Partial Public Class uiTrnBidder
         End Try
     End Sub
 
+    Private Sub bnRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnRefresh.Click
+        Call uiTrnBidder_Retrieve()
+    End Sub
+
 #End Region
 
 #Region " Format Grid "
@@ -367,7 +371,7 @@ Partial Public Class uiTrnBidder
                 End If
             End If
             If chkSearchRekanan.Checked Then
-                vl_where_str = clsUtil.RefParser("rekanan_id", Me.objSearchRekanan_name)
+                vl_where_str = clsUtil.RefParser("rekanan_id", Me.objSearchRekanan_id)
                 If vl_where = "" Then
                     vl_where = " (" & vl_where_str & ") "
                 Else

@@ -22,14 +22,14 @@ Partial Public Class uiTrnBidder
 
 #  Region " Form Event Delegates "
 
-    Friend Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
-    Friend Delegate Sub FormAfterNewEventHandler(ByVal result As Object)
-    Friend Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
-    Friend Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As uiBase.FormSaveResult)
-    Friend Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
-    Friend Delegate Sub FormBeforeNewEventHandler(ByRef result As Object, ByRef Cancel As Boolean)
-    Friend Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
-    Friend Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterNewEventHandler(ByVal result As Object)
+    Public Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As uiBase.FormSaveResult)
+    Public Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeNewEventHandler(ByRef result As Object, ByRef Cancel As Boolean)
+    Public Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
 
 #  End Region
 
