@@ -724,11 +724,13 @@ Public Class uiMstBranch
                     Dim strMsg As String
                     Try
                         If Not objTblMstBranch Is Nothing Then
+                            MasterState = tbl_MstBranch_Temp.Rows(0).RowState
                             ret = uiMstBranc_SaveMaster(id, objTblMstBranch, MasterState)
                             If ret = False Then Throw New Exception("Cannot Save Master Data")
                             tbl_MstBranch_Temp.AcceptChanges()
                         End If
                         result = FormSaveResult.SaveSuccess
+                        OutputValue = True
                         If SHOW_SAVE_CONFIRMATION Then
                             MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If

@@ -615,11 +615,13 @@ Public Class uiMstChannel
                         RaiseEvent FormBeforeSave(ID)
                         Try
                             If Not tbl_MstChannel_Temp_Changes Is Nothing Then
+                                State = tbl_MstChannel_Temp.Rows(0).RowState
                                 If Not uiMstChannel_SaveMaster(ID, tbl_MstChannel_Temp_Changes, State) Then _
                                 Throw New Exception("Cannot Save Master Data")
                                 tbl_MstChannel_Temp.AcceptChanges()
                             End If
                             result = FormSaveResult.SaveSuccess
+                            ReturnVal = True
 
                             If SHOW_SAVE_CONFIRMATION = True Then
                                 MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)

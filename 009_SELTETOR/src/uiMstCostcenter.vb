@@ -531,6 +531,7 @@ Public Class uiMstCostcenter
                         Try
                             Dim SaveMasterSucceed As Boolean
                             If Not tbl_MstCostcenter_Temp_Changes Is Nothing Then
+                                MasterRowState = tbl_MstCostcenter_Temp.Rows(0).RowState
                                 SaveMasterSucceed = Me.uiMstCostcenter_SaveMaster(ID, tbl_MstCostcenter_Temp_Changes, MasterRowState)
                                 If Not SaveMasterSucceed Then
                                     Throw New Exception("Cannot Save Master Data")
@@ -539,6 +540,7 @@ Public Class uiMstCostcenter
                                 End If
                             End If
                             FormSaveResult = FormSaveResult.SaveSuccess
+                            DeleteChildData = True
                             If True Then
                                 MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             End If

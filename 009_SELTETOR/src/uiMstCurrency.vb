@@ -693,12 +693,14 @@ Public Class uiMstCurrency
                         RaiseEvent FormBeforeSave(Currency_id)
                         Try
                             If Not tbl_MstCurrency_Temp_Changes Is Nothing Then
+                                _MasterState = tbl_MstCurrency_Temp.Rows(0).RowState
                                 _IsSaveMaster = uiMstCurrency_SaveMaster(Currency_id, tbl_MstCurrency_Temp_Changes, _MasterState)
                                 If _IsSaveMaster = False Then Throw New Exception("Cannot Save Master Data")
 
                                 Me.tbl_MstCurrency_Temp.AcceptChanges()
                             End If
                             _res = FormSaveResult.SaveSuccess
+                            DoMoving = True
                             Dim _confirm_message As String = "Data Saved"
                             If SHOW_SAVE_CONFIRMATION Then
                                 MessageBox.Show(_confirm_message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -593,6 +593,9 @@ Public Class uiMstGroup
                 If Not success Then
                     Throw New Exception("Cannot Save Data")
                 End If
+                tblGroupTemp.AcceptChanges()
+                tblGroupUser.AcceptChanges()
+                tblGroupProgram.AcceptChanges()
 
                 ' Compile-time switch for the success message; error messages are always shown.
                 If SHOW_SAVE_CONFIRMATION Then

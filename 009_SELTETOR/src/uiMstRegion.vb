@@ -708,6 +708,7 @@ Public Class uiMstRegion
 
                             If Not RowChanges Is Nothing Then
                                 'Data has been changed; Add/Update/Delete row
+                                dataState = tbl_MstRegion_Temp.Rows(0).RowState
                                 saveResult = uiMstRegion_SaveMaster(id, RowChanges, dataState)
                                 If saveResult = False Then Throw New Exception("Cannot Save Master Data") 'stop code execution
                                 tbl_MstRegion_Temp.AcceptChanges()
@@ -715,6 +716,7 @@ Public Class uiMstRegion
                             End If
 
                             ft = FormSaveResult.SaveSuccess
+                            uiMstRegion_ConfirmSaveBeforeMove = True
 
                             If SHOW_SAVE_CONFIRMATION Then MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
 

@@ -702,7 +702,7 @@ Public Class uiMstRekanan
             If Me.chkSearchType.Checked = True Then
                 Dim obj_Filter_Temp As String = ""
 
-                obj_Filter_Temp = " rekanantype_id = " & Me.cboSearchType.SelectedValue & " "
+                obj_Filter_Temp = " rekanantype_id = '" & Replace(Me.cboSearchType.SelectedValue, "'", "''") & "' "
 
                 If obj_Filter = "" Then
                     obj_Filter = " (" & obj_Filter_Temp & ") "
@@ -943,6 +943,7 @@ Public Class uiMstRekanan
             BindingStop()
             wsDataset.uiMstRekanan_OpenRowDetil(ds, _CHANNEL, rekanan_id)
             Me.tbl_MstRekanancontact = ds.Tables("tbl_MstRekanancontact")
+            DgvMstRekanancontact.DataSource = tbl_MstRekanancontact
             BindingStart()
 
         Catch ex As Exception
@@ -965,6 +966,7 @@ Public Class uiMstRekanan
             BindingStop()
             wsDataset.uiMstRekanan_OpenRowBank(ds, _CHANNEL, rekanan_id)
             Me.tbl_MstRekananbank = ds.Tables("tbl_MstRekananbank")
+            DgvMstRekananbank.DataSource = tbl_MstRekananbank
             BindingStart()
 
         Catch ex As Exception
@@ -1264,7 +1266,7 @@ Public Class uiMstRekanan
 
             Me.wsDataset.Url = Me.ServiceUrl
             If Not proxy = "noproxy" Then
-                Me.proxyObject = New System.Net.WebProxy(proxyip, proxyport)
+                Me.proxyObject = New System.Net.WebProxy(proxyip, CInt(proxyport))
                 proxyObject.BypassProxyOnLocal = True
                 Me.wsDataset.Proxy = proxyObject
             End If
@@ -1345,6 +1347,16 @@ Public Class uiMstRekanan
                 End If
             Case Else
         End Select
+    End Sub
+
+    ''' <summary>"Reset Criteria": clears the search boxes and their ticks.</summary>
+    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+        Me.txtSearchCode.Clear()
+        Me.txtSearchName.Clear()
+        Me.cboSearchType.SelectedIndex = -1
+        Me.chkSearchCode.Checked = False
+        Me.chkSearchName.Checked = False
+        Me.chkSearchType.Checked = False
     End Sub
 
     Private Sub DgvMstRekanan_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvMstRekanan.CellDoubleClick

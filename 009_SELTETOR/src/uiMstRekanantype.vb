@@ -591,6 +591,7 @@ Public Class uiMstRekanantype
 
                         Try
                             If Not tbl_MstRekanantype_Temp_Changes Is Nothing Then
+                                MasterDataState = tbl_MstRekanantype_Temp.Rows(0).RowState
                                 success = uiMstRekanantype_SaveMaster(SenderID, tbl_MstRekanantype_Temp_Changes, MasterDataState)
                                 If Not success Then Throw New Exception("Cannot Save Master Data")
                                 tbl_MstRekanantype_Temp.AcceptChanges()
@@ -599,6 +600,7 @@ Public Class uiMstRekanantype
 
 
                             result = FormSaveResult.SaveSuccess
+                            ConfirmSaveBeforeMove = True
                             If True Then MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                         Catch ex As Exception

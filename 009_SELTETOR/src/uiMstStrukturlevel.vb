@@ -596,7 +596,7 @@ Public Class uiMstStrukturlevel
         Dim UiResponse As DialogResult
         Dim chk As Boolean = 0
 
-        ' Starts as False. Only No, or having no pending changes, lets the move proceed.
+        ' Starts as False. Only No, a successful save, or no pending changes lets the move proceed.
         uiMstStrukturlevel_ConfirmSaveBeforeMove = False
 
         ' With no current cell, nothing is checked and the move is refused.
@@ -614,6 +614,7 @@ Public Class uiMstStrukturlevel
 
                         Try
                             If Not objTempChanges Is Nothing Then
+                                MasterDataState = tbl_MstStrukturlevel_Temp.Rows(0).RowState
                                 chk = uiMstStrukturlevel_SaveMaster(ID, objTempChanges, MasterDataState)
                                 If chk = False Then Throw New Exception("Cannot Save Master Data")
 
@@ -621,6 +622,7 @@ Public Class uiMstStrukturlevel
                             End If
 
                             SaveResult = FormSaveResult.SaveSuccess
+                            uiMstStrukturlevel_ConfirmSaveBeforeMove = True
 
                             If SHOW_SAVE_CONFIRMATION Then
                                 MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -734,11 +734,13 @@ Public Class uiMstStrukturunit
                         Try
                             '-- Save Master
                             If Not tbl_MstStrukturunit_Temp_Changes Is Nothing Then
+                                varMasterRowState = tbl_MstStrukturunit_Temp.Rows(0).RowState
                                 SaveStatus = uiMstStrukturunit_SaveMaster(varMaster_id, tbl_MstStrukturunit_Temp_Changes, varMasterRowState)
                                 If Not SaveStatus Then Throw New Exception("Cannot Save Master Data")
                                 tbl_MstStrukturunit_Temp.AcceptChanges()
                             End If
                             FormSaveStatus = FormSaveResult.SaveSuccess
+                            Move = True
 
                             If True Then
                                 MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -782,7 +784,7 @@ Public Class uiMstStrukturunit
         ' Any proxy setting other than "noproxy" routes the web service through proxyip:proxyport,
         ' except local addresses.
         If proxy <> "noproxy" Then
-            proxyObject = New System.Net.WebProxy(proxyip, proxyport)
+            proxyObject = New System.Net.WebProxy(proxyip, CInt(proxyport))
             proxyObject.BypassProxyOnLocal = True
             wsDataset.Proxy = proxyObject
         End If
@@ -815,13 +817,13 @@ Public Class uiMstStrukturunit
         ' Copy, so the filter never hides rows in the list grid, which is bound to
         ' tbl_MstStrukturunit itself. The same rebuild runs before New, before OpenRow and after
         ' Delete, so the parent choices track the current list.
-        tbl_MstStrukturunit_Parent.DefaultView.RowFilter = "strukturunit_id=0 or strukturunit_isgroup=1"
+        tbl_MstStrukturunit_Parent.DefaultView.RowFilter = "strukturunit_id='0' or strukturunit_isgroup=1"
         ComboLink(obj_Strukturunit_parent, "strukturunit_id", "strukturunit_name", tbl_MstStrukturunit_Parent, True)
     End Sub
 
     Private Sub uiMstStrukturunit_FormBeforeNew() Handles Me.FormBeforeNew
         tbl_MstStrukturunit_Parent = tbl_MstStrukturunit.Copy()
-        tbl_MstStrukturunit_Parent.DefaultView.RowFilter = "strukturunit_id=0 or strukturunit_isgroup=1"
+        tbl_MstStrukturunit_Parent.DefaultView.RowFilter = "strukturunit_id='0' or strukturunit_isgroup=1"
         ComboLink(obj_Strukturunit_parent, "strukturunit_id", "strukturunit_name", tbl_MstStrukturunit_Parent, True)
 
         ' The id may be typed only for a new record. Opened rows lock it (1189) because updates
@@ -832,7 +834,7 @@ Public Class uiMstStrukturunit
 
     Private Sub uiMstStrukturunit_FormBeforeOpenRow(ByRef id As Object) Handles Me.FormBeforeOpenRow
         tbl_MstStrukturunit_Parent = tbl_MstStrukturunit.Copy()
-        tbl_MstStrukturunit_Parent.DefaultView.RowFilter = "strukturunit_id=0 or strukturunit_isgroup=1"
+        tbl_MstStrukturunit_Parent.DefaultView.RowFilter = "strukturunit_id='0' or strukturunit_isgroup=1"
         ComboLink(obj_Strukturunit_parent, "strukturunit_id", "strukturunit_name", tbl_MstStrukturunit_Parent, True)
 
         obj_Strukturunit_id.ReadOnly = True

@@ -832,6 +832,7 @@ Public Class uiMstSub1
 
                         Try
                             If Not (tbl_Changes Is Nothing) Then
+                                RowState = tbl_MstSub1_Temp.Rows(0).RowState
                                 ok = Me.uiMstSub1_SaveMaster(objID, _
                                                                   tbl_Changes, _
                                                                   RowState)
@@ -845,6 +846,7 @@ Public Class uiMstSub1
                             End If
 
                             SaveResult = FormSaveResult.SaveSuccess
+                            uiMstSub1_ConfirmSaveBeforeMove = True
                             If SHOW_SAVE_CONFIRMATION Then MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                         Catch ex As Exception
                             SaveResult = FormSaveResult.SaveError

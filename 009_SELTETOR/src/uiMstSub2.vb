@@ -897,8 +897,7 @@ Public Class uiMstSub2
             If Not tblTempChanges Is Nothing Then
                 result = MessageBox.Show(Message, mUiName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Select Case result
-                    ' After Yes the result stays False, so the record is saved and the move does
-                    ' not follow.
+                    ' After Yes the record is saved, and the move follows when the save succeeds.
                     Case DialogResult.Yes
                         'Save Master Begin ====================================================================
                         ' Raise BeforeSave Event
@@ -907,6 +906,7 @@ Public Class uiMstSub2
                         ' Saving at uiMstSub2_SaveMaster(tbl_MstSub2_Temp_Changes)
                         Try
                             If Not tblTempChanges Is Nothing Then
+                                MasterDataState = tbl_MstSub2_Temp.Rows(0).RowState
                                 MasterIsSaved = uiMstSub2_SaveMaster(id, tblTempChanges, MasterDataState)
                                 If MasterIsSaved = False Then
                                     Throw New Exception("Cannot Save Master Data")
@@ -917,6 +917,7 @@ Public Class uiMstSub2
 
                             ' Raise AfterSave Event with success
                             SaveResult = FormSaveResult.SaveSuccess
+                            HasBeenCanceled = True
                             If SHOW_SAVE_CONFIRMATION Then
                                 MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             End If

@@ -591,6 +591,11 @@ Public Class uiMstUser
                 If result = False Then
                     Throw New Exception("Cannot Save Data")
                 End If
+                tblUserTemp.AcceptChanges()
+                tblUserGroup.AcceptChanges()
+                tblUserRegion.AcceptChanges()
+                tblUserBranch.AcceptChanges()
+                tblUserStrukturunit.AcceptChanges()
 
                 If SHOW_SAVE_CONFIRMATION Then
                     MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)

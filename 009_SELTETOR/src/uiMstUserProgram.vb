@@ -489,6 +489,7 @@ Public Class uiMstUserProgram
                 result = wsDataset.uiMstUserProgram_Save(ds, txtUsername.Text, cboGroup.SelectedValue)
 
                 If result = False Then Throw New Exception("Cannot Save Data")
+                tblUserProgram.AcceptChanges()
 
                 If True Then
                     MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -572,7 +573,7 @@ Public Class uiMstUserProgram
                                 ds.Tables(ds.Tables.Count - 1).TableName = "tblUserProgram"
                             End If
 
-                            result = wsDataset.uiMstUser_Save(ds, txtUsername.Text)
+                            result = wsDataset.uiMstUserProgram_Save(ds, txtUsername.Text, cboGroup.SelectedValue)
 
                             If result = False Then Throw New Exception("Cannot Save Data")
 

@@ -1,6 +1,5 @@
 Public Class dlgSelect_Employee
-    Inherits EMPINSTALLCASH.dlgBase
-    Private mDataFiller As clsDataFiller
+    Inherits dlgBase
     Dim tbl_Employee As DataTable = clsDataset.CreateTblMstEmployee()
     Dim tbl_Employee_temp As DataTable = clsDataset.CreateTblMstEmployee()
     Dim tbl_dir As New DataTable()

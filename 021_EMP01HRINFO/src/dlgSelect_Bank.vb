@@ -2,7 +2,6 @@ Imports System.Windows.Forms
 Public Class dlgSelect_Bank
   Inherits dlgBase
   Private CloseButtonIsPressed As Boolean
-  Private mDataFiller As clsDataFiller
   Private tbl_Bank As DataTable = clsDataset.CreateTblMstBank
   Private tbl_Bank_temp As DataTable = clsDataset.CreateTblMstBank
   Private mRequirement As String

@@ -226,6 +226,9 @@ Partial Public Class uiMstEmployeeSalaryNew
                 End If
 
                 If rst = True Then
+                    ' The saved rows are read back, so they are no longer sent again as changes.
+                    uiMstEmployeeSalary_OpenRowDetil(data_id, Nothing)
+                    uiMstEmployeeSalary_OpenRowRekening(data_id, Nothing)
                     MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
@@ -253,7 +256,7 @@ Partial Public Class uiMstEmployeeSalaryNew
         'event FormAfterSave
         RaiseEvent FormAfterSave(data_id, oSaveResult)
         Me.Cursor = Cursors.Arrow
-
+        Return oSaveResult <> uiBase.FormSaveResult.SaveError
     End Function
 
     Private Function uiMstEmployeeSalary_Print() As Boolean
@@ -340,6 +343,16 @@ Partial Public Class uiMstEmployeeSalaryNew
 
         RaiseEvent FormAfterOpenRow(sPK)
         Me.Cursor = Cursors.Arrow
+        Return True
+    End Function
+
+    Private Function uiMstEmployeeSalary_OpenRowMaster(ByVal employee_id As String, ByVal dbConn As OleDbConnection) As Boolean
+        Dim ds As New DataSet
+        ' The header is shown read-only: its row comes in unchanged, so only the grids count as changes.
+        Me.tbl_MstEmployee_Temp.Clear()
+        wsDataset.uiMstEmployeeSalary_OpenRowHeader(ds, employee_id, UserName, UserNameweb, UserPassword)
+        tbl_MstEmployee_Temp.Load(ds.Tables(0).CreateDataReader())
+        tbl_MstEmployee_Temp.AcceptChanges()
         Return True
     End Function
 

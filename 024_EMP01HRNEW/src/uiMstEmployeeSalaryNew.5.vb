@@ -48,7 +48,9 @@ Partial Public Class uiMstEmployeeSalaryNew
                 ' Nothing is what the test below relies on.
                 Dim tbl_MstEmployeesalaryChanged As DataTable = tbl_MstEmployeesalary.GetChanges
                 
-                If Not tbl_MstEmployee_TempChanged Is Nothing Or Not tbl_MstEmployeesalaryChanged Is Nothing Then
+                DgvMstEmployeeRekening.EndEdit()
+                BindingContext.Item(tbl_MstEmployeerekening).EndCurrentEdit()
+                If Not tbl_MstEmployee_TempChanged Is Nothing Or Not tbl_MstEmployeesalaryChanged Is Nothing Or Not tbl_MstEmployeerekening.GetChanges Is Nothing Then
                     'Confirm save
                     Select Case MessageBox.Show( _
                         Message, _
@@ -58,101 +60,8 @@ Partial Public Class uiMstEmployeeSalaryNew
                         ' Yes tries to save and allows the move only on success. No moves on and
                         ' leaves the edits in the tables. Cancel stays on the current record.
                         Case MsgBoxResult.Yes
-                            'Before Execute
-                            '!!! Lakukan Save
-                            RaiseEvent FormBeforeSave(changedRecord)
-                            'Before Execute
-                            
-                            trans = cn.BeginTransaction
-
-                            Try
-                                ' The temp table is expected to hold exactly one master row at
-                                ' index 0. If it is empty, this throws, and the Catch reports a
-                                ' save error and keeps the user on the record.
-                                masterState = tbl_MstEmployee_Temp.Rows(0).RowState
-                                changedRecord = tbl_MstEmployee_Temp.Rows(0)("employee_id")
-
-                                If Not tbl_MstEmployee_TempChanged Is Nothing Then
-                                    If Not DoSave Then
-                                        Throw New Exception("Cannot Save Master Data")
-                                    End If
-                                    ' AcceptChanges clears the row states, so a later GetChanges
-                                    ' returns Nothing and the save prompt is not shown again for
-                                    ' the same edits.
-                                    tbl_MstEmployee_Temp.AcceptChanges()
-                                End If
-                                
-                                If Not tbl_MstEmployeesalaryChanged Is Nothing Then
-                                    ' Only rows added in this session get the master's
-                                    ' employee_id, so new detail lines attach to the employee
-                                    ' being saved. Rows loaded from the database keep their own
-                                    ' key.
-                                    For i = 0 To tbl_MstEmployeesalary.Rows.Count - 1
-                                        If tbl_MstEmployeesalary.Rows(i).RowState = DataRowState.Added Then
-                                            tbl_MstEmployeesalary.Rows(i)("employee_id") = changedRecord
-                                        End If
-                                    Next
-                                    If Not DoSave Then
-                                        Throw New Exception("Cannot Save Detil Data")
-                                    End If
-                                    tbl_MstEmployeesalary.AcceptChanges()
-                                End If
-
-                                ' Commit comes before the grid table is touched, so the browse
-                                ' list only picks up data whose transaction finished.
-                                trans.Commit()
-
-                                ' masterState was read before AcceptChanges ran, because
-                                ' AcceptChanges resets every row to Unchanged and the Added or
-                                ' Modified distinction would be lost.
-                                If masterState = DataRowState.Added Then
-                                    tbl_MstEmployee.Merge(tbl_MstEmployee_Temp)
-                                    ' Count is one past the end. The currency manager keeps the
-                                    ' position inside the list, so this lands on the last row,
-                                    ' where the merged row appears.
-                                    BindingContext(tbl_MstEmployee).Position = BindingContext(tbl_MstEmployee).Count
-                                ElseIf masterState = DataRowState.Modified Then
-                                    ' This assumes the binding position equals the row's index in
-                                    ' Rows, which holds while the list is neither sorted nor
-                                    ' filtered. The old row is removed first so the Merge does not
-                                    ' leave two copies of it.
-                                    Dim n As Integer = BindingContext(tbl_MstEmployee).Position
-                                    tbl_MstEmployee.Rows.RemoveAt(n)
-                                    tbl_MstEmployee.Merge(tbl_MstEmployee_Temp)
-                                    BindingContext(tbl_MstEmployee).Position = BindingContext(tbl_MstEmployee).Count
-                                End If
-                                SaveResult = uiBase.FormSaveResult.SaveSuccess
-
-
-                                If True Then
-                                    MessageBox.Show( _
-                                        "Data Saved", _
-                                        mUiName, _
-                                        MessageBoxButtons.OK, _
-                                        MessageBoxIcon.Information _
-                                        )
-                                End If
-
-                                moveState = True
-                            Catch ex As Exception
-                                trans.Rollback()
-                                SaveResult = uiBase.FormSaveResult.SaveError
-                                MessageBox.Show( _
-                                    "Data Cannot Be Saved" & vbCrLf & ex.Message, _
-                                    mUiName, _
-                                    MessageBoxButtons.OK, _
-                                    MessageBoxIcon.Error _
-                                    )
-                                ' On failure the move is blocked, so the unsaved edits stay on
-                                ' screen for the user to correct.
-                                moveState = False
-                            Finally
-
-                            End Try
-
-                            'After Execute
-                            RaiseEvent FormAfterSave(changedRecord, SaveResult)
-                            'After Execute
+                            ' The save goes through the service; the move goes on only when it succeeded.
+                            moveState = uiMstEmployeeSalary_Save()
                         Case MsgBoxResult.No
                             'Nothing To Do
                             moveState = True
@@ -457,18 +366,15 @@ Partial Public Class uiMstEmployeeSalaryNew
 
         If Not obj Is Nothing Then
             Response = obj
-            tblComp = Response.Item("tblComp")
             If tbl_MstEmployeesalary.Rows.Count = 0 Then
             End If
-            ' Each picked component becomes a new Added row with an empty type. The salary save
+            ' The picked component becomes a new Added row with an empty type. The salary save
             ' check then sees it as a change and prompts on the next move.
-            For i = 0 To tblComp.Rows.Count - 1
                 drTemp = tbl_MstEmployeesalary.NewRow
-                drTemp.Item("component_id") = clsUtil.IsDbNull(tblComp.Rows(i).Item("component_id"), "")
-                drTemp.Item("component_name") = clsUtil.IsDbNull(tblComp.Rows(i).Item("component_name"), "")
+                drTemp.Item("component_id") = clsUtil.IsDbNull(Response.Item("Component_id"), "")
+                drTemp.Item("component_name") = clsUtil.IsDbNull(Response.Item("Component_name"), "")
                 drTemp.Item("employeesalary_type") = ""
                 tbl_MstEmployeesalary.Rows.Add(drTemp)
-            Next
             tbtnSave.Enabled = True
             tbtnDel.Enabled = False
         Else

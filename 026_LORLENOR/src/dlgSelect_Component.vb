@@ -4,7 +4,6 @@ Imports system.Windows.forms
 
 Public Class dlgSelect_Component
     Inherits dlgBase
-    Private mDataFiller As clsDataFiller
     Private tbl_MstComponent As DataTable = clsDataset.CreateTblMstComponent
     Private tbl_MstComponent_temp As DataTable = clsDataset.CreateTblMstComponent
     Private mRequirement As String

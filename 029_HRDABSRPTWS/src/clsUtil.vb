@@ -426,4 +426,17 @@ Public Class clsUtil
 
     End Function
 
+    ''' <summary>
+    ''' Copies the values of source into row rowIndex of table, column by column for the columns both
+    ''' hold (a list row refreshed from its saved record), and accepts them.
+    ''' </summary>
+    Public Shared Function UpdateDataRow(ByVal table As DataTable, ByVal rowIndex As Integer, ByVal source As DataRow) As Boolean
+        Dim target As DataRow = table.Rows(rowIndex)
+        For Each column As DataColumn In source.Table.Columns
+            If table.Columns.Contains(column.ColumnName) Then target(column.ColumnName) = source(column)
+        Next
+        target.AcceptChanges()
+        Return True
+    End Function
+
 End Class

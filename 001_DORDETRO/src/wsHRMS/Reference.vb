@@ -297,7 +297,7 @@ Namespace wsHRMS
             ' The endpoint comes from application settings. Assigning through Me.Url runs the
             ' setter above while useDefaultCredentialsSetExplicitly still has its default of
             ' False.
-            Me.Url = Global.DORDETRO.My.MySettings.Default.DORDETRO_wsHRMS_wsHRMS02
+            Me.Url = My.MySettings.Default.DORDETRO_wsHRMS_wsHRMS02
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 ' This goes through the shadowed setter, which sets
                 ' useDefaultCredentialsSetExplicitly to True. The next line must therefore come

@@ -12,7 +12,7 @@ Namespace wsHRMS
     Partial Public Class wsHRMS02
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         
-        Public Sub uiMstDivision_DeleteRowAsync(ByVal Division_id As String, ByVal userState As Object)
+        Public Overloads Sub uiMstDivision_DeleteRowAsync(ByVal Division_id As String, ByVal userState As Object)
             If (Me.uiMstDivision_DeleteRowOperationCompleted Is Nothing) Then
                 Me.uiMstDivision_DeleteRowOperationCompleted = AddressOf Me.OnuiMstDivision_DeleteRowOperationCompleted
             End If
@@ -358,7 +358,7 @@ Namespace wsHRMS
         End Function
         
         '''<remarks/>
-        Public Sub uiMstShift_DeleteRowAsync(ByVal Shift_id As String)
+        Public Overloads Sub uiMstShift_DeleteRowAsync(ByVal Shift_id As String)
             Me.uiMstShift_DeleteRowAsync(Shift_id, Nothing)
         End Sub
         

@@ -1,0 +1,216 @@
+Imports Xunit
+
+''' <summary>009_SELTETOR: organisation, partner and security masters (with 011's password hash).</summary>
+Public Class SELTETOR
+    Private Shared Function Grid(ByVal screen As Form, ByVal name As String) As DataGridView
+        Return CType(Member(screen, name), DataGridView)
+    End Function
+
+    Private Shared Sub Type(ByVal screen As Form, ByVal name As String, ByVal text As String)
+        Enter(screen, name, Sub(c) c.Text = text)
+    End Sub
+
+    ''' <summary>Opens grid row i of the list on the data tab, as a double-click does.</summary>
+    Private Shared Sub OpenRow(ByVal screen As Form, ByVal grid As String, ByVal i As Integer)
+        Dim g As DataGridView = SELTETOR.Grid(screen, grid)
+        g.CurrentCell = g.Item(1, i)
+        Invoke(screen, grid & "_CellDoubleClick", g, New DataGridViewCellEventArgs(1, i))
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Shows tab i of the screen's main tab control, as a click on it does.</summary>
+    Private Shared Sub Tab(ByVal screen As Form, ByVal i As Integer)
+        CType(Member(screen, "fTabMain"), TabControl).SelectedIndex = i
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Rows(ByVal table As String, ByVal where As String, ParamArray args() As Object) As Integer
+        Return Query("SELECT * FROM " & table & " WHERE " & where, args).Rows.Count
+    End Function
+
+    ''' <summary>The ten OleDb masters: list, new + save, delete of the saved record.</summary>
+    <Theory>
+    <InlineData("Branch")>
+    <InlineData("Channel")>
+    <InlineData("Costcenter")>
+    <InlineData("Currency")>
+    <InlineData("Region")>
+    <InlineData("Rekanantype")>
+    <InlineData("Strukturlevel")>
+    <InlineData("Strukturunit")>
+    <InlineData("Sub1")>
+    <InlineData("Sub2")>
+    Public Sub MasterRecordIsListedSavedAndDeleted(ByVal x As String)
+        Dim screen As Form = Open("uiMst" & x)
+        Click(screen, "tbtnLoad")
+        Dim table As String = "master_" & x.ToLower
+        Assert.Equal(Query("SELECT * FROM " & table).Rows.Count, Grid(screen, "DgvMst" & x).Rows.Count)
+        Click(screen, "tbtnNew")
+        Type(screen, "obj_" & x & "_id", "T9")
+        Type(screen, "obj_" & x & "_name", "Test " & x)
+        If x = "Branch" Then Type(screen, "obj_Branch_type", "Cabang")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal(1, Rows(table, x & "_id = ? AND " & x & "_name = ?", "T9", "Test " & x))
+        Click(screen, "tbtnLoad")
+        Dim g As DataGridView = Grid(screen, "DgvMst" & x)
+        Dim i As Integer = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(x.ToLower & "_id").Value).Trim = "T9").Index
+        OpenRow(screen, "DgvMst" & x, i)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Rows(table, x & "_id = ?", "T9"))
+        screen.Close()
+    End Sub
+
+    ''' <summary>Moving off an edited record asks; Yes saves it and moves on.</summary>
+    <Theory>
+    <InlineData("Branch")>
+    <InlineData("Channel")>
+    <InlineData("Costcenter")>
+    <InlineData("Currency")>
+    <InlineData("Region")>
+    <InlineData("Rekanantype")>
+    <InlineData("Strukturlevel")>
+    <InlineData("Strukturunit")>
+    <InlineData("Sub1")>
+    <InlineData("Sub2")>
+    Public Sub EditedMasterIsSavedOnMoveWhenAnsweredYes(ByVal x As String)
+        Dim screen As Form = Open("uiMst" & x)
+        Click(screen, "tbtnLoad")
+        Dim g As DataGridView = Grid(screen, "DgvMst" & x)
+        Dim last As Integer = g.Rows.Count - 1
+        OpenRow(screen, "DgvMst" & x, last)
+        Dim id As String = CStr(g.Rows(last).Cells(x.ToLower & "_id").Value).Trim
+        Type(screen, "obj_" & x & "_name", "Moved " & x)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnPrev")
+        Assert.Equal(1, Rows("master_" & x.ToLower, x & "_id = ? AND " & x & "_name = ?", id, "Moved " & x))
+        Assert.Equal(CStr(g.Rows(last - 1).Cells(x.ToLower & "_id").Value).Trim, CType(Member(screen, "obj_" & x & "_id"), TextBox).Text.Trim)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BranchWithoutTypeIsRefused()
+        Dim screen As Form = Open("uiMstBranch")
+        Click(screen, "tbtnNew")
+        Type(screen, "obj_Branch_id", "T8")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Contains("Branch Type Belum diisi!", Messages)
+        Assert.Equal(0, Rows("master_branch", "branch_id = ?", "T8"))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RekananSearchByTypeAndReset()
+        Dim screen As Form = Open("uiMstRekanan")
+        Click(screen, "tbtnQuery")
+        CType(Member(screen, "chkSearchType"), CheckBox).Checked = True
+        CType(Member(screen, "cboSearchType"), ComboBox).SelectedValue = "CUS"
+        Click(screen, "tbtnLoad")
+        Assert.Equal({"RK02"}, Grid(screen, "DgvMstRekanan").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("rekanan_id").Value).Trim))
+        Invoke(screen, "LinkLabel2_LinkClicked", Nothing, Nothing)
+        Assert.False(CType(Member(screen, "chkSearchType"), CheckBox).Checked)
+        Click(screen, "tbtnLoad")
+        Assert.Equal(Rows("master_rekanan", "NOT rekanan_isdisabled"), Grid(screen, "DgvMstRekanan").Rows.Count)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RekananOpensWithContactsAndNewOneIsSavedWithItsLinesThenDeleted()
+        Dim screen As Form = Open("uiMstRekanan")
+        Click(screen, "tbtnLoad")
+        OpenRow(screen, "DgvMstRekanan", 0)
+        Click(screen, "tbtnNew")
+        Type(screen, "obj_Rekanan_id", "RK9")
+        Type(screen, "obj_Rekanan_name", "PT Baru")
+        CType(Member(screen, "tbl_MstRekanancontact"), DataTable).Rows.Add(Nothing, Nothing, "Ani", "0812")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal(1, Rows("master_rekanan", "rekanan_id = 'RK9' AND rekanan_name = ?", "PT Baru"))
+        Assert.Equal(1, Rows("master_rekanancontact", "rekanan_id = 'RK9' AND rekanancontact_name = ?", "Ani"))
+        Click(screen, "tbtnLoad")
+        OpenRow(screen, "DgvMstRekanan", Grid(screen, "DgvMstRekanan").Rows.Count - 1)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Rows("master_rekanan", "rekanan_id = ?", "RK9"))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewGroupIsSavedWithTickedUserAndProgramThenDeleted()
+        Dim screen As Form = Open("uiMstGroup")
+        Tab(screen, 1)
+        Click(screen, "tbtnNew")
+        Type(screen, "txtName", "Auditor")
+        Dim users As DataTable = CType(Member(screen, "tblGroupUser"), DataTable)
+        users.Select("username = 'staff'")(0)("user_isselected") = True
+        Dim programs As DataTable = CType(Member(screen, "tblGroupProgram"), DataTable)
+        Dim program As DataRow = programs.Select("program_instance = 'uiMstCurrency'")(0)
+        program("program_isselected") = True
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim id As Object = Query("SELECT group_id FROM master_group WHERE group_name = 'Auditor'").Rows(0)(0)
+        Assert.Equal(1, Rows("master_groupuser", "group_id = ? AND username = 'staff'", id))
+        Assert.Equal(1, Rows("master_groupprogram", "group_id = ? AND program_id = ?", id, program("program_id")))
+        Tab(screen, 0)
+        Click(screen, "tbtnLoad")
+        OpenRow(screen, "DgvMain", Grid(screen, "DgvMain").Rows.Count - 1)
+        Assert.Equal("Auditor", CType(Member(screen, "txtName"), TextBox).Text)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Rows("master_group", "group_id = ?", id))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewUserGetsHashedPasswordAndGroupThenIsDeleted()
+        Dim screen As Form = Open("uiMstUser")
+        Tab(screen, 1)
+        Click(screen, "tbtnNew")
+        Type(screen, "txtUsername", "budi")
+        Type(screen, "txtFullname", "Budi")
+        Type(screen, "TextBox1", "rahasia")
+        Enter(screen, "Button1", Sub(c) CType(c, Button).PerformClick())
+        Enter(screen, "txtPassword", Sub(c) c.Select())
+        Dim hash As String = CType(Member(screen, "txtPassword"), TextBox).Text
+        Assert.True(New IXRORA.DataHash.MD5().Verify("rahasia", hash))
+        CType(Member(screen, "tblUserGroup"), DataTable).Select("group_id = 1")(0)("selected") = True
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal(1, Rows("master_user", "username = 'budi' AND user_password = ?", hash))
+        Assert.Equal(1, Rows("master_groupuser", "group_id = 1 AND username = 'budi'"))
+        Tab(screen, 0)
+        Click(screen, "tbtnLoad")
+        Dim i As Integer = Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("username").Value).Trim = "budi").Index
+        OpenRow(screen, "DgvMain", i)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Rows("master_user", "username = 'budi'"))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UserProgramTickGrantsAndUntickRevokesTheProgram()
+        Dim screen As Form = Open("uiMstUserProgram")
+        Click(screen, "tbtnLoad")
+        Dim i As Integer = Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("username").Value).Trim = "admin").Index
+        OpenRow(screen, "DgvMain", i)
+        Dim combo As ComboBox = CType(Member(screen, "cboGroup"), ComboBox)
+        Invoke(screen, "cboGroup_DropDown", combo, EventArgs.Empty)
+        combo.SelectedIndex = combo.FindStringExact("Administrator")
+        Invoke(screen, "cboGroup_DropDownClosed", combo, EventArgs.Empty)
+        Dim row As DataRow = CType(Member(screen, "tblUserProgram"), DataTable).Select("program_title = 'Master Sub 2'")(0)
+        row("selected") = False
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal(0, Rows("master_userprogram", "username = 'admin' AND group_id = 1 AND program_id = ?", row("program_id")))
+        Assert.DoesNotContain("uiMstSub2", Browser().LoadPrograms().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("program_instance"))))
+        row("selected") = True
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Contains("uiMstSub2", Browser().LoadPrograms().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("program_instance"))))
+        screen.Close()
+    End Sub
+End Class
