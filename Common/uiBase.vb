@@ -78,17 +78,7 @@ Partial Public Class uiBase
         While TypeOf active Is ContainerControl AndAlso CType(active, ContainerControl).ActiveControl IsNot Nothing
             active = CType(active, ContainerControl).ActiveControl
         End While
-        If active IsNot Nothing Then
-            For Each b As Binding In active.DataBindings
-                Dim view As DataRowView = TryCast(If(b.BindingManagerBase Is Nothing, Nothing, b.BindingManagerBase.Current), DataRowView)
-                If view Is Nothing Then Continue For
-                Dim data As Object = view(b.BindingMemberInfo.BindingField)
-                Dim shown As String = Convert.ToString(CallByName(active, b.PropertyName, CallType.Get))
-                Dim stored As String = If(b.FormattingEnabled AndAlso b.FormatString <> "" AndAlso TypeOf data Is IFormattable, _
-                                          CType(data, IFormattable).ToString(b.FormatString, Nothing), Convert.ToString(data))
-                If shown <> stored Then b.WriteValue()
-            Next
-        End If
+        WriteChangedValues(Me, active)
         Select Case CType(sender, ToolStripItem).Name
             Case "tbtnNew" : btnNew_Click()
             Case "tbtnSave" : btnSave_Click()
@@ -99,7 +89,7 @@ Partial Public Class uiBase
             Case "tbtnPrintPreview" : btnPrintPreview_Click()
             Case "tbtnRefresh" : btnRefresh_Click()
             Case "tbtnRowAdd" : btnRowAdd_Click()
-            Case "tbtnRowDel" : btnRowDel_Click()
+            Case "tbtnRowDel" : btnRowDel_Click() : DeleteRowsGoneFromGrids(Me)
             Case "tbtnFirst" : btnFirst_Click()
             Case "tbtnPrev" : btnPrev_Click()
             Case "tbtnNext" : btnNext_Click()
@@ -139,6 +129,49 @@ Partial Public Class uiBase
                 grids.Add(grid)
             End If
             MonoMends(c, grids)
+        Next
+    End Sub
+
+    Private Sub WriteChangedValues(ByVal parent As Control, ByVal active As Control)
+        For Each c As Control In parent.Controls
+            If c Is active Then
+                For Each b As Binding In c.DataBindings
+                    If b.BindingManagerBase Is Nothing OrElse b.BindingManagerBase.Position < 0 OrElse b.BindingManagerBase.Count = 0 Then Continue For
+                    Dim view As DataRowView = TryCast(b.BindingManagerBase.Current, DataRowView)
+                    If view Is Nothing Then Continue For
+                    Dim data As Object = view(b.BindingMemberInfo.BindingField)
+                    Dim shown As String = Convert.ToString(CallByName(c, b.PropertyName, CallType.Get))
+                    Dim stored As String = If(b.FormattingEnabled AndAlso b.FormatString <> "" AndAlso TypeOf data Is IFormattable, _
+                                              CType(data, IFormattable).ToString(b.FormatString, Nothing), Convert.ToString(data))
+                    ' A value that does not parse stays out of the record, as .NET's binding does.
+                    Try
+                        If shown <> stored Then b.WriteValue()
+                    Catch ex As Exception
+                    End Try
+                Next
+            End If
+            WriteChangedValues(c, active)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Mono's DataGridView drops a bound row from the grid but not from its table, so after Row
+    ''' Delete the table rows the grid no longer shows are deleted, as on .NET.
+    ''' </summary>
+    Private Sub DeleteRowsGoneFromGrids(ByVal parent As Control)
+        For Each c As Control In parent.Controls
+            Dim grid As DataGridView = TryCast(c, DataGridView)
+            If grid IsNot Nothing AndAlso grid.DataSource IsNot Nothing Then
+                Dim cm As CurrencyManager = TryCast(grid.BindingContext(grid.DataSource, grid.DataMember), CurrencyManager)
+                Dim shown As New HashSet(Of Object)(From r As DataGridViewRow In grid.Rows Where r.DataBoundItem IsNot Nothing Select r.DataBoundItem)
+                If cm IsNot Nothing AndAlso shown.Count < cm.List.Count Then
+                    For Each view As DataRowView In cm.List.OfType(Of DataRowView).Where(Function(v) Not shown.Contains(v)).ToList
+                        view.Delete()
+                    Next
+                    cm.Refresh()
+                End If
+            End If
+            DeleteRowsGoneFromGrids(c)
         Next
     End Sub
 

@@ -97,6 +97,21 @@ Public Class EMP01HRNEW
     End Sub
 
     <Fact>
+    Public Sub DeletedComponentRowIsDeletedOnSave()
+        Dim screen As Form = OpenEmployee(1)
+        Dim id As String = CType(Member(screen, "obj_Employee_id"), TextBox).Text.Trim
+        Dim before As Integer = Count("master_employeesalary", id)
+        Grid(screen, "DgvMstEmployeesalary").CurrentCell = Grid(screen, "DgvMstEmployeesalary").Item(1, 0)
+        Click(screen, "tbtnRowDel")
+        Assert.Equal(before - 1, Grid(screen, "DgvMstEmployeesalary").Rows.Count)
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal(before - 1, Count("master_employeesalary", id))
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub NextAsksAndSavesOnYes()
         Dim screen As Form = OpenEmployee(3)
         Dim id As String = CType(Member(screen, "obj_Employee_id"), TextBox).Text.Trim
