@@ -330,12 +330,14 @@ Public Class clsDataset
         oTable.Columns.Clear()
         oTable.Columns.Add(New DataColumn("GroupSchema_id", GetType(String)))
         oTable.Columns.Add(New DataColumn("GroupSchema_name", GetType(String)))
+        oTable.Columns.Add(New DataColumn("GroupSchema_description", GetType(String)))
         oTable.Columns.Add(New DataColumn("GroupSchema_createby", GetType(String)))
         oTable.Columns.Add(New DataColumn("GroupSchema_createdate", GetType(DateTime)))
         oTable.Columns.Add(New DataColumn("GroupSchema_modifyby", GetType(String)))
         oTable.Columns.Add(New DataColumn("GroupSchema_modifydate", GetType(DateTime)))
         oTable.Columns("GroupSchema_id").DefaultValue = ""
         oTable.Columns("GroupSchema_name").DefaultValue = ""
+        oTable.Columns("GroupSchema_description").DefaultValue = ""
         oTable.Columns("GroupSchema_createby").DefaultValue = ""
         oTable.Columns("GroupSchema_createdate").DefaultValue = Now
         oTable.Columns("GroupSchema_modifyby").DefaultValue = ""
@@ -1253,10 +1255,13 @@ Public Class clsDataset
         oTable.Columns.Add(New DataColumn("component_isfix", GetType(Boolean)))
         oTable.Columns.Add(New DataColumn("component_isjamsostek", GetType(Boolean)))
         oTable.Columns.Add(New DataColumn("component_isovertime", GetType(Boolean)))
+        oTable.Columns.Add(New DataColumn("component_isdaily", GetType(Boolean)))
+        oTable.Columns.Add(New DataColumn("component_isprint", GetType(Boolean)))
         oTable.Columns.Add(New DataColumn("component_createby", GetType(String)))
         oTable.Columns.Add(New DataColumn("component_createdate", GetType(DateTime)))
         oTable.Columns.Add(New DataColumn("component_modifyby", GetType(String)))
         oTable.Columns.Add(New DataColumn("component_modifydate", GetType(DateTime)))
+        oTable.Columns.Add(New DataColumn("rowid", GetType(String)))
         oTable.Columns("component_id").DefaultValue = 0
         oTable.Columns("component_name").DefaultValue = ""
         oTable.Columns("component_istax").DefaultValue = 0
@@ -1265,6 +1270,8 @@ Public Class clsDataset
         oTable.Columns("component_isfix").DefaultValue = 0
         oTable.Columns("component_isjamsostek").DefaultValue = 0
         oTable.Columns("component_isovertime").DefaultValue = 0
+        oTable.Columns("component_isdaily").DefaultValue = 0
+        oTable.Columns("component_isprint").DefaultValue = 0
         oTable.Columns("component_createby").DefaultValue = ""
         oTable.Columns("component_createdate").DefaultValue = Now
         oTable.Columns("component_modifyby").DefaultValue = ""

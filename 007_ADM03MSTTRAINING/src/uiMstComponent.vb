@@ -499,6 +499,26 @@ Public Class uiMstComponent
 
         Return True
     End Function
+    Private Function uiMstComponent_OpenRowMaster(ByVal component_id As String, ByVal dbConn As OleDbConnection) As Boolean
+        Dim cmdSelect As New OleDbCommand("gcMstComponent_Select", dbConn)
+        Dim da As OleDbDataAdapter
+
+        cmdSelect.Parameters.Add("@Criteria", OleDbType.VarChar)
+        cmdSelect.Parameters("@Criteria").Value = String.Format("component_id='{0}'", Replace(component_id, "'", "''"))
+        cmdSelect.CommandType = CommandType.StoredProcedure
+        da = New OleDbDataAdapter(cmdSelect)
+
+        tbl_MstComponent_Temp.Clear()
+        Try
+            BindingStop()
+            da.Fill(tbl_MstComponent_Temp)
+            BindingStart()
+            tbl_MstComponent_Temp_Size = clsUtil.GetDataTableSize(tbl_MstComponent_Temp)
+        Catch ex As Exception
+            Throw New Exception("Master Component: uiMstComponent_OpenRowMaster()" & vbNewLine & ex.Message)
+        End Try
+        Return True
+    End Function
     Private Function uiMstComponent_RowDetilAdd() As Boolean
 
     End Function
@@ -804,7 +824,6 @@ Public Class uiMstComponent
 #End Region
 #Region " Instance Variable:Threading "
     'Declare an object for the thread class
-    Private objThreadClass As clsThread_OpenRowComponent
     Private objNewThread As System.Threading.Thread
     Private mdataset As DataSet
     Private worker As Boolean = True

@@ -136,7 +136,6 @@ Public Class uiMstGroupSchema
     Friend Page As Integer
     Private bolcancelnewdialog As Boolean = True
     Private bolconfirmsavebeforemove As Boolean = True
-    Private objThreadClass As clsThread_OpenRowGroupSchema
     Private objNewThread As System.Threading.Thread
     Private mdataset As DataSet
     Private worker As Boolean = True
@@ -424,7 +423,8 @@ Public Class uiMstGroupSchema
                 If True Then
                     MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
-                'refresh open row detail
+                'refresh open row detail (a new header has its id from the save now)
+                GroupSchema_id = tbl_MstGroupSchema_Temp.Rows(0)("GroupSchema_id")
                 If DgvMstGroupSchemadetail.Rows.Count > 0 Then
                     uiMstGroupSchema_OpenRowDetil(GroupSchema_id, dbConn)
                 End If
@@ -613,6 +613,26 @@ Public Class uiMstGroupSchema
 
         RaiseEvent FormAfterOpenRow(GroupSchema_id)
         Me.Cursor = Cursors.Arrow
+        Return True
+    End Function
+    Private Function uiMstGroupSchema_OpenRowMaster(ByVal GroupSchema_id As String, ByVal dbConn As OleDbConnection) As Boolean
+        Dim cmdSelect As New OleDbCommand("gcMstGroupSchema_Select", dbConn)
+        Dim da As OleDbDataAdapter
+
+        cmdSelect.Parameters.Add("@Criteria", OleDbType.VarChar)
+        cmdSelect.Parameters("@Criteria").Value = String.Format("groupschema_id='{0}'", Replace(GroupSchema_id, "'", "''"))
+        cmdSelect.CommandType = CommandType.StoredProcedure
+        da = New OleDbDataAdapter(cmdSelect)
+
+        tbl_MstGroupSchema_Temp.Clear()
+        Try
+            BindingStop()
+            da.Fill(tbl_MstGroupSchema_Temp)
+            BindingStart()
+            tbl_MstGroupSchema_Temp_Size = clsUtil.GetDataTableSize(tbl_MstGroupSchema_Temp)
+        Catch ex As Exception
+            Throw New Exception("Master Group Schema: uiMstGroupSchema_OpenRowMaster()" & vbNewLine & ex.Message)
+        End Try
         Return True
     End Function
     Private Function uiMstGroupSchema_OpenRowDetil(ByVal GroupSchema_id As String, ByVal dbConn As OleDbConnection) As Boolean
@@ -812,8 +832,7 @@ Public Class uiMstGroupSchema
 
                     Case DialogResult.Yes
 
-                        RaiseEvent FormBeforeSave(GroupSchema_id)
-                        RaiseEvent FormAfterSave(GroupSchema_id, saveResult)
+                        uiMstGroupSchema_Save()
 
                     Case DialogResult.No
 

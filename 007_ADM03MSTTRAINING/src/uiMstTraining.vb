@@ -38,7 +38,6 @@ Partial Public Class uiMstTraining
     Friend Page As Integer
     Private bolcancelnewdialog As Boolean = True
     Private bolconfirmsavebeforemove As Boolean = True
-    Private objThreadClass As clsThread_OpenRowTrainingType
     Private objNewThread As Thread
     Private mdataset As DataSet
     Private worker As Boolean = True
@@ -570,6 +569,26 @@ Partial Public Class uiMstTraining
         RaiseEvent FormAfterOpenRow(pkp_id)
         Cursor = Cursors.Arrow
 
+        Return True
+    End Function
+    Private Function uiMstTrainingType_OpenRowMaster(ByVal trainingtype_id As String, ByVal dbConn As OleDbConnection) As Boolean
+        Dim cmdSelect As New OleDbCommand("emp_MstTrainingtype_Select", dbConn)
+        Dim da As OleDbDataAdapter
+
+        cmdSelect.Parameters.Add("@Criteria", OleDbType.VarChar)
+        cmdSelect.Parameters("@Criteria").Value = String.Format("trainingtype_id='{0}'", Replace(trainingtype_id, "'", "''"))
+        cmdSelect.CommandType = CommandType.StoredProcedure
+        da = New OleDbDataAdapter(cmdSelect)
+
+        tbl_MstTrainingtype_Temp.Clear()
+        Try
+            BindingStop()
+            da.Fill(tbl_MstTrainingtype_Temp)
+            BindingStart()
+            tbl_MstTrainingtype_Temp_Size = clsUtil.GetDataTableSize(tbl_MstTrainingtype_Temp)
+        Catch ex As Exception
+            Throw New Exception("Master Training Type: uiMstTrainingType_OpenRowMaster()" & vbNewLine & ex.Message)
+        End Try
         Return True
     End Function
     Private Function uiMstPkp_RowDetilAdd() As Boolean

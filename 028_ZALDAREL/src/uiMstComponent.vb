@@ -40,7 +40,6 @@ Public Class uiMstComponent
 
 
 
-    Private objThreadClass As clsThread_OpenRowComponent
     Private objNewThread As Thread
 
 
@@ -766,6 +765,27 @@ Public Class uiMstComponent
 
 
         Me.Cursor = Cursors.Arrow
+        Return True
+    End Function
+
+    Private Function uiMstComponent_OpenRowMaster(ByVal component_id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        Dim cmdSelect As New OleDb.OleDbCommand("gcMstComponent_Select", dbConn)
+        Dim da As OleDb.OleDbDataAdapter
+
+        cmdSelect.Parameters.Add("@Criteria", OleDb.OleDbType.VarChar)
+        cmdSelect.Parameters("@Criteria").Value = String.Format("component_id='{0}'", Replace(component_id, "'", "''"))
+        cmdSelect.CommandType = CommandType.StoredProcedure
+        da = New OleDb.OleDbDataAdapter(cmdSelect)
+
+        tbl_MstComponent_Temp.Clear()
+        Try
+            BindingStop()
+            da.Fill(tbl_MstComponent_Temp)
+            BindingStart()
+            tbl_MstComponent_Temp_Size = clsUtil.GetDataTableSize(tbl_MstComponent_Temp)
+        Catch ex As Exception
+            Throw New Exception("Master Component: uiMstComponent_OpenRowMaster()" & vbNewLine & ex.Message)
+        End Try
         Return True
     End Function
 

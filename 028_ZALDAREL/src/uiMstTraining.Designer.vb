@@ -218,6 +218,7 @@ Partial Class uiMstTraining
         'ftabDataDetil
         '
         Me.ftabDataDetil.Controls.Add(Me.ftabDataDetil_Record)
+        Me.ftabDataDetil.Controls.Add(Me.ftabDataDetil_Detil)
         Me.ftabDataDetil.Location = New System.Drawing.Point(6, 216)
         Me.ftabDataDetil.myBackColor = System.Drawing.Color.WhiteSmoke
         Me.ftabDataDetil.Name = "ftabDataDetil"

@@ -1238,8 +1238,8 @@ Public Class uiMstTraining
                 Me.tbtnDel.Enabled = True
                 Me.tbtnLoad.Enabled = False
                 Me.tbtnQuery.Enabled = False
-                Me.tbtnRowAdd.Enabled = False
-                Me.tbtnRowDel.Enabled = False
+                Me.tbtnRowAdd.Enabled = True
+                Me.tbtnRowDel.Enabled = True
                 Me.ftabMain.TabPages.Item(0).BackColor = Color.Gainsboro
                 Me.ftabMain.TabPages.Item(1).BackColor = Color.WhiteSmoke
 

@@ -1,0 +1,135 @@
+Imports Xunit
+
+''' <summary>007_ADM03MSTTRAINING: salary component, group schema and training type masters.</summary>
+Public Class ADM03MSTTRAINING
+    ''' <summary>Opens a screen of the part ns (by program id: 007 and 028 share screen names) with its list loaded.</summary>
+    Friend Shared Function OpenList(ByVal ns As String, ByVal instance As String) As Form
+        Dim screen As Form = Open(Query("SELECT program_id FROM master_program WHERE program_ns = ? AND program_instance = ?", ns, instance).Rows(0)(0).ToString)
+        Click(screen, "tbtnLoad")
+        Return screen
+    End Function
+
+    ''' <summary>Opens list row i on the data tab, as a double-click on grid does.</summary>
+    Friend Shared Sub OpenRecord(ByVal screen As Form, ByVal grid As String, ByVal handler As String, ByVal i As Integer)
+        Dim dgv As DataGridView = CType(Member(screen, grid), DataGridView)
+        dgv.CurrentCell = dgv.Item(1, i)
+        Invoke(screen, handler, dgv, New DataGridViewCellEventArgs(1, i))
+        Application.DoEvents()
+    End Sub
+
+    Friend Shared Function Text(ByVal screen As Form, ByVal name As String) As String
+        Return CType(Member(screen, name), Control).Text
+    End Function
+
+    Private Shared Function Count(ByVal sql As String, ParamArray args() As Object) As Integer
+        Return CInt(Query("SELECT count(*) FROM " & sql, args).Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub ComponentListPagesAndSearchesByName()
+        Dim total As Integer = Count("master_component")
+        Dim screen As Form = OpenList("ADM03MSTTRAINING", "uiMstComponent")
+        Dim grid As DataGridView = CType(Member(screen, "DgvMstComponent"), DataGridView)
+        Assert.Equal(Math.Min(total, 10), grid.Rows.Count)
+        Click(screen, "bnMoveNextItem")
+        Assert.Equal(total - 10, grid.Rows.Count)
+        CType(Member(screen, "chkCategories"), CheckBox).Checked = True
+        CType(Member(screen, "cboCategories"), ComboBox).SelectedItem = "DESCRIPTION"
+        CType(Member(screen, "txtSearchID"), TextBox).Text = "Lembur"
+        Click(screen, "bnMoveFirstItem")
+        Assert.Equal("Lembur", grid.Rows.Cast(Of DataGridViewRow).Single.Cells("component_name").Value)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ComponentNewIsSavedEditedOnMoveAndDeleted()
+        Dim screen As Form = OpenList("ADM03MSTTRAINING", "uiMstComponent")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Component_name", Sub(c) c.Text = "Tunjangan Pulsa")
+        Enter(screen, "obj_Component_istax", Sub(c) CType(c, CheckBox).Checked = True)
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim id As String = Text(screen, "obj_Component_id")
+        Assert.True(CBool(Query("SELECT component_istax FROM master_component WHERE component_id = ?", id).Rows(0)(0)))
+        ' Edited, then moved with Yes: saved through gcMstComponent_Update.
+        Enter(screen, "obj_Component_name", Sub(c) c.Text = "Tunjangan Internet")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnFirst")
+        Assert.Equal(1, Count("master_component WHERE component_id = ? AND component_name = 'Tunjangan Internet'", id))
+        Assert.NotEqual(id, Text(screen, "obj_Component_id"))
+        Click(screen, "tbtnLast")
+        Assert.Equal(id, Text(screen, "obj_Component_id"))
+        Answer(DialogResult.No)
+        Click(screen, "tbtnDel")
+        Assert.Equal(1, Count("master_component WHERE component_id = ?", id))
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Count("master_component WHERE component_id = ?", id))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GroupSchemaOpensWithLinesAndSavesAnEditedLineOnMove()
+        Dim screen As Form = OpenList("ADM03MSTTRAINING", "uiMstGroupSchema")
+        OpenRecord(screen, "DgvMstGroupSchema", "DgvMstGroupSchema_CellDoubleClick", 1)
+        Assert.Equal("Manager", Text(screen, "obj_GroupSchema_name"))
+        Dim lines As DataGridView = CType(Member(screen, "DgvMstGroupSchemadetail"), DataGridView)
+        Assert.Equal(2, lines.Rows.Count)
+        ' Yes on a move saves the edited line (it saved nothing before the mend).
+        lines.Rows(1).Cells("groupschemadetil_amount").Value = 3000000D
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnPrev")
+        Assert.Equal("Data Saved", Messages(1))
+        Assert.Equal(3000000D, CDec(Query("SELECT groupschemadetil_amount FROM master_groupschemadetil WHERE groupschema_id = '2' AND component_id = '2'").Rows(0)(0)))
+        Assert.Equal("Staff", Text(screen, "obj_GroupSchema_name"))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GroupSchemaNeedsANameAndIsSavedWithItsLinesThenDeleted()
+        Dim screen As Form = OpenList("ADM03MSTTRAINING", "uiMstGroupSchema")
+        Click(screen, "tbtnNew")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Employee Type Name Can't be Empty!!!", Messages.Single)
+        Enter(screen, "obj_GroupSchema_name", Sub(c) c.Text = "Direksi")
+        Click(screen, "tbtnRowAdd")
+        Dim lines As DataGridView = CType(Member(screen, "DgvMstGroupSchemadetail"), DataGridView)
+        lines.Rows(0).Cells("component_id").Value = "2"
+        lines.Rows(0).Cells("groupschemadetil_amount").Value = 7500000D
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim id As String = Text(screen, "obj_GroupSchema_id")
+        Assert.Equal(7500000D, CDec(Query("SELECT groupschemadetil_amount FROM master_groupschemadetil WHERE groupschema_id = ? AND component_id = '2'", id).Rows(0)(0)))
+        Assert.Equal(1, lines.Rows.Count)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Count("master_groupschema WHERE groupschema_id = ?", id))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TrainingTypeIsSavedEditedOnMoveAndDeleted()
+        Dim screen As Form = OpenList("ADM03MSTTRAINING", "uiMstTraining")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Trainingtype_id", Sub(c) c.Text = "T09")
+        Enter(screen, "obj_Trainingtype_name", Sub(c) c.Text = "Bahasa")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal("admin", Query("SELECT trainingtype_createby FROM master_trainingtype WHERE trainingtype_id = 'T09'").Rows(0)(0))
+        Enter(screen, "obj_Trainingtype_category", Sub(c) c.Text = "Umum")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnFirst")
+        Assert.Equal(1, Count("master_trainingtype WHERE trainingtype_id = 'T09' AND trainingtype_category = 'Umum'"))
+        Assert.Equal("T01", Text(screen, "obj_Trainingtype_id"))
+        Dim grid As DataGridView = CType(Member(screen, "DgvMstTraining"), DataGridView)
+        OpenRecord(screen, "DgvMstTraining", "DgvMstPkp_CellDoubleClick", grid.Rows.Count - 1)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Count("master_trainingtype WHERE trainingtype_id = 'T09'"))
+        screen.Close()
+    End Sub
+End Class
