@@ -459,9 +459,9 @@ Partial Public Class uiMstAbsenceperiod
         SQLCom.CommandType = CommandType.StoredProcedure
         SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_id", OleDb.OleDbType.VarWChar, 100, "AbsencePeriod_id"))
         SQLCom.Parameters.Add(New OleDb.OleDbParameter("@company_id", OleDb.OleDbType.VarWChar, 4, "company_id"))
-        SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_tahun", OleDb.OleDbType.[Integer], 4, "AbsencePeriod_tahun"))
-        SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_startdate", OleDb.OleDbType.[Integer], 4, "AbsencePeriod_startdate"))
-        SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_enddate", OleDb.OleDbType.[Integer], 4, "AbsencePeriod_enddate"))
+        SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_tahun", OleDb.OleDbType.[Integer], 4, "absenceperiod_year"))
+        SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_startdate", OleDb.OleDbType.[Integer], 4, "absenceperiod_start"))
+        SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_enddate", OleDb.OleDbType.[Integer], 4, "absenceperiod_end"))
         SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_createdate", OleDb.OleDbType.DBTimeStamp, 8, "AbsencePeriod_createdate"))
         SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_modifyby", OleDb.OleDbType.VarWChar, 40, "AbsencePeriod_modifyby"))
         SQLCom.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_modifydate", OleDb.OleDbType.DBTimeStamp, 8, "AbsencePeriod_modifydate"))
@@ -471,9 +471,9 @@ Partial Public Class uiMstAbsenceperiod
         SQLCom_UPD.CommandType = CommandType.StoredProcedure
         SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_id", OleDb.OleDbType.VarWChar, 100, "AbsencePeriod_id"))
         SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@company_id", OleDb.OleDbType.VarWChar, 4, "company_id"))
-        SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_tahun", OleDb.OleDbType.[Integer], 4, "AbsencePeriod_tahun"))
-        SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_startdate", OleDb.OleDbType.[Integer], 4, "AbsencePeriod_startdate"))
-        SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_enddate", OleDb.OleDbType.[Integer], 4, "AbsencePeriod_enddate"))
+        SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_tahun", OleDb.OleDbType.[Integer], 4, "absenceperiod_year"))
+        SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_startdate", OleDb.OleDbType.[Integer], 4, "absenceperiod_start"))
+        SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_enddate", OleDb.OleDbType.[Integer], 4, "absenceperiod_end"))
         SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_createdate", OleDb.OleDbType.DBTimeStamp, 8, "AbsencePeriod_createdate"))
         SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_modifyby", OleDb.OleDbType.VarWChar, 40, "AbsencePeriod_modifyby"))
         SQLCom_UPD.Parameters.Add(New OleDb.OleDbParameter("@AbsencePeriod_modifydate", OleDb.OleDbType.DBTimeStamp, 8, "AbsencePeriod_modifydate"))
@@ -1073,6 +1073,30 @@ Partial Public Class uiMstAbsenceperiod
         finish = mfinish
         worker = mworker
     End Sub
+
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowAbsencePeriod on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstAbsencePeriod_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstAbsencePeriod_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowAbsencePeriod(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstAbsencePeriod_Temp.Clear()
+        tbl_MstAbsencePeriod_Temp.Merge(mdataset.Tables(0))
+        tbl_MstAbsencePeriod_Temp.AcceptChanges()
+        tbl_MstAbsencePeriod_Temp_Size = clsUtil.GetDataTableSize(tbl_MstAbsencePeriod_Temp)
+        Return True
+    End Function
 #Region "ToolStrip Event Handlers"
     Private Function FormatToolbarList() As Boolean
 

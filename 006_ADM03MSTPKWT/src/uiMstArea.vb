@@ -52,6 +52,30 @@ Public Class uiMstArea
         worker = mworker
     End Sub
 
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowArea on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstArea_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstArea_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowArea(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstArea_Temp.Clear()
+        tbl_MstArea_Temp.Merge(mdataset.Tables(0))
+        tbl_MstArea_Temp.AcceptChanges()
+        tbl_MstArea_Temp_Size = clsUtil.GetDataTableSize(tbl_MstArea_Temp)
+        Return True
+    End Function
+
 #Region "uiMstArea Functions"
     Public Overrides Function btnQuery_Click() As Boolean
         PnlDfSearch.Visible = Not PnlDfSearch.Visible

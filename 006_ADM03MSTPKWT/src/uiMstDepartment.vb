@@ -985,7 +985,7 @@ Public Class uiMstDepartment
                 Select Case dr
 
                     Case Windows.Forms.DialogResult.Yes
-
+                        uiMstDepartment_Save()
                         RaiseEvent FormAfterSave(department_id, saveresult)
 
                     Case Windows.Forms.DialogResult.No
@@ -1282,6 +1282,30 @@ Public Class uiMstDepartment
         finish = mfinish
         worker = mworker
     End Sub
+
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowDepartment on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstDepartment_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstDepartment_OpenRowMaster(ByVal company_id As String, ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowDepartment(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstDepartment_Temp.Clear()
+        tbl_MstDepartment_Temp.Merge(mdataset.Tables(0))
+        tbl_MstDepartment_Temp.AcceptChanges()
+        tbl_MstDepartment_Temp_Size = clsUtil.GetDataTableSize(tbl_MstDepartment_Temp)
+        Return True
+    End Function
 
 #Region "Toolbar List Event"
 

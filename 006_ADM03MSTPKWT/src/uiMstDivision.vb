@@ -1331,6 +1331,30 @@ Public Class uiMstDivision
         Me.worker = mworker
     End Sub
 
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowDivision on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstDivision_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstDivision_OpenRowMaster(ByVal company_id As String, ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowDivision(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstDivision_Temp.Clear()
+        tbl_MstDivision_Temp.Merge(mdataset.Tables(0))
+        tbl_MstDivision_Temp.AcceptChanges()
+        tbl_MstDivision_Temp_Size = clsUtil.GetDataTableSize(tbl_MstDivision_Temp)
+        Return True
+    End Function
+
     Private Function FormatToolbarList() As Boolean
 
         bnList.Visible = True

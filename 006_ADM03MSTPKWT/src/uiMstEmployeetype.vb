@@ -910,6 +910,7 @@ L_NewData:
                 Select Case Result
                     Case Windows.Forms.DialogResult.Yes
                         RaiseEvent FormBeforeSave(tempEmployeetypeid)
+                        uiMstEmployeetype_Save()
                         RaiseEvent FormAfterSave(tempEmployeetypeid, SaveResult)
                     Case Windows.Forms.DialogResult.No
                         B = True
@@ -1075,6 +1076,30 @@ L_NewData:
         finish = mfinish
         worker = mworker
     End Sub
+
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowEmployeeType on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstEmployeetype_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstEmployeetype_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowEmployeeType(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstEmployeetype_Temp.Clear()
+        tbl_MstEmployeetype_Temp.Merge(mdataset.Tables(0))
+        tbl_MstEmployeetype_Temp.AcceptChanges()
+        tbl_MstEmployeetype_Temp_Size = clsUtil.GetDataTableSize(tbl_MstEmployeetype_Temp)
+        Return True
+    End Function
 
 #Region "Toolbar List section"
     Private Function FormatToolbarList() As Boolean

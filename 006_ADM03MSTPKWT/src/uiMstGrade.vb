@@ -1432,6 +1432,30 @@ Partial Public Class uiMstGrade
         finish = mfinish
         worker = mworker
     End Sub
+
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowGrade on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstGrade_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstGrade_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowGrade(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstGrade_Temp.Clear()
+        tbl_MstGrade_Temp.Merge(mdataset.Tables(0))
+        tbl_MstGrade_Temp.AcceptChanges()
+        tbl_MstGrade_Temp_Size = clsUtil.GetDataTableSize(tbl_MstGrade_Temp)
+        Return True
+    End Function
 #End Region
 
 #Region "Parameter"

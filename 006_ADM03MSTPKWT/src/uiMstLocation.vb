@@ -1075,6 +1075,30 @@ Public Class uiMstLocation
         worker = mworker
     End Sub
 
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowLocation on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstLocation_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstLocation_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowLocation(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstLocation_Temp.Clear()
+        tbl_MstLocation_Temp.Merge(mdataset.Tables(0))
+        tbl_MstLocation_Temp.AcceptChanges()
+        tbl_MstLocation_Temp_Size = clsUtil.GetDataTableSize(tbl_MstLocation_Temp)
+        Return True
+    End Function
+
     Private Function FormatToolbarList() As Boolean
         bnList.Visible = True
         bnpage.Enabled = True

@@ -1354,6 +1354,30 @@ Public Class uiMstOvertime
         worker = mworker
     End Sub
 
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowOvertime on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstOvertime_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstOvertime_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowOvertime(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstOvertime_Temp.Clear()
+        tbl_MstOvertime_Temp.Merge(mdataset.Tables(0))
+        tbl_MstOvertime_Temp.AcceptChanges()
+        tbl_MstOvertime_Temp_Size = clsUtil.GetDataTableSize(tbl_MstOvertime_Temp)
+        Return True
+    End Function
+
     Dim tbl_MstOvertime As DataTable = clsDataset.CreateTblMstOvertime()
     Dim tbl_MstOvertime_Temp As DataTable = clsDataset.CreateTblMstOvertime()
     Dim tbl_MstOvertimedetail As DataTable = clsDataset.CreateTblMstOvertimedetail()

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class uiMstPkp
-    Inherits Lifetime.uiBase
+    Inherits uiBase
 
     'UserControl overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

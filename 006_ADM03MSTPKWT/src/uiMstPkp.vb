@@ -1,4 +1,3 @@
-Imports Lifetime
 Imports System.Data
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
@@ -22,7 +21,7 @@ Public Class uiMstPkp
     Private Event FormBeforeOpenRow(ByRef id As Object)
     Private Event FormAfterOpenRow(ByRef id As Object)
     Private Event FormBeforeSave(ByRef id As Object)
-    Private Event FormAfterSave(ByRef id As Object, ByVal result As Lifetime.uiBase.FormSaveResult)
+    Private Event FormAfterSave(ByRef id As Object, ByVal result As uiBase.FormSaveResult)
     Private Event FormBeforeNew()
     Private Event FormBeforeDelete(ByRef id As Object)
     Private Event FormAfterDelete(ByRef id As Object)
@@ -514,19 +513,19 @@ Public Class uiMstPkp
                         Me.BindingContext(tbl_MstPkp).Position = Me.BindingContext(tbl_MstPkp).Count
                     End If
                 End If
-                res = Lifetime.uiBase.FormSaveResult.SaveSuccess
+                res = uiBase.FormSaveResult.SaveSuccess
                 MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Catch ex As Exception
                 ' On failure the temp table keeps its pending changes, so the user can correct
                 ' them and save again.
-                res = Lifetime.uiBase.FormSaveResult.SaveError
+                res = uiBase.FormSaveResult.SaveError
                 MessageBox.Show("Data Cannot Be Saved" & vbCrLf & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             Finally
             End Try
         Else
-            res = Lifetime.uiBase.FormSaveResult.Nochanges
+            res = uiBase.FormSaveResult.Nochanges
             MessageBox.Show("All changes has been saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
 
@@ -938,14 +937,14 @@ Public Class uiMstPkp
                                     Me.BindingContext(tbl_MstPkp).Position = Me.BindingContext(tbl_MstPkp).Count
                                 End If
                             End If
-                            result = Lifetime.uiBase.FormSaveResult.SaveSuccess
+                            result = uiBase.FormSaveResult.SaveSuccess
                             MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             res = True
 
 
                         Catch ex As Exception
                             dbTrans.Rollback()
-                            result = Lifetime.uiBase.FormSaveResult.SaveError
+                            result = uiBase.FormSaveResult.SaveError
                             MessageBox.Show("Data Cannot Be Saved" & vbCrLf & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             ' False keeps the user on the current record.
                             res = False
@@ -1246,6 +1245,30 @@ Public Class uiMstPkp
         Me.finish = mfinish
         Me.worker = mworker
     End Sub
+
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowPKP on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstPkp_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstPkp_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowPKP(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstPkp_Temp.Clear()
+        tbl_MstPkp_Temp.Merge(mdataset.Tables(0))
+        tbl_MstPkp_Temp.AcceptChanges()
+        tbl_MstPkp_Temp_Size = clsUtil.GetDataTableSize(tbl_MstPkp_Temp)
+        Return True
+    End Function
 
     Private Function FormatToolbarList() As Boolean
 

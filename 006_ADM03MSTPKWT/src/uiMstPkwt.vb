@@ -774,7 +774,7 @@ Public Class uiMstPkwt
                             MasterKeyFieldID = tbl_MstPkwt_Temp.Rows(0)("employee_id")
 
                             If (Not dtMstTmpChange Is Nothing) Then
-                                blRes = uiMstTrainingType_SaveMaster(dbConn, dbTrans, MasterKeyFieldID, dtMstTmpChange, rowStateTMP)
+                                blRes = uiMstPkwt_Save()
                                 If Not blRes Then
                                     Throw New Exception("Cannot Save Master Data")
                                 End If
@@ -997,6 +997,30 @@ Public Class uiMstPkwt
         finish = mfinish
         worker = mworker
     End Sub
+
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowPkwt on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstPkwt_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstPKWT_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowPkwt(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstPkwt_Temp.Clear()
+        tbl_MstPkwt_Temp.Merge(mdataset.Tables(0))
+        tbl_MstPkwt_Temp.AcceptChanges()
+        tbl_MstPkwt_Temp_Size = clsUtil.GetDataTableSize(tbl_MstPkwt_Temp)
+        Return True
+    End Function
 
     'format ToolbarList
     Private Function FormatToolbarList() As Boolean

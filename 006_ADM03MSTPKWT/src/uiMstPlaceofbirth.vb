@@ -903,6 +903,30 @@ Public Class uiMstPlaceofbirth
         worker = mworker
     End Sub
 
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowPlaceOfBirth on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstPlaceofbirth_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstPlaceofbirth_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowPlaceOfBirth(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstPlaceofbirth_Temp.Clear()
+        tbl_MstPlaceofbirth_Temp.Merge(mdataset.Tables(0))
+        tbl_MstPlaceofbirth_Temp.AcceptChanges()
+        tbl_MstPlaceofbirth_Temp_Size = clsUtil.GetDataTableSize(tbl_MstPlaceofbirth_Temp)
+        Return True
+    End Function
+
     Private Function FormatToolbarList() As Boolean
 
         bnList.Visible = True

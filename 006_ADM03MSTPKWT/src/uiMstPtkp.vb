@@ -1002,6 +1002,30 @@ Public Class uiMstPtkp
         worker = mworker
     End Sub
 
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowPTKP on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstPtkp_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstPtkp_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowPTKP(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstPtkp_Temp.Clear()
+        tbl_MstPtkp_Temp.Merge(mdataset.Tables(0))
+        tbl_MstPtkp_Temp.AcceptChanges()
+        tbl_MstPtkp_Temp_Size = clsUtil.GetDataTableSize(tbl_MstPtkp_Temp)
+        Return True
+    End Function
+
     Private mdataset As DataSet
     Private worker As Boolean = True
     Private finish As Boolean = False

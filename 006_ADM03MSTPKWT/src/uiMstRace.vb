@@ -915,6 +915,30 @@ Public Class uiMstRace
         worker = mworker
     End Sub
 
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowRace on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstRace_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstRace_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowRace(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstRace_Temp.Clear()
+        tbl_MstRace_Temp.Merge(mdataset.Tables(0))
+        tbl_MstRace_Temp.AcceptChanges()
+        tbl_MstRace_Temp_Size = clsUtil.GetDataTableSize(tbl_MstRace_Temp)
+        Return True
+    End Function
+
     Private Function FormatToolbarList() As Boolean
         Dim iTotalPage As Integer
         'ToolBar Setting

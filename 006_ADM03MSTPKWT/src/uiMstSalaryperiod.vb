@@ -947,6 +947,30 @@ Public Class uiMstSalaryperiod
         worker = mworker
     End Sub
 
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowSalaryPeriod on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstSalaryperiod_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstSalaryperiod_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowSalaryPeriod(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstSalaryperiod_Temp.Clear()
+        tbl_MstSalaryperiod_Temp.Merge(mdataset.Tables(0))
+        tbl_MstSalaryperiod_Temp.AcceptChanges()
+        tbl_MstSalaryperiod_Temp_Size = clsUtil.GetDataTableSize(tbl_MstSalaryperiod_Temp)
+        Return True
+    End Function
+
 #Region "[DataGrid Navigator]"
     Private Function FormatToolbarList() As Boolean
         bnList.Visible = True

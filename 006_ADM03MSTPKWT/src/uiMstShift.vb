@@ -572,10 +572,10 @@ Public Class uiMstShift
         insComp.Parameters.Add(New OleDb.OleDbParameter("@company_id", OleDb.OleDbType.VarWChar, 4, "company_id"))
         insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_name", OleDb.OleDbType.VarWChar, 50, "Shift_name"))
         insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_description", OleDb.OleDbType.VarWChar, 200, "Shift_description"))
-        insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_min", OleDb.OleDbType.Integer, 4, "Shift_min"))
-        insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_max", OleDb.OleDbType.Integer, 4, "Shift_max"))
-        insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_percentage", OleDb.OleDbType.Integer, 4, "Shift_percentage"))
-        insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_amount", OleDb.OleDbType.Integer, 4, "Shift_amount"))
+        insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_starttime", OleDb.OleDbType.VarWChar, 50, "Shift_starttime"))
+        insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_endtime", OleDb.OleDbType.VarWChar, 50, "Shift_endtime"))
+        insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_isdisabled", OleDb.OleDbType.Boolean, 1, "Shift_isdisabled"))
+        insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_isgroup", OleDb.OleDbType.Boolean, 1, "Shift_isgroup"))
         insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_createby", OleDb.OleDbType.VarWChar, 100, "Shift_createby"))
         insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_createdate", OleDb.OleDbType.DBTimeStamp, 8, "Shift_createdate"))
         insComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_modifyby", OleDb.OleDbType.VarWChar, 100, "Shift_modifyby"))
@@ -587,10 +587,10 @@ Public Class uiMstShift
         updComp.Parameters.Add(New OleDb.OleDbParameter("@company_id", OleDb.OleDbType.VarWChar, 4, "company_id"))
         updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_name", OleDb.OleDbType.VarWChar, 50, "Shift_name"))
         updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_description", OleDb.OleDbType.VarWChar, 200, "Shift_description"))
-        updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_min", OleDb.OleDbType.Integer, 4, "Shift_min"))
-        updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_max", OleDb.OleDbType.Integer, 4, "Shift_max"))
-        updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_percentage", OleDb.OleDbType.Integer, 4, "Shift_percentage"))
-        updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_amount", OleDb.OleDbType.Integer, 4, "Shift_amount"))
+        updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_starttime", OleDb.OleDbType.VarWChar, 50, "Shift_starttime"))
+        updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_endtime", OleDb.OleDbType.VarWChar, 50, "Shift_endtime"))
+        updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_isdisabled", OleDb.OleDbType.Boolean, 1, "Shift_isdisabled"))
+        updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_isgroup", OleDb.OleDbType.Boolean, 1, "Shift_isgroup"))
         updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_createby", OleDb.OleDbType.VarWChar, 100, "Shift_createby"))
         updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_createdate", OleDb.OleDbType.DBTimeStamp, 8, "Shift_createdate"))
         updComp.Parameters.Add(New OleDb.OleDbParameter("@Shift_modifyby", OleDb.OleDbType.VarWChar, 100, "Shift_modifyby"))
@@ -1252,6 +1252,30 @@ Public Class uiMstShift
         finish = mfinish
         worker = mworker
     End Sub
+
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowShift on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstShift_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstShift_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowShift(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstShift_Temp.Clear()
+        tbl_MstShift_Temp.Merge(mdataset.Tables(0))
+        tbl_MstShift_Temp.AcceptChanges()
+        tbl_MstShift_Temp_Size = clsUtil.GetDataTableSize(tbl_MstShift_Temp)
+        Return True
+    End Function
 
 
     Private Function FormatToolbarList() As Boolean

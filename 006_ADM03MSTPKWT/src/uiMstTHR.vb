@@ -1077,6 +1077,30 @@ Partial Public Class uiMstThr
         worker = mworker
 
     End Sub
+
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowTHR on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstThr_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMsThr_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowTHR(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstThr_Temp.Clear()
+        tbl_MstThr_Temp.Merge(mdataset.Tables(0))
+        tbl_MstThr_Temp.AcceptChanges()
+        tbl_MstThr_Temp_Size = clsUtil.GetDataTableSize(tbl_MstThr_Temp)
+        Return True
+    End Function
 #End Region
 
 #Region "Function Navigation toolstript"

@@ -824,6 +824,30 @@ Public Class uiMstTraining
         worker = mworker
     End Sub
 
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowTrainingType on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstTrainingtype_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstTrainingType_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowTrainingType(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstTrainingtype_Temp.Clear()
+        tbl_MstTrainingtype_Temp.Merge(mdataset.Tables(0))
+        tbl_MstTrainingtype_Temp.AcceptChanges()
+        tbl_MstTrainingtype_Temp_Size = clsUtil.GetDataTableSize(tbl_MstTrainingtype_Temp)
+        Return True
+    End Function
+
 #Region "Form Properties"
     Private _PROGID As String = ""
     Private _SESSIONID As String = ""

@@ -932,6 +932,30 @@ Partial Public Class uiMstUmr
 
     End Sub
 
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowUMR on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstUmr_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstUmr_OpenRowMaster(ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowUMR(id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstUmr_Temp.Clear()
+        tbl_MstUmr_Temp.Merge(mdataset.Tables(0))
+        tbl_MstUmr_Temp.AcceptChanges()
+        tbl_MstUmr_Temp_Size = clsUtil.GetDataTableSize(tbl_MstUmr_Temp)
+        Return True
+    End Function
+
 #Region "Implement List DataGrid"
 
     Private Function FormatToolbarList() As Boolean

@@ -452,10 +452,10 @@ Public Class uiMstWorkSchemaMonth
                 whereClause = whereClause & " AND  " & _
                     " (" & SecondCriteria & ") "
             End If
-            If cmbYear.SelectedText = "0" Then
+            If cmbYear.Text = "0" Then
                 val1.Text = "0"
             Else
-                val1.Text = cmbYear.SelectedText
+                val1.Text = cmbYear.Text
                 SecondCriteria = RefParser("workschemamonth_year", val1)
             End If
             If whereClause = "" Then
@@ -905,9 +905,7 @@ Public Class uiMstWorkSchemaMonth
         Dim dbConn As New OleDb.OleDbConnection(Me.DSN)
         Dim workschemamonth_id, workschemamonth_month, workschemamonth_year As String
         workschemamonth_id = obj_Workschemamonth_id.Text
-        ' The month is read from the combo's Text, whereas the data binding uses its
-        ' SelectedValue.
-        workschemamonth_month = obj_Workschemamonth_month.Text
+        workschemamonth_month = obj_Workschemamonth_month.SelectedValue
         workschemamonth_year = obj_Workschemamonth_year.Text
         Me.Cursor = Cursors.WaitCursor
         RaiseEvent FormBeforeOpenRow(workschemamonth_id)
@@ -1486,6 +1484,30 @@ Public Class uiMstWorkSchemaMonth
         worker = mworker
 
     End Sub
+
+    ''' <summary>
+    ''' Fetches the record's header through clsThread_OpenRowWorkSchemaMonth on a worker thread, waits until
+    ''' receiveThread reports it, and loads it into tbl_MstWorkschemamonth_Temp as the unchanged state.
+    ''' </summary>
+    Private Function uiMstWorkSchemaMonth_OpenRowMaster(ByVal month As String, ByVal year As String, ByVal id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowWorkSchemaMonth(month, year, id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        If mdataset Is Nothing OrElse mdataset.Tables.Count = 0 Then
+            Throw New Exception("Cannot open record " & id)
+        End If
+        tbl_MstWorkschemamonth_Temp.Clear()
+        tbl_MstWorkschemamonth_Temp.Merge(mdataset.Tables(0))
+        tbl_MstWorkschemamonth_Temp.AcceptChanges()
+        tbl_MstWorkschemamonth_Temp_Size = clsUtil.GetDataTableSize(tbl_MstWorkschemamonth_Temp)
+        Return True
+    End Function
 
     Private Sub bnMoveNextItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMoveNextItem.Click
 

@@ -705,6 +705,7 @@ Public Class clsDataset
         oTable.Columns("Shift_modifyby").DefaultValue = ""
         oTable.Columns("Shift_modifydate").DefaultValue = Now
         oTable.Columns("Shift_createby").DefaultValue = ""
+        oTable.Columns.Add(New DataColumn("company_id", GetType(String)))
 
         Return oTable
     End Function
@@ -826,6 +827,7 @@ Public Class clsDataset
         oTable.Columns("absenceperiod_modifyby").DefaultValue = ""
         oTable.Columns("absenceperiod_modifydate").DefaultValue = Now
         oTable.Columns("absenceperiod_createby").DefaultValue = ""
+        oTable.Columns.Add(New DataColumn("company_id", GetType(String)))
 
         Return oTable
     End Function
@@ -1282,4 +1284,20 @@ Public Class clsDataset
     End Function
 
 
+    ''' <summary>
+    ''' PKWT (fixed-term contract) period of an employee: the employee, the contract start and end,
+    ''' the names of the employee's organisation units, and audit columns.
+    ''' </summary>
+    Public Shared Function CreateTblMstPkwt() As DataTable
+        Dim oTable As New DataTable
+        For Each name As String In New String() {"employee_id", "employee_name", "employee_personalid", "division_name", "department_name", "unit_name", "office_name", "company_name", "tipe_mail", "employee_createby", "employee_modifyby"}
+            oTable.Columns.Add(New DataColumn(name, GetType(String)))
+            oTable.Columns(name).DefaultValue = ""
+        Next
+        For Each name As String In New String() {"employee_periode1", "employee_periode2", "employee_createdate", "employee_modifydate"}
+            oTable.Columns.Add(New DataColumn(name, GetType(DateTime)))
+            oTable.Columns(name).DefaultValue = Now.Date
+        Next
+        Return oTable
+    End Function
 End Class

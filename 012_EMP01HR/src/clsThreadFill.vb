@@ -195,6 +195,7 @@ Public Class clsThread
 
 End Class
 
+#If False Then ' Left out of the build: uiMstEmployee is not in this part.
 ''' <summary>
 ''' Worker that opens one employee header by ID for uiMstEmployee and returns the dataset through
 ''' receiveThread.
@@ -257,6 +258,7 @@ Public Class clsThread_OpenRowEmployee
         End While
     End Sub
 End Class
+#End If
 
 ''' <summary>
 ''' Worker that opens one employee-exit header by ID for uiMstEmployeeExit.
@@ -320,6 +322,7 @@ Public Class clsThread_OpenRowEmployeeExit
     End Sub
 End Class
 
+#If False Then ' Left out of the build: uiMstEmployeeSalary and uiMstEmployeeTraining are in no part.
 ''' <summary>
 ''' Worker that opens one salary header by ID for uiMstEmployeeSalary.
 ''' </summary>
@@ -441,6 +444,7 @@ Public Class clsThread_OpenRowEmployeeTraining
         End While
     End Sub
 End Class
+#End If
 
 ''' <summary>
 ''' Worker for uiMstEmployeeShift. Shift schedules are opened by year and month rather than by ID,

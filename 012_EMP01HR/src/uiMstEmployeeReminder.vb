@@ -491,7 +491,7 @@ Public Class uiMstEmployeeReminder
         Dim dbConn As New OleDbConnection(DSN)
 
 
-        Dim id As String = CType(DgvMstEmployeereminder.Rows(rowIndex).Cells("Employeereminder_id").Value, String)
+        Dim id As String = CType(DgvMstEmployeereminder.Rows(rowIndex).Cells("Employee_id").Value, String)
 
         Me.Cursor = Cursors.WaitCursor
         RaiseEvent FormBeforeOpenRow(id)

@@ -72,69 +72,9 @@ Partial Public Class uiMstEmployeeShift : Inherits uiBase
                     Case Windows.Forms.DialogResult.Yes
                         ' key is still a new empty Object here. The employee id is read only after
                         ' the transaction starts.
-                        RaiseEvent FormBeforeSave(key)
-                        conn.Open()
-                        trans = conn.BeginTransaction
-                        Try
-                            'Retrieve information, when emp_id has been change
-                            ChildState = tbl_MstEmployeeshift_Temp.Rows(0).RowState
-                            key = tbl_MstEmployeeshift_Temp.Rows(0)("employee_id")
-
-                            If tbEmployeeShiftDetilChanges IsNot Nothing Then
-                                'Looping For insert DgvMstEmployeeShiftDetil 
-                                For i = 0 To tbl_MstEmployeeShiftDetil.Rows.Count - 1
-                                    If tbl_MstEmployeeShiftDetil.Rows(i).RowState = DataRowState.Added Then tbl_MstEmployeeShiftDetil.Rows(i)("employee_id") = key
-                                Next
-
-                                ' A False result is turned into an exception so that the Catch
-                                ' rolls the transaction back.
-                                Cancel = uiMstEmployeeShift_SaveDetil(conn, trans, key, tbEmployeeShiftDetilChanges, ChildState)
-                                If Cancel = False Then Throw New Exception("Cannot Save Detil Data")
-
-                                'Accept tabel changes
-                                tbl_MstEmployeeShiftDetil.AcceptChanges()
-                            End If
-
-                            ' Only detail changes are written inside this transaction. Header
-                            ' changes decide whether to prompt and are merged into the list after
-                            ' the commit.
-                            trans.Commit()
-
-                            'Accept Table Into Header Data
-                            If ChildState = DataRowState.Added Then
-                                ' A new header is appended to the list and the position moves to
-                                ' the end.
-                                tbl_MstEmployeeShift.Merge(tbl_MstEmployeeshift_Temp)
-                                BindingContext(tbl_MstEmployeeShift).Position = BindingContext(tbl_MstEmployeeShift).Count
-                            ElseIf ChildState = DataRowState.Modified Then
-                                ' For a modified header, the list row is replaced rather than
-                                ' merged over, so it appears once and at the end.
-                                r = BindingContext(tbl_MstEmployeeShift).Position
-                                ' The edited row is removed at the current list position and the
-                                ' temp copy is merged back in. This relies on the position still
-                                ' pointing at the row that was opened, or a different row is
-                                ' removed.
-                                tbl_MstEmployeeShift.Rows.RemoveAt(r)
-                                tbl_MstEmployeeShift.Merge(tbl_MstEmployeeshift_Temp)
-                                BindingContext(tbl_MstEmployeeShift).Position = BindingContext(tbl_MstEmployeeShift).Count
-                            End If
-
-                            FormSave = FormSaveResult.SaveSuccess
-                            If True Then MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            Cancel = True
-                        Catch ex As Exception
-                            ' Any failure, including a failed detail save, undoes the whole
-                            ' transaction. The method then returns False so the user stays on the
-                            ' screen.
-                            trans.Rollback()
-                            FormSave = FormSaveResult.SaveError
-                            MessageBox.Show("Data Cannot Be Saved" & Chr(13) & Chr(10) & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                            Cancel = False
-                        End Try
-                        conn.Close()
-                        ' Raised after the connection closes, with SaveSuccess or SaveError. If
-                        ' the failure came before the id was read, key is still the empty Object.
-                        RaiseEvent FormAfterSave(key, FormSave)
+                        ' Saved through the service, as btnSave does.
+                        uiMstEmployeeShift_Save()
+                        Cancel = True
                     Case Windows.Forms.DialogResult.No
                         Cancel = True
                     Case Windows.Forms.DialogResult.Cancel

@@ -49,7 +49,7 @@ Public Class CalendarCell
         ' EditType returns CalendarEditingControl.
         Dim ctl As CalendarEditingControl = CType(DataGridView.EditingControl, CalendarEditingControl)
         'Use the default row value when Value is not valid.
-        If Me.Value Is Nothing OrElse IsDBNull(Me.Value) Then
+        If Me.Value Is Nothing OrElse Microsoft.VisualBasic.IsDBNull(Me.Value) Then
             ' An empty or DBNull cell opens at DefaultNewRowValue, because a DateTimePicker cannot
             ' hold an empty value.
             ctl.Value = CDate(Me.DefaultNewRowValue)

@@ -1,14 +1,12 @@
 Imports System.Data
 Imports System.Data.OleDb
 Imports System.Collections.ObjectModel
-Imports ADM03MSTTRAINING.clsUtil
-Imports ADM03MSTTRAINING.clsFormatter
+Imports ADM03MSTPKWT.clsUtil
 Imports C1.C1Zip
 Public Class dlgTrnuom
     Inherits dlgBase
     Private Const ConstEnableAccruedButton As Boolean = False 'Control disableing the Tools Accrued Button for Event Calculation, True=enable the button, False=disable the button
     Private mDSN As String
-    Private mDataFiller As clsDataFiller 
 
     Private myOwner As IWin32Window
     Private mChannel_id As String
@@ -17,7 +15,7 @@ Public Class dlgTrnuom
     Private objError As New ErrorProvider
     Private SOURCE As String
     Private mFrmUi As uiBase
-    Friend wsDataset As New ADM03MSTTRAINING.wsHRMS.wsHRMS02
+    Friend wsDataset As New wsHRMSdtl.wsHRMSdtl
     Private retObj As Object
 
     ''' <summary>
@@ -173,11 +171,6 @@ Public Class dlgTrnuom
         DgvMstUnit.DataSource = tbl_MstUnit
     End Sub
 
-    Private Function DataFill(ByRef dt As DataTable, ByVal procedure As String, ByVal criteria As String, Optional ByVal channel_id As String = "") As Boolean
-        dt.Clear()
-        ' Clear first so the filler's rows are not added to old ones.
-        Return mDataFiller.DataFill(dt, procedure, criteria, channel_id, "")
-    End Function
 
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
 

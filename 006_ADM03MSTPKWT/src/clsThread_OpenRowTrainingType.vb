@@ -1,0 +1,67 @@
+Imports System
+Imports System.Windows.Forms
+Imports System.Threading
+Imports System.Data
+Imports System.Data.SqlClient
+Imports ADM03MSTPKWT.wsHRMSdtl
+Imports System.Net
+''' <summary>
+''' Loads the record for ID from the web service and hands ds to the uiMstTraining form.
+''' </summary>
+Public Class clsThread_OpenRowTrainingType
+
+    Private m_MainWindow As uiMstTraining
+    Private m_Args(1) As Object
+    Private Delegate Sub NotifyMainWindow(ByVal ds As DataSet, ByVal finish As Boolean, ByVal worker As Boolean)
+    Private m_NotifyMainWindow As NotifyMainWindow
+
+    Private wsDataset As New wsHRMSdtl.wsHRMSdtl
+    Private channel_id, musername, mpassword, ID As String
+    Private limit As Integer
+    Private ds As DataSet
+    Friend proxyObject As WebProxy
+    Private page, Currpage As Integer
+
+    Public Sub New(ByVal mID As String, ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As uiMstTraining, ByVal mchannel_id As String, ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
+        ' set window utama sebagai parent
+        m_MainWindow = mainwindow
+        ' Assign webservice url to class variable
+        wsDataset.Url = url
+
+        ' Any value other than "noproxy" enables the proxy; a non-numeric port makes CInt throw
+        ' here in the constructor.
+        If mproxy <> "noproxy" Then
+            proxyObject = New WebProxy(mproxyip, CInt(mproxyport))
+            proxyObject.BypassProxyOnLocal = True
+            wsDataset.Proxy = proxyObject
+        End If
+        channel_id = mchannel_id
+        ds = mds
+        musername = username
+        mpassword = password
+        ID = mID
+    End Sub
+
+    ''' <summary>
+    ''' Use only as the start method of a dedicated thread: it aborts whichever thread runs it.
+    ''' </summary>
+    Public Sub StartThreadOpenRowMaster()
+        While True
+            Try
+                wsDataset.uiMstTrainingType_OpenRowHeader(ds, ID, musername, musername, mpassword)
+                m_MainWindow.receiveThread(ds, True, True)
+                Thread.Sleep(1000)
+            Catch e As Exception
+                MessageBox.Show(e.Message)
+                ' The form is still notified after a failure.
+                m_MainWindow.receiveThread(ds, True, True)
+            Finally
+                ' The abort ends the thread after one pass, so the loop body never repeats.
+                If Thread.CurrentThread.IsAlive Then
+                    Thread.CurrentThread.Abort()
+                End If
+            End Try
+        End While
+    End Sub
+
+End Class

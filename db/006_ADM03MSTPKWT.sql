@@ -1,0 +1,281 @@
+-- Part 006_ADM03MSTPKWT: the twenty HR master screens (uiMstAbsenceperiod ... uiMstWorkSchemaMonth).
+-- Tables follow 007's clsDataset factories; new ids come from one sequence (the screens send "").
+CREATE SEQUENCE IF NOT EXISTS seq006_id START 1001;
+CREATE TABLE IF NOT EXISTS master_absenceperiod (
+    absenceperiod_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    absenceperiod_start varchar,
+    absenceperiod_end varchar,
+    absenceperiod_year varchar,
+    absenceperiod_createdate datetime,
+    absenceperiod_modifyby varchar,
+    absenceperiod_modifydate datetime,
+    absenceperiod_createby varchar,
+    company_id varchar
+);
+CREATE TABLE IF NOT EXISTS master_allowance (
+    allowance_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    allowance_name varchar,
+    allowance_description varchar,
+    allowance_amount numeric(18,2),
+    allowance_isdaily boolean DEFAULT false,
+    allowance_createby varchar,
+    allowance_createdate datetime,
+    allowance_modifyby varchar,
+    allowance_modifydate datetime,
+    company_id varchar
+);
+CREATE TABLE IF NOT EXISTS master_area (
+    area_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    area_name varchar,
+    area_description varchar,
+    area_isdisabled boolean DEFAULT false,
+    area_isgroup boolean DEFAULT false,
+    area_createby varchar,
+    area_createdate datetime,
+    area_modifyby varchar,
+    area_modifydate datetime,
+    company_id varchar
+);
+CREATE TABLE IF NOT EXISTS master_location (
+    location_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    company_id varchar,
+    location_name varchar,
+    location_description varchar,
+    location_code varchar,
+    location_kpp varchar,
+    location_createby varchar,
+    location_createdate datetime,
+    location_modifyby varchar,
+    location_modifydate datetime
+);
+CREATE TABLE IF NOT EXISTS master_overtime (
+    overtime_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    overtime_name varchar,
+    overtime_description varchar,
+    overtime_hour1 numeric(18,2),
+    overtime_hour2 numeric(18,2),
+    overtime_hour3 numeric(18,2),
+    overtime_hour4 numeric(18,2),
+    overtime_hour5 numeric(18,2),
+    overtime_hour6 numeric(18,2),
+    overtime_hour7 numeric(18,2),
+    overtime_hour8 numeric(18,2),
+    overtime_hour9 numeric(18,2),
+    overtime_hour10 numeric(18,2),
+    overtime_createdate datetime,
+    overtime_modifyby varchar,
+    overtime_modifydate datetime,
+    overtime_createby varchar
+);
+CREATE TABLE IF NOT EXISTS master_overtimedetail (
+    overtimedetail_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    overtime_id varchar,
+    overtimedetail_amount numeric(18,2),
+    overtimedetail_constanta numeric(18,2),
+    overtimedetail_maximum numeric(18,2)
+);
+CREATE TABLE IF NOT EXISTS master_pkp (
+    pkp_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    company_id varchar,
+    pkp_name varchar,
+    pkp_description varchar,
+    pkp_min bigint,
+    pkp_max bigint,
+    pkp_percentage bigint,
+    pkp_amount bigint,
+    pkp_createby varchar,
+    pkp_createdate datetime,
+    pkp_modifyby varchar,
+    pkp_modifydate datetime
+);
+CREATE TABLE IF NOT EXISTS master_salaryperiod (
+    salaryperiod_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    company_id varchar,
+    salaryperiod_tahun bigint,
+    salaryperiod_startdate bigint,
+    salaryperiod_enddate bigint,
+    salaryperiod_createdate datetime,
+    salaryperiod_modifyby varchar,
+    salaryperiod_modifydate datetime,
+    salaryperiod_createby varchar
+);
+CREATE TABLE IF NOT EXISTS master_shift (
+    shift_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    shift_name varchar,
+    shift_description varchar,
+    shift_starttime varchar,
+    shift_endtime varchar,
+    shift_isdisabled boolean DEFAULT false,
+    shift_isgroup boolean DEFAULT false,
+    shift_createdate datetime,
+    shift_modifyby varchar,
+    shift_modifydate datetime,
+    shift_createby varchar,
+    company_id varchar
+);
+CREATE TABLE IF NOT EXISTS master_thr (
+    thr_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    company_id varchar,
+    thr_religion varchar,
+    thr_date datetime,
+    thr_createdate datetime,
+    thr_modifyby varchar,
+    thr_modifydate datetime,
+    thr_createby varchar
+);
+CREATE TABLE IF NOT EXISTS master_trainingtype (
+    trainingtype_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    trainingtype_name varchar,
+    trainingtype_description varchar,
+    trainingtype_category varchar,
+    trainingtype_createby varchar,
+    trainingtype_createdate datetime,
+    trainingtype_modifyby varchar,
+    trainingtype_modifydate datetime
+);
+CREATE TABLE IF NOT EXISTS master_umr (
+    umr_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    umr_city varchar,
+    umr_year varchar,
+    umr_amount numeric(18,2),
+    isdisabled boolean DEFAULT false,
+    isgroup boolean DEFAULT false,
+    createby varchar,
+    createdate datetime,
+    modifyby varchar,
+    modifydate datetime,
+    company_id varchar
+);
+CREATE TABLE IF NOT EXISTS master_workschemamonth (
+    workschemamonth_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    workschemamonth_month bigint,
+    workschemamonth_year bigint,
+    workschemamonth_createdate datetime,
+    workschemamonth_createby varchar,
+    workschemamonth_modifydate datetime,
+    workschemamonth_modifyby varchar
+);
+CREATE TABLE IF NOT EXISTS master_workschemamonthdetail (
+    workschemamonthdetail_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    workschemamonth_id varchar,
+    workschemamonthdetail_date datetime,
+    workschemamonthdetail_code varchar,
+    workschemamonthdetail_description varchar,
+    workschemamonthdetail_createdate datetime,
+    workschemamonthdetail_modifyby varchar,
+    workschemamonthdetail_modifydate datetime,
+    workschemamonthdetail_createby varchar,
+    company_id varchar
+);
+CREATE TABLE IF NOT EXISTS master_employeetypedetail (
+    employeetypedetail_id varchar PRIMARY KEY DEFAULT nextval('seq006_id')::text,
+    employeetype_id varchar,
+    employeetypedetail_name varchar,
+    employeetypedetail_description varchar
+);
+CREATE TABLE IF NOT EXISTS master_employeepkwt (
+    employee_id bpchar PRIMARY KEY,
+    employee_periode1 datetime,
+    employee_periode2 datetime,
+    tipe_mail varchar,
+    employee_createby varchar,
+    employee_createdate datetime,
+    employee_modifyby varchar,
+    employee_modifydate datetime
+);
+-- The org, grade, PTKP, race and place-of-birth masters of other parts: new rows take their id
+-- from the sequence too.
+ALTER TABLE master_department ALTER COLUMN department_id SET DEFAULT nextval('seq006_id')::text;
+ALTER TABLE master_division ALTER COLUMN division_id SET DEFAULT nextval('seq006_id')::text;
+ALTER TABLE master_unit ALTER COLUMN unit_id SET DEFAULT nextval('seq006_id')::text;
+ALTER TABLE master_grade ALTER COLUMN grade_id SET DEFAULT nextval('seq006_id')::text;
+ALTER TABLE master_position ALTER COLUMN position_id SET DEFAULT nextval('seq006_id')::text;
+ALTER TABLE master_ptkp ALTER COLUMN ptkp_id SET DEFAULT nextval('seq006_id')::text;
+ALTER TABLE master_race ALTER COLUMN race_id SET DEFAULT nextval('seq006_id')::text;
+ALTER TABLE master_employeetype ALTER COLUMN employeetype_id SET DEFAULT nextval('seq006_id')::text;
+-- 039_REC01HR loads after this file and keeps this table (same columns).
+CREATE TABLE IF NOT EXISTS master_placeofbirth (
+    placeofbirth_id bpchar PRIMARY KEY,
+    company_id bpchar,
+    placeofbirth_name varchar,
+    placeofbirth_description varchar,
+    placeofbirth_createby varchar,
+    placeofbirth_createdate datetime,
+    placeofbirth_modifyby varchar,
+    placeofbirth_modifydate datetime
+);
+ALTER TABLE master_placeofbirth ALTER COLUMN placeofbirth_id SET DEFAULT nextval('seq006_id')::text;
+
+-- The list views (DataFillPage), each ordered for paging.
+CREATE OR REPLACE VIEW gcMstAbsencePeriod_SelectWS AS SELECT * FROM master_absenceperiod ORDER BY absenceperiod_id;
+CREATE OR REPLACE VIEW gcMstAllowance_SelectWS AS SELECT * FROM master_allowance ORDER BY allowance_id;
+CREATE OR REPLACE VIEW gcMstArea_SelectWS AS SELECT * FROM master_area ORDER BY area_id;
+CREATE OR REPLACE VIEW gcMstDepartment_SelectWS AS SELECT * FROM master_department ORDER BY department_id;
+CREATE OR REPLACE VIEW gcMstDivision_SelectWS AS SELECT * FROM master_division ORDER BY division_id;
+CREATE OR REPLACE VIEW gcMstEmployeetype_SelectWS AS SELECT * FROM master_employeetype ORDER BY employeetype_id;
+CREATE OR REPLACE VIEW gcMstGrade_SelectWS AS SELECT * FROM master_grade ORDER BY grade_id;
+CREATE OR REPLACE VIEW gcMstLocation_SelectWS AS SELECT * FROM master_location ORDER BY location_id;
+CREATE OR REPLACE VIEW gcMstOvertime_SelectWS AS SELECT * FROM master_overtime ORDER BY overtime_id;
+CREATE OR REPLACE VIEW gcMstPkp_SelectWS AS SELECT * FROM master_pkp ORDER BY pkp_id;
+CREATE OR REPLACE VIEW gcMstPlaceofbirth_SelectWS AS SELECT * FROM master_placeofbirth ORDER BY placeofbirth_id;
+CREATE OR REPLACE VIEW gcMstPtkp_SelectWS AS SELECT * FROM master_ptkp ORDER BY ptkp_id;
+CREATE OR REPLACE VIEW gcMstRace_SelectWS AS SELECT * FROM master_race ORDER BY race_id;
+CREATE OR REPLACE VIEW gcMstSalaryperiod_SelectWS AS SELECT * FROM master_salaryperiod ORDER BY salaryperiod_id;
+CREATE OR REPLACE VIEW gcMstShift_SelectWS AS SELECT * FROM master_shift ORDER BY shift_id;
+CREATE OR REPLACE VIEW gcMstThr_SelectWS AS SELECT * FROM master_thr ORDER BY thr_id;
+CREATE OR REPLACE VIEW gcMstTraining_SelectWS AS SELECT * FROM master_trainingtype ORDER BY trainingtype_id;
+CREATE OR REPLACE VIEW gcMstUmr_SelectWS AS SELECT * FROM master_umr ORDER BY umr_id;
+CREATE OR REPLACE VIEW gcMstWorkschemamonth_SelectWS AS SELECT * FROM master_workschemamonth ORDER BY workschemamonth_id;
+-- PKWT: the contract periods with the employee's name and organisation.
+CREATE OR REPLACE VIEW empMstEmployeepkwt_Select AS
+    SELECT p.employee_id, e.employee_name, e.employee_personalid, p.employee_periode1, p.employee_periode2, p.tipe_mail,
+           v.division_name, d.department_name, u.unit_name, o.office_name, c.company_name,
+           p.employee_createby, p.employee_createdate, p.employee_modifyby, p.employee_modifydate
+    FROM master_employeepkwt p JOIN master_employee e ON e.employee_id = p.employee_id
+    LEFT JOIN master_division v ON v.division_id = e.division_id LEFT JOIN master_department d ON d.department_id = e.department_id
+    LEFT JOIN master_unit u ON u.unit_id = e.unit_id LEFT JOIN master_office o ON o.office_id = e.office_id
+    LEFT JOIN master_company c ON c.company_id = e.company_id;
+-- The screen's criteria name the employee table as a.
+CREATE OR REPLACE FUNCTION empMstEmployee_Selectpkwt(criteria text) RETURNS SETOF empMstEmployeepkwt_Select
+    LANGUAGE plpgsql STABLE AS $$
+BEGIN
+    RETURN QUERY EXECUTE 'SELECT s.* FROM empMstEmployeepkwt_Select s JOIN master_employee a ON a.employee_id = s.employee_id'
+        || CASE WHEN coalesce(trim(criteria), '') = '' THEN '' ELSE ' WHERE ' || criteria END || ' ORDER BY s.employee_id';
+END $$;
+
+INSERT INTO master_absenceperiod (absenceperiod_id, absenceperiod_year, absenceperiod_start, absenceperiod_end, company_id) VALUES
+    ('1', '2024', '21', '20', 'C01'), ('2', '2025', '21', '20', 'C01') ON CONFLICT DO NOTHING;
+INSERT INTO master_allowance (allowance_id, allowance_name, allowance_description, allowance_amount, allowance_isdaily, company_id) VALUES
+    ('1', 'Transport', 'Tunjangan transport', 25000, true, 'C01'), ('2', 'Makan', 'Uang makan', 30000, true, 'C01') ON CONFLICT DO NOTHING;
+INSERT INTO master_area (area_id, area_name, area_description, company_id) VALUES
+    ('1', 'Jabodetabek', 'Jakarta dan sekitarnya', 'C01'), ('2', 'Jawa Barat', 'Bandung', 'C01') ON CONFLICT DO NOTHING;
+INSERT INTO master_location (location_id, location_name, location_description, location_code, location_kpp, company_id) VALUES
+    ('1', 'Kantor Pusat', 'Jakarta', 'JKT', 'KPP Jakarta', 'C01') ON CONFLICT DO NOTHING;
+INSERT INTO master_overtime (overtime_id, overtime_name, overtime_description, overtime_hour1, overtime_hour2) VALUES
+    ('1', 'Hari kerja', 'Lembur hari kerja', 1.5, 2) ON CONFLICT DO NOTHING;
+INSERT INTO master_overtimedetail (overtimedetail_id, overtime_id, overtimedetail_amount, overtimedetail_constanta, overtimedetail_maximum) VALUES
+    ('1', '1', 10000, 1.5, 4) ON CONFLICT DO NOTHING;
+INSERT INTO master_pkp (pkp_id, pkp_name, pkp_description, pkp_min, pkp_max, pkp_percentage, pkp_amount, company_id) VALUES
+    ('1', 'Lapis 1', 'Sampai 60 juta', 0, 60000000, 5, 0, 'C01') ON CONFLICT DO NOTHING;
+INSERT INTO master_salaryperiod (salaryperiod_id, salaryperiod_tahun, salaryperiod_startdate, salaryperiod_enddate, company_id) VALUES
+    ('1', 2025, 26, 25, 'C01') ON CONFLICT DO NOTHING;
+INSERT INTO master_shift (shift_id, shift_name, shift_description, shift_starttime, shift_endtime, company_id) VALUES
+    ('1', 'Pagi', 'Shift pagi', '07:00:00', '15:00:00', 'C01') ON CONFLICT DO NOTHING;
+INSERT INTO master_thr (thr_id, thr_religion, thr_date, company_id) VALUES ('1', 'Islam', '2025-03-31', 'C01') ON CONFLICT DO NOTHING;
+-- Training types are seeded by 007.
+INSERT INTO master_umr (umr_id, umr_city, umr_year, umr_amount, company_id) VALUES
+    ('1', 'Jakarta', '2025', 5396761, 'C01'), ('2', 'Bandung', '2025', 4482914, 'C01') ON CONFLICT DO NOTHING;
+INSERT INTO master_workschemamonth (workschemamonth_id, workschemamonth_month, workschemamonth_year) VALUES
+    ('1', 1, 2025) ON CONFLICT DO NOTHING;
+INSERT INTO master_employeepkwt (employee_id, employee_periode1, employee_periode2) VALUES
+    ('E0002', '2018-07-16', '2019-07-15') ON CONFLICT DO NOTHING;
+
+INSERT INTO master_program (program_title, program_ns, program_dll, program_instance, program_parameter)
+SELECT t, 'ADM03MSTPKWT', 'ADM03MSTPKWT.dll', i, 'Company=C01;CHANNEL=HR'
+FROM (VALUES ('Master Absence Period', 'uiMstAbsenceperiod'), ('Master Allowance', 'uiMstAllowance'), ('Master Area', 'uiMstArea'),
+             ('Master Department', 'uiMstDepartment'), ('Master Division', 'uiMstDivision'), ('Master Employee Type', 'uiMstEmployeetype'),
+             ('Master Grade', 'uiMstGrade'), ('Master Location', 'uiMstLocation'), ('Master Overtime', 'uiMstOvertime'),
+             ('Master PKP', 'uiMstPkp'), ('Master PKWT', 'uiMstPkwt'), ('Master Place of Birth', 'uiMstPlaceofbirth'),
+             ('Master PTKP', 'uiMstPtkp'), ('Master Race', 'uiMstRace'), ('Master Salary Period', 'uiMstSalaryperiod'),
+             ('Master Shift', 'uiMstShift'), ('Master THR', 'uiMstThr'), ('Master Training Type', 'uiMstTraining'),
+             ('Master UMR', 'uiMstUmr'), ('Master Work Schema', 'uiMstWorkSchemaMonth')) AS p (t, i);

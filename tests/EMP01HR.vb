@@ -1,0 +1,82 @@
+Imports Xunit
+
+''' <summary>012_EMP01HR: uiMstEmployeeShift (013's dlgSelect_EmployeeShift, 021's dlgSelect_Shift), uiMstEmployeeReminder.</summary>
+Public Class EMP01HR
+    Private Shared WithEvents DialogTimer As Timer
+    Private Shared DialogActions As New Queue(Of Func(Of Form, Boolean))
+
+    Private Shared Sub OnDialogs(ParamArray actions() As Func(Of Form, Boolean))
+        For Each a In actions : DialogActions.Enqueue(a) : Next
+        If DialogTimer Is Nothing Then DialogTimer = New Timer With {.Interval = 50} : DialogTimer.Start()
+    End Sub
+
+    Private Shared Sub DialogTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles DialogTimer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If f.Name.StartsWith("dlgSelect_") AndAlso f.Visible AndAlso DialogActions.Count > 0 AndAlso DialogActions.Peek()(f) Then DialogActions.Dequeue()
+        Next
+    End Sub
+
+    ''' <summary>Once the picker is laid out: loads its list, ticks the row whose column holds value, presses OK.</summary>
+    Private Shared Function Pick(ByVal grid As String, ByVal column As String, ByVal value As String) As Func(Of Form, Boolean)
+        Return Function(dlg)
+                   Dim dgv As DataGridView = CType(Member(dlg, grid), DataGridView)
+                   If dgv.Columns.Count = 0 Then Return False ' its Load is still running
+                   Invoke(dlg, "btn_Load_Click", Nothing, EventArgs.Empty)
+                   Dim i As Integer = (From r As DataGridViewRow In dgv.Rows Where CStr(r.Cells(column).Value).Trim = value).First.Index
+                   Invoke(dlg, grid & "_CellClick", dgv, New DataGridViewCellEventArgs(0, i))
+                   Invoke(dlg, "OK_Button_Click", Member(dlg, "OK_Button"), EventArgs.Empty)
+                   Return True
+               End Function
+    End Function
+
+    Private Shared Function Grid(ByVal screen As Form, ByVal name As String) As DataGridView
+        Return CType(Member(screen, name), DataGridView)
+    End Function
+
+    <Fact>
+    Public Sub ShiftRosterIsEnteredSavedListedOpenedAndDeleted()
+        Dim screen As Form = Open("uiMstEmployeeShift")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Month", Sub(c) CType(c, ComboBox).SelectedValue = "7")
+        Enter(screen, "obj_Year", Sub(c) c.Text = "2011")
+        Enter(screen, "DgvMstEmployeeShiftDetil", Sub(c) c.Select())
+        Dim detil As DataGridView = Grid(screen, "DgvMstEmployeeShiftDetil")
+        OnDialogs(Pick("DgvEmployee", "employee_id", "E0001"))
+        Click(screen, "tbtnRowAdd")
+        Assert.Equal("E0001", CStr(detil.Rows(0).Cells("employee_id").Value).Trim)
+        ' The same employee twice is refused.
+        OnDialogs(Pick("DgvEmployee", "employee_id", "E0001"))
+        Answer(DialogResult.OK)
+        Click(screen, "tbtnRowAdd")
+        Assert.Contains("Sudah ada di Periode tersebut", Messages.Single)
+        Assert.Equal(1, detil.Rows.Count)
+        OnDialogs(Pick("DgvShift", "Shift_id", "P"))
+        Invoke(screen, "DgvMstEmployeeShiftDetil_CellClick", detil, New DataGridViewCellEventArgs(detil.Columns("employeeShift_1").Index, 0))
+        Answer(DialogResult.OK)
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal("P", CStr(Query("SELECT employeeshift_1 FROM master_employeeshiftdetil WHERE employeeshift_year = '2011' AND employeeshift_month = '7' AND employee_id = 'E0001'").Rows(0)(0)).Trim)
+
+        Click(screen, "tbtnLoad")
+        Dim list As DataGridView = Grid(screen, "DgvMstEmployeeShift")
+        Dim i As Integer = (From r As DataGridViewRow In list.Rows Where CStr(r.Cells("employeeshift_year").Value).Trim = "2011").First.Index
+        list.CurrentCell = list.Item(1, i)
+        Invoke(screen, "DgvMstEmployee_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(1, i))
+        Assert.Equal("P", CStr(detil.Rows(0).Cells("employeeShift_1").Value).Trim)
+        Answer(DialogResult.Yes, DialogResult.OK)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Query("SELECT * FROM master_employeeshiftdetil WHERE employeeshift_year = '2011'").Rows.Count + Query("SELECT * FROM master_employeeshift WHERE employeeshift_year = '2011'").Rows.Count)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReminderListsContractsEndingSoonAndOpensOne()
+        Dim screen As Form = Open("uiMstEmployeeReminder")
+        Click(screen, "tbtnLoad")
+        Dim list As DataGridView = Grid(screen, "DgvMstEmployeereminder")
+        Assert.Equal({"E0001"}, From r As DataGridViewRow In list.Rows Select CStr(r.Cells("Employee_id").Value).Trim)
+        Click(screen, "tbtnNext")
+        Assert.Equal(0, list.CurrentRow.Index)
+        screen.Close()
+    End Sub
+End Class
