@@ -148,7 +148,7 @@ Public Class dlgMstIteminventorygroupNew
         Dim intCurRow As Integer = Me.DgvMstIteminventorysubtype.CurrentRow.Index
 
         tbl_IteminventorygroupNew.Rows(0).Item("iteminventorysubtype_id") = clsUtil.IsDbNull(Me.DgvMstIteminventorysubtype.Rows(intCurRow).Cells("iteminventorysubtype_id").Value, "")
-        tbl_IteminventorygroupNew.Rows(0).Item("limited") = clsUtil.IsDbNull(Me.DgvMstIteminventorysubtype.Rows(intCurRow).Cells("iteminventorysubtype_isregionlimited").Value, "")
+        tbl_IteminventorygroupNew.Rows(0).Item("limited") = clsUtil.IsDbNull(Me.DgvMstIteminventorysubtype.Rows(intCurRow).Cells("iteminventorysubtype_isregionlimited").Value, False)
 
         ' Pushes the values held by the bound channel and type controls into row 0 before the
         ' changes are accepted.

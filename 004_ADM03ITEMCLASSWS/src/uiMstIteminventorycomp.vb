@@ -1,16 +1,16 @@
 Partial Public Class uiMstIteminventory
     Inherits uiBase
 
-    Friend Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
-    Friend Delegate Sub FormAfterLoadEventHandler()
-    Friend Delegate Sub FormAfterNewEventHandler(ByVal result As Object)
-    Friend Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
-    Friend Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As uiBase.FormSaveResult)
-    Friend Delegate Sub FormBeforeAddRowEventHandler(ByVal result As Object)
-    Friend Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
-    Friend Delegate Sub FormBeforeNewEventHandler(ByRef result As Object)
-    Friend Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
-    Friend Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterLoadEventHandler()
+    Public Delegate Sub FormAfterNewEventHandler(ByVal result As Object)
+    Public Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As uiBase.FormSaveResult)
+    Public Delegate Sub FormBeforeAddRowEventHandler(ByVal result As Object)
+    Public Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeNewEventHandler(ByRef result As Object)
+    Public Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
 
     Private Sub obj_Iteminventory_buypricedefault_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles obj_Iteminventory_buypricedefault.TextChanged
 

@@ -1535,7 +1535,7 @@ Public Class uiMstIteminventorygroup
 
                     ' Rows that are not read-only return to white once their subgroup id is
                     ' filled.
-                    If DgvMstIteminventorysubgroup.Rows(line_i).Cells(line_i).ReadOnly = False Then
+                    If DgvMstIteminventorysubgroup.Rows(line_i).Cells("iteminventorysubgroup_id").ReadOnly = False Then
                         DgvMstIteminventorysubgroup.Rows(line_i).DefaultCellStyle.BackColor = Color.White
                     End If
 

@@ -752,8 +752,8 @@ Public Class uiMstIteminventorysubgroup
                 Answer = MessageBox.Show(Message, mUiName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Select Case Answer
 
-                    ' The Yes branch accepts the Temp changes and copies the row into the list
-                    ' table. No web service call is made in this method.
+                    ' The Yes branch saves the Temp changes and copies the row into the list
+                    ' table.
                     Case DialogResult.Yes
                         RaiseEvent FormBeforeSave(newid)
                         Try
@@ -764,6 +764,7 @@ Public Class uiMstIteminventorysubgroup
                             If Not tblChanges Is Nothing Then
                                 dsChanges.Tables.Add(tblChanges)
                                 dsChanges.Tables(dsChanges.Tables.Count - 1).TableName = "tbl_MstIteminventorysubgroup_Temp"
+                                If Not wsDataset.uiMstIteminventorysubgroup_Save(newid, dsChanges, _CHANNEL, UserName) Then Throw New Exception("Cannot Save Data")
                                 tbl_MstIteminventorysubgroup_Temp.AcceptChanges()
                             End If
 
