@@ -358,7 +358,8 @@ CREATE TABLE IF NOT EXISTS master_strukturunit (
     rowid varchar
 );
 CREATE OR REPLACE VIEW adm03_MstStrukturunit_SelectComboDefault AS
-    SELECT strukturunit_id, strukturunit_name, strukturunit_parent, strukturunit_isgroup, strukturunit_isdisabled
+    SELECT strukturunit_id, strukturunit_name, strukturunit_parent, strukturunit_isgroup::int AS strukturunit_isgroup,
+           strukturunit_isdisabled
     FROM master_strukturunit;
 
 INSERT INTO master_region (region_id, region_name, region_nameshort) VALUES ('R01', 'Jakarta', 'JKT')

@@ -131,8 +131,7 @@ CREATE OR REPLACE VIEW bgt03_MstProjectTemplate_Select AS
 CREATE OR REPLACE VIEW bgt03_RptBudget_Select AS
     SELECT project_id, project_name, project_path, project_idr, 0::numeric AS actualspk, 0::numeric AS actualpayment
     FROM master_project ORDER BY project_path;
-CREATE OR REPLACE VIEW adm03_MstStrukturunit_Select AS
-    SELECT strukturunit_id, strukturunit_name FROM master_strukturunit ORDER BY strukturunit_id;
+-- adm03_MstStrukturunit_Select: 008 creates it.
 -- Currencies the user may use: every enabled currency for every user.
 CREATE OR REPLACE VIEW adm03_MstCurrency_Select AS
     SELECT c.currency_id, c.currency_name, u.username FROM master_currency c CROSS JOIN master_user u

@@ -492,7 +492,7 @@ New_Exit:
 
                 For iRow = 0 To tbl_MstBranchregion.Rows.Count - 1
                     If tbl_MstBranchregion.Rows(iRow).RowState = DataRowState.Added Then
-                        tbl_MstBranchregion.Rows(iRow).Item("strukturunit_id") = xField_PK_Value
+                        tbl_MstBranchregion.Rows(iRow).Item("branch_id") = xField_PK_Value
                     End If
                 Next
                 If tbl_MstBranchregion IsNot Nothing Then
@@ -911,7 +911,7 @@ New_Exit:
                             End If
                             For iRow = 0 To tbl_MstBranchregion.Rows.Count - 1
                                 If tbl_MstBranchregion.Rows(iRow).RowState = DataRowState.Added Then
-                                    tbl_MstBranchregion.Rows(iRow).Item("strukturunit_id") = xField_PK_Value
+                                    tbl_MstBranchregion.Rows(iRow).Item("branch_id") = xField_PK_Value
                                 End If
                             Next
                             If tbl_MstBranchregion IsNot Nothing Then

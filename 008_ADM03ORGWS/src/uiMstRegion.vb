@@ -1255,7 +1255,7 @@ Public Class uiMstRegion
     Private Sub uiMstRegion_FormBeforeOpenRow(ByRef id As Object) Handles Me.FormBeforeOpenRow
         ' Opening a record also admits the region_id=0 entry, which the new-record list leaves
         ' out.
-        Me.DataFillFromCache(Me.tbl_MstRegion_parent, "adm03_MstRegion_SelectComboDefault", "region_id=0 OR region_isgroup=1")
+        Me.DataFillFromCache(Me.tbl_MstRegion_parent, "adm03_MstRegion_SelectComboDefault", "region_id='0' OR region_isgroup=1")
         Me.ComboLink(Me.obj_Region_parent, "region_id", "region_name", Me.tbl_MstRegion_parent, True)
     End Sub
     ''' <summary>

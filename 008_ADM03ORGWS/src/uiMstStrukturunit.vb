@@ -9,6 +9,8 @@ Option Explicit On
 Imports C1.C1Zip
 Imports System.IO
 Imports System.Data.SqlClient
+Imports ADM03ORGWS.clsDataset
+Imports ADM03ORGWS.clsUtil
 
 #End Region
 
@@ -356,7 +358,7 @@ Public Class uiMstStrukturunit
         obj_Strukturunit_createdate.DataBindings.Add(New Binding("Text", tbl_MstStrukturunit_Temp, "strukturunit_createdate"))
         obj_Strukturunit_modifyby.DataBindings.Add(New Binding("Text", tbl_MstStrukturunit_Temp, "strukturunit_modifyby"))
         obj_Strukturunit_modifydate.DataBindings.Add(New Binding("Text", tbl_MstStrukturunit_Temp, "strukturunit_modifydate"))
-        obj_Strukturunitlevel_id.DataBindings.Add(New Binding("SelectedValue", tbl_MstStrukturunit_Temp, "strukturlevel_id"))
+        obj_Strukturunitlevel_id.DataBindings.Add(New Binding("SelectedValue", tbl_MstStrukturunit_Temp, "strukturunitlevel_id"))
         obj_Strukturunitcostcenter_id.DataBindings.Add(New Binding("SelectedValue", tbl_MstStrukturunit_Temp, "strukturunitcostcenter_id"))
 
 

@@ -1,6 +1,5 @@
 Public Class dlgSelect_EmployeeShift
 
-    Private mDataFiller As clsDataFiller
     Dim tbl_Employee As DataTable = clsDataset.CreateTblMstEmployee
     Dim tbl_Employee_temp As DataTable = clsDataset.CreateTblMstEmployee
     Private mRequirement As String

@@ -175,6 +175,7 @@ Partial Public Class uiTrnPayroll
                 End If
 
                 If ErrSaving = FormSaveResult.SaveSuccess Then
+                    tbl_TrnPayrollDetil.AcceptChanges()
                     MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
@@ -193,7 +194,7 @@ Partial Public Class uiTrnPayroll
         RaiseEvent FormAfterSave(MonthPayroll, ErrSaving)
 
 		Me.Cursor = Cursors.Arrow
-
+        Return ErrSaving <> FormSaveResult.SaveError
 	End Function
 
 	Private Function uiTrnPayroll_SaveMaster(ByRef dbConn As OleDbConnection, ByRef dbTrans As OleDbTransaction, ByRef employee_id As Object, ByVal objTbl As DataTable, ByVal MasterDataState As DataRowState) As Boolean

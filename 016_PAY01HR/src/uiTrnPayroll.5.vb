@@ -5,15 +5,15 @@ Imports C1.Win.C1FlexGrid
 Partial Public Class uiTrnPayroll
     Inherits uiBase
 
-    Private Delegate Sub FormBeforeNewEventHandler()
-    Private Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
-    Private Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
-    Private Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
-    Private Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeNewEventHandler()
+    Public Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
 
 
-    Private Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
-    Private Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As FormSaveResult)
+    Public Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As FormSaveResult)
 
     'Validate Data Size
 
@@ -65,6 +65,7 @@ Partial Public Class uiTrnPayroll
             If tbl_TrnPayroll_Temp_Changes IsNot Nothing Or tbl_TrnPayrollDetil_Changes IsNot Nothing Then
                 Select Case MessageBox.Show(Message, mUiName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                     Case Windows.Forms.DialogResult.Yes
+                        Return uiTrnPayroll_Save()
                         ' Raised before the transaction begins, so handlers run even if the save
                         ' later fails.
                         RaiseEvent FormBeforeSave(employee_id)

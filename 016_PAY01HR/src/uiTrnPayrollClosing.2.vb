@@ -237,8 +237,8 @@ Partial Class uiTrnPayrollClosing
         Me.DgvTrnPayrollPostingDetil.Anchor += AnchorStyles.Top
         Me.DgvTrnPayrollPostingDetil.Anchor += AnchorStyles.Right
         Me.DgvTrnPayrollPostingDetil.Anchor += AnchorStyles.Left
-        ' This line requires ftabMain to have at least two tab pages.
-        ftabMain.TabPages(1).BackColor = Color.Gainsboro
+        ' Load leaves ftabMain with the list page only.
+        If ftabMain.TabPages.Count > 1 Then ftabMain.TabPages(1).BackColor = Color.Gainsboro
         Me.PnlDfSearch.Dock = DockStyle.Top
         Me.PnlDfSearch.Visible = False
         Me.PnlDfMain.Dock = DockStyle.Fill

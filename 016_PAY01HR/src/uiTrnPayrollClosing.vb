@@ -34,6 +34,7 @@ Partial Public Class uiTrnPayrollClosing
 #Region " Control Declaration "
 
     Private Const mUiName As String = "PAYROLL CLOSING"
+    Private Const vbEmptyStr As String = ""
     ''' <summary>
     ''' Being a constant, changing whether saves ask for confirmation means a rebuild.
     ''' </summary>

@@ -281,8 +281,8 @@ Partial Public Class uiTrnPayrollPosting
         DgvTrnPayrollPostingDetil.Anchor += AnchorStyles.Right
         DgvTrnPayrollPostingDetil.Anchor += AnchorStyles.Left
 
-        ' This assumes ftabMain has at least two tab pages.
-        Me.ftabMain.TabPages(1).BackColor = Color.Gainsboro
+        ' Load leaves ftabMain with the list page only.
+        If Me.ftabMain.TabPages.Count > 1 Then Me.ftabMain.TabPages(1).BackColor = Color.Gainsboro
         PnlDfSearch.Dock = DockStyle.Top
         PnlDfSearch.Visible = False
         PnlDfMain.Dock = DockStyle.Fill

@@ -120,7 +120,7 @@ Partial Public Class uiTrnPayrollPosting
 
         filter = ""
         filter = " department_id = '" + DepID + "'"
-        DataFillPage(tbl_TrnPayrollEmployee, "payemployeesalary_load", month, year, DepID, "")
+        DataFillPage(tbl_TrnPayrollEmployee, "payemployeesalary_load", filter & " and payroll_month = '" & month & "' and payroll_year = '" & year & "'", 1, Page, _CHANNEL)
         DgvTrnPayrollPosting.DataSource = tbl_TrnPayrollEmployee
         View = tbl_TrnPayrollEmployee.DefaultView
         Dim i As Integer

@@ -10,7 +10,6 @@ Imports Microsoft.Reporting.WinForms
 Public Class dlgSelect_Shift
     Inherits dlgBase
     Private CloseButtonIsPressed As Boolean
-    Private mDataFiller As clsDataFiller
     Private tbl_Shift As DataTable = clsDataset.CreateTblMstShift()
     Private tbl_Shift_temp As DataTable = clsDataset.CreateTblMstShift()
     Private mRequirement As String

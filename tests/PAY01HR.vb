@@ -1,0 +1,112 @@
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>016_PAY01HR and 037_PAY01HRALL: payroll periods, posting, unposting, closing, posting a month.</summary>
+Public Class PAY01HR
+    Private Shared Function Tree(ByVal screen As Form) As C1.Win.C1FlexGrid.C1FlexGrid
+        Return CType(Member(screen, "DgvMstProject"), C1.Win.C1FlexGrid.C1FlexGrid)
+    End Function
+
+    ''' <summary>Clicks the button in column col of the tree row whose columns hold the values (column -> value).</summary>
+    Private Shared Sub ClickNode(ByVal screen As Form, ByVal col As Integer, ByVal ParamArray match() As Object)
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Tree(screen)
+        For r As Integer = 1 To grid.Rows.Count - 1
+            Dim hit As Boolean = True
+            For i As Integer = 0 To match.Length - 1 Step 2
+                hit = hit AndAlso Convert.ToString(grid.Item(r, CInt(match(i)))).Trim() = CStr(match(i + 1))
+            Next
+            If hit Then
+                Dim args As Object = Activator.CreateInstance(GetType(C1.Win.C1FlexGrid.RowColEventArgs), BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {r, col}, Nothing)
+                Invoke(screen, "DgvMstProject_CellButtonClick", grid, args)
+                Return
+            End If
+        Next
+        Throw New Exception("no tree row")
+    End Sub
+
+    Private Shared Function Posted(ByVal year As String, ByVal month As String, ByVal dept As String) As Boolean
+        Return CBool(Query("SELECT isposted FROM trn_payroll WHERE payroll_year = ? AND payroll_month = ? AND department_id = ?", year, month, dept).Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub NewPeriodGetsALinePerDepartmentAndIsSaved()
+        Dim screen As Form = Open("uiTrnPayroll")
+        Click(screen, "tbtnLoad")
+        Assert.Contains(CType(Member(screen, "tbl_TrnPayroll"), DataTable).Rows.Cast(Of DataRow), Function(r) r("payroll_year").ToString = "2024" AndAlso r("payroll_month").ToString = "12")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Year", Sub(c) c.Text = "2026")
+        Enter(screen, "obj_Month", Sub(c) CType(c, ComboBox).SelectedValue = "5")
+        Enter(screen, "obj_generate", Sub(c) CType(c, Button).PerformClick())
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim rows As DataTable = Query("SELECT payroll_id, department_id FROM trn_payroll WHERE payroll_year = '2026' AND payroll_month = '5' ORDER BY department_id")
+        Assert.Equal({"DEP1", "DEP2"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("department_id").ToString.Trim).ToArray)
+        Assert.Equal(2026051000L, CLng(rows.Rows(0)("payroll_id")))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PostingADepartmentStoresItsEmployeesAmounts()
+        Dim screen As Form = Open("uiTrnPayrollPosting")
+        Click(screen, "tbtnLoad")
+        Answer()
+        ClickNode(screen, 6, 3, "DEP1", 7, "2024", 8, "12")
+        Assert.Equal("Payroll has been POSTING", Messages.Single)
+        Assert.True(Posted("2024", "12", "DEP1"))
+        Assert.Equal(5000000D, CDec(Query("SELECT payrollposting_amount FROM trn_payrollposting WHERE payroll_year = '2024' AND payroll_month = '12' AND employee_id = 'E0001' AND component_id = 1").Rows(0)(0)))
+        ClickNode(screen, 0, 3, "DEP1", 7, "2024", 8, "12")
+        Assert.Equal("E0001", Tree(screen).Item(ClickRow(screen, "E0001"), 10).ToString.Trim)
+        screen.Close()
+    End Sub
+
+    Private Shared Function ClickRow(ByVal screen As Form, ByVal employee As String) As Integer
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Tree(screen)
+        For r As Integer = 1 To grid.Rows.Count - 1
+            If Convert.ToString(grid.Item(r, 10)).Trim = employee Then Return r
+        Next
+        Return 0
+    End Function
+
+    <Fact>
+    Public Sub UnpostingAPostedDepartmentUndoesIt()
+        Dim screen As Form = Open("uiTrnPayrollUnposting")
+        Click(screen, "tbtnLoad")
+        Answer()
+        ClickNode(screen, 6, 3, "DEP2", 7, "2025", 8, "1")
+        Assert.Equal("Payroll has been UNPOSTING", Messages.Single)
+        Assert.False(Posted("2025", "1", "DEP2"))
+        Assert.Equal(0L, CLng(Query("SELECT count(*) FROM trn_payrollposting WHERE payroll_year = '2025' AND payroll_month = '1' AND department_id = 'DEP2'").Rows(0)(0)))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAMonthMarksItClosed()
+        Dim screen As Form = Open("uiTrnPayrollClosing")
+        Click(screen, "tbtnLoad")
+        Answer()
+        ClickNode(screen, 5, 2, "6", 3, "2023")
+        Assert.True(CBool(Query("SELECT payrollclosing_isclosed FROM trn_payrollclosing WHERE payrollclosing_year = '2023' AND payrollclosing_month = '6'").Rows(0)(0)))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PostingAllPostsEveryEmployeeAfterAClosedMonthOnly()
+        Dim screen As Form = Open("uiTrnPayrollPostingAll")
+        CType(Member(screen, "obj_Year"), ComboBox).Text = "2025"
+        CType(Member(screen, "obj_Month"), ComboBox).SelectedValue = "3"
+        Answer()
+        Invoke(screen, "obj_generate_Click", Nothing, EventArgs.Empty)
+        Assert.Contains(Messages, Function(m) m.Contains("belum Closing"))
+        Assert.Equal(0L, CLng(Query("SELECT count(*) FROM trn_payrollposting WHERE payroll_year = '2025' AND payroll_month = '3'").Rows(0)(0)))
+        CType(Member(screen, "obj_Month"), ComboBox).SelectedValue = "2"
+        Answer()
+        Invoke(screen, "obj_generate_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("Payroll has been Posting", Messages.Last)
+        Assert.Equal(5000000D, CDec(Query("SELECT payrollposting_amount FROM trn_payrollposting WHERE payroll_year = '2025' AND payroll_month = '2' AND employee_id = 'E0001' AND component_id = 1").Rows(0)(0)))
+        Answer()
+        Invoke(screen, "obj_generate_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("Data sudah Posting", Messages.First.Trim)
+        screen.Close()
+    End Sub
+End Class
