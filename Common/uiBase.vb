@@ -78,7 +78,7 @@ Partial Public Class uiBase
         While TypeOf active Is ContainerControl AndAlso CType(active, ContainerControl).ActiveControl IsNot Nothing
             active = CType(active, ContainerControl).ActiveControl
         End While
-        WriteChangedValues(Me, active)
+        If active IsNot Nothing Then WriteChangedValues(active)
         Select Case CType(sender, ToolStripItem).Name
             Case "tbtnNew" : btnNew_Click()
             Case "tbtnSave" : btnSave_Click()
@@ -100,8 +100,6 @@ Partial Public Class uiBase
     ''' <summary>
     ''' Mono's BindingNavigator resets its position and count items on every move click when it
     ''' has no BindingSource; the screens page with their own handlers, so those roles are cleared.
-    ''' </summary>
-    ''' <summary>
     ''' Mono's DataGridView also generates the bound table's columns again when a screen clears them
     ''' to lay out its own, so grids stop generating while Load runs; a grid left with no columns
     ''' generates them again afterwards.
@@ -132,25 +130,20 @@ Partial Public Class uiBase
         Next
     End Sub
 
-    Private Sub WriteChangedValues(ByVal parent As Control, ByVal active As Control)
-        For Each c As Control In parent.Controls
-            If c Is active Then
-                For Each b As Binding In c.DataBindings
-                    If b.BindingManagerBase Is Nothing OrElse b.BindingManagerBase.Position < 0 OrElse b.BindingManagerBase.Count = 0 Then Continue For
-                    Dim view As DataRowView = TryCast(b.BindingManagerBase.Current, DataRowView)
-                    If view Is Nothing Then Continue For
-                    Dim data As Object = view(b.BindingMemberInfo.BindingField)
-                    Dim shown As String = Convert.ToString(CallByName(c, b.PropertyName, CallType.Get))
-                    Dim stored As String = If(b.FormattingEnabled AndAlso b.FormatString <> "" AndAlso TypeOf data Is IFormattable, _
-                                              CType(data, IFormattable).ToString(b.FormatString, Nothing), Convert.ToString(data))
-                    ' A value that does not parse stays out of the record, as .NET's binding does.
-                    Try
-                        If shown <> stored Then b.WriteValue()
-                    Catch ex As Exception
-                    End Try
-                Next
-            End If
-            WriteChangedValues(c, active)
+    Private Sub WriteChangedValues(ByVal c As Control)
+        For Each b As Binding In c.DataBindings
+            If b.BindingManagerBase Is Nothing OrElse b.BindingManagerBase.Position < 0 OrElse b.BindingManagerBase.Count = 0 Then Continue For
+            Dim view As DataRowView = TryCast(b.BindingManagerBase.Current, DataRowView)
+            If view Is Nothing Then Continue For
+            Dim data As Object = view(b.BindingMemberInfo.BindingField)
+            Dim shown As String = Convert.ToString(CallByName(c, b.PropertyName, CallType.Get))
+            Dim stored As String = If(b.FormattingEnabled AndAlso b.FormatString <> "" AndAlso TypeOf data Is IFormattable, _
+                                      CType(data, IFormattable).ToString(b.FormatString, Nothing), Convert.ToString(data))
+            ' A value that does not parse stays out of the record, as .NET's binding does.
+            Try
+                If shown <> stored Then b.WriteValue()
+            Catch ex As Exception
+            End Try
         Next
     End Sub
 
