@@ -61,6 +61,7 @@ Public Class clsThread_OpenRowPKP
                     Thread.CurrentThread.Abort()
                 End If
             End Try
+            Exit While
         End While
     End Sub
 

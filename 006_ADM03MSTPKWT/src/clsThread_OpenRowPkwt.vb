@@ -61,6 +61,7 @@ Public Class clsThread_OpenRowPkwt
                     Thread.CurrentThread.Abort()
                 End If
             End Try
+            Exit While
         End While
     End Sub
 

@@ -64,6 +64,7 @@ Public Class clsThread_OpenRowWorkSchemaMonth
                     Thread.CurrentThread.Abort()
                 End If
             End Try
+            Exit While
         End While
     End Sub
 

@@ -150,6 +150,7 @@ Public Class clsThread
                 ' one clsThread serves one request.
                 If Thread.CurrentThread.IsAlive = True Then Thread.CurrentThread.Abort()
             End Try
+            Exit While
         End While
     End Sub
 
@@ -171,6 +172,7 @@ Public Class clsThread
             Finally
                 If Thread.CurrentThread.IsAlive = True Then Thread.CurrentThread.Abort()
             End Try
+            Exit While
         End While
     End Sub
 
@@ -190,6 +192,7 @@ Public Class clsThread
             Finally
                 If Thread.CurrentThread.IsAlive = True Then Thread.CurrentThread.Abort()
             End Try
+            Exit While
         End While
     End Sub
 
@@ -255,6 +258,7 @@ Public Class clsThread_OpenRowEmployee
             Finally
                 If Thread.CurrentThread.IsAlive = True Then Thread.CurrentThread.Abort()
             End Try
+            Exit While
         End While
     End Sub
 End Class
@@ -318,6 +322,7 @@ Public Class clsThread_OpenRowEmployeeExit
             Finally
                 If Thread.CurrentThread.IsAlive = True Then Thread.CurrentThread.Abort()
             End Try
+            Exit While
         End While
     End Sub
 End Class
@@ -380,6 +385,7 @@ Public Class clsThread_OpenRowEmployeeSalary
             Finally
                 If Thread.CurrentThread.IsAlive = True Then Thread.CurrentThread.Abort()
             End Try
+            Exit While
         End While
     End Sub
 End Class
@@ -441,6 +447,7 @@ Public Class clsThread_OpenRowEmployeeTraining
             Finally
                 If Thread.CurrentThread.IsAlive = True Then Thread.CurrentThread.Abort()
             End Try
+            Exit While
         End While
     End Sub
 End Class
@@ -508,6 +515,7 @@ Public Class clsThread_OpenRowEmployeeShift
             Finally
                 If Thread.CurrentThread.IsAlive = True Then Thread.CurrentThread.Abort()
             End Try
+            Exit While
         End While
     End Sub
 End Class
@@ -573,6 +581,7 @@ Public Class clsThread_OpenRowReminder
             Finally
                 If Thread.CurrentThread.IsAlive = True Then Thread.CurrentThread.Abort()
             End Try
+            Exit While
         End While
     End Sub
 End Class

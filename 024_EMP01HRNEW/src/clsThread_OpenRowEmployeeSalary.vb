@@ -55,6 +55,7 @@ Public Class clsThread_OpenRowEmployeeSalary
             Finally
                 If Thread.CurrentThread.IsAlive = True Then Thread.CurrentThread.Abort()
             End Try
+            Exit While
         End While
     End Sub
 End Class

@@ -288,6 +288,7 @@ Public Class clsThread
                     Threading.Thread.CurrentThread.Abort()
                 End If
             End Try
+            Exit While
         End While
     End Sub
     ''' <summary>
@@ -319,6 +320,7 @@ Public Class clsThread
                     Threading.Thread.CurrentThread.Abort()
                 End If
             End Try
+            Exit While
         End While
     End Sub
 
