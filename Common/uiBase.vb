@@ -11,6 +11,12 @@ Partial Public Class uiBase
         Nochanges
     End Enum
 
+    ''' <summary>The tabs of a list/data screen once its disabled tab is removed.</summary>
+    Public Enum TabPageType
+        TabPageList = 0
+        TabPageData = 1
+    End Enum
+
     Public Property DSN As String = ""
     Public Property UserName As String = ""
     Public Property UserNameweb As String = ""
@@ -238,6 +244,12 @@ Partial Public Class uiBase
         Dim found() As DataRow = tbl_MstSetting.Select("setting_id = '" & Replace(setting_id, "'", "''") & "'")
         If found.Length = 0 Then Return ""
         Return found(0)("setting_value").ToString
+    End Function
+
+    ''' <summary>value_if_null for Nothing or DBNull, else the value itself.</summary>
+    Public Function IsDbNull(ByVal value As Object, ByVal value_if_null As Object) As Object
+        If value Is Nothing OrElse value Is DBNull.Value Then Return value_if_null
+        Return value
     End Function
 #End Region
 

@@ -110,3 +110,7 @@ INSERT INTO master_program (program_title, program_ns, program_dll, program_inst
     ('Payroll Unposting', 'PAY01HR', 'PAY01HR.dll', 'uiTrnPayrollUnposting', 'Company=C01;CHANNEL=HR'),
     ('Payroll Closing', 'PAY01HR', 'PAY01HR.dll', 'uiTrnPayrollClosing', 'Company=C01;CHANNEL=HR'),
     ('Payroll Posting All', 'PAY01HRALL', 'PAY01HRALL.dll', 'uiTrnPayrollPostingAll', 'Company=C01;CHANNEL=HR');
+
+-- January 2024 of DEP1 is posted (002's attendance and incentive screens refuse changes to it).
+INSERT INTO trn_payroll (payroll_id, payroll_year, payroll_month, department_id, isposted)
+VALUES (2024011000, '2024', '1', 'DEP1', true) ON CONFLICT DO NOTHING;

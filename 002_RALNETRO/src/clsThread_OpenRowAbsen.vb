@@ -49,25 +49,16 @@ Public Class clsThread_OpenRowAbsen
 
     Public Sub StartThreadOpenRowMaster()
 
-        ' Runs once. The Finally aborts this thread after the first pass, whether the call
-        ' succeeded or failed.
-        While (1)
-            Try
-                wsDataset.uiMstAbsen_OpenRowHeader(ds, ID, musername, musername, mpassword)
-                m_MainWindow.receiveThread(ds, True, True)
-                Thread.Sleep(1000)
-            Catch ex As Exception
-                MessageBox.Show(ex.Message())
-                ' The screen is called back the same way on failure as on success.
-                m_MainWindow.receiveThread(ds, True, True)
-            Finally
-
-                If Thread.CurrentThread.IsAlive Then
-                    Thread.CurrentThread.Abort()
-                End If
-            End Try
-
-        End While
+        ' Runs once. (A loop ended by Thread.CurrentThread.Abort() in its Finally ran forever under
+        ' Mono, which defers an abort raised inside a Finally block.)
+        Try
+            wsDataset.uiMstAbsen_OpenRowHeader(ds, ID, musername, musername, mpassword)
+            m_MainWindow.receiveThread(ds, True, True)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message())
+            ' The screen is called back the same way on failure as on success.
+            m_MainWindow.receiveThread(ds, True, True)
+        End Try
     End Sub
 
 

@@ -119,7 +119,7 @@ Partial Public Class uiMstEmployeeabsen
 
         ' Lookup by column name ignores case, so this matches the column created as
         ' "employee_personalid".
-        objDgv.Columns("Employee_personalid").Visible = False
+        objDgv.Columns("employee_personalid").Visible = False
         ' The audit columns are hidden rather than left out, so their fields stay bound to each
         ' row without being shown.
         objDgv.Columns("absen_createby").Visible = False

@@ -1,3 +1,4 @@
+Imports RALNETRO.clsUtil
 Partial Public Class uiMstEmployeeabsen
     Inherits uiBase
 
@@ -47,8 +48,8 @@ Partial Public Class uiMstEmployeeabsen
 
         tbl_MstEmployee_Temp.Clear()
         tbl_MstAbsen.Clear()
-        tbl_MstAbsen = CreateTblMstAbsen()
-        tbl_MstAbsen.Columns("employee_id").DefaultValue = 0
+        tbl_MstAbsen = clsDataset.CreateTblMstAbsen()
+        tbl_MstAbsen.Columns("employee_personalid").DefaultValue = 0
         DgvMstabsen.DataSource = tbl_MstAbsen
         Me.BindingContext(tbl_MstEmployee_Temp).EndCurrentEdit()
         Try
@@ -280,6 +281,7 @@ Partial Public Class uiMstEmployeeabsen
                             tbl_MstAbsen.Rows(j)("employee_personalid") = KeyValue
                         End If
                     Next
+                    dttbl_MstabsenTemp = tbl_MstAbsen.GetChanges()
                     ds.Tables.Add(dttbl_MstabsenTemp)
 
                     ds.Tables(ds.Tables.Count - 1).TableName = "tbl_MstAbsen_Temp"

@@ -148,6 +148,29 @@ Partial Public Class uiMstEmployeeabsen
         Me.Cursor = Cursors.Arrow
         Return True
     End Function
+    ''' <summary>
+    ''' Loads the employee header through the open-row worker and waits for it, then shows it in
+    ''' the header boxes bound to tbl_MstEmployee_Temp.
+    ''' </summary>
+    Private Function uiMstAbsen_OpenRowMaster(ByVal company_id As String, ByVal employee_id As String, ByVal dbConn As OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowAbsen(employee_id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        tbl_MstEmployee_Temp.Clear()
+        For Each row As DataRow In mdataset.Tables("tbl_MstEmployee").Rows
+            tbl_MstEmployee_Temp.ImportRow(row)
+        Next
+        tbl_MstEmployee_Temp.AcceptChanges()
+        CType(BindingContext(tbl_MstEmployee_Temp), CurrencyManager).Refresh()
+        tbl_MstEmployee_Temp_Size = GetDataTableSize(tbl_MstEmployee_Temp)
+        Return True
+    End Function
     Private Function uiMstAbsen_OpenRowDetil(ByVal employee_personalid As String, ByVal dbConn As OleDbConnection) As Boolean
         Dim ds As New DataSet
         fLoadingIndicator.SetMessage("Loading Open Data Master")
@@ -334,6 +357,9 @@ Partial Public Class uiMstEmployeeabsen
                 Dim msg As DialogResult = MessageBox.Show(Message, mUiName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Select Case msg
                     Case Windows.Forms.DialogResult.Yes
+                        ' The rows are saved as the Save button saves them, through the service.
+                        uiMstAbsen_Save()
+                        Return True
                         ' employee_id is still the New Object set above. It is read from the temp
                         ' row only inside the Try.
                         RaiseEvent FormBeforeSave(employee_id)
@@ -411,7 +437,7 @@ Partial Public Class uiMstEmployeeabsen
     End Function
     Private Function Getblth(ByVal tahun As String, ByVal bulan As String) As Boolean
         Dim vblFlag_Temp As Boolean
-        vblFlag_Temp = wsDataset.Getblth(tahun, bulan)
+        vblFlag_Temp = wsDataset.Getblth(tahun, bulan, obj_Employee_personalid.Text)
         Return vblFlag_Temp
     End Function
     ''' <summary>

@@ -83,11 +83,11 @@ Partial Public Class uiMstEmployeeinsentif
                     })
             .AllowUserToAddRows = False
             .AllowUserToDeleteRows = False
-            .Columns("Employee_id").Visible = False
+            .Columns("employee_id").Visible = False
             .Columns("division_id").Visible = False
             .Columns("unit_id").Visible = False
             .Columns("position_id").Visible = False
-            .Columns("Employee_id").Visible = False
+            .Columns("employee_id").Visible = False
 
             With .Columns("jml_tugas")
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

@@ -148,6 +148,7 @@ Partial Public Class uiMstEmployeeinsentif
                             tbl_Insentif.Rows(iCounter).Item("employee_id") = aFieldStr
                         End If
                     Next
+                    ObjTblAbsen = tbl_Insentif.GetChanges()
                     ds.Tables.Add(ObjTblAbsen)
                     ds.Tables(ds.Tables.Count - 1).TableName = "tbl_Insentif_Temp"
                 End If

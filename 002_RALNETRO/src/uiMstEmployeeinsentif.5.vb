@@ -359,6 +359,30 @@ Partial Public Class uiMstEmployeeinsentif
 
     End Function
 
+    ''' <summary>
+    ''' Loads the employee header through the open-row worker and waits for it, then shows it in
+    ''' the header boxes bound to tbl_MstEmployee_Temp.
+    ''' </summary>
+    Private Function uiMstinsentif_OpenRowMaster(ByVal employee_id As String, ByVal objConn As OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_OpenRowinsentif(employee_id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        tbl_MstEmployee_Temp.Clear()
+        For Each row As DataRow In mdataset.Tables("tbl_MstEmployee").Rows
+            tbl_MstEmployee_Temp.ImportRow(row)
+        Next
+        tbl_MstEmployee_Temp.AcceptChanges()
+        CType(BindingContext(tbl_MstEmployee_Temp), CurrencyManager).Refresh()
+        tbl_MstEmployee_Temp_Size = clsUtil.GetDataTableSize(tbl_MstEmployee_Temp)
+        Return True
+    End Function
+
     Private Function uiMstinsentif_OpenRowDetil(ByVal employee_id As String, _
                      ByVal dbConn As OleDbConnection) As Boolean
 

@@ -86,6 +86,9 @@ Partial Public Class uiMstEmployeeinsentif
                 result = MessageBox.Show(Message, mUiName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Select Case result
                     Case Windows.Forms.DialogResult.Yes
+                        ' The rows are saved as the Save button saves them, through the service.
+                        uiMstinsentif_Save()
+                        Return True
                         Dim currentRow As Integer
                         RaiseEvent FormBeforeSave(CurrentID)
                         myConnection.Open()
@@ -169,7 +172,7 @@ Partial Public Class uiMstEmployeeinsentif
         Return result
     End Function
     Private Function Getblth(ByVal tahun As String, ByVal bulan As String, ByVal employee_personalid As String) As Boolean
-        Dim result As Integer = wsDataset.Getblth(tahun, bulan)
+        Dim result As Integer = wsDataset.Getblth(tahun, bulan, employee_personalid)
         Return result
     End Function
 

@@ -3,13 +3,13 @@ Imports FlatTabControl
 Partial Public Class uiMstEmployeeinsentif
     Inherits RALNETRO.uiBase
 
-    Private Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
-    Private Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
-    Private Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As uiBase.FormSaveResult)
-    Private Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
-    Private Delegate Sub FormBeforeNewEventHandler()
-    Private Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
-    Private Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As uiBase.FormSaveResult)
+    Public Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeNewEventHandler()
+    Public Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
 
 #Region "change Event"
     Private Sub cboUnit_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboUnit.DropDown

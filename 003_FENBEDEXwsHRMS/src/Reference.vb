@@ -304,3 +304,19 @@ Public Delegate Sub uiMstlembur_SaveCompletedEventHandler(ByVal sender As Object
 '''<remarks/>
 <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.8745")>  _
 Public Delegate Sub uiMstsalary_OpenRowHeaderCompletedEventHandler(ByVal sender As Object, ByVal e As uiMstsalary_OpenRowHeaderCompletedEventArgs)
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.8745")>  _
+Public Delegate Sub uiMstinsentif_OpenRowHeaderCompletedEventHandler(ByVal sender As Object, ByVal e As uiMstinsentif_OpenRowHeaderCompletedEventArgs)
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.8745")>  _
+Public Delegate Sub uiMstinsentif_OpenRowDetilCompletedEventHandler(ByVal sender As Object, ByVal e As uiMstinsentif_OpenRowDetilCompletedEventArgs)
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.8745")>  _
+Public Delegate Sub uiMstinsentif_SaveCompletedEventHandler(ByVal sender As Object, ByVal e As uiMstinsentif_SaveCompletedEventArgs)
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.8745")>  _
+Public Delegate Sub RetrieveReportInsentifCompletedEventHandler(ByVal sender As Object, ByVal e As RetrieveReportInsentifCompletedEventArgs)

@@ -1160,3 +1160,140 @@ Public Class GetpayrollCompletedEventArgs
         End Get
     End Property
 End Class
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.8745"),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code")>  _
+Public Class uiMstinsentif_OpenRowHeaderCompletedEventArgs
+    Inherits System.ComponentModel.AsyncCompletedEventArgs
+    
+    ''' <summary>
+    ''' uiMstinsentif_OpenRowHeader uses the flag, then the DataSet.
+    ''' </summary>
+    Private results() As Object
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(exception, cancelled, userState)
+        Me.results = results
+    End Sub
+    
+    '''<remarks/>
+    Public ReadOnly Property Result() As Boolean
+        Get
+            Me.RaiseExceptionIfNecessary
+            Return CType(Me.results(0),Boolean)
+        End Get
+    End Property
+    
+    '''<remarks/>
+    Public ReadOnly Property dataset() As System.Data.DataSet
+        Get
+            Me.RaiseExceptionIfNecessary
+            Return CType(Me.results(1),System.Data.DataSet)
+        End Get
+    End Property
+End Class
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.8745"),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code")>  _
+Public Class uiMstinsentif_OpenRowDetilCompletedEventArgs
+    Inherits System.ComponentModel.AsyncCompletedEventArgs
+    
+    ''' <summary>
+    ''' uiMstinsentif_OpenRowDetil uses the flag, then the DataSet.
+    ''' </summary>
+    Private results() As Object
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(exception, cancelled, userState)
+        Me.results = results
+    End Sub
+    
+    '''<remarks/>
+    Public ReadOnly Property Result() As Boolean
+        Get
+            Me.RaiseExceptionIfNecessary
+            Return CType(Me.results(0),Boolean)
+        End Get
+    End Property
+    
+    '''<remarks/>
+    Public ReadOnly Property dataset() As System.Data.DataSet
+        Get
+            Me.RaiseExceptionIfNecessary
+            Return CType(Me.results(1),System.Data.DataSet)
+        End Get
+    End Property
+End Class
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.8745"),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code")>  _
+Public Class uiMstinsentif_SaveCompletedEventArgs
+    Inherits System.ComponentModel.AsyncCompletedEventArgs
+    
+    ''' <summary>
+    ''' uiMstinsentif_Save uses the flag in slot 0 and objdst in slot 1.
+    ''' </summary>
+    Private results() As Object
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(exception, cancelled, userState)
+        Me.results = results
+    End Sub
+    
+    '''<remarks/>
+    Public ReadOnly Property Result() As Boolean
+        Get
+            Me.RaiseExceptionIfNecessary
+            Return CType(Me.results(0),Boolean)
+        End Get
+    End Property
+    
+    '''<remarks/>
+    Public ReadOnly Property objdst() As System.Data.DataSet
+        Get
+            Me.RaiseExceptionIfNecessary
+            Return CType(Me.results(1),System.Data.DataSet)
+        End Get
+    End Property
+End Class
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.8745"),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code")>  _
+Public Class RetrieveReportInsentifCompletedEventArgs
+    Inherits System.ComponentModel.AsyncCompletedEventArgs
+    
+    ''' <summary>
+    ''' RetrieveReportInsentif uses the flag, then the report DataSet in slot 1.
+    ''' </summary>
+    Private results() As Object
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(exception, cancelled, userState)
+        Me.results = results
+    End Sub
+    
+    '''<remarks/>
+    Public ReadOnly Property Result() As Boolean
+        Get
+            Me.RaiseExceptionIfNecessary
+            Return CType(Me.results(0),Boolean)
+        End Get
+    End Property
+    
+    '''<remarks/>
+    Public ReadOnly Property dataset() As System.Data.DataSet
+        Get
+            Me.RaiseExceptionIfNecessary
+            ' Nothing when no DataSet came back, so a report built from it must guard first.
+            Return CType(Me.results(1),System.Data.DataSet)
+        End Get
+    End Property
+End Class

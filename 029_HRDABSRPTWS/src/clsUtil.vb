@@ -439,4 +439,18 @@ Public Class clsUtil
         Return True
     End Function
 
+    ''' <summary>
+    ''' Writes dt to path as CSV: a header line of the column names, then one comma-separated line
+    ''' per row. True when written.
+    ''' </summary>
+    Public Shared Function ConvertToCsv(ByVal dt As DataTable, ByVal path As String) As Boolean
+        Using writer As New StreamWriter(path, False)
+            writer.WriteLine(String.Join(",", (From c As DataColumn In dt.Columns Select c.ColumnName)))
+            For Each row As DataRow In dt.Rows
+                writer.WriteLine(String.Join(",", (From v In row.ItemArray Select Convert.ToString(v))))
+            Next
+        End Using
+        Return True
+    End Function
+
 End Class

@@ -243,7 +243,7 @@ Public Class uiRptRekapGajiDiv
                 Try
                     Me.Cursor = Cursors.WaitCursor
 
-                    bval = ConvertToCsv(dtcsv, fname)
+                    bval = clsUtil.ConvertToCsv(dtcsv, fname)
 
                     MessageBox.Show("Data Has Been Exported.")
 

@@ -1,5 +1,4 @@
 Public Class dlgSelect_Employee
-    Dim mDataFiller As clsDataFiller
     Dim tbl_Employee As DataTable = clsDataset.CreateTblMstEmployee
     Dim tbl_Employee_temp As DataTable = clsDataset.CreateTblMstEmployee
     Dim employeepersonal_id_criteria As String
@@ -290,16 +289,8 @@ Public Class dlgSelect_Employee
                 id_column = i
             End If
         Next
-        id = DgvEmployee.Rows(id_column).Cells("employee_id").Value
-        objCol.Add(id, "employee_id")
-        name = DgvEmployee.Rows(id_column).Cells("employee_name").Value
-        objCol.Add(name, "employee_name")
-        employee_id = DgvEmployee.Rows(id_column).Cells("employee_personalid").Value
-        objCol.Add(employee_id, "employee_personalid")
-
-        myRetObj = objCol
-        Me.Close()
-        Me.Close()
+        ' The callers read the whole employee record (company .. position ids), which the accept routine returns.
+        dlgEmployee_Accept()
     End Sub
 
     Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click

@@ -1,0 +1,84 @@
+Imports System.Threading
+
+''' <summary>
+''' Worker for the salary summary filtered by both department and unit for one month and year. The
+''' result goes to its uiRptRekapGajiAll.
+''' </summary>
+Public Class clsThreadRekapAll
+
+#Region "to notify a class"
+
+    Private m_MainWindow As uiRptRekapGajiAll
+    Private m_Args() As Object = New Object(1) {}
+
+#End Region
+
+#Region "send some notification to the main window"
+
+    Private Delegate Sub NotifyMainWindow(ByVal ds As DataSet, ByVal finish As Boolean, ByVal worker As Boolean)
+    Private m_NotifyMainWindow As NotifyMainWindow
+
+#End Region
+
+    'set proxy
+    Friend proxyObject As System.Net.WebProxy
+
+    Private wsDataset As wsRekapSal.wsRekapSal = New wsRekapSal.wsRekapSal
+
+    Private ds As DataSet
+    Private limit As Integer
+    Private procedure, criteria, channel_id, musername, mpassword As String
+    Private ID As String
+    Private date_from, date_to As Date
+    Private department_id, unit_id As String, iMonth, iYear As Integer
+
+
+    ''' <summary>
+    ''' The argument order is department, unit, month, year, so callers must not swap the two string
+    ''' ids.
+    ''' </summary>
+    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As uiRptRekapGajiAll, ByVal department As String, ByVal unit As String, ByVal month As Integer, ByVal year As Integer, _
+       ByVal mchannel_id As String, ByVal mlimit As Integer, _
+       ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
+
+        m_MainWindow = mainwindow
+
+        wsDataset.Url = url
+
+        ' Only the exact text "noproxy" skips the proxy. Otherwise mproxyport must be numeric, or
+        ' CInt throws.
+        If Not mproxy = "noproxy" Then
+            proxyObject = New System.Net.WebProxy(mproxyip, CInt(mproxyport))
+            proxyObject.BypassProxyOnLocal = True
+            wsDataset.Proxy = proxyObject
+        End If
+
+        Net.ServicePointManager.Expect100Continue = False
+
+        date_from = date_from : date_to = date_to : channel_id = mchannel_id : ds = mds : limit = mlimit
+
+        musername = username : mpassword = password
+        iMonth = month : iYear = year
+        department_id = department
+        unit_id = unit
+
+    End Sub
+
+    ''' <summary>
+    ''' One pass. (The copies in 020/025 loop and abort their own thread in Finally; Mono raises
+    ''' that abort inside the next pass's Try, whose Catch then shows "Thread was being aborted".)
+    ''' </summary>
+    Public Sub RetrieveReport()
+
+        Try
+            ' Year goes before month here, the reverse of the constructor's order.
+            wsDataset.RetrieveReportRekapAll(ds, department_id, unit_id, iYear, iMonth, musername, musername, mpassword)
+
+            m_MainWindow.ReceiveThread(ds, True, True)
+        Catch ex As System.Exception
+            MessageBox.Show(ex.Message)
+            m_MainWindow.ReceiveThread(ds, True, True)
+        End Try
+    End Sub
+
+End Class
