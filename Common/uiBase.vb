@@ -251,6 +251,11 @@ Partial Public Class uiBase
         If value Is Nothing OrElse value Is DBNull.Value Then Return value_if_null
         Return value
     End Function
+
+    ''' <summary>The screens' one-argument IsDBNull, which the member above would otherwise hide.</summary>
+    Public Function IsDbNull(ByVal value As Object) As Boolean
+        Return Microsoft.VisualBasic.IsDBNull(value)
+    End Function
 #End Region
 
 #Region "Data helpers"

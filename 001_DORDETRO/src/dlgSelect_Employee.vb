@@ -5,7 +5,6 @@ Imports System.Data.OleDb
 Public Class dlgSelect_Employee
   Inherits dlgBase
 #Region " Private Variable "
-  Private mDataFiller As clsDataFiller
   Private tbl_MstEmployee As DataTable = clsDataset.CreateTblMstEmployee
   Private tbl_MstEmployee_temp As DataTable = clsDataset.CreateTblMstEmployee
   Private mRequirement As String

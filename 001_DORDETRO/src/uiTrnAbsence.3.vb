@@ -107,8 +107,8 @@ Partial Public Class uiTrnAbsence
         'ketika employee_outdate diisi - next period
 
         default_sql = "cast(employee_fingerid as bigint) in (select cast(employee_fingerid as bigint) from transaction_absence where absence_Date between " & _
-        "dbo.f_absenceperiod(cast(" & month_start & "as int),cast(" & year_start & "as int),'start date') and " & _
-        "dbo.f_absenceperiod(cast(" & month_start & "as int),cast(" & year_start & "as int),'end date'))"
+        "dbo.f_absenceperiod(cast(" & month_start & " as int),cast(" & year_start & " as int),'start date') and " & _
+        "dbo.f_absenceperiod(cast(" & month_start & " as int),cast(" & year_start & " as int),'end date'))"
 
 
         SQLExec = default_sql
@@ -325,6 +325,7 @@ Partial Public Class uiTrnAbsence
                             tbl_Absence.Rows(i)("employee_fingerid") = employee_id
                         End If
                     Next
+                    DtChanges_TblAbsence = tbl_Absence.GetChanges()
                     dsChecked.Tables.Add(DtChanges_TblAbsence)
                     dsChecked.Tables(dsChecked.Tables.Count - 1).TableName = "tbl_Absence_Temp"
 
@@ -348,6 +349,8 @@ Partial Public Class uiTrnAbsence
                     Me.BindingContext(tbl_MstEmployee).Position = Me.BindingContext(tbl_MstEmployee).Count
                 End If
 
+                tbl_MstEmployee_Temp.AcceptChanges()
+                uiTrnAbsence_OpenRowDetil(CStr(employee_id))
                 result = FormSaveResult.SaveSuccess
 
                 If True Then

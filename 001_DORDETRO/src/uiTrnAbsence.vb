@@ -47,6 +47,13 @@ Partial Public Class uiTrnAbsence
     Private Event FormBeforeNew As FormBeforeNewEventHandler
     Private Event FormBeforeDelete As FormBeforeDeleteEventHandler
     Private Event FormAfterDelete As FormAfterDeleteEventHandler
+    Private Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
+    Private Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
+    Private Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
+    Private Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As uiBase.FormSaveResult)
+    Private Delegate Sub FormBeforeNewEventHandler()
+    Private Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
+    Private Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
 
     ' Variable to handle if search input has been filtered (used for query)
     Private FILTER_QUERY_MODE As Boolean

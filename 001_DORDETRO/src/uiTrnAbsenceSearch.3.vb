@@ -135,7 +135,7 @@ Partial Public Class uiTrnAbsenceSearch
             End If
 
             If cmb = "Employee Name" Then
-                strRef = clsUtil.RefParserLike("transaction_absence.employee_name", txtFilter)
+                strRef = clsUtil.RefParserLike("employee_name", txtFilter)
                 If xFilter = "" Then
                     xFilter = strFilter & " AND  (" & strRef & ") "
                 Else
@@ -336,9 +336,10 @@ Partial Public Class uiTrnAbsenceSearch
                 If Not dt_AbsenceOvertime Is Nothing Then
                     For iRow = 0 To tbl_Absenceovertime.Rows.Count - 1
                         If tbl_Absenceovertime.Rows(iRow).RowState = DataRowState.Added Then
-                            tbl_Absenceovertime.Rows(iRow).Item("employee_id") = KeyValue
+                            tbl_Absenceovertime.Rows(iRow).Item("employee_fingerid") = tbl_MstEmployee_Temp.Rows(0).Item("employee_fingerid")
                         End If
                     Next
+                    dt_AbsenceOvertime = tbl_Absenceovertime.GetChanges
                     DsHRMS.Tables.Add(dt_AbsenceOvertime)
                     DsHRMS.Tables(DsHRMS.Tables.Count - 1).TableName = "tbl_Absenceovertime_Temp"
                 End If
@@ -368,6 +369,8 @@ Partial Public Class uiTrnAbsenceSearch
 
                 End If
 
+                tbl_MstEmployee_Temp.AcceptChanges()
+                tbl_Absenceovertime.AcceptChanges()
                 SaveResult = uiBase.FormSaveResult.SaveSuccess
 
                 If True Then MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -45,6 +45,13 @@ Partial Public Class uiTrnAbsenceSearch
     Public Event FormBeforeNew As FormBeforeNewEventHandler
     Public Event FormBeforeDelete As FormBeforeDeleteEventHandler
     Public Event FormAfterDelete As FormAfterDeleteEventHandler
+    Public Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As uiBase.FormSaveResult)
+    Public Delegate Sub FormBeforeNewEventHandler()
+    Public Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
     '================ MDICON CONTROL CONFIGURATION PART ================================================================
 
     Private FILTER_QUERY_MODE As Boolean

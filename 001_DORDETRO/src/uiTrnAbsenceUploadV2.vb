@@ -303,6 +303,8 @@ Public Class uiTrnAbsenceUploadV2
 
     'UPLOAD Button
     Private Sub btnUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpload.Click
+        Dim count As Integer = uiTrnAbsenceUpload.UploadFile(wsDataset, txtexcelPath.Text)
+        If count >= 0 Then MsgBox(count & " data uploaded")
     End Sub
 
     ''' <summary>

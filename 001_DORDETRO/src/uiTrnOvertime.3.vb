@@ -81,7 +81,7 @@ Partial Public Class uiTrnOvertime
 		Dim totalRow As Integer
 
 		month_start = obj_Month.SelectedValue
-		year_start = obj_tahun.SelectedText
+		year_start = obj_tahun.SelectedItem
 
 		' Single quotes are doubled so the month and year sit inside SQL string literals. The
 		' server casts them to int, so a non-numeric selection fails there rather than here.
@@ -160,7 +160,6 @@ Partial Public Class uiTrnOvertime
 				finalquery = sqlQuery + " AND  (" & RefQuery & ") "
 			Else
 				finalquery += " AND  (" & RefQuery & ") "
-				MsgBox(finalquery)
 			End If
 		End If
 		If chkSearchDepartment.Checked = True Then
@@ -316,9 +315,10 @@ Partial Public Class uiTrnOvertime
 					' Set FK in Detail
 					For i = 0 To tbl_Absenceovertime.Rows.Count - 1
 						If tbl_Absenceovertime.Rows(i).RowState = DataRowState.Added Then
-							tbl_Absenceovertime.Rows(i)("employee_id") = objRefID
+							tbl_Absenceovertime.Rows(i)("employee_fingerid") = tbl_MstEmployee_Temp.Rows(0)("employee_fingerid")
 						End If
 					Next
+					tbl_Absenceovertime_Changes = tbl_Absenceovertime.GetChanges
 					' The dataset sent to the service carries only the changed detail rows,
 					' renamed tbl_Absenceovertime_Temp. Employee changes only affect the
 					' no-changes check above.
@@ -348,6 +348,8 @@ Partial Public Class uiTrnOvertime
 					Me.BindingContext(tbl_MstEmployee).Position = Me.BindingContext(tbl_MstEmployee).Count
 				End If
 
+				tbl_MstEmployee_Temp.AcceptChanges()
+				tbl_Absenceovertime.AcceptChanges()
 				saveResult = FormSaveResult.SaveSuccess
 				If True Then MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
 

@@ -54,6 +54,13 @@ Partial Public Class uiTrnOvertime
     Public Event FormBeforeNew As FormBeforeNewEventHandler
     Public Event FormBeforeDelete As FormBeforeDeleteEventHandler
     Public Event FormAfterDelete As FormAfterDeleteEventHandler
+    Public Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As uiBase.FormSaveResult)
+    Public Delegate Sub FormBeforeNewEventHandler()
+    Public Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
 
     ''' <summary>
     ''' Both flags start False.

@@ -59,6 +59,14 @@ Public Class clsPrintForm
         Return FRMui.GetSetting(setting_id)
     End Function
 
+    ''' <summary>
+    ''' value_if_null for Nothing and DBNull.Value, else value (the print classes' report fields).
+    ''' </summary>
+    Public Function IsDbNull(ByVal value As Object, ByVal value_if_null As Object) As Object
+        If value Is Nothing OrElse value Is DBNull.Value Then Return value_if_null
+        Return value
+    End Function
+
     Public Function CreateDataGridViewColumn(ByVal col As DataGridViewTextBoxColumn, ByVal name As String, ByVal headertext As String, ByVal datapropertyname As String, Optional ByVal width As Integer = 100) As DataGridViewTextBoxColumn
         Return FRMui.CreateDataGridViewColumn(col, name, headertext, datapropertyname, width)
     End Function

@@ -99,7 +99,7 @@ Partial Public Class uiMstEmployee
                 ' The upload runs only after a save, because the query string needs the record id.
                 ' Any exception here is caught and dropped, so a failed upload leaves the saved
                 ' record as it is.
-                My.Computer.Network.UploadFile(obj_Employee_photo.Text, "http://imageserver.example/Image/imagesupload.php?id=" & id)
+                My.Computer.Network.UploadFile(obj_Employee_photo.Text, New Uri(New Uri(ServiceUrl), My.MySettings.Default.EMP01HRINFO_ImageUpload).ToString & id)
             End If
         Catch ex As Exception
         End Try
@@ -210,10 +210,14 @@ Partial Public Class uiMstEmployee
         Dim placeofbirth_id As String
         Dim race_id As String
 
-        ' The ids are read from the grid's current row, not from the form fields. A DBNull cell
-        ' value cannot be converted to String and throws here. A Nothing value passes and counts
-        ' as empty on the checks that follow.
+        ' The ids are read from the grid row of the employee being opened (after a delete that is
+        ' not the current row), not from the form fields. A DBNull cell value cannot be converted
+        ' to String and throws here. A Nothing value passes and counts as empty on the checks that
+        ' follow.
         idx = DgvMstEmployee.CurrentRow.Index
+        For Each row As DataGridViewRow In DgvMstEmployee.Rows
+            If CStr(row.Cells("employee_id").Value) = CStr(id) Then idx = row.Index
+        Next
         placeofbirth_id = DgvMstEmployee.Rows(idx).Cells("employee_placeofbirthid").Value
         race_id = DgvMstEmployee.Rows(idx).Cells("race_id").Value
 

@@ -237,7 +237,6 @@ Partial Public Class uiMstEmployee
     ''' without going through the navigator.
     ''' </summary>
     Friend Page As Integer
-    Dim objThreadClass As clsThread_OpenRowEmployee
     ''' <summary>
     ''' WinForms controls may only be touched from the thread that created them; work running on
     ''' this thread must marshal back through Invoke or BeginInvoke before updating any control.

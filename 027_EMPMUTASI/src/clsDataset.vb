@@ -119,6 +119,8 @@ Public Class clsDataset
         tbl.Columns.Add(New DataColumn("employee_skno", GetType(System.String)))
         tbl.Columns.Add(New DataColumn("employee_status", GetType(System.String)))
         tbl.Columns.Add(New DataColumn("employee_mutationdate", GetType(System.DateTime)))
+        tbl.Columns.Add(New DataColumn("employee_kkno", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("employee_cug", GetType(System.String)))
 
         tbl.Columns("employee_id").DefaultValue = ""
         tbl.Columns("employee_name").DefaultValue = ""

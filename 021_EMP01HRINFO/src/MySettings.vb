@@ -1,0 +1,12 @@
+Namespace My
+    ''' <summary>
+    ''' The part's settings: the service address its proxy starts with (the screen then sets Url
+    ''' from ServiceUrl).
+    ''' </summary>
+    Friend NotInheritable Class MySettings
+        Public Shared ReadOnly Property [Default] As New MySettings
+        Public ReadOnly Property DORDETRO_wsHRMS_wsHRMS02 As String = "http://127.0.0.1:18080/ws.asmx"
+        ' The photo upload page on the service host (relative to ServiceUrl).
+        Public ReadOnly Property EMP01HRINFO_ImageUpload As String = "imagesupload.ashx?id="
+    End Class
+End Namespace
