@@ -179,10 +179,38 @@ Partial Public Class uiBase
     ''' converters do not take the thousands separator).
     ''' </summary>
     Private Sub DataBindings_CollectionChanged(ByVal sender As Object, ByVal e As System.ComponentModel.CollectionChangeEventArgs)
-        If e.Action = System.ComponentModel.CollectionChangeAction.Add Then AddHandler CType(e.Element, Binding).Parse, AddressOf Binding_Parse
+        If e.Action = System.ComponentModel.CollectionChangeAction.Add Then
+            AddHandler CType(e.Element, Binding).Parse, AddressOf Binding_Parse
+            AddHandler CType(e.Element, Binding).Format, AddressOf Binding_Format
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A date bound to a DateTimePicker's Text is shown in the picker's own format and read back
+    ''' as its Value, as on .NET (Mono's picker takes Text only in exactly that format).
+    ''' </summary>
+    Private Shared Function PickerFormat(ByVal binding As Binding) As String
+        Dim picker As DateTimePicker = TryCast(binding.Control, DateTimePicker)
+        If picker Is Nothing OrElse binding.PropertyName <> "Text" Then Return Nothing
+        Dim dates As Globalization.DateTimeFormatInfo = Globalization.CultureInfo.CurrentCulture.DateTimeFormat
+        Select Case picker.Format
+            Case DateTimePickerFormat.Custom : Return picker.CustomFormat
+            Case DateTimePickerFormat.Long : Return dates.LongDatePattern
+            Case DateTimePickerFormat.Time : Return dates.LongTimePattern
+            Case Else : Return dates.ShortDatePattern
+        End Select
+    End Function
+
+    Private Sub Binding_Format(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        Dim format As String = PickerFormat(CType(sender, Binding))
+        If format IsNot Nothing AndAlso TypeOf e.Value Is Date Then e.Value = CDate(e.Value).ToString(format)
     End Sub
 
     Private Sub Binding_Parse(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        If PickerFormat(CType(sender, Binding)) IsNot Nothing AndAlso e.DesiredType Is GetType(Date) Then
+            e.Value = CType(CType(sender, Binding).Control, DateTimePicker).Value
+            Exit Sub
+        End If
         Dim text As String = TryCast(e.Value, String)
         If text Is Nothing OrElse text.Trim = "" Then Exit Sub
         Dim number As Decimal

@@ -121,6 +121,7 @@ Public Class clsDataset
         tbl.Columns.Add(New DataColumn("employee_mutationdate", GetType(System.DateTime)))
         tbl.Columns.Add(New DataColumn("employee_kkno", GetType(System.String)))
         tbl.Columns.Add(New DataColumn("employee_cug", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("status_posisi", GetType(System.Boolean)))
 
         tbl.Columns("employee_id").DefaultValue = ""
         tbl.Columns("employee_name").DefaultValue = ""
@@ -178,6 +179,7 @@ Public Class clsDataset
         tbl.Columns("employee_status").DefaultValue = ""
         ' Mutation date starts at today's date at midnight, the same as the entry date.
         tbl.Columns("employee_mutationdate").DefaultValue = Date.Today
+        tbl.Columns("status_posisi").DefaultValue = False
 
         Return tbl
     End Function

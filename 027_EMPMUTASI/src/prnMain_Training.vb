@@ -75,7 +75,7 @@ Public Class PrnMain_Training
         Dim rptdatasources As New ReportDataSource
         Dim rptname As String = ""
         Dim ids As New Collection
-        ids = ProcessSelectedData(DataRows())
+        ids = ProcessSelectedData(DataRows)
         dtsources = ProcessFromQuery(ids)
 
 
@@ -112,7 +112,7 @@ Public Class PrnMain_Training
         Dim rptdatasources As New ReportDataSource
         Dim rptname As String = ""
         Dim ids As New Collection
-        ids = ProcessSelectedData(DataRows())
+        ids = ProcessSelectedData(DataRows)
         dtsources = ProcessFromQuery(ids)
 
         rptname = "EMP01HR.rptEmployeeTraining.rdlc"

@@ -447,7 +447,7 @@ Partial Public Class uiMstEmpUpdate
         Me.BindingContext(tbl_MstEmployeecontract).EndCurrentEdit()
         EmployeeContract = TBL_MstEmployeecontract.GetChanges()
 
-        If (Not (objDt Is Nothing) Or Not (objEmployeeMutation Is Nothing)) Then
+        If (Not (objDt Is Nothing) Or Not (objEmployeeMutation Is Nothing) Or Not (EmployeeContract Is Nothing)) Then
             Try
                 KeyValue = tbl_MstEmployee_Temp.Rows(0)("employee_id")
 
@@ -493,6 +493,7 @@ Partial Public Class uiMstEmpUpdate
                 End If
 
                 TBL_MstEmployeemutation.AcceptChanges()
+                TBL_MstEmployeecontract.AcceptChanges()
                 objSaveResult = FormSaveResult.SaveSuccess
 
 
@@ -525,6 +526,7 @@ Partial Public Class uiMstEmpUpdate
 
         uiMstEmployee_RefreshPosition()
         Me.Cursor = Cursors.Arrow
+        Return objSaveResult <> FormSaveResult.SaveError
 
     End Function
 

@@ -266,6 +266,22 @@ Partial Public Class uiMstEmpUpdate
         uiMstEmployee_OpenRow = True
 
     End Function
+    Private Function uiMstEmployee_OpenRowMaster(ByVal company_id As String, ByVal employee_id As String _
+    , ByVal dbConn As OleDbConnection) As Boolean
+
+        Dim dsResult As New DataSet
+        wsDataset.uiMstEmployee_OpenRowHeader(dsResult, employee_id, UserNameweb, UserNameweb, UserPassword)
+        BindingStop()
+        tbl_MstEmployee_Temp.Clear()
+        BindingStart()
+        tbl_MstEmployee_Temp.Merge(dsResult.Tables(0))
+        tbl_MstEmployee_Temp.AcceptChanges()
+        tbl_MstEmployee_Temp_Size = GetDataTableSize(tbl_MstEmployee_Temp)
+        nmfoto = ""
+        If tbl_MstEmployee_Temp.Rows.Count > 0 Then nmfoto = clsUtil.IsDbNull(tbl_MstEmployee_Temp.Rows(0)("employee_photo"), "")
+        Return True
+
+    End Function
     Private Function uiMstEmployee_OpenRowMutation(ByVal employee_id As String _
     , ByVal dbConn As OleDbConnection) As Boolean
 
@@ -567,71 +583,7 @@ Partial Public Class uiMstEmpUpdate
                 Select Case dialogRes
 
                     Case DialogResult.Yes
-                        '-------------------Add Event--------------------
-                        RaiseEvent FormBeforeSave(lEmpID)
-
-                        '---------Save Confirm & Start Transcation---------
-                        myTrans = dbConn.BeginTransaction()
-
-                        Try
-                            ' Needs at least one row in tbl_MstEmployee_Temp; an empty table
-                            ' throws here and takes the rollback path.
-                            lRowState = tbl_MstEmployee_Temp.Rows(0).RowState                    'Muncul data row state
-                            lEmpID = tbl_MstEmployee_Temp.Rows(0)("employee_id")
-
-                            If ChangesDatatable_MstEmployee IsNot Nothing Then
-
-                                If Not uiMstEmployee_ConfirmSaveBeforeMove Then
-                                    Throw New Exception("Cannot Save Master Data")
-                                Else
-                                    ' AcceptChanges clears the pending state so the same edits are
-                                    ' not reported again on the next move.
-                                    Call tbl_MstEmployee_Temp.AcceptChanges()
-                                End If
-                            End If
-
-                            If ChangesDatatable_MstEmploymutation IsNot Nothing Then
-
-                                ' lEmpID must be read before this loop; only Added rows get the
-                                ' key, existing rows keep theirs.
-                                For lRow = 0 To tbl_MstEmployeemutation.Rows.Count - 1
-                                    If tbl_MstEmployeemutation.Rows(lRow).RowState = DataRowState.Added Then
-                                        tbl_MstEmployeemutation.Rows(lRow)("employee_id") = lEmpID        'saat add row data tidak muncul employee_id (tabel master) ,shg perlu instruksi employee_id
-                                    End If
-                                Next
-
-                                If Not uiMstEmployee_ConfirmSaveBeforeMove Then
-                                    Throw New Exception("Cannot Save Detil Data")
-                                Else
-                                    Call tbl_MstEmployeemutation.AcceptChanges()
-                                End If
-                            End If
-
-                            ' Commit happens only after the master and detail parts both pass.
-                            myTrans.Commit()
-
-                            lFormSaveResult = FormSaveResult.SaveSuccess
-                            uiMstEmployee_ConfirmSaveBeforeMove = True
-
-                            If uiMstEmployee_ConfirmSaveBeforeMove = True Then
-                                MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            End If
-                            SaveSucceed = True
-
-                        Catch exSQL As Exception
-                            ' On any failure SaveSucceed is False, so the navigation caller does
-                            ' not move.
-                            myTrans.Rollback()
-                            lFormSaveResult = FormSaveResult.SaveError
-                            MessageBox.Show("Data Cannot Be Saved" + vbNewLine + exSQL.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-
-                            SaveSucceed = False
-
-                        Finally
-                        End Try
-
-                        '----------------Add After Event-------------------
-                        RaiseEvent FormAfterSave(lEmpID, lFormSaveResult)
+                        SaveSucceed = uiMstEmployee_Save()
 
                     Case DialogResult.No
                         'Change Nothing

@@ -153,8 +153,8 @@ Partial Public Class uiMstEmpUpdate
                     row.Item("unit_id") = clsUtil.IsDbNull(Temp_tbl_MstEmployeemutation.Rows(i).Item("unit_id"), "")
                     row.Item("grade_id") = clsUtil.IsDbNull(Temp_tbl_MstEmployeemutation.Rows(i).Item("grade_id"), "")
                     row.Item("position_id") = clsUtil.IsDbNull(Temp_tbl_MstEmployeemutation.Rows(i).Item("position_id"), "")
-                    row.Item("employeemutation_effectivedate") = clsUtil.IsDbNull(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeemutation_effectivedate"), "")
-                    row.Item("employeemutation_enddate") = clsUtil.IsDbNull(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeemutation_enddate"), "")
+                    row.Item("employeemutation_effectivedate") = DialogDate(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeemutation_effectivedate"))
+                    row.Item("employeemutation_enddate") = DialogDate(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeemutation_enddate"))
                     row.Item("employeemutation_description") = clsUtil.IsDbNull(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeemutation_description"), "")
                     tbl_MstEmployeemutation.Rows.Add(row)
                     tbl_MstEmployeemutation.Columns("employeemutation_id").DefaultValue = DBNull.Value
@@ -169,8 +169,8 @@ Partial Public Class uiMstEmpUpdate
                     row.Item("employeecontract_no") = clsUtil.IsDbNull(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeemutation_sk"), "")
                     row.Item("employeetype_id") = clsUtil.IsDbNull(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeetype_id"), "")
                     row.Item("employeetypedetail_id") = clsUtil.IsDbNull(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeetypedetail_id"), "")
-                    row.Item("employeecontract_startdate") = clsUtil.IsDbNull(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeecontract_startdate"), "")
-                    row.Item("employeecontract_enddate") = clsUtil.IsDbNull(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeecontract_enddate"), "")
+                    row.Item("employeecontract_startdate") = DialogDate(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeecontract_startdate"))
+                    row.Item("employeecontract_enddate") = DialogDate(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeecontract_enddate"))
                     row.Item("employeecontract_description") = clsUtil.IsDbNull(Temp_tbl_MstEmployeemutation.Rows(i).Item("employeecontract_description"), "")
                     tbl_MstEmployeecontract.Rows.Add(row)
                     tbl_MstEmployeecontract.Columns("employeecontract_id").DefaultValue = DBNull.Value
@@ -209,6 +209,15 @@ Partial Public Class uiMstEmpUpdate
         Me.tbtnSave.Enabled = True
         Me.tbtnDel.Enabled = False
 
+    End Function
+
+    ''' <summary>
+    ''' The dialog's date text (its pickers show dd/MM/yyyy) as a date; empty text is no date.
+    ''' </summary>
+    Private Shared Function DialogDate(ByVal value As Object) As Object
+        Dim text As String = clsUtil.IsDbNull(value, "")
+        If text = "" Then Return DBNull.Value
+        Return Date.ParseExact(text, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
     End Function
 
     ''' <summary>

@@ -43,6 +43,15 @@ Partial Public Class uiMstEmpUpdate
     ' Delegate for Custom Event
     ' ---------------------------------------------------------------
 
+    Public Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As uiBase.FormSaveResult)
+    Public Delegate Sub FormBeforeNewEventHandler()
+    Public Delegate Sub FormAfterNewEventHandler()
+    Public Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
+
     Public Event FormBeforeDelete As FormBeforeDeleteEventHandler
     Public Event FormAfterDelete As FormAfterDeleteEventHandler
     Public Event FormAfterNew As FormAfterNewEventHandler
@@ -68,15 +77,6 @@ Partial Public Class uiMstEmpUpdate
     Private TBL_MstEmployeemutation_Size As Int64
     Private TBL_MstEmployeecontract_Size As Int64
 
-    Private tbl_MstEmployee_race, tbl_MstEmployee_company, tbl_Mstdirectorat, tbl_Mstlocation, tbl_MstEmployee_office, tbl_Mst_gradecode, _
-            tbl_dir As DataTable
-
-    Private tbl_MstEmployee_office_search, tbl_MstEmployee_division, tbl_MstEmployee_division_search, tbl_MstEmployee_department, _
-        tbl_MstEmployee_department_search, tbl_MstEmployee_unit, tbl_MstEmployee_unit_search, tbl_MstEmployee_ptkp, tbl_MstEmployee_employeetype, _
-        tbl_MstEmployee_employeetypedetail, tbl_MstEmployee_grade, tbl_MstEmployee_position, tbl_MstEmployee_education, tbl_MstEmployee_family, _
-        tbl_MstEmployee_gender, tbl_MstEmployee_relation As DataTable
-    Private tbl_office, tbl_division, tbl_department, tbl_unit, tbl_subunit, tbl_grade, _
-        tbl_gradecode, tbl_position, tbl_location As DataTable
     Friend List_Criteria As String
     ''' <summary>
     ''' Page starts at 0 until it is assigned.

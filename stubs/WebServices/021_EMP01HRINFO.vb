@@ -55,17 +55,7 @@ Partial Public Class ws
         Return True
     End Function
 
-    <WebMethod()>
-    Public Function uiMstEmployee_OpenRowContract(ByRef dataset As DataSet, ByVal employee_id As String) As Boolean
-        dataset = Emp021Lines(5, employee_id)
-        Return True
-    End Function
-
-    <WebMethod()>
-    Public Function uiMstEmployee_OpenRowMutation(ByRef dataset As DataSet, ByVal employee_id As String) As Boolean
-        dataset = Emp021Lines(6, employee_id)
-        Return True
-    End Function
+    ' uiMstEmployee_OpenRowContract and _OpenRowMutation are 027's (the same screen's methods).
 
     <WebMethod()>
     Public Function uiMstEmployee_OpenRowrekening(ByRef dataset As DataSet, ByVal employee_id As String) As Boolean
@@ -75,11 +65,11 @@ Partial Public Class ws
 
     ''' <summary>
     ''' Saves the record ("tbl_MstEmployee_Temp"; a new one without an id takes the next from
-    ''' emp021_employee_seq) and the line tables ("tbl_MstEmployee…_Temp") by their RowState; added
+    ''' emp021_employee_seq; 027's proxy also sends ext) and the line tables ("tbl_MstEmployee…_Temp") by their RowState; added
     ''' lines belong to the record and take new ids. Sends the record back as saved.
     ''' </summary>
     <WebMethod()>
-    Public Function uiMstEmployee_Save(ByRef objdst As DataSet, ByVal Employee_id As String, ByVal username As String) As Boolean
+    Public Function uiMstEmployee_Save(ByRef objdst As DataSet, ByVal Employee_id As String, ByVal username As String, ByVal ext As String) As Boolean
         Dim result As New DataSet
         Dim master As DataTable = objdst.Tables("tbl_MstEmployee_Temp")
         If master IsNot Nothing Then
@@ -108,10 +98,14 @@ Partial Public Class ws
                 If String.Equals(t.TableName, detail(0) & "_Temp", StringComparison.OrdinalIgnoreCase) Then table = t
             Next
             If table Is Nothing Then Continue For
+            Dim audit As String = detail(2).Replace("_id", "")
             For Each row As DataRow In table.Rows
                 If row.RowState = DataRowState.Added Then
                     row("employee_id") = Employee_id
                     row(detail(2)) = DBNull.Value
+                    If table.Columns.Contains(audit & "_createby") Then row(audit & "_createby") = username : row(audit & "_createdate") = Now
+                ElseIf row.RowState = DataRowState.Modified AndAlso table.Columns.Contains(audit & "_modifyby") Then
+                    row(audit & "_modifyby") = username : row(audit & "_modifydate") = Now
                 End If
             Next
             SaveTable(table, detail(1), detail(2))
