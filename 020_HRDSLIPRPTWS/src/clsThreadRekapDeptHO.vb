@@ -24,7 +24,7 @@ Public Class clsThreadRekapDeptHO
     'set proxy
     Friend proxyObject As System.Net.WebProxy
 
-    Private wsDataset As wsReportSlipGaji.wsSlipGaji02 = New wsReportSlipGaji.wsSlipGaji02
+    Private wsDataset As HRDSALRPTWS.wsSalsummary.wsSalsummary = New HRDSALRPTWS.wsSalsummary.wsSalsummary
 
     Private ds As DataSet
     Private limit As Integer
@@ -79,6 +79,9 @@ Public Class clsThreadRekapDeptHO
                     Thread.CurrentThread.Abort()
                 End If
             End Try
+            ' Mono delivers the abort above only after the next pass has begun; one pass is all the
+            ' window waits for.
+            Exit Do
         Loop
     End Sub
 

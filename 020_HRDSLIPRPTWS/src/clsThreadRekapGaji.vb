@@ -23,7 +23,7 @@ Public Class clsThreadRekapGaji
 
     'set proxy
     Friend proxyObject As System.Net.WebProxy
-    Private wsDataset As wsReportSlipGaji.wsSlipGaji02 = New wsReportSlipGaji.wsSlipGaji02
+    Private wsDataset As HRDSALRPTWS.wsSalsummary.wsSalsummary = New HRDSALRPTWS.wsSalsummary.wsSalsummary
     Private ds As DataSet
     Private limit As Integer
     Private procedure, criteria, channel_id, musername, mpassword As String
@@ -77,6 +77,9 @@ Public Class clsThreadRekapGaji
                     Thread.CurrentThread.Abort()
                 End If
             End Try
+            ' Mono delivers the abort above only after the next pass has begun; one pass is all the
+            ' window waits for.
+            Exit Do
         Loop
     End Sub
 

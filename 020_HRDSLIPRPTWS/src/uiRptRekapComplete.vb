@@ -5,7 +5,7 @@ Imports HRDSLIPRPTWS.Datasource
 Public Class uiRptRekapComplete
 #Region "Member"
 
-    Private wsDataset As New wsReportSlipGaji.wsSlipGaji02
+    Private wsDataset As New HRDSALRPTWS.wsSalsummary.wsSalsummary
     Public dataset As DataSet
     Private mdataset As DataSet
     Public worker As Boolean = True

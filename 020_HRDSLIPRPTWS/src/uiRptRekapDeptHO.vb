@@ -2,7 +2,7 @@ Imports HRDSLIPRPTWS.clsUtil
 Imports Microsoft.Reporting.WinForms
 
 Public Class uiRptRekapDeptHO
-    Dim wsDataset As New wsReportSlipGaji.wsSlipGaji02
+    Dim wsDataset As New HRDSALRPTWS.wsSalsummary.wsSalsummary
     Private WithEvents fLoadingIndicator As New frmLoading
     Dim dataset As DataSet
     Dim criteria As String
@@ -26,7 +26,7 @@ Public Class uiRptRekapDeptHO
         sFilter = ""
 
 
-        Dim temp_date As New DateTime(2000, obj_Month.SelectedValue - 1, 1)
+        Dim temp_date As New DateTime(2000, obj_Month.SelectedValue, 1)
         fLoadingIndicator.Show()
         fLoadingIndicator.SetMessage("")
         fLoadingIndicator.Refresh()

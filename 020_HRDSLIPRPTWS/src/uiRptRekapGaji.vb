@@ -1,10 +1,11 @@
+Imports HRDSLIPRPTWS.clsUtil
 Imports System.Threading
 Imports System.IO
 
 Public Class uiRptRekapGaji
     Inherits HRDSLIPRPTWS.uiRptBase
 
-    Private wsDataset As New wsReportSlipGaji.wsSlipGaji02
+    Private wsDataset As New HRDSALRPTWS.wsSalsummary.wsSalsummary
     Private WithEvents fLoadingIndicator As New frmLoading
     Dim dataset As DataSet
     Dim criteria As String

@@ -9,7 +9,7 @@ Public Class uiRptRekapGajiAll
     Inherits uiRptBase
 
     'wsReportSlipGaji02
-    Dim wsDataset As New wsReportSlipGaji.wsSlipGaji02
+    Dim wsDataset As New HRDSALRPTWS.wsSalsummary.wsSalsummary
     Private WithEvents fLoadingIndicator As New frmLoading
     Private dataset As DataSet
     Private criteria As String

@@ -6,7 +6,7 @@ Imports System.Threading
 Public Class uiRptRekapHOComplete
     Inherits uiRptBase
 
-    Dim wsDataset As New wsReportSlipGaji.wsSlipGaji02
+    Dim wsDataset As New HRDSALRPTWS.wsSalsummary.wsSalsummary
     Public dataset As DataSet
     Private mdataset As DataSet
     Public worker As Boolean = True

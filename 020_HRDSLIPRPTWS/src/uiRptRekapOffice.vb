@@ -1,9 +1,10 @@
+Imports HRDSLIPRPTWS.clsUtil
 Imports Microsoft.Reporting.WinForms
 Imports HRDSLIPRPTWS.Datasource
 
 Public Class uiRptRekapOffice
     Inherits HRDSLIPRPTWS.uiRptBase
-    Dim wsDataset As New wsReportSlipGaji.wsSlipGaji02
+    Dim wsDataset As New HRDSALRPTWS.wsSalsummary.wsSalsummary
     Private WithEvents fLoadingIndicator As New frmLoading
     Dim dataset As DataSet
     Dim criteria As String
@@ -28,7 +29,7 @@ Public Class uiRptRekapOffice
         Dim tbl As New DataTable
 
         filterstring = ""
-        d_tgl = New DateTime(2000, obj_Month.SelectedValue - 1, 1)
+        d_tgl = New DateTime(2000, obj_Month.SelectedValue, 1)
         fLoadingIndicator.Show()
         fLoadingIndicator.SetMessage("")
         fLoadingIndicator.Refresh()

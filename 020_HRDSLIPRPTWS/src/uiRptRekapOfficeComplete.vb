@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 Public Class uiRptRekapOfficeComplete
     Inherits HRDSLIPRPTWS.uiRptBase
 
-    Dim wsDataset As New HRDSLIPRPTWS.wsReportSlipGaji.wsSlipGaji02
+    Dim wsDataset As New HRDSALRPTWS.wsSalsummary.wsSalsummary
     Public dataset As DataSet
     Dim mdataset As DataSet
     Public worker As Boolean = True

@@ -10,7 +10,7 @@ Imports Microsoft.Reporting.WinForms
 ''' UI thread keeps pumping messages until the worker reports back.
 ''' </summary>
 Public Class uiRptRekapOutlet
-    Dim wsDataset As New wsReportSlipGaji.wsSlipGaji02
+    Dim wsDataset As New HRDSALRPTWS.wsSalsummary.wsSalsummary
     Private WithEvents fLoadingIndicator As New frmLoading
     Dim dataset As DataSet
     Dim criteria As String
@@ -60,7 +60,7 @@ Public Class uiRptRekapOutlet
         Dim p2 As ReportParameter = New ReportParameter
         Dim p3 As ReportParameter = New ReportParameter
         Dim tempDate As Date
-        tempDate = New Date(2000, CInt(obj_Month.SelectedValue - 1), 1)
+        tempDate = New Date(2000, CInt(obj_Month.SelectedValue), 1)
 
         Dim DtTempDetail As New DataTable
 

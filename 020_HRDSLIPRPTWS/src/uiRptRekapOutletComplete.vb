@@ -1,8 +1,9 @@
+Imports HRDSLIPRPTWS.clsUtil
 Imports System.Data.SqlClient
 Imports Microsoft.Reporting.WinForms
 Public Class uiRptRekapOutletComplete
     Inherits uiRptBase
-    Dim wsDataset As New wsReportSlipGaji.wsSlipGaji02
+    Dim wsDataset As New HRDSALRPTWS.wsSalsummary.wsSalsummary
     Public dataset As DataSet
     Dim mdataset As DataSet
     Public worker As Boolean = True

@@ -1,9 +1,10 @@
+Imports HRDSLIPRPTWS.clsUtil
 Imports HRDSLIPRPTWS.Datasource
 Imports Microsoft.Reporting.WinForms
 
 Public Class uiRptSlipGajiJt
     Inherits uiRptBase
-    Private wsDataset As New HRDSLIPRPTWS.wsReportSlipGaji.wsSlipGaji02
+    Private wsDataset As New HRDSALRPTWS.wsSalsummary.wsSalsummary
     Private WithEvents fLoadingIndicator As New frmLoading
     Private dataset As DataSet
     Private criteria As String

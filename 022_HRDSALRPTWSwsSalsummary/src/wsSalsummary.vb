@@ -505,25 +505,25 @@ Public Class wsSalsummary
     End Sub
     
     ''' <summary>
-    ''' NIK and unit_id follow bulan. XML element names are case sensitive, so NIK must keep its
-    ''' capitals to match the service.
+    ''' The criteria (a condition on the employee's division, department, unit or NIK) comes
+    ''' before tahun and bulan, as the pay-slip screens pass it.
     ''' </summary>
     <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/RetrieveReportSlipGaji", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
-    Public Function RetrieveReportSlipGaji(ByRef dataset As System.Data.DataSet, ByVal department_id As String, ByVal tahun As Integer, ByVal bulan As Integer, ByVal NIK As String, ByVal unit_id As String, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String) As Boolean
-        Dim results() As Object = Me.Invoke("RetrieveReportSlipGaji", New Object() {dataset, department_id, tahun, bulan, NIK, unit_id, username, usernameweb, user_password})
+    Public Function RetrieveReportSlipGaji(ByRef dataset As System.Data.DataSet, ByVal criteria As String, ByVal tahun As Integer, ByVal bulan As Integer, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String) As Boolean
+        Dim results() As Object = Me.Invoke("RetrieveReportSlipGaji", New Object() {dataset, criteria, tahun, bulan, username, usernameweb, user_password})
         dataset = CType(results(1),System.Data.DataSet)
         Return CType(results(0),Boolean)
     End Function
     
-    Public Overloads Sub RetrieveReportSlipGajiAsync(ByVal dataset As System.Data.DataSet, ByVal department_id As String, ByVal tahun As Integer, ByVal bulan As Integer, ByVal NIK As String, ByVal unit_id As String, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String)
-        Me.RetrieveReportSlipGajiAsync(dataset, department_id, tahun, bulan, NIK, unit_id, username, usernameweb, user_password, Nothing)
+    Public Overloads Sub RetrieveReportSlipGajiAsync(ByVal dataset As System.Data.DataSet, ByVal criteria As String, ByVal tahun As Integer, ByVal bulan As Integer, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String)
+        Me.RetrieveReportSlipGajiAsync(dataset, criteria, tahun, bulan, username, usernameweb, user_password, Nothing)
     End Sub
     
-    Public Overloads Sub RetrieveReportSlipGajiAsync(ByVal dataset As System.Data.DataSet, ByVal department_id As String, ByVal tahun As Integer, ByVal bulan As Integer, ByVal NIK As String, ByVal unit_id As String, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String, ByVal userState As Object)
+    Public Overloads Sub RetrieveReportSlipGajiAsync(ByVal dataset As System.Data.DataSet, ByVal criteria As String, ByVal tahun As Integer, ByVal bulan As Integer, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String, ByVal userState As Object)
         If (Me.RetrieveReportSlipGajiOperationCompleted Is Nothing) Then
             Me.RetrieveReportSlipGajiOperationCompleted = AddressOf Me.OnRetrieveReportSlipGajiOperationCompleted
         End If
-        Me.InvokeAsync("RetrieveReportSlipGaji", New Object() {dataset, department_id, tahun, bulan, NIK, unit_id, username, usernameweb, user_password}, Me.RetrieveReportSlipGajiOperationCompleted, userState)
+        Me.InvokeAsync("RetrieveReportSlipGaji", New Object() {dataset, criteria, tahun, bulan, username, usernameweb, user_password}, Me.RetrieveReportSlipGajiOperationCompleted, userState)
     End Sub
     
     Private Sub OnRetrieveReportSlipGajiOperationCompleted(ByVal arg As Object)

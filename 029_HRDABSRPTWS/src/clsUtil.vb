@@ -440,14 +440,19 @@ Public Class clsUtil
     End Function
 
     ''' <summary>
-    ''' Writes dt to path as CSV: a header line of the column names, then one comma-separated line
-    ''' per row. True when written.
+    ''' Writes table to filename as CSV: a header line of the column names, then one line per row;
+    ''' a value holding a comma, a quote or a line break is quoted, with its quotes doubled.
     ''' </summary>
-    Public Shared Function ConvertToCsv(ByVal dt As DataTable, ByVal path As String) As Boolean
-        Using writer As New StreamWriter(path, False)
-            writer.WriteLine(String.Join(",", (From c As DataColumn In dt.Columns Select c.ColumnName)))
-            For Each row As DataRow In dt.Rows
-                writer.WriteLine(String.Join(",", (From v In row.ItemArray Select Convert.ToString(v))))
+    Public Shared Function ConvertToCsv(ByVal table As DataTable, ByVal filename As String) As Boolean
+        Dim quote = Function(value As Object) As String
+                        Dim text As String = Convert.ToString(value)
+                        If text.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then text = """" & text.Replace("""", """""") & """"
+                        Return text
+                    End Function
+        Using writer As New StreamWriter(filename, False)
+            writer.WriteLine(String.Join(",", From c As DataColumn In table.Columns Select quote(c.ColumnName)))
+            For Each row As DataRow In table.Rows
+                writer.WriteLine(String.Join(",", From v In row.ItemArray Select quote(v)))
             Next
         End Using
         Return True

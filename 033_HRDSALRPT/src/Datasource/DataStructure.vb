@@ -1354,6 +1354,7 @@ Public Class clsRekapComplete
     ''' name unit.
     ''' </summary>
     Private m_unit As String
+    Private m_unit_id As String
     Private m_employeetype_id As String
     Private m_employeetypedetail_id As String
     Private m_ptkp_id As String
@@ -1612,6 +1613,14 @@ Public Class clsRekapComplete
         End Get
         Set(ByVal Value As String)
             m_unit = Value
+        End Set
+    End Property
+    Public Property unit_id() As String
+        Get
+            Return m_unit_id
+        End Get
+        Set(ByVal Value As String)
+            m_unit_id = Value
         End Set
     End Property
     Public Property employeetype_id() As String
