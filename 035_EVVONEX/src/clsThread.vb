@@ -148,7 +148,7 @@ End Class
 ''' method still has to run on its own worker thread.
 ''' </summary>
 Public Class clsThread_OpenRowEmployeemedical
-    Private m_MainWindow As uiMstEmployeeMedical
+    Private m_MainWindow As Object
     Private m_Args(1) As Object
     Private m_NotifyMainWindow As NotifyMainWindow
     Private wsDataset As New EVVONEX.wsMedical.wsMedical
@@ -164,7 +164,7 @@ Public Class clsThread_OpenRowEmployeemedical
 
 #Region " Fungsi Konstruktor class clsThread_OpenRow "
 
-    Public Sub New(ByVal mID As String, ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As uiMstEmployeeMedical, ByVal mchannel_id As String, ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
+    Public Sub New(ByVal mID As String, ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As Object, ByVal mchannel_id As String, ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
         m_MainWindow = mainwindow
         wsDataset.Url = url
         If mproxy <> "noproxy" Then
@@ -332,7 +332,7 @@ End Class
 ''' loads.
 ''' </summary>
 Public Class clsThread_OpenRowreimburse
-    Private m_MainWindow As uiTrnReimbursement
+    Private m_MainWindow As Object
     Private m_Args(1) As Object
     Private m_NotifyMainWindow As NotifyMainWindow
     Private wsDataset As New EVVONEX.wsMedical.wsMedical
@@ -348,7 +348,7 @@ Public Class clsThread_OpenRowreimburse
 
 #Region " Fungsi Konstruktor class clsThread_OpenRow "
 
-    Public Sub New(ByVal mID As String, ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As uiTrnReimbursement, ByVal mchannel_id As String, ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
+    Public Sub New(ByVal mID As String, ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As Object, ByVal mchannel_id As String, ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
         m_MainWindow = mainwindow
         wsDataset.Url = url
         If mproxy <> "noproxy" Then
@@ -432,7 +432,7 @@ End Class
 ''' that sets the values the chosen Start method reads.
 ''' </summary>
 Public Class clsThread
-    Private m_MainWindow As clsDataFiller
+    Private m_MainWindow As Object
     Private m_Args(1) As Object
     Private m_NotifyMainWindow As NotifyMainWindow
     Private wsDataset As New EVVONEX.wsMedical.wsMedical
@@ -505,7 +505,7 @@ Public Class clsThread
     ''' <summary>
     ''' Use this constructor for StartThreadFillLimit. page and Currpage are left at 0 here.
     ''' </summary>
-    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As clsDataFiller, ByVal mprocedure As String, ByVal mcriteria As String, ByVal mchannel_id As String, ByVal mlimit As Integer, ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
+    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As Object, ByVal mprocedure As String, ByVal mcriteria As String, ByVal mchannel_id As String, ByVal mlimit As Integer, ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
         m_MainWindow = mainwindow
         wsDataset.Url = url
         If mproxy <> "noproxy" Then
@@ -527,7 +527,7 @@ Public Class clsThread
     ''' Use this constructor for StartThreadFillPage. limit is left at 0 here, so
     ''' StartThreadFillLimit would send a limit of 0.
     ''' </summary>
-    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As clsDataFiller, ByVal mprocedure As String, ByVal mcriteria As String, ByVal mchannel_id As String, ByVal mCurrPage As Integer, ByVal mPage As Integer, ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
+    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As Object, ByVal mprocedure As String, ByVal mcriteria As String, ByVal mchannel_id As String, ByVal mCurrPage As Integer, ByVal mPage As Integer, ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
         m_MainWindow = mainwindow
         wsDataset.Url = url
         If mproxy <> "noproxy" Then

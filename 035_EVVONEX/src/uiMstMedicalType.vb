@@ -577,6 +577,30 @@ Public Class uiMstMedicalType
         Return True
     End Function
 
+    ''' <summary>
+    ''' Fetches the record through the open-row worker on its own thread, waits for it, and shows
+    ''' it on the data tab as the unchanged baseline.
+    ''' </summary>
+    Private Function tcfMstMedicalType_OpenRowMaster(ByVal plocationcode As String, ByVal medicaltype_id As String, ByVal dbConn As OleDbConnection) As Boolean
+        finish = False
+        objThreadClass = New clsThread_OpenRowmedicaltype(medicaltype_id, New DataSet, wsDataset.Url, Me, _CHANNEL, proxy, proxyip, proxyport, UserNameweb, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        Me.BindingStop()
+        Me.tbl_MstMedicaltype_Temp.Clear()
+        For Each row As DataRow In mdataset.Tables(0).Rows
+            Me.tbl_MstMedicaltype_Temp.ImportRow(row)
+        Next
+        Me.tbl_MstMedicaltype_Temp.AcceptChanges()
+        Me.BindingStart()
+        Me.tbl_MstMedicaltype_Temp_Size = clsUtil.GetDataTableSize(Me.tbl_MstMedicaltype_Temp)
+        Return True
+    End Function
+
     Private Function tcfMstMedicalType_First() As Boolean
         Dim mMessage As String = "Data has been changed. " & Chr(13) & Chr(10) & "Save data changes before move to first record ?"
 

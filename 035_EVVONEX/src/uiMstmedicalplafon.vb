@@ -340,6 +340,8 @@ Public Class uiMstmedicalplafon
                     ' CType converts the enum by its underlying number, so the service's
                     ' DataRowState must use the same numeric values as System.Data.DataRowState.
                     saveMasterOK = wsDataset.uiMstmedicalplafon_SaveMaster(id, Tbl_TmpChanges, CType(tblDataState, wsMedical.DataRowState))
+                    ' The service generates a new record's id and hands it back through the ByRef id.
+                    tbl_MstMedicalplafon_Temp.Rows(0).Item("medicalplafon_id") = id
                     ' After this the temp row is Unchanged, so a second save without edits reports
                     ' that all changes have been saved.
                     tbl_MstMedicalplafon_Temp.AcceptChanges()
@@ -521,6 +523,30 @@ Public Class uiMstmedicalplafon
         End Try
         RaiseEvent FormAfterOpenRow(id)
         Me.Cursor = Cursors.Arrow
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Fetches the record through the open-row worker on its own thread, waits for it, and shows
+    ''' it on the data tab as the unchanged baseline.
+    ''' </summary>
+    Private Function uiMstmedicalplafon_OpenRowMaster(ByVal filter As String, ByVal id As String, ByVal dbConn As OleDbConnection) As Boolean
+        finish = False
+        objThreadClass = New clsThread_OpenRowmedicalplafon(id, New DataSet, wsDataset.Url, Me, _CHANNEL, proxy, proxyip, proxyport, UserNameweb, UserPassword)
+        objNewThread = New System.Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        End While
+        Me.BindingStop()
+        Me.tbl_MstMedicalplafon_Temp.Clear()
+        For Each row As DataRow In mdataset.Tables(0).Rows
+            Me.tbl_MstMedicalplafon_Temp.ImportRow(row)
+        Next
+        Me.tbl_MstMedicalplafon_Temp.AcceptChanges()
+        Me.BindingStart()
+        Me.tbl_MstMedicalplafon_Temp_Size = clsUtil.GetDataTableSize(Me.tbl_MstMedicalplafon_Temp)
         Return True
     End Function
 
