@@ -348,7 +348,7 @@ Partial Public Class uiBase
     ''' <summary>
     ''' Lookup tables that the screens read at Load; they are read again from the service each time.
     ''' </summary>
-    Public Function DataFillFromCache(ByRef datatable As DataTable, ByVal procedure As String, ByVal criteria As String, _
+    Public Function DataFillFromCache(ByRef datatable As DataTable, ByVal procedure As String, Optional ByVal criteria As String = "", _
                                       Optional ByVal message As String = "") As Boolean
         datatable.Clear()
         Return DataFill(datatable, procedure, criteria, "", message)
@@ -400,7 +400,7 @@ Partial Public Class uiBase
     End Function
 
     Public Function ComboLink(ByRef combobox As ComboBox, ByVal valuemember As String, ByVal displaymember As String, _
-                              ByRef datatable As DataTable, ByVal withOption As Boolean) As Boolean
+                              ByRef datatable As DataTable, Optional ByVal withOption As Boolean = True) As Boolean
         If withOption Then AddPlaceholder(datatable, valuemember, displaymember)
         combobox.DataSource = datatable
         combobox.ValueMember = valuemember

@@ -471,9 +471,9 @@ End Function
         End If
       End If
 
-      ' The fixed prefix is placed directly in front of the collected clauses, and the combined
+      ' The fixed prefix goes in front of the collected clauses, joined by AND, and the combined
       ' text goes to the service as the criteria.
-      ErrorMsg = "tipe_mail=3" + tmp_criteria
+      ErrorMsg = "tipe_mail=3" + IIf(tmp_criteria = "", "", " AND ") + tmp_criteria
 
       ' bnpage.Text is passed as the current page number and Page as the rows per page.
       DataFillPage(tbl_Trnpkwt, "pkwt_SelectWS", ErrorMsg, bnpage.Text, Page, _CHANNEL)
@@ -559,6 +559,7 @@ End Function
             tbl_Trnpkwt_Temp.Merge(ds.Tables("tbl_Trnpkwt_Temp"))
             tbl_Trnpkwt_Temp.AcceptChanges()
           End If
+          tbl_Trnpkwtdetail.AcceptChanges()
 
 
           If RowState = DataRowState.Added Then
@@ -597,6 +598,7 @@ End Function
     End If
     RaiseEvent FormAfterSave(id, result)
     Me.Cursor = Cursors.Arrow
+    Return result = FormSaveResult.SaveSuccess
   End Function
 
   Private Function uiTrnpkwtdetail_Print() As Boolean
@@ -682,6 +684,17 @@ End Function
     RaiseEvent FormAfterOpenRow(id)
     Me.Cursor = Cursors.Arrow
 
+    Return True
+  End Function
+
+  Private Function uiTrnPkwtdetail_OpenRowMaster(pkwt_id As String, dbConn As OleDbConnection) As Boolean
+    Dim myDs As New DataSet
+    wsDataset.uiTrnpkwt_OpenRowHeader(myDs, pkwt_id, UserName, UserNameweb, UserPassword)
+    tbl_Trnpkwt_Temp.Clear()
+    tbl_Trnpkwt_Temp.Merge(myDs.Tables("tbl_Trnpkwt_Temp"))
+    tbl_Trnpkwt_Temp.AcceptChanges()
+    tbl_Trnpkwt_Temp_Size = clsUtil.GetDataTableSize(tbl_Trnpkwt_Temp)
+    tbl_Trnpkwtdetail_Size = clsUtil.GetDataTableSize(tbl_Trnpkwtdetail)
     Return True
   End Function
 
@@ -889,58 +902,7 @@ End Function
         ' returns False so the caller stays on the record.
         Select Case myresult
           Case DialogResult.Yes
-            RaiseEvent FormBeforeSave(id)
-            Try
-              RowState = tbl_Trnpkwt_Temp.Rows(0).RowState
-              id = tbl_Trnpkwt_Temp.Rows(0).Item("pkwt_id")
-
-              'Master
-              ' If data not changed then udtTblTrnOvertime is nothing
-              If (Not udtTblTrnOvertime Is Nothing) Then
-                If retsave = False Then
-                  Throw New Exception("Cannot Save Master Data")
-                Else
-                  tbl_Trnpkwt_Temp.AcceptChanges()
-                End If
-              End If
-              'detail
-              If (Not udtTblTrnOvertimedetail Is Nothing) Then
-                For RowIndex = 0 To tbl_Trnpkwtdetail.Rows.Count - 1
-                  If tbl_Trnpkwtdetail.Rows(RowIndex).RowState = DataRowState.Added Then
-                    tbl_Trnpkwtdetail.Rows(RowIndex).Item("pkwt_id") = id
-                  End If
-                Next RowIndex
-                If retsave = False Then
-                  Throw New Exception("Cannot Save Detil Data")
-                Else
-                  tbl_Trnpkwtdetail.AcceptChanges()
-                End If
-              End If
-              dbTrans.Commit()
-              If RowState = DataRowState.Added Then
-                tbl_Trnpkwt.Merge(tbl_Trnpkwt_Temp)
-                BindingContext(tbl_Trnpkwt).Position = BindingContext(tbl_Trnpkwt).Count
-
-              ElseIf RowState = DataRowState.Modified Then
-                Dim rowposition As Integer
-                rowposition = BindingContext(tbl_Trnpkwt).Position
-                tbl_Trnpkwt.Rows.RemoveAt(rowposition)
-                tbl_Trnpkwt.Merge(tbl_Trnpkwt_Temp)
-                BindingContext(tbl_Trnpkwt).Position = BindingContext(tbl_Trnpkwt).Count
-              End If
-              result = FormSaveResult.SaveSuccess
-              If result = FormSaveResult.SaveSuccess Then
-                MessageBox.Show("Data Saved", mUiName, _
-                     MessageBoxButtons.OK, MessageBoxIcon.Information)
-              End If
-              retvalue = True
-            Catch ex As Exception
-              result = FormSaveResult.SaveError
-              MessageBox.Show("Data Cannot Be Saved" & ControlChars.NewLine & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Stop)
-              retvalue = False
-            Finally
-            End Try
-            RaiseEvent FormAfterSave(id, result)
+            retvalue = uiTrnpkwtdetail_Save()
           Case DialogResult.No
             retvalue = True
           Case DialogResult.Cancel
@@ -1045,7 +1007,7 @@ End Function
     tbtnLoad.Enabled = True
     tbtnRowAdd.Enabled = False
     tbtnRowDel.Enabled = False
-    tbtnQuery.Enabled = False
+    tbtnQuery.Enabled = True
     chkclosed.Enabled = False
 
     If (Not Browser Is Nothing) And (Me.Name = "MainControl") Or _

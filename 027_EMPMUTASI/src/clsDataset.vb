@@ -1015,4 +1015,86 @@ Public Class clsDataset
     End Function
 #End Region
 
+#Region "LEAVE"
+    ''' <summary>A leave request header (034's uiTrnleave list and header).</summary>
+    Public Shared Function CreateTblLeave() As DataTable
+        Dim tbl As New DataTable
+        tbl.Columns.Add(New DataColumn("employee_leaveid", GetType(System.Int32)))
+        tbl.Columns.Add(New DataColumn("employee_id", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("employee_personalid", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("employee_name", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("leave_date", GetType(System.DateTime)))
+        tbl.Columns.Add(New DataColumn("leave_id", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("cuti_id", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("name_job1", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("name_job2", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("employee_phone", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("leave_total", GetType(System.Decimal)))
+        tbl.Columns.Add(New DataColumn("cuti_pakai", GetType(System.Decimal)))
+        tbl.Columns.Add(New DataColumn("sisa_cuti", GetType(System.Decimal)))
+        tbl.Columns.Add(New DataColumn("leave_isapproval", GetType(System.Boolean)))
+        tbl.Columns.Add(New DataColumn("leave_createby", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("leave_createdate", GetType(System.DateTime)))
+        tbl.Columns.Add(New DataColumn("leave_modifyby", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("leave_modifydate", GetType(System.DateTime)))
+        Return tbl
+    End Function
+    ''' <summary>The days of a leave request.</summary>
+    Public Shared Function CreateTblLeavedetil() As DataTable
+        Dim tbl As New DataTable
+        tbl.Columns.Add(New DataColumn("employee_leaveid", GetType(System.Int32)))
+        tbl.Columns.Add(New DataColumn("leavedetil_line", GetType(System.Int32)))
+        tbl.Columns.Add(New DataColumn("leavedetil_date", GetType(System.DateTime)))
+        tbl.Columns.Add(New DataColumn("leavedetil_desc", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("leave_isapproval", GetType(System.Boolean)))
+        tbl.Columns.Add(New DataColumn("leavedetil_createby", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("leavedetil_createdate", GetType(System.DateTime)))
+        tbl.Columns.Add(New DataColumn("leavedetil_modifyby", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("leavedetil_modifydate", GetType(System.DateTime)))
+        Return tbl
+    End Function
+    ''' <summary>The approval steps of a leave request.</summary>
+    Public Shared Function CreateTblLeaveApproval() As DataTable
+        Dim tbl As New DataTable
+        tbl.Columns.Add(New DataColumn("employee_leaveid", GetType(System.Int32)))
+        tbl.Columns.Add(New DataColumn("Leaveapproval_line", GetType(System.Int32)))
+        tbl.Columns.Add(New DataColumn("Leaveapproval_seq", GetType(System.Int32)))
+        tbl.Columns.Add(New DataColumn("Leaveapproval_action", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("Leaveapproval_header", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("Leaveapproval_name", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("Leaveapproval_position", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("Leaveapproval_username", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("Leaveapproval_iscommited", GetType(System.Boolean)))
+        tbl.Columns.Add(New DataColumn("Leaveapproval_date", GetType(System.DateTime)))
+        tbl.Columns.Add(New DataColumn("Leaveapproval_value", GetType(System.String)))
+        Return tbl
+    End Function
+    ''' <summary>A leave year (034's uiMstleave list and header).</summary>
+    Public Shared Function CreateTblMstEmployeeleave() As DataTable
+        Dim tbl As New DataTable
+        tbl.Columns.Add(New DataColumn("leave_id", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("leave_year", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("isclosed", GetType(System.Boolean)))
+        tbl.Columns.Add(New DataColumn("leave_createby", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("leave_createdate", GetType(System.DateTime)))
+        tbl.Columns.Add(New DataColumn("leave_modifyby", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("leave_modifydate", GetType(System.DateTime)))
+        Return tbl
+    End Function
+    ''' <summary>The employees' entitlements of a leave year.</summary>
+    Public Shared Function CreateTblMstEmployeeleaveyear() As DataTable
+        Dim tbl As New DataTable
+        tbl.Columns.Add(New DataColumn("leave_id", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("employee_id", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("employee_personalid", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("employee_name", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("total_leave", GetType(System.Decimal)))
+        tbl.Columns.Add(New DataColumn("cuti_pakai", GetType(System.Decimal)))
+        tbl.Columns.Add(New DataColumn("sisa_cuti", GetType(System.Decimal)))
+        tbl.Columns.Add(New DataColumn("expired_date", GetType(System.DateTime)))
+        tbl.Columns.Add(New DataColumn("isclosed", GetType(System.Int32)))
+        Return tbl
+    End Function
+#End Region
+
 End Class

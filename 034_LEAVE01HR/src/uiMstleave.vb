@@ -39,7 +39,7 @@ Partial Public Class uiMstleave
     Private tbl_Division As DataTable
     Private tbl_MstCode As DataTable
     Friend List_Criteria As String
-    Friend wsDataset As New wsCuti.wsCuti
+    Friend wsDataset As New wsreport.wsCuti
     Public WithEvents fLoadingIndicator As New frmLoading
 
     'Misc variables
@@ -888,6 +888,9 @@ Partial Public Class uiMstleave
                     Case MsgBoxResult.No
                         confirmMoveRecord = True
                     Case MsgBoxResult.Yes
+                        ' Yes saves through the screen's own save, as the toolbar's Save does.
+                        uiMstleave_Save()
+                        Return True
                         RaiseEvent FormBeforeSave(leave_id)
                         '#Region "Save Master"
                         Try

@@ -231,6 +231,9 @@ Partial Public Class uiTrnleave
                 ' current record.
                 Select Case Result
                     Case DialogResult.Yes
+                        ' Yes saves through the screen's own save, as the toolbar's Save does.
+                        uiTrnleave_Save()
+                        Return True
                         RaiseEvent FormBeforeSave(Id)
 
                         Try
@@ -350,7 +353,7 @@ Partial Public Class uiTrnleave
 
 
             mSelectedRows = DgvTrnleavedetail.SelectedRows
-            value = obj_Cuti_id.SelectedValue
+            value = obj_Leave_id.SelectedValue
             employee_id = obj_employee_id.Text
 
 

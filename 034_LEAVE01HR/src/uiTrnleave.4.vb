@@ -9,7 +9,7 @@ Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Partial Public Class uiTrnleave
     Inherits LEAVE01HR.uiBase
 
-    Dim tbl_Mstthn As DataTable
+    Dim tbl_Mstthn As New DataTable
     Dim employee_id As String
 
     Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter

@@ -27,6 +27,14 @@ Partial Public Class uiTrnleave
     Friend WithEvents cboDivision As System.Windows.Forms.ComboBox
     Friend WithEvents cboOffice As System.Windows.Forms.ComboBox
 #Region " Event in Form "
+    Public Delegate Sub FormAfterDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterNewEventHandler(ByRef result As Object)
+    Public Delegate Sub FormAfterOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormAfterSaveEventHandler(ByRef id As Object, ByVal result As FormSaveResult)
+    Public Delegate Sub FormBeforeDeleteEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeNewEventHandler(ByRef result As Object)
+    Public Delegate Sub FormBeforeOpenRowEventHandler(ByRef id As Object)
+    Public Delegate Sub FormBeforeSaveEventHandler(ByRef id As Object)
     Private Shadows Event FormBeforeOpenRow As FormBeforeOpenRowEventHandler 'Event untuk di form yang akan meneruskan pada Proc OpenRow() di Class
     Private Shadows Event FormAfterOpenRow As FormAfterOpenRowEventHandler 'Event untuk di form yang akan meneruskan pada Proc OpenRow() di Class
     Private Shadows Event FormBeforeSave As FormBeforeSaveEventHandler 'Event untuk di form yang akan meneruskan pada Proc Save() di Class
@@ -37,7 +45,7 @@ Partial Public Class uiTrnleave
     Private Shadows Event FormAfterNew As FormAfterNewEventHandler 'Event untuk di form yang akan meneruskan pada Proc New() di Class
 #End Region
     Friend WithEvents ObjPrintForm As clsPrintForm
-    Public WithEvents fLoadingIndicator As frmLoading
+    Public WithEvents fLoadingIndicator As New frmLoading
 #Region " Action dan button ralated function "
     Public Overrides Function btnQuery_Click() As Boolean
         'Menampilkan panel pencarian '
@@ -224,7 +232,7 @@ Partial Public Class uiTrnleave
 #Region "Form Ralated Function"
     Private Function uiTrnLeave_preview(ByVal preview As Boolean) As Boolean
         '===========================
-        Dim objprnmain As New PrnMain
+        Dim objprnmain As New PrnMain_Training
         Dim rowcollection As DataGridViewSelectedRowCollection = Nothing
         '================================
         If DgvTrnleave.SelectedRows.Count <= 0 Then

@@ -1,6 +1,7 @@
 Imports Microsoft.Reporting.WinForms
 Imports System
 Imports RENROVEX.Datasource
+Imports RENROVEX.clsUtil
 
 ''' <summary>
 ''' Prints or previews the letters for the rows picked in the grid, one letter per loaded row.

@@ -185,6 +185,31 @@ Public Class clsDataset
         pTable.Columns("pkwtdetail_out").DefaultValue = DateTime.Today
         Return pTable
     End Function
+    ''' <summary>
+    ''' The pkwt header: pkwt_id, pkwt_date, pkwt_desc, department_id and the audit columns.
+    ''' </summary>
+    Public Shared Function CreateTblPkwt() As DataTable
+        Dim tmp As New DataTable
+        tmp.Columns.Add(New DataColumn("pkwt_id", GetType(String)))
+        tmp.Columns.Add(New DataColumn("pkwt_date", GetType(DateTime)))
+        tmp.Columns.Add(New DataColumn("pkwt_desc", GetType(String)))
+        tmp.Columns.Add(New DataColumn("department_id", GetType(String)))
+        tmp.Columns.Add(New DataColumn("pkwt_createdate", GetType(DateTime)))
+        tmp.Columns.Add(New DataColumn("pkwt_createby", GetType(String)))
+        tmp.Columns.Add(New DataColumn("pkwt_modifydate", GetType(DateTime)))
+        tmp.Columns.Add(New DataColumn("pkwt_modifyby", GetType(String)))
+
+        tmp.Columns("pkwt_id").DefaultValue = ""
+        tmp.Columns("pkwt_date").DefaultValue = Now
+        tmp.Columns("pkwt_desc").DefaultValue = ""
+        tmp.Columns("department_id").DefaultValue = ""
+        tmp.Columns("pkwt_createdate").DefaultValue = Now
+        tmp.Columns("pkwt_createby").DefaultValue = ""
+        tmp.Columns("pkwt_modifydate").DefaultValue = Now
+        tmp.Columns("pkwt_modifyby").DefaultValue = ""
+
+        Return tmp
+    End Function
 
     ''' <summary>
     ''' Layout for pkwt detail lines with a description and no_keputusan. The line number is Integer
@@ -198,6 +223,7 @@ Public Class clsDataset
         pTable.Columns.Add(New DataColumn("employee_personalid", GetType(String)))
         pTable.Columns.Add(New DataColumn("pkwtdetail_Name", GetType(String)))
         pTable.Columns.Add(New DataColumn("pkwtdetail_in", GetType(DateTime)))
+        pTable.Columns.Add(New DataColumn("pkwtdetail_out", GetType(DateTime)))
         pTable.Columns.Add(New DataColumn("pkwtdetail_descr", GetType(String)))
         pTable.Columns.Add(New DataColumn("no_keputusan", GetType(String)))
 
@@ -210,6 +236,7 @@ Public Class clsDataset
         ' CreateEmployeesalary use Today. A default here carries a time of day, so it never equals
         ' a Today-based default from those tables on the same date.
         pTable.Columns("pkwtdetail_in").DefaultValue = Now
+        pTable.Columns("pkwtdetail_out").DefaultValue = Now
         pTable.Columns("pkwtdetail_descr").DefaultValue = ""
         pTable.Columns("no_keputusan").DefaultValue = ""
 

@@ -101,7 +101,7 @@ Public Class dlgSelect_Empcontract
                     tmptxt.Text = obj_dept_id.SelectedValue
                 End If
 
-                reftext = Common.clsUtil.RefParser("department_id", tmptxt)
+                reftext = clsUtil.RefParser("department_id", tmptxt)
                 If reffilter = "" Then
                     reffilter = " (" & reftext & ") "
                 Else
@@ -110,7 +110,7 @@ Public Class dlgSelect_Empcontract
 
             End If
             If chkName.Checked Then
-                reftext = Common.clsUtil.RefParserLike("employee_name", txtEmloyeeName)
+                reftext = clsUtil.RefParserLike("employee_name", txtEmloyeeName)
                 If reffilter = "" Then
                     reffilter = " (" & reftext & ") "
                 Else
@@ -118,7 +118,7 @@ Public Class dlgSelect_Empcontract
                 End If
             End If
             If chkNIK.Checked Then
-                reftext = Common.clsUtil.RefParserLike("employee_personalid", txtEmloyeeNIK)
+                reftext = clsUtil.RefParserLike("employee_personalid", txtEmloyeeNIK)
                 If reffilter = "" Then
                     reffilter = " (" & reftext & ") "
                 Else

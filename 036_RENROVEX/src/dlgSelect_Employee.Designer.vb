@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class dlgSelect_Employee
-    Inherits RENROVEX.dlgBase
+    Inherits dlgBase
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -33,6 +33,7 @@ Partial Class dlgSelect_Employee
         Me.LinkCleardetil = New System.Windows.Forms.LinkLabel
         Me.cboSearchCompany = New System.Windows.Forms.ComboBox
         Me.txtdept_id = New System.Windows.Forms.TextBox
+        Me.txtdept_name = New System.Windows.Forms.TextBox
         Me.Label1 = New System.Windows.Forms.Label
         Me.TableLayoutPanel1.SuspendLayout()
         CType(Me.DgvEmployee, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -169,6 +170,14 @@ Partial Class dlgSelect_Employee
         Me.txtdept_id.Size = New System.Drawing.Size(165, 20)
         Me.txtdept_id.TabIndex = 7
         '
+        'txtdept_name
+        '
+        Me.txtdept_name.Enabled = False
+        Me.txtdept_name.Location = New System.Drawing.Point(462, 38)
+        Me.txtdept_name.Name = "txtdept_name"
+        Me.txtdept_name.Size = New System.Drawing.Size(165, 20)
+        Me.txtdept_name.TabIndex = 8
+        '
         'Label1
         '
         Me.Label1.AutoSize = True
@@ -191,6 +200,7 @@ Partial Class dlgSelect_Employee
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.txtdept_id)
+        Me.Controls.Add(Me.txtdept_name)
         Me.Controls.Add(Me.txtEmloyeeNIK)
         Me.Controls.Add(Me.txtEmloyeeName)
         Me.Controls.Add(Me.chkNIK)
@@ -225,6 +235,7 @@ Partial Class dlgSelect_Employee
     Friend WithEvents LinkCleardetil As System.Windows.Forms.LinkLabel
     Friend WithEvents cboSearchCompany As System.Windows.Forms.ComboBox
     Friend WithEvents txtdept_id As System.Windows.Forms.TextBox
+    Friend WithEvents txtdept_name As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
 
 End Class

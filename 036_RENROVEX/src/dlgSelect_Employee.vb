@@ -84,7 +84,7 @@ Public Class dlgSelect_Employee
             Dim strRef As String = ""
             Dim AddRef As String = ""
 
-            strRef = "department_id ='" & cboSearchCompany.SelectedValue & "'"
+            strRef = "department_id ='" & txtdept_id.Text & "'"
             If AddRef = "" Then
                 AddRef = " (" & strRef & ") "
             Else

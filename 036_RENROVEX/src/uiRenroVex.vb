@@ -511,6 +511,7 @@ Public Class uiRenroVex
         ' FormAfterSave is raised on every path: success, error and no changes.
         RaiseEvent FormAfterSave(lastInsertID, formResult)
         Me.Cursor = Cursors.Arrow
+        Return formResult = uiBase.FormSaveResult.SaveSuccess
     End Function
 
     'Print Management Master  Pasal    -------------------------
@@ -602,6 +603,24 @@ Public Class uiRenroVex
 
         RaiseEvent FormAfterOpenRow(pasal_id)
         Me.Cursor = Cursors.Arrow
+        Return True
+    End Function
+
+    Private Function uiRenroVex_OpenRowMaster(ByVal pasal_id As String, ByVal dbConn As OleDb.OleDbConnection) As Boolean
+        mdataset = New DataSet
+        finish = False
+        objThreadClass = New clsThread_Openpasal(pasal_id, mdataset, ServiceUrl, Me, _CHANNEL, proxy, proxyip, proxyport, UserName, UserPassword)
+        objNewThread = New Threading.Thread(AddressOf objThreadClass.StartThreadOpenRowMaster)
+        objNewThread.Start()
+        While Not finish
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Me.tbl_RenroVex_Temp.Clear()
+        Me.tbl_RenroVex_Temp.Merge(mdataset.Tables("tbl_RenroVex_Temp"))
+        Me.tbl_RenroVex_Temp.AcceptChanges()
+        Me.tbl_RenroVex_Temp_Size = clsUtil.GetDataTableSize(tbl_RenroVex_Temp)
+        Me.tbl_RenroVexdetil_Size = clsUtil.GetDataTableSize(tbl_RenroVexdetil)
         Return True
     End Function
 
@@ -804,46 +823,7 @@ Public Class uiRenroVex
                 result_save = MessageBox.Show(Message, mUiName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Select Case result_save
                     Case MsgBoxResult.Yes
-                        RaiseEvent FormBeforeSave(lastUpdateId)
-                        dbConn.Open()
-                        transSQL = dbConn.BeginTransaction
-                        Try
-                            dr_state = tbl_RenroVex_Temp.Rows(0).RowState
-                            lastUpdateId = tbl_RenroVex_Temp.Rows(0).Item("welviren_id2")
-
-                            'Actualy SavingProcess
-                            If Not tbl_savekkuwt_head Is Nothing Then
-                                bolsaved = Me.wsDataset.uiMstWelviren2_Save(ds_tosave, lastUpdateId, Me.UserName)
-                                If bolsaved = False Then
-                                    Throw New Exception("Cannot Save Master Data")
-                                End If
-                                Me.tbl_RenroVex_Temp.AcceptChanges()
-                            End If
-                            transSQL.Commit()
-
-                            If dr_state = DataRowState.Added Then
-                                Me.tbl_RenroVex.Merge(Me.tbl_RenroVex_Temp)
-                                Me.BindingContext(Me.tbl_RenroVex).Position = Me.BindingContext(Me.tbl_RenroVex).Count
-                            ElseIf dr_state = DataRowState.Modified Then
-                                Dim nCurrrow As Integer
-                                nCurrrow = Me.BindingContext(Me.tbl_RenroVex).Position
-                                Me.tbl_RenroVex.Rows.RemoveAt(nCurrrow)
-                                Me.tbl_RenroVex.Merge(Me.tbl_RenroVex_Temp)
-                                Me.BindingContext(Me.tbl_RenroVex).Position = Me.BindingContext(Me.tbl_RenroVex).Count
-                            End If
-                            result = uiBase.FormSaveResult.SaveSuccess
-                            MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            bolsukseskah = True
-
-                        Catch ex As Exception
-                            transSQL.Rollback()
-                            result = uiBase.FormSaveResult.SaveError
-                            MessageBox.Show("Data Cannot Be Saved" & vbNewLine & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                            bolsukseskah = False
-                        Finally
-                            dbConn.Close()
-                        End Try
-                        RaiseEvent FormAfterSave(lastUpdateId, result)
+                        bolsukseskah = Me.uiRenroVex_Save()
 
                     Case MsgBoxResult.No
                         bolsukseskah = True

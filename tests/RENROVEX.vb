@@ -1,0 +1,113 @@
+Imports Xunit
+
+''' <summary>036_RENROVEX: uiRenroVex, the contract articles (pasal) master.</summary>
+Public Class RENROVEX
+    Private Shared Function Grid(ByVal screen As Form, ByVal name As String) As DataGridView
+        Return CType(Member(screen, name), DataGridView)
+    End Function
+
+    Private Shared Function OpenList() As Form
+        Dim screen As Form = Open("uiRenroVex")
+        CType(Member(screen, "bnrow"), ToolStripItem).Text = "100"
+        Click(screen, "tbtnLoad")
+        Return screen
+    End Function
+
+    ''' <summary>Opens the listed pasal id on the data tab, as a double-click does.</summary>
+    Private Shared Sub OpenPasal(ByVal screen As Form, ByVal id As String)
+        Dim dgv As DataGridView = Grid(screen, "DgvPasal")
+        Dim i As Integer = (From r As DataGridViewRow In dgv.Rows Where CStr(r.Cells("pasal_id").Value) = id).First.Index
+        dgv.CurrentCell = dgv.Item(1, i)
+        Invoke(screen, "DgvMstPkp_CellDoubleClick", dgv, New DataGridViewCellEventArgs(1, i))
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Lines(ByVal id As String) As List(Of String)
+        Return (From r As DataRow In Query("SELECT * FROM master_pasaldetail WHERE pasal_id = ? ORDER BY pasal_line", id).Rows
+                Select r("pasal_line").ToString & ":" & r("pasal_description").ToString).ToList
+    End Function
+
+    ''' <summary>Types text into the description cell of detail row i.</summary>
+    Private Shared Sub Describe(ByVal screen As Form, ByVal i As Integer, ByVal text As String)
+        Dim dgv As DataGridView = Grid(screen, "Dgvpasaldetil")
+        dgv.CurrentCell = dgv.Rows(i).Cells("pasal_description")
+        dgv.CurrentCell.Value = text
+        dgv.EndEdit()
+    End Sub
+
+    <Fact>
+    Public Sub ListSearchesByName()
+        Dim screen As Form = Open("uiRenroVex")
+        Click(screen, "tbtnQuery")
+        CType(Member(screen, "chkCategories"), CheckBox).Checked = True
+        CType(Member(screen, "cboCategories"), ComboBox).SelectedItem = "NAME"
+        CType(Member(screen, "txtSearchID"), TextBox).Text = "Upah"
+        Click(screen, "tbtnLoad")
+        Assert.Equal("PS0002", CStr(Grid(screen, "DgvPasal").Rows.Cast(Of DataGridViewRow).Single.Cells("pasal_id").Value))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewPasalIsSavedWithItsLines()
+        Dim screen As Form = OpenList()
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Pasal_name", Sub(c) c.Text = "Cuti")
+        Enter(screen, "obj_Pasal_huruf", Sub(c) c.Text = "D")
+        Click(screen, "tbtnRowAdd")
+        Describe(screen, 0, "Cuti tahunan")
+        Click(screen, "tbtnRowAdd")
+        Describe(screen, 1, "Cuti sakit")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim id As String = CType(Member(screen, "obj_Pasal_id"), TextBox).Text
+        Dim saved As DataRow = Query("SELECT * FROM master_pasal WHERE pasal_id = ?", id).Rows(0)
+        Assert.Equal("Cuti", saved("pasal_name").ToString)
+        Assert.Equal("admin", saved("pasal_createby").ToString)
+        Assert.Equal({"10:Cuti tahunan", "20:Cuti sakit"}, Lines(id))
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("All changes has been saved", Messages.Single)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MovingFromAnEditedPasalSavesOnYes()
+        Dim screen As Form = OpenList()
+        OpenPasal(screen, "PS0001")
+        Assert.Equal("Masa Kontrak", CType(Member(screen, "obj_Pasal_name"), TextBox).Text)
+        Enter(screen, "obj_Pasal_descr", Sub(c) c.Text = "Jangka waktu kontrak")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnNext")
+        Assert.Equal("Data Saved", Messages(1))
+        Assert.Equal("Jangka waktu kontrak", Query("SELECT * FROM master_pasal WHERE pasal_id = 'PS0001'").Rows(0)("pasal_descr").ToString)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AddedLineOfAnOpenPasalGetsTheNextNumber()
+        Dim screen As Form = OpenList()
+        OpenPasal(screen, "PS0003")
+        Click(screen, "tbtnRowAdd")
+        Describe(screen, 2, "Lembur")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal({"10:Jam Kerja ayat 1", "20:Jam Kerja ayat 2", "30:Lembur"}, Lines("PS0003"))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRemovesThePasalOnlyWhenConfirmed()
+        Dim id As String = Query("INSERT INTO master_pasal (pasal_name) VALUES ('hapus') RETURNING pasal_id").Rows(0)(0).ToString
+        Dim screen As Form = OpenList()
+        OpenPasal(screen, id)
+        Answer(DialogResult.No)
+        Click(screen, "tbtnDel")
+        Assert.Equal(1, Query("SELECT * FROM master_pasal WHERE pasal_id = ?", id).Rows.Count)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Query("SELECT * FROM master_pasal WHERE pasal_id = ?", id).Rows.Count)
+        screen.Close()
+    End Sub
+End Class
