@@ -103,3 +103,8 @@ INSERT INTO master_program (program_title, program_ns, program_dll, program_inst
 VALUES ('Master Employee Shift', 'EMP01HR', 'EMP01HR.dll', 'uiMstEmployeeShift', 'company=C01;CHANNEL=HR'),
        ('Master Employee Contract Reminder', 'EMP01HR', 'EMP01HR.dll', 'uiMstEmployeeReminder', 'Company=C01;CHANNEL=HR'),
        ('Master Employee Exit', 'EMP01HR', 'EMP01HR.dll', 'uiMstEmployeeExit', 'Company=C01;CHANNEL=HR');
+
+-- Reasons offered on uiMstEmployeeExit.
+INSERT INTO master_general (general_type, general_code, general_name)
+VALUES ('Exit_reason', 'RESIGN', 'Resign'), ('Exit_reason', 'RETIRE', 'Retire'), ('Exit_reason', 'CONTRACT', 'End of contract')
+ON CONFLICT DO NOTHING;

@@ -8,4 +8,4 @@ cd "$ROOT"
 trap stop_all EXIT
 start_db
 start_ws
-cd TransBrowser/bin && MONO_IOMAP=all mono TransBrowser.exe "$@"
+cd TransBrowser/bin && mono TransBrowser.exe "$@"

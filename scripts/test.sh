@@ -9,7 +9,6 @@ trap stop_all EXIT
 start_db
 start_ws
 start_xvfb
-export MONO_IOMAP=all
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 set +e
 rm -f $RUN/tests.xml

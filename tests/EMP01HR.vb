@@ -5,7 +5,7 @@ Public Class EMP01HR
     Private Shared WithEvents DialogTimer As Timer
     Private Shared DialogActions As New Queue(Of Func(Of Form, Boolean))
 
-    Private Shared Sub OnDialogs(ParamArray actions() As Func(Of Form, Boolean))
+    Friend Shared Sub OnDialogs(ParamArray actions() As Func(Of Form, Boolean))
         For Each a In actions : DialogActions.Enqueue(a) : Next
         If DialogTimer Is Nothing Then DialogTimer = New Timer With {.Interval = 50} : DialogTimer.Start()
     End Sub
@@ -17,7 +17,7 @@ Public Class EMP01HR
     End Sub
 
     ''' <summary>Once the picker is laid out: loads its list, ticks the row whose column holds value, presses OK.</summary>
-    Private Shared Function Pick(ByVal grid As String, ByVal column As String, ByVal value As String) As Func(Of Form, Boolean)
+    Friend Shared Function Pick(ByVal grid As String, ByVal column As String, ByVal value As String) As Func(Of Form, Boolean)
         Return Function(dlg)
                    Dim dgv As DataGridView = CType(Member(dlg, grid), DataGridView)
                    If dgv.Columns.Count = 0 Then Return False ' its Load is still running
@@ -29,7 +29,7 @@ Public Class EMP01HR
                End Function
     End Function
 
-    Private Shared Function Grid(ByVal screen As Form, ByVal name As String) As DataGridView
+    Friend Shared Function Grid(ByVal screen As Form, ByVal name As String) As DataGridView
         Return CType(Member(screen, name), DataGridView)
     End Function
 
@@ -77,6 +77,35 @@ Public Class EMP01HR
         Assert.Equal({"E0001"}, From r As DataGridViewRow In list.Rows Select CStr(r.Cells("Employee_id").Value).Trim)
         Click(screen, "tbtnNext")
         Assert.Equal(0, list.CurrentRow.Index)
+        screen.Close()
+    End Sub
+    <Fact>
+    Public Sub ExitIsEnteredWithAssetsSavedListedOpenedAndDeleted()
+        Dim screen As Form = Open("uiMstEmployeeExit")
+        OnDialogs(Pick("DgvEmployee", "employee_id", "E0002"))
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Employeexit_description", Sub(c) c.Text = "Moved abroad")
+        Enter(screen, "obj_Employeeexit_reason", Sub(c) CType(c, ComboBox).SelectedValue = "RESIGN")
+        Click(screen, "tbtnRowAdd")
+        Dim assets As DataGridView = Grid(screen, "DgvMstAssetdetail")
+        assets.Rows(0).Cells("asset_id").Value = "LAPTOP-07"
+        Answer(DialogResult.OK)
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim saved As DataTable = Query("SELECT x.employeeexit_reason, x.employeeexit_description, a.asset_id FROM master_employeeexit x JOIN master_assetdetail a ON a.employee_id = x.employee_id WHERE x.employee_id = 'E0002'")
+        Assert.Equal({"RESIGN", "Moved abroad", "LAPTOP-07"}, saved.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim))
+
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
+        Click(screen, "tbtnLoad")
+        Dim list As DataGridView = Grid(screen, "DgvMstEmployeeexit")
+        Dim i As Integer = (From r As DataGridViewRow In list.Rows Where CStr(r.Cells("employee_id").Value).Trim = "E0002").First.Index
+        list.CurrentCell = list.Item(1, i)
+        Invoke(screen, "DgvMstEmployeeexit_CellDoubleClick", list, New DataGridViewCellEventArgs(1, i))
+        Assert.Equal("Moved abroad", CType(Member(screen, "obj_Employeexit_description"), TextBox).Text)
+        Assert.Equal("LAPTOP-07", CStr(assets.Rows(0).Cells("asset_id").Value))
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Query("SELECT employee_id FROM master_employeeexit WHERE employee_id = 'E0002' UNION ALL SELECT employee_id FROM master_assetdetail WHERE employee_id = 'E0002'").Rows.Count)
         screen.Close()
     End Sub
 End Class

@@ -108,7 +108,7 @@ Public Class HRDSLIPRPTWS
     Public Sub CompleteRecapsShowEveryPostedLine(ByVal program As String)
         Dim screen As Form = Nothing
         Dim rows As IList = Report(program, screen)
-        Assert.Equal(CInt(Query("SELECT count(*) AS n FROM transaksi_payrollhistory WHERE payroll_month = 1").Rows(0)("n")), rows.Count)
+        Assert.Equal(CInt(Query("SELECT count(*) AS n FROM transaksi_payrollhistory WHERE payroll_month = 1 AND payroll_year = ?", Today.Year).Rows(0)("n")), rows.Count)
         screen.Close()
     End Sub
 

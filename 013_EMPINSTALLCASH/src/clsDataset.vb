@@ -189,8 +189,8 @@ Public Class clsDataset
         Return mTable
     End Function
     ''' <summary>
-    ''' Carries employee and installment fields without transaction_installmentid or audit columns,
-    ''' unlike CreateTblCashinstallment.
+    ''' Carries employee and installment fields and the picked loan's transaction_installmentid
+    ''' (which dlgSelect_installment shows and returns), without audit columns.
     ''' </summary>
     Public Shared Function CreateTblMstInstallcash() As DataTable
 
@@ -206,6 +206,7 @@ Public Class clsDataset
         mTable.Columns.Add(New DataColumn("installment_amount", GetType(Decimal)))
         mTable.Columns.Add(New DataColumn("installment_bank", GetType(Decimal)))
         mTable.Columns.Add(New DataColumn("loan_amount", GetType(String)))
+        mTable.Columns.Add(New DataColumn("transaction_installmentid", GetType(String)))
 
         mTable.Columns.Item("employee_id").DefaultValue = ""
         mTable.Columns.Item("employee_name").DefaultValue = ""

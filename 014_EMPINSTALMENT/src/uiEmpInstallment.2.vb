@@ -21,30 +21,11 @@ Partial Public Class uiEmpInstallment
     Private worker As Boolean
     Private finish As Boolean
 
-    Friend WithEvents ftabDataDetil As FlatTabControl.FlatTabControl
-    Friend WithEvents DgvMstAssetdetail As System.Windows.Forms.DataGridView
     Friend WithEvents obj_Transaction_installmentid As System.Windows.Forms.TextBox
-    Friend WithEvents obj_Transaction_installmentdate As System.Windows.Forms.DateTimePicker
-    Friend WithEvents ftabDataDetil_Detil As System.Windows.Forms.TabPage
-    Friend WithEvents txtFilter As System.Windows.Forms.TextBox
-    Friend WithEvents cmbFilter As System.Windows.Forms.ComboBox
-    Friend WithEvents chkID As System.Windows.Forms.CheckBox
-    Friend WithEvents chkSearchDepartment As System.Windows.Forms.CheckBox
     Friend WithEvents cboSearchOffice As System.Windows.Forms.ComboBox
     Friend WithEvents chkSearchOffice As System.Windows.Forms.CheckBox
-    Friend WithEvents chkSearchDivision As System.Windows.Forms.CheckBox
     Friend WithEvents cboSearchUnit As System.Windows.Forms.ComboBox
-    Friend WithEvents cboSearchDivision As System.Windows.Forms.ComboBox
     Friend WithEvents chkSearchUnit As System.Windows.Forms.CheckBox
-    Friend WithEvents cboSearchDepartment As System.Windows.Forms.ComboBox
-    Friend WithEvents bnList As System.Windows.Forms.BindingNavigator
-    Friend WithEvents bntotalPages As System.Windows.Forms.ToolStripLabel
-    Friend WithEvents bnMoveFirstItem As System.Windows.Forms.ToolStripButton
-    Friend WithEvents bnMovePreviousItem As System.Windows.Forms.ToolStripButton
-    Friend WithEvents bnpage As System.Windows.Forms.ToolStripTextBox
-    Friend WithEvents bnMoveNextItem As System.Windows.Forms.ToolStripButton
-    Friend WithEvents bnMoveLastItem As System.Windows.Forms.ToolStripButton
-    Friend WithEvents bnRefresh As System.Windows.Forms.ToolStripButton
 
     Private Sub chkCheckedCmbTxt(ByVal chk As CheckBox, ByVal cmb As ComboBox, ByVal txt As TextBox)
         If chk.Checked Then
@@ -60,17 +41,17 @@ Partial Public Class uiEmpInstallment
         End If
     End Sub
 
-    Private Sub chkID_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkID_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkID.CheckedChanged
         chkCheckedWithTextbox(chkID, cmbFilter, txtFilter)
     End Sub
 
     Private Sub chkSearchOffice_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         chkChecked(chkSearchOffice, cboSearchOffice)
     End Sub
-    Private Sub chkSearchDivision_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkSearchDivision_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSearchDivision.CheckedChanged
         chkChecked(chkSearchDivision, cboSearchDivision)
     End Sub
-    Private Sub chkSearchDepartment_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkSearchDepartment_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSearchDepartment.CheckedChanged
         chkChecked(chkSearchDepartment, cboSearchDepartment)
     End Sub
     Private Sub chkSearchUnit_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -130,25 +111,20 @@ Partial Public Class uiEmpInstallment
         ComboLink(cboSearchOffice, "office_id", "office_name", tbl_MstEmployee_office_search, True)
         cboSearchDivision.SelectedValue = 0
     End Sub
-    Private Sub cboSearchDivision_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboSearchDivision_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSearchDivision.DropDown
         cboSearchDepartment.Enabled = True
 
         chkCheckedCombo(chkSearchDepartment, cboSearchDepartment)
 
         DataFillFromCache(tbl_MstEmployee_division_search, "gc_MstDivision_SelectComboDefault", _
-                         String.Format("office_id='{0}' order by division_name asc", cboSearchOffice.SelectedValue), "")
+                         String.Format("company_id='{0}' order by division_name asc", cboCompany.SelectedValue), "")
         ComboLink(cboSearchDivision, "division_id", "division_name", tbl_MstEmployee_division_search, True)
         cboSearchDepartment.SelectedValue = 0
     End Sub
-    Private Sub cboSearchDepartment_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
-        cboSearchUnit.Enabled = True
-
-        chkCheckedCombo(chkSearchUnit, cboSearchUnit)
-
+    Private Sub cboSearchDepartment_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSearchDepartment.DropDown
         DataFillFromCache(tbl_MstEmployee_department_search, "gc_MstDepartment_SelectComboDefault", _
                          String.Format("division_id='{0}' order by department_name asc", cboSearchDivision.SelectedValue), "")
         ComboLink(cboSearchDepartment, "Department_id", "Department_name", tbl_MstEmployee_department_search, True)
-        cboSearchUnit.SelectedValue = 0
     End Sub
     Private Sub cboSearchUnit_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
         DataFillFromCache(tbl_MstEmployee_unit_search, "gc_MstUnit_SelectComboDefault", _
@@ -204,7 +180,7 @@ Partial Public Class uiEmpInstallment
     ''' The button is disabled while the page reloads so repeated clicks cannot stack. Finally
     ''' re-enables it even when the reload throws, and the Catch discards the error.
     ''' </summary>
-    Private Sub bnMoveNextItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub bnMoveNextItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMoveNextItem.Click
         bnMoveNextItem.Enabled = False
 
         Try
@@ -221,7 +197,7 @@ Partial Public Class uiEmpInstallment
         End Try
     End Sub
 
-    Private Sub bnMovePreviousItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub bnMovePreviousItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMovePreviousItem.Click
         bnMovePreviousItem.Enabled = False
 
         Try
@@ -238,7 +214,7 @@ Partial Public Class uiEmpInstallment
         End Try
     End Sub
 
-    Private Sub bnMoveLastItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub bnMoveLastItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMoveLastItem.Click
         bnMoveLastItem.Enabled = False
 
         Try
@@ -251,7 +227,7 @@ Partial Public Class uiEmpInstallment
         End Try
     End Sub
 
-    Private Sub bnMoveFirstItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub bnMoveFirstItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMoveFirstItem.Click
         bnMoveFirstItem.Enabled = False
 
         Try
@@ -263,7 +239,7 @@ Partial Public Class uiEmpInstallment
         End Try
     End Sub
 
-    Private Sub bnRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub bnRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnRefresh.Click
         Call uiMstemployeeExit_Retrieve()
     End Sub
 
@@ -302,10 +278,10 @@ Partial Public Class uiEmpInstallment
 
     End Function
 
-    Private Sub DgvMstEmployeeexit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DgvMstEmployeeexit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DgvMstInstallment.Click
     End Sub
 
-    Private Sub DgvMstSalarydetail_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub DgvMstSalarydetail_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DgvMstAssetdetail.DataError
 
     End Sub
 
@@ -327,6 +303,12 @@ Partial Public Class uiEmpInstallment
             obj_Installment_id.Focus()
             Exit Sub
         End If
+        ' The cash layout has no interest or term boxes: Posting lists the loan's unpaid lines.
+        Dim ds As New DataSet
+        wsDataset.uiMstinstallment_cashnew(ds, obj_payment_id.Text, obj_Transaction_installmentid.Text)
+        tbl_Installmentdetil.Clear()
+        tbl_Installmentdetil.Load(ds.Tables(0).CreateDataReader(), LoadOption.Upsert)
+        Exit Sub
         ' This guard stops the Decimal division by the instalment count below, which would throw
         ' DivideByZeroException on zero. The text is compared as a number, so "00" is caught too.
         If obj_Installment_number.Text = 0 Then
@@ -428,7 +410,7 @@ Partial Public Class uiEmpInstallment
 
     End Function
 
-    Private Sub DgvMstInstallment_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub DgvMstInstallment_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DgvMstInstallment.DataError
 
     End Sub
 

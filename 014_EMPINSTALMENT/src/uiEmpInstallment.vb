@@ -1,10 +1,6 @@
 Partial Public Class uiEmpInstallment
-    Inherits EMPINSTALMENT.uiBase
+    Inherits uiBase
 
-    Friend WithEvents lbrow As System.Windows.Forms.ToolStripLabel
-    Friend WithEvents bnSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents bnrow As System.Windows.Forms.ToolStripTextBox
-    Friend WithEvents ftabMain_Disabled As System.Windows.Forms.TabPage
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents obj_Installment_amount As System.Windows.Forms.TextBox
     Friend WithEvents lbl_Employee_name As System.Windows.Forms.Label
@@ -390,11 +386,7 @@ Partial Public Class uiEmpInstallment
         obj_Transaction_installmentdate.DataBindings.Clear()
         obj_Installment_id.DataBindings.Clear()
         obj_Installment_amount.DataBindings.Clear()
-        obj_Bank_interest.DataBindings.Clear()
-        obj_Installment_amountyear.DataBindings.Clear()
-        obj_Installment_number.DataBindings.Clear()
         obj_Installment_bank.DataBindings.Clear()
-        obj_Installment_amountmonth.DataBindings.Clear()
         Return True
     End Function
 

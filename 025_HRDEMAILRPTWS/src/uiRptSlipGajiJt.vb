@@ -71,7 +71,7 @@ Public Class uiRptSlipGajiJt
             criteria = "division_id='" & obj_division_id.SelectedValue & "' and department_id='" & obj_department.SelectedValue & "'"
         ElseIf obj_division_id.SelectedValue <> "0" And obj_department.SelectedValue = "0" And obj_Unit_id.SelectedValue = "0" And txt_NIK.Text = "" Then
             criteria = "division_id='" & obj_division_id.SelectedValue & "'"
-        ElseIf txt_NIK.Text <> "0" Or txt_NIK.Text <> "" Then
+        ElseIf txt_NIK.Text <> "0" And txt_NIK.Text <> "" Then
             ' Single quotes in the typed number are doubled so they cannot end the quoted literal
             ' in the filter expression.
             criteria = "employee_personalid='" & txt_NIK.Text.Replace("'", "''") & "'"
@@ -195,6 +195,8 @@ Public Class uiRptSlipGajiJt
         ' the control is named MainControl, or when there is no Browser and the product name is
         ' not TransBrowser. Otherwise the four combos stay unbound.
         If Not Browser Is Nothing And Me.Name = "MainControl" Or Browser Is Nothing And System.Windows.Forms.Application.ProductName <> "TransBrowser" Then
+            ' The mail settings (mail_address, smtp_client, password_mail) that obj_mail_Click reads.
+            MergeProgramSetting(GetValueFromParameter(GetParameterCollection(Parameter), "PROGID"))
             DataFillFromCache(tbl_MstMonth, "gcMstGeneral_Select", "general_type = 'Month_name'", "")
             DataFillFromCache(tbl_Division, "gcMstDivision_Select", "", "isdisabled='0'")
             DataFillFromCache(tbl_Department, "gcMstDepartment_Select", "", "isdisabled='0'")
@@ -266,7 +268,7 @@ Public Class uiRptSlipGajiJt
             criteria = "division_id='" & obj_division_id.SelectedValue & "' and department_id='" & obj_department.SelectedValue & "'"
         ElseIf obj_division_id.SelectedValue <> "0" And obj_department.SelectedValue = "0" And obj_Unit_id.SelectedValue = "0" And txt_NIK.Text = "" Then
             criteria = "division_id='" & obj_division_id.SelectedValue & "'"
-        ElseIf txt_NIK.Text <> "0" Or txt_NIK.Text <> "" Then
+        ElseIf txt_NIK.Text <> "0" And txt_NIK.Text <> "" Then
             criteria = "employee_personalid='" & txt_NIK.Text.Replace("'", "''") & "'"
         ElseIf obj_division_id.SelectedValue = "0" And obj_department.SelectedValue = "0" And obj_Unit_id.SelectedValue = "0" And (txt_NIK.Text <> "0" Or txt_NIK.Text <> "") Then
             criteria = ""
@@ -373,6 +375,8 @@ Public Class uiRptSlipGajiJt
                     reportDatasource2 = New Microsoft.Reporting.WinForms.ReportDataSource()
                     newDataList = New ArrayList
                     newDataList.Add(obj_clspdf)
+                    ' A last employee with a single row is saved here too.
+                    If iCounter = dp.Count - 1 Then savepdf(reportDatasource2, newDataList, oldnik, tgl_masuk)
                 End If
                 ' nikleng is updated only after the comparison above, so during the check it still
                 ' holds the previous row's employee number, and the PDF just saved is named after
@@ -478,7 +482,7 @@ Public Class uiRptSlipGajiJt
             '####################################################################################################################################
 
             Dim textparse As String = "Confidential"
-            Dim font As XFont = New XFont("Times New Roman", 18, XFontStyle.Bold)
+            Dim font As XFont = New XFont("Times New Roman", 18, XFontStyleEx.Bold)
 
             ' Open an existing PDF.
 
@@ -511,7 +515,7 @@ Public Class uiRptSlipGajiJt
 
             ' Access restrictions. You can set what the user can do with the document.
 
-            sourceSecurity.PermitAccessibilityExtractContent = False
+            ' PDFsharp 6 has no PermitAccessibilityExtractContent any more.
             sourceSecurity.PermitAnnotations = False
             sourceSecurity.PermitAssembleDocument = False
             sourceSecurity.PermitExtractContent = False
@@ -588,7 +592,7 @@ Public Class uiRptSlipGajiJt
             criteria = "division_id='" & obj_division_id.SelectedValue & "' and department_id='" & obj_department.SelectedValue & "'"
         ElseIf obj_division_id.SelectedValue <> "0" And obj_department.SelectedValue = "0" And obj_Unit_id.SelectedValue = "0" And txt_NIK.Text = "" Then
             criteria = "division_id='" & obj_division_id.SelectedValue & "'"
-        ElseIf txt_NIK.Text <> "0" Or txt_NIK.Text <> "" Then
+        ElseIf txt_NIK.Text <> "0" And txt_NIK.Text <> "" Then
             criteria = "employee_personalid='" & txt_NIK.Text.Replace("'", "''") & "'"
         ElseIf obj_division_id.SelectedValue = "0" And obj_department.SelectedValue = "0" And obj_Unit_id.SelectedValue = "0" And (txt_NIK.Text <> "0" Or txt_NIK.Text <> "") Then
             criteria = ""
@@ -670,9 +674,7 @@ Public Class uiRptSlipGajiJt
                     mail.From = from_address
                     mail.To.Add(email)
                     mail.Subject = "Automatisasi Payslip  " & month2bulan(tbl_trx) & "  " & obj_Year.Text
-                    ' The attachment path drops dots from the employee number, so the file must
-                    ' exist under that form of the name.
-                    mail.AddAttachment("D:\temp\" & Replace(nik_send, ".", "") & ".pdf")
+                    mail.AddAttachment("D:\temp\" & nik_send & ".pdf")
                     newValue.AppendLine("Karyawan Yth. ")
                     newValue.AppendLine("")
                     newValue.AppendLine("Berikut disampaikan automatisasi payslip karyawan Obbetec untuk periode " & month2bulan(tbl_trx) & "  " & obj_Year.Text)
@@ -712,7 +714,7 @@ Public Class uiRptSlipGajiJt
 
                 ' The PDF is deleted after the send attempt whether or not the send succeeded, so
                 ' resending needs the PDFs created again first.
-                Dim usulFolder As String = "D:\temp\" & Replace(nik_send, ".", "") & ".pdf"
+                Dim usulFolder As String = "D:\temp\" & nik_send & ".pdf"
                 If System.IO.File.Exists(usulFolder) = True Then
                     System.IO.File.Delete(usulFolder)
                 End If

@@ -84,7 +84,7 @@ Public Class uiRptAbsensiByCriteria
                     dataset.Clear()
                 End If
 
-                Dim oClass As New clsThreadAbsensiByCriteria(ds, wsDataset.Url, Me, obj_datefrom.Text, obj_dateto.Text, criteria, _CHANNEL, 0, proxy, proxyip, proxyport, UserNameweb, UserPassword)
+                Dim oClass As New clsThreadAbsensiByCriteria(ds, wsDataset.Url, Me, obj_datefrom.Value, obj_dateto.Value, criteria, _CHANNEL, 0, proxy, proxyip, proxyport, UserNameweb, UserPassword)
                 Dim ThreadProcess As System.Threading.Thread = New System.Threading.Thread(AddressOf oClass.RetrieveReport)
                 ' A background thread does not keep the process alive if the form closes
                 ' mid-fetch.

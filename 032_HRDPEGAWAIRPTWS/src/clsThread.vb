@@ -12,7 +12,7 @@ Imports System.text
 ''' </summary>
 Public Class clsThread
     'Variables used by this class
-    Private m_MainWindow As clsDataFiller
+    Private m_MainWindow As Object
     Private m_Args(1) As Object
     Private m_NotifyMainWindow As NotifyMainWindow
     Private wsDataset As New HRDPEGAWAIRPTWS.wsReport.wsPegawai
@@ -77,7 +77,7 @@ Public Class clsThread
     ''' For StartThreadFill and StartThreadFillLimit. Only this constructor sets limit; Currpage
     ''' and page stay 0.
     ''' </summary>
-    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As clsDataFiller, ByVal mprocedure As String, ByVal mcriteria As String, _
+    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As Object, ByVal mprocedure As String, ByVal mcriteria As String, _
                    ByVal mchannel_id As String, ByVal mlimit As Int32, ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, _
                    ByVal username As String, ByVal password As String)
 
@@ -108,7 +108,7 @@ Public Class clsThread
     ''' For StartThreadFillPage. Only this constructor sets Currpage and page. limit stays 0,
     ''' and Expect100Continue is left as it is.
     ''' </summary>
-    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As clsDataFiller, ByVal mprocedure As String, ByVal mcriteria As String, _
+    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As Object, ByVal mprocedure As String, ByVal mcriteria As String, _
                   ByVal mchannel_id As String, ByVal mCurrPage As Integer, ByVal mPage As Integer, ByVal mproxy As String, ByVal mproxyip As String, ByVal mproxyport As String, _
                   ByVal username As String, ByVal password As String)
 

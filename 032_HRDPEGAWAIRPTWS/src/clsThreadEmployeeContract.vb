@@ -77,6 +77,7 @@ Public Class clsThreadEmployeeContract
                     Threading.Thread.CurrentThread.Abort()
                 End If
             End Try
+            Exit While
         End While
     End Sub
 

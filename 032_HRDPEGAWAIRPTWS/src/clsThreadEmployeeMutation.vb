@@ -83,6 +83,7 @@ Public Class clsThreadEmployeeMutation
                     Threading.Thread.CurrentThread.Abort()
                 End If
             End Try
+            Exit While
         End While
     End Sub
 

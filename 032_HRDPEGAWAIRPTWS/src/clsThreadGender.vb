@@ -68,6 +68,7 @@ Public Class clsThreadGender
                     Thread.CurrentThread.Abort()
                 End If
             End Try
+            Exit Do
         Loop While True
     End Sub
 

@@ -73,6 +73,7 @@ Public Class clsThreadPegawaiComplete
                     Threading.Thread.CurrentThread.Abort()
                 End If
             End Try
+            Exit While
         End While
     End Sub
 

@@ -69,6 +69,7 @@ Public Class clsThreadPegawaiDeleted
                     Threading.Thread.CurrentThread.Abort()
                 End If
             End Try
+            Exit While
         End While
     End Sub
 

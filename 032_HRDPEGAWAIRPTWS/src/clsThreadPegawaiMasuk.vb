@@ -103,6 +103,7 @@ Public Class clsThreadPegawaiMasuk
                     Threading.Thread.CurrentThread.Abort()
                 End If
             End Try
+            Exit While
         End While
     End Sub
 

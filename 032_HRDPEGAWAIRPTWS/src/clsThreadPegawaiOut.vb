@@ -76,6 +76,7 @@ Public Class clsThreadPegawaiOut
                     Thread.CurrentThread.Abort()
                 End If
             End Try
+            Exit Do
         Loop While True
     End Sub
 

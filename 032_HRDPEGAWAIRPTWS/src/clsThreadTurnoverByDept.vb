@@ -13,7 +13,7 @@ Imports System.text
 ''' </summary>
 Public Class clsThreadTurnoverByDept
 
-    Private m_MainWindow As uiRptTurnoverByDept
+    Private m_MainWindow As Object
     Private m_NotifyMainWindow As NotifyMainWindow
     Private m_Args(1) As Object
     Private wsDataset As New HRDPEGAWAIRPTWS.wsReport.wsPegawai
@@ -29,7 +29,7 @@ Public Class clsThreadTurnoverByDept
     Private tahun As Integer
     Friend proxyObject As WebProxy
 
-    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As uiRptTurnoverByDept, ByVal mprocedure As String, ByVal bulan As Date, ByVal tahun As Integer, ByVal mlimit As Int32, ByVal mproxy As String, _
+    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As Object, ByVal mprocedure As String, ByVal bulan As Date, ByVal tahun As Integer, ByVal mlimit As Int32, ByVal mproxy As String, _
                                  ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
         m_MainWindow = mainwindow
         wsDataset.Url = url

@@ -12,7 +12,7 @@ Imports System.text
 ''' uiRptTurnoverByPosition.
 ''' </summary>
 Public Class clsThreadTurnoverByPosition
-    Private m_MainWindow As uiRptTurnoverByPosition
+    Private m_MainWindow As Object
     Private m_NotifyMainWindow As NotifyMainWindow
     Private m_Args(1) As Object
     Private wsDataset As New HRDPEGAWAIRPTWS.wsReport.wsPegawai
@@ -28,7 +28,7 @@ Public Class clsThreadTurnoverByPosition
     Private enddate As Date
     Friend proxyObject As WebProxy
 
-    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As uiRptTurnoverByPosition, ByVal mprocedure As String, ByVal mcriteria As String, _
+    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As Object, ByVal mprocedure As String, ByVal mcriteria As String, _
        ByVal mchannel_id As String, ByVal mlimit As Int32, ByVal mproxy As String, _
                                      ByVal mproxyip As String, ByVal mproxyport As String, ByVal username As String, ByVal password As String)
         m_MainWindow = mainwindow

@@ -13,7 +13,7 @@ Imports System.Text.RegularExpressions
 ''' </summary>
 Public Class clsThread_OpenRow
     'Variables used by this class
-    Private m_MainWindow As uiRptTurnoverPegawai
+    Private m_MainWindow As Object
     Private m_Args(1) As Object
     Private m_NotifyMainWindow As NotifyMainWindow
     Private wsDataset As New HRDPEGAWAIRPTWS.wsReport.wsPegawai
@@ -62,7 +62,7 @@ Public Class clsThread_OpenRow
 
     End Function
 
-    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As uiRptTurnoverPegawai, ByVal mprocedure As String, _
+    Public Sub New(ByVal mds As DataSet, ByVal url As String, ByRef mainwindow As Object, ByVal mprocedure As String, _
                    ByVal bulan As String, ByVal tahun As Integer, ByVal mlimit As Int32, ByVal mproxy As String, ByVal mproxyip As String, _
                    ByVal mproxyport As String, ByVal username As String, ByVal password As String)
 

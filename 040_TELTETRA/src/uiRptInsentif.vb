@@ -231,7 +231,7 @@ Public Class uiRptInsentif
 
         Next
     End Sub
-    Private Sub obj_unit_id_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub obj_unit_id_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboUnit.DropDown
         
         Me.cboUnit.Enabled = True
 

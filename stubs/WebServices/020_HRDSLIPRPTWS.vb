@@ -26,13 +26,7 @@ Partial Public Class ws
     End Function
 
     ''' <summary>One line per employee and component; criteria (a condition on the line's columns) may be empty.</summary>
-    <WebMethod()>
-    Public Function RetrieveReportSlipGaji(ByRef dataset As DataSet, ByVal criteria As String, ByVal tahun As Integer, ByVal bulan As Integer, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String) As Boolean
-        dataset = ReportTable("SELECT * FROM hrdPayrollhistory_Select WHERE payroll_year = @tahun AND payroll_month = @bulan" &
-                              If(String.IsNullOrWhiteSpace(criteria), "", " AND (" & criteria & ")") &
-                              " ORDER BY employee_personalid, component_id", tahun, bulan)
-        Return True
-    End Function
+    ' RetrieveReportSlipGaji is 025's (one answer for both parts' payslip screens, on 025's hrdSlipGaji_Select).
 
     ''' <summary>
     ''' The lines with jumlah_employee (the employees of the line's department paid that component);
