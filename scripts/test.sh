@@ -11,21 +11,36 @@ start_ws
 start_xvfb
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 set +e
-rm -f $RUN/tests.xml
-# Mono's runner can hang at exit after the run (finalizing the test domain): once the results are
-# written it gets a little while to exit, then it is stopped; the results decide the exit code.
-mono "$RUNNER" tests/bin/Tests.dll -parallel none -noshadow -xml $RUN/tests.xml &
-runner=$!
-while kill -0 $runner 2>/dev/null && [ ! -s $RUN/tests.xml ]; do sleep 2; done
-for _ in $(seq 15); do kill -0 $runner 2>/dev/null || break; sleep 2; done
-kill $runner 2>/dev/null
-wait $runner 2>/dev/null
-python3 - "$RUN/tests.xml" <<'PY'
-import sys, os, xml.etree.ElementTree as ET
-if not os.path.exists(sys.argv[1]):
-    print("tests: no results"); sys.exit(1)
-r = ET.parse(sys.argv[1]).getroot().find('assembly')
-failed = int(r.get('failed')) + int(r.get('errors') or 0)
-print(f"tests: {r.get('passed')} passed, {failed} failed")
-sys.exit(1 if failed else 0)
+# Mono's runner can crash or hang while it unloads the test domain after the last test, before it
+# writes its summary; so the results are read from its JSON stream as the tests finish, and the
+# runner is stopped once the last test collection has finished and it falls silent.
+python3 - "$RUNNER" <<'PY'
+import json, subprocess, sys, threading, queue, time
+p = subprocess.Popen(["mono", sys.argv[1], "tests/bin/Tests.dll", "-parallel", "none", "-noshadow", "-json"],
+                     stdout=subprocess.PIPE, stderr=subprocess.STDOUT, text=True, errors="replace")
+lines = queue.Queue()
+threading.Thread(target=lambda: [lines.put(l) for l in p.stdout] and None or lines.put(None), daemon=True).start()
+passed = failed = skipped = 0
+name, last = "", ""
+while True:
+    try:
+        line = lines.get(timeout=30 if last == "testCollectionFinished" else 1800)
+    except queue.Empty:
+        break
+    if line is None:
+        break
+    try:
+        m = json.loads(line)
+    except ValueError:
+        continue
+    last = m.get("message", "")
+    if last == "testStarting": name = m.get("testName", "")
+    elif last == "testPassed": passed += 1
+    elif last == "testSkipped": skipped += 1
+    elif last == "testFailed":
+        failed += 1
+        print(f"    {name} [FAIL]\n      " + " ".join(m.get("errorMessages") or [m.get("message", "")])[:2000].replace("\n", "\n      "))
+p.kill()
+print(f"tests: {passed} passed, {failed} failed" + (f", {skipped} skipped" if skipped else ""))
+sys.exit(1 if failed or not passed else 0)
 PY
