@@ -279,3 +279,62 @@ FROM (VALUES ('Master Absence Period', 'uiMstAbsenceperiod'), ('Master Allowance
              ('Master PTKP', 'uiMstPtkp'), ('Master Race', 'uiMstRace'), ('Master Salary Period', 'uiMstSalaryperiod'),
              ('Master Shift', 'uiMstShift'), ('Master THR', 'uiMstThr'), ('Master Training Type', 'uiMstTraining'),
              ('Master UMR', 'uiMstUmr'), ('Master Work Schema', 'uiMstWorkSchemaMonth')) AS p (t, i);
+
+-- The OleDb procedures of the save-before-move path (SaveMaster/SaveDetil): each takes its
+-- values by position, in the order the screen adds its parameters, and returns the written row
+-- (the adapter copies its columns back, the new id among them). Insert and Update both write
+-- the row (a blank id takes the table's default); Delete removes the row of the first value.
+CREATE OR REPLACE FUNCTION pkwt006_save(t regclass, k text, names text[], vals text[]) RETURNS jsonb
+    LANGUAGE plpgsql AS $$
+DECLARE
+    v jsonb := '{}';
+    cols text;
+    upd text;
+    r jsonb;
+BEGIN
+    FOR i IN 1 .. array_length(names, 1) LOOP
+        IF names[i] <> k OR coalesce(vals[i], '') <> '' THEN v := v || jsonb_build_object(names[i], vals[i]); END IF;
+    END LOOP;
+    SELECT string_agg(quote_ident(a.attname), ', '), string_agg('EXCLUDED.' || quote_ident(a.attname), ', ')
+        INTO cols, upd FROM pg_attribute a WHERE a.attrelid = t AND a.attnum > 0 AND NOT a.attisdropped AND v ? a.attname::text;
+    EXECUTE format('INSERT INTO %s AS x (%s) SELECT %s FROM jsonb_populate_record(NULL::%s, $1) ON CONFLICT (%I) DO UPDATE SET (%s) = ROW(%s) RETURNING to_jsonb(x)',
+                   t, cols, cols, t, k, cols, upd) USING v INTO r;
+    RETURN r;
+END $$;
+DO $$
+DECLARE p record;
+BEGIN
+    FOR p IN SELECT * FROM (VALUES
+        ('gcMstAbsencePeriod', 'master_absenceperiod', 'absenceperiod_id,company_id,absenceperiod_year,absenceperiod_start,absenceperiod_end,absenceperiod_createdate,absenceperiod_modifyby,absenceperiod_modifydate,absenceperiod_createby'),
+        ('gcMstAllowance', 'master_allowance', 'allowance_id,allowance_name,allowance_description,allowance_amount,allowance_isdaily,allowance_createby,allowance_createdate,allowance_modifyby,allowance_modifydate,company_id'),
+        ('gcMstArea', 'master_area', 'area_id,area_name,area_description,area_isdisabled,area_isgroup,area_createby,area_createdate,area_modifyby,area_modifydate,company_id'),
+        ('gcMstDepartment', 'master_department', 'department_id,company_id,office_id,division_id,department_name,department_description,department_address,department_ext,department_city,department_createdate,department_modifyby,department_modifydate,department_createby'),
+        ('gcMstUnit', 'master_unit', 'unit_id,company_id,division_id,department_id,area_id,unit_name,unit_description,unit_city,unit_ext,unit_createby,unit_createdate,unit_modifyby,unit_modifydate'),
+        ('gcMstDivision', 'master_division', 'division_id,company_id,office_id,division_name,division_description,division_address,division_city,division_ext,division_createby,division_createdate,division_modifyby,division_modifydate'),
+        ('gcMstEmployeetype', 'master_employeetype', 'employeetype_id,employeetype_name,employeetype_description,employeetype_createby,employeetype_createdate,employeetype_modifyby,employeetype_modifydate'),
+        ('gcMstEmployeetypedetail', 'master_employeetypedetail', 'employeetypedetail_id,employeetype_id,employeetypedetail_name,employeetypedetail_description'),
+        ('gcMstGrade', 'master_grade', 'grade_id,grade_name,grade_description,grade_level,grade_createdate,grade_modifyby,grade_modifydate,grade_createby'),
+        ('gcMstPosition', 'master_position', 'position_id,office_id,grade_id,position_name,position_description,position_level'),
+        ('gcMstLocation', 'master_location', 'location_id,company_id,location_name,location_description,location_code,location_kpp,location_createby,location_createdate,location_modifyby,location_modifydate'),
+        ('gcMstOvertime', 'master_overtime', 'overtime_id,overtime_name,overtime_description,overtime_hour1,overtime_hour2,overtime_hour3,overtime_hour4,overtime_hour5,overtime_hour6,overtime_hour7,overtime_hour8,overtime_hour9,overtime_hour10,overtime_createdate,overtime_modifyby,overtime_modifydate,overtime_createby'),
+        ('gcMstOvertimedetail', 'master_overtimedetail', 'overtimedetail_id,overtime_id,overtimedetail_amount,overtimedetail_constanta,overtimedetail_maximum'),
+        ('gcMstPkp', 'master_pkp', 'pkp_id,company_id,pkp_name,pkp_description,pkp_min,pkp_max,pkp_percentage,pkp_amount,pkp_createby,pkp_createdate,pkp_modifyby,pkp_modifydate'),
+        ('gcMstPlaceofbirth', 'master_placeofbirth', 'placeofbirth_id,company_id,placeofbirth_name,placeofbirth_description,placeofbirth_createby,placeofbirth_createdate,placeofbirth_modifyby,placeofbirth_modifydate'),
+        ('gcMstPtkp', 'master_ptkp', 'ptkp_id,company_id,ptkp_name,ptkp_description,ptkp_amount,ptkp_createby,ptkp_createdate,ptkp_modifyby,ptkp_modifydate'),
+        ('gcMstRace', 'master_race', 'race_id,race_name,race_description,race_isdisabled,race_isgroup,race_createby,race_createdate,race_modifyby,race_modifydate,company_id'),
+        ('gcMstSalaryperiod', 'master_salaryperiod', 'salaryperiod_id,company_id,salaryperiod_tahun,salaryperiod_startdate,salaryperiod_enddate,salaryperiod_createdate,salaryperiod_modifyby,salaryperiod_modifydate,salaryperiod_createby'),
+        ('gcMstShift', 'master_shift', 'shift_id,company_id,shift_name,shift_description,shift_starttime,shift_endtime,shift_isdisabled,shift_isgroup,shift_createby,shift_createdate,shift_modifyby,shift_modifydate'),
+        ('gcMstThr', 'master_thr', 'thr_id,company_id,thr_religion,thr_date,thr_createdate,thr_modifyby,thr_modifydate,thr_createby'),
+        ('gcMstUmr', 'master_umr', 'umr_id,umr_city,umr_year,umr_amount,isdisabled,isgroup,createby,createdate,modifyby,modifydate,company_id'),
+        ('gcMstWorkschemamonth', 'master_workschemamonth', 'workschemamonth_id,workschemamonth_month,workschemamonth_year,workschemamonth_createdate,workschemamonth_createby,workschemamonth_modifydate,workschemamonth_modifyby'),
+        ('gcMstWorkschemamonthdetail', 'master_workschemamonthdetail', 'workschemamonthdetail_id,workschemamonth_id,workschemamonthdetail_date,workschemamonthdetail_code,workschemamonthdetail_description,workschemamonthdetail_createdate,workschemamonthdetail_modifyby,workschemamonthdetail_modifydate,workschemamonthdetail_createby,company_id')
+    ) AS s (proc, tbl, cols) LOOP
+        FOR op IN 1 .. 2 LOOP
+            EXECUTE format('CREATE OR REPLACE FUNCTION %s(VARIADIC p text[]) RETURNS SETOF %s LANGUAGE sql AS %L',
+                p.proc || CASE op WHEN 1 THEN '_Insert' ELSE '_Update' END, p.tbl,
+                format('SELECT * FROM jsonb_populate_record(NULL::%s, pkwt006_save(%L, %L, %L, p))', p.tbl, p.tbl, split_part(p.cols, ',', 1), string_to_array(p.cols, ',')));
+        END LOOP;
+        EXECUTE format('CREATE OR REPLACE FUNCTION %s(VARIADIC p text[]) RETURNS void LANGUAGE sql AS %L',
+            p.proc || '_Delete', format('DELETE FROM %s WHERE %I = p[1]', p.tbl, split_part(p.cols, ',', 1)));
+    END LOOP;
+END $$;

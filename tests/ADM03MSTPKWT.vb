@@ -51,4 +51,32 @@ Public Class ADM03MSTPKWT
         Assert.Equal(CInt(Query("SELECT count(*) AS n FROM " & table).Rows(0)("n")), CType(Member(screen, grid), DataGridView).Rows.Count)
         screen.Close()
     End Sub
+    ' Leaving a changed new record and answering Yes writes it through the screen's OleDb procedures.
+    <Theory>
+    <InlineData("uiMstArea", "obj_Area_name", "master_area", "area_name")>
+    <InlineData("uiMstDepartment", "obj_Department_name", "master_department", "department_name")>
+    <InlineData("uiMstDivision", "obj_Division_name", "master_division", "division_name")>
+    <InlineData("uiMstEmployeetype", "obj_Employeetype_name", "master_employeetype", "employeetype_name")>
+    <InlineData("uiMstGrade", "obj_Grade_name", "master_grade", "grade_name")>
+    <InlineData("uiMstLocation", "obj_Location_name", "master_location", "location_name")>
+    <InlineData("uiMstOvertime", "obj_Overtime_name", "master_overtime", "overtime_name")>
+    <InlineData("uiMstPkp", "obj_Pkp_name", "master_pkp", "pkp_name")>
+    <InlineData("uiMstPlaceofbirth", "obj_Placeofbirth_name", "master_placeofbirth", "placeofbirth_name")>
+    <InlineData("uiMstPtkp", "obj_Ptkp_name", "master_ptkp", "ptkp_name")>
+    <InlineData("uiMstRace", "obj_Race_name", "master_race", "race_name")>
+    <InlineData("uiMstShift", "obj_Shift_Name", "master_shift", "shift_name")>
+    <InlineData("uiMstThr", "obj_Thr_religion", "master_thr", "thr_religion")>
+    <InlineData("uiMstUmr", "obj_Umr_city", "master_umr", "umr_city")>
+    Public Sub MoveAwayYesSavesTheRecord(ByVal program As String, ByVal field As String, ByVal table As String, ByVal column As String)
+        Dim screen As Form = Open(program)
+        Click(screen, "tbtnLoad")
+        Click(screen, "tbtnNew")
+        Click(screen, "tbtnNew")
+        Enter(screen, field, Sub(c) c.Text = "Moved " & program)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnNew")
+        Assert.Contains("Data Saved", Messages)
+        Assert.Equal(1, Query("SELECT * FROM " & table & " WHERE " & column & " = ?", "Moved " & program).Rows.Count)
+        screen.Close()
+    End Sub
 End Class

@@ -41,7 +41,8 @@ Public Class PAY01HR
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Single)
         Dim rows As DataTable = Query("SELECT payroll_id, department_id FROM trn_payroll WHERE payroll_year = '2026' AND payroll_month = '5' ORDER BY department_id")
-        Assert.Equal({"DEP1", "DEP2"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("department_id").ToString.Trim).ToArray)
+        Dim departments = Query("SELECT department_id FROM master_department WHERE NOT coalesce(department_isdisabled, false) ORDER BY department_id").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim)
+        Assert.Equal(departments.ToArray, rows.Rows.Cast(Of DataRow).Select(Function(r) r("department_id").ToString.Trim).ToArray)
         Assert.Equal(2026051000L, CLng(rows.Rows(0)("payroll_id")))
         screen.Close()
     End Sub
