@@ -85,6 +85,7 @@ Partial Public Class uiBase
             active = CType(active, ContainerControl).ActiveControl
         End While
         If active IsNot Nothing Then WriteChangedValues(active)
+        WriteCodeSetValues(Me)
         Select Case CType(sender, ToolStripItem).Name
             Case "tbtnNew" : btnNew_Click()
             Case "tbtnSave" : btnSave_Click()
@@ -133,6 +134,17 @@ Partial Public Class uiBase
                 grids.Add(grid)
             End If
             MonoMends(c, grids)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A disabled text box shows what the code set into it (an employee picked in a dialog, say);
+    ''' .NET's EndCurrentEdit pulls that into the record, Mono's does not, so it is written here.
+    ''' </summary>
+    Private Sub WriteCodeSetValues(ByVal parent As Control)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is TextBox AndAlso Not c.Enabled AndAlso c.DataBindings.Count > 0 Then WriteChangedValues(c)
+            WriteCodeSetValues(c)
         Next
     End Sub
 
@@ -191,7 +203,7 @@ Partial Public Class uiBase
     ''' </summary>
     Private Shared Function PickerFormat(ByVal binding As Binding) As String
         Dim picker As DateTimePicker = TryCast(binding.Control, DateTimePicker)
-        If picker Is Nothing OrElse binding.PropertyName <> "Text" Then Return Nothing
+        If picker Is Nothing OrElse Not String.Equals(binding.PropertyName, "Text", StringComparison.OrdinalIgnoreCase) Then Return Nothing
         Dim dates As Globalization.DateTimeFormatInfo = Globalization.CultureInfo.CurrentCulture.DateTimeFormat
         Select Case picker.Format
             Case DateTimePickerFormat.Custom : Return picker.CustomFormat

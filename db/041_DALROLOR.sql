@@ -126,7 +126,8 @@ INSERT INTO master_iteminventory VALUES ('IT001', 'Semen 50kg', 'F001', 'T1', 'S
 ON CONFLICT DO NOTHING;
 INSERT INTO transaksi_bidder (bidder_id, bidder_date, bidder_descr, bidder_iswinner, project_id, rekanan_id, tender_id, strukturunit_id, bidder_createby, bidder_createdate)
 VALUES ('BD-SEED-1', now(), 'Penawaran pondasi', true, 'PJ00000000001', 'RK001', 'TD001', 'SU01', 'admin', now()),
-       ('BD-SEED-2', now(), 'Penawaran atap', false, 'PJ00000000001', 'RK002', 'TD002', 'SU01', 'admin', now())
+       ('BD-SEED-2', now(), 'Penawaran atap', false, 'PJ00000000001', 'RK002', 'TD002', 'SU01', 'admin', now()),
+       ('BD-SEED-3', now(), 'Penawaran batal', false, 'PJ00000000001', 'RK002', 'TD002', 'SU01', 'admin', now())
 ON CONFLICT DO NOTHING;
 INSERT INTO transaksi_bidderdetil VALUES ('BD-SEED-1', 10, 'Semen 50kg', 100, 6500000, 'SAK', 65000, 0, 0, '30 hari', '1 minggu', 'IDR')
 ON CONFLICT DO NOTHING;

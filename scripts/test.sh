@@ -41,6 +41,8 @@ while True:
         failed += 1
         print(f"    {name} [FAIL]\n      " + " ".join(m.get("errorMessages") or [m.get("message", "")])[:2000].replace("\n", "\n      "))
 p.kill()
+if last != "testCollectionFinished":
+    print(f"runner stopped in the middle of a test collection (after {name})")
 print(f"tests: {passed} passed, {failed} failed" + (f", {skipped} skipped" if skipped else ""))
 sys.exit(1 if failed or not passed else 0)
 PY

@@ -10,10 +10,16 @@ Public Class EMP01HR
         If DialogTimer Is Nothing Then DialogTimer = New Timer With {.Interval = 50} : DialogTimer.Start()
     End Sub
 
+    Private Shared Busy As Boolean
+
+    ' A picker's list load pumps messages: the tick does not run the same action again meanwhile.
     Private Shared Sub DialogTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles DialogTimer.Tick
+        If Busy Then Return
+        Busy = True
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If f.Name.StartsWith("dlgSelect_") AndAlso f.Visible AndAlso DialogActions.Count > 0 AndAlso DialogActions.Peek()(f) Then DialogActions.Dequeue()
         Next
+        Busy = False
     End Sub
 
     ''' <summary>Once the picker is laid out: loads its list, ticks the row whose column holds value, presses OK.</summary>

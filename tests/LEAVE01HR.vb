@@ -2,12 +2,194 @@ Imports Xunit
 
 ''' <summary>034_LEAVE01HR: leave years (uiMstleave), leave requests (uiTrnleave) and their approval.</summary>
 Public Class LEAVE01HR
+    Private Shared Failure As Exception
+
     Private Shared Function OpenList(ByVal program As String) As Form
         Dim screen As Form = Open(program)
         Click(screen, "tbtnLoad")
         Return screen
     End Function
 
+    Private Shared Function Grid(ByVal screen As Form, ByVal name As String) As DataGridView
+        Return CType(Member(screen, name), DataGridView)
+    End Function
+
+    ''' <summary>Opens the list row whose key column holds id on the data tab, as a double-click does.</summary>
+    Private Shared Sub OpenRecord(ByVal screen As Form, ByVal grid As String, ByVal key As String, ByVal id As Object, ByVal handler As String)
+        Dim dgv As DataGridView = LEAVE01HR.Grid(screen, grid)
+        Dim row As DataGridViewRow = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(key).Value) = CStr(id))
+        dgv.CurrentCell = row.Cells(key)
+        Invoke(screen, handler, dgv, New DataGridViewCellEventArgs(row.Cells(key).ColumnIndex, row.Index))
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Ticks the employee of that NIK in the next employee dialog and accepts it.</summary>
+    Private Shared Sub PickEmployee(ByVal nik As String)
+        Failure = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.Name = "dlgSelect_Employee")
+                               If dlg Is Nothing Then Return
+                               t.Stop()
+                               Try
+                                   Invoke(dlg, "btn_Load_Click", Nothing, EventArgs.Empty)
+                                   Dim dgv As DataGridView = CType(Member(dlg, "DgvEmployee"), DataGridView)
+                                   Dim i As Integer = (From r As DataGridViewRow In dgv.Rows Where CStr(r.Cells("employee_personalid").Value).Trim = nik).First.Index
+                                   Invoke(dlg, "DgvEmployee_CellClick", dgv, New DataGridViewCellEventArgs(1, i))
+                                   Invoke(dlg, "OK_Button_Click", Nothing, EventArgs.Empty)
+                               Catch ex As Exception
+                                   Failure = ex
+                                   dlg.Close()
+                               End Try
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared Function NewYear(ByVal year As String) As Integer
+        Return CInt(Query("INSERT INTO master_employeeleave (leave_year) VALUES (?) RETURNING leave_id", year).Rows(0)(0))
+    End Function
+
+    Private Shared Function NewRequest() As Integer
+        Return CInt(Query("INSERT INTO transaction_leave (employee_id, leave_date, leave_id, cuti_id, leave_total) " &
+                          "VALUES ('E0002', '2024-06-03', 2, '10000', 1) RETURNING employee_leaveid").Rows(0)(0))
+    End Function
+
+    ' ---- uiMstleave
+    <Fact>
+    Public Sub LeaveYearOpensWithItsEntitlements()
+        Dim screen As Form = OpenList("uiMstleave")
+        OpenRecord(screen, "DgvMstEmployeeleave", "leave_id", 2, "DgvMstWorkschemamonth_CellDoubleClick")
+        Assert.Equal("2024", CType(Member(screen, "obj_leave_year"), ComboBox).Text)
+        Dim ids = (From r As DataGridViewRow In Grid(screen, "DgvMstEmployeeleaveyear").Rows Select CStr(r.Cells("employee_id").Value).Trim).ToList
+        Assert.Contains("E0001", ids)
+        Assert.Contains("E0002", ids)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewLeaveYearIsSavedAndGeneratedForEveryEmployee()
+        Dim screen As Form = OpenList("uiMstleave")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_leave_year", Sub(c) CType(c, ComboBox).SelectedIndex = 0)
+        Answer()
+        Enter(screen, "btnGenerate", Sub(c) CType(c, Button).PerformClick())
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim id As Integer = CInt(CType(Member(screen, "obj_leave_id"), Control).Text)
+        Assert.Equal(CStr(Now.Year + 2), CStr(Query("SELECT leave_year FROM master_employeeleave WHERE leave_id = ?", id).Rows(0)(0)))
+        Dim employees As Integer = CInt(Query("SELECT count(*) FROM master_employee WHERE NOT coalesce(employee_deleted, false)").Rows(0)(0))
+        Assert.Equal(employees, CInt(Query("SELECT count(*) FROM master_employeeleaveyear WHERE leave_id = ?", id).Rows(0)(0)))
+        Assert.Equal(employees, Grid(screen, "DgvMstEmployeeleaveyear").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeAddedToALeaveYearIsSaved()
+        Dim id As Integer = NewYear("2032")
+        Dim screen As Form = OpenList("uiMstleave")
+        OpenRecord(screen, "DgvMstEmployeeleave", "leave_id", id, "DgvMstWorkschemamonth_CellDoubleClick")
+        PickEmployee("2018.002")
+        Click(screen, "tbtnRowAdd")
+        If Failure IsNot Nothing Then Throw Failure
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal("E0002", CStr(Query("SELECT employee_id FROM master_employeeleaveyear WHERE leave_id = ?", id).Rows.Cast(Of DataRow).Single()(0)).Trim)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DeletedLeaveYearLeavesTheDatabase()
+        Dim id As Integer = NewYear("2033")
+        Dim screen As Form = OpenList("uiMstleave")
+        OpenRecord(screen, "DgvMstEmployeeleave", "leave_id", id, "DgvMstWorkschemamonth_CellDoubleClick")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Query("SELECT 1 FROM master_employeeleave WHERE leave_id = ?", id).Rows.Count)
+        screen.Close()
+    End Sub
+
+    ' ---- uiTrnleave
+    <Fact>
+    Public Sub RequestsAreSearchedByNik()
+        Dim screen As Form = Open("uiTrnleave")
+        Click(screen, "tbtnQuery")
+        CType(Member(screen, "chkCategories"), CheckBox).Checked = True
+        CType(Member(screen, "cboCategories"), ComboBox).SelectedItem = "NIK"
+        CType(Member(screen, "txtSearch"), TextBox).Text = "2018.002"
+        Click(screen, "tbtnLoad")
+        Dim rows = Grid(screen, "DgvTrnleave").Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList
+        Assert.NotEmpty(rows)
+        Assert.True(rows.All(Function(r) CStr(r.Cells("employee_id").Value).Trim = "E0002"))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewRequestIsSavedWithItsDays()
+        Dim screen As Form = OpenList("uiTrnleave")
+        PickEmployee("2015.001")
+        Click(screen, "tbtnNew")
+        If Failure IsNot Nothing Then Throw Failure
+        Enter(screen, "obj_Leave_id", Sub(c) CType(c, ComboBox).SelectedValue = "2")
+        Enter(screen, "obj_Cuti_id", Sub(c) CType(c, ComboBox).SelectedValue = "10001")
+        Enter(screen, "obj_Leave_total", Sub(c) c.Text = "1")
+        Enter(screen, "obj_nama_1", Sub(c) c.Text = "Menikah")
+        Click(screen, "tbtnRowAdd")
+        Dim day As DataRowView = CType(screen.BindingContext(Member(screen, "tbl_Leavedetil")).Current, DataRowView)
+        day("leavedetil_date") = #2024-07-01#
+        day("leavedetil_desc") = "Menikah"
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim id As String = CType(Member(screen, "obj_Employee_leaveid"), TextBox).Text
+        Dim saved As DataRow = Query("SELECT * FROM transaction_leave WHERE employee_leaveid = ?::int", id).Rows(0)
+        Assert.Equal("E0001", CStr(saved("employee_id")).Trim)
+        Assert.Equal("10001", CStr(saved("cuti_id")).Trim)
+        Assert.Equal("Menikah", CStr(Query("SELECT leavedetil_desc FROM transaction_leavedetil WHERE employee_leaveid = ?::int", id).Rows.Cast(Of DataRow).Single()(0)))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RemovedDayRowLeavesTheRequest()
+        Dim id As Integer = NewRequest()
+        Query("INSERT INTO transaction_leavedetil (employee_leaveid, leavedetil_line, leavedetil_date) VALUES (?::int, 10, '2024-06-03'), (?::int, 20, '2024-06-04') RETURNING 1", id, id)
+        Dim screen As Form = OpenList("uiTrnleave")
+        OpenRecord(screen, "DgvTrnleave", "employee_leaveid", id, "DgvTrnovertime_CellDoubleClick")
+        Dim dgv As DataGridView = Grid(screen, "DgvTrnleavedetail")
+        dgv.CurrentCell = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("leavedetil_line").Value) = 20).Cells("leavedetil_line")
+        Click(screen, "tbtnRowDel")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal(10, CInt(Query("SELECT leavedetil_line FROM transaction_leavedetil WHERE employee_leaveid = ?::int", id).Rows.Cast(Of DataRow).Single()(0)))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DeletedRequestLeavesTheDatabase()
+        Dim id As Integer = NewRequest()
+        Dim screen As Form = OpenList("uiTrnleave")
+        OpenRecord(screen, "DgvTrnleave", "employee_leaveid", id, "DgvTrnovertime_CellDoubleClick")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Query("SELECT 1 FROM transaction_leave WHERE employee_leaveid = ?::int", id).Rows.Count)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SavingAnApprovedRequestIsRefused()
+        Dim screen As Form = OpenList("uiTrnleave")
+        OpenRecord(screen, "DgvTrnleave", "employee_leaveid", 2, "DgvTrnovertime_CellDoubleClick")
+        Assert.True(CType(Member(screen, "obj_Leave_isapproval"), CheckBox).Checked)
+        Assert.False(CType(Member(screen, "tbtnSave"), ToolStripItem).Enabled)
+        Enter(screen, "obj_nama_1", Sub(c) c.Text = "Ubah")
+        Answer()
+        Invoke(screen, "btnSave_Click")
+        Assert.Equal("Data sudah di Approve  !!!", Messages.Single)
+        Assert.True(IsDBNull(Query("SELECT name_job1 FROM transaction_leave WHERE employee_leaveid = 2").Rows(0)(0)))
+        screen.Close()
+    End Sub
+
+    ' ---- uiTrnleaveApproval
     <Fact>
     Public Sub ApproverSeesThePendingRequestAndApprovesIt()
         Dim screen As Form = OpenList("uiTrnleaveApproval")

@@ -257,4 +257,32 @@ Public Class clsDataset
         End With
     End Function
 
+    ''' <summary>
+    ''' Premium (tax item) lines of an employee per month, for the premi screen (038).
+    ''' </summary>
+    Public Shared Function CreateTblMstItempajak() As DataTable
+        CreateTblMstItempajak = New DataTable
+        With CreateTblMstItempajak
+            .Columns.Add(New DataColumn("employee_id", GetType(System.String)))
+            .Columns.Add(New DataColumn("tahun", GetType(System.String)))
+            .Columns.Add(New DataColumn("bulan", GetType(System.String)))
+            .Columns.Add(New DataColumn("item", GetType(System.String)))
+            .Columns.Add(New DataColumn("amount", GetType(System.Decimal)))
+            .Columns.Add(New DataColumn("itempajak_createby", GetType(System.String)))
+            .Columns.Add(New DataColumn("itempajak_createdate", GetType(System.DateTime)))
+            .Columns.Add(New DataColumn("itempajak_modifyby", GetType(System.String)))
+            .Columns.Add(New DataColumn("itempajak_modifydate", GetType(System.DateTime)))
+
+            .Columns("employee_id").DefaultValue = ""
+            .Columns("tahun").DefaultValue = ""
+            .Columns("bulan").DefaultValue = ""
+            .Columns("item").DefaultValue = ""
+            .Columns("amount").DefaultValue = 0
+            .Columns("itempajak_createby").DefaultValue = ""
+            .Columns("itempajak_createdate").DefaultValue = Now
+            .Columns("itempajak_modifyby").DefaultValue = ""
+            .Columns("itempajak_modifydate").DefaultValue = Now
+        End With
+    End Function
+
 End Class

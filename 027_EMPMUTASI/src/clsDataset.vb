@@ -1019,7 +1019,7 @@ Public Class clsDataset
     ''' <summary>A leave request header (034's uiTrnleave list and header).</summary>
     Public Shared Function CreateTblLeave() As DataTable
         Dim tbl As New DataTable
-        tbl.Columns.Add(New DataColumn("employee_leaveid", GetType(System.Int32)))
+        tbl.Columns.Add(New DataColumn("employee_leaveid", GetType(System.Int32)) With {.DefaultValue = 0})
         tbl.Columns.Add(New DataColumn("employee_id", GetType(System.String)))
         tbl.Columns.Add(New DataColumn("employee_personalid", GetType(System.String)))
         tbl.Columns.Add(New DataColumn("employee_name", GetType(System.String)))
@@ -1032,7 +1032,7 @@ Public Class clsDataset
         tbl.Columns.Add(New DataColumn("leave_total", GetType(System.Decimal)))
         tbl.Columns.Add(New DataColumn("cuti_pakai", GetType(System.Decimal)))
         tbl.Columns.Add(New DataColumn("sisa_cuti", GetType(System.Decimal)))
-        tbl.Columns.Add(New DataColumn("leave_isapproval", GetType(System.Boolean)))
+        tbl.Columns.Add(New DataColumn("leave_isapproval", GetType(System.Boolean)) With {.DefaultValue = False})
         tbl.Columns.Add(New DataColumn("leave_createby", GetType(System.String)))
         tbl.Columns.Add(New DataColumn("leave_createdate", GetType(System.DateTime)))
         tbl.Columns.Add(New DataColumn("leave_modifyby", GetType(System.String)))
@@ -1072,9 +1072,9 @@ Public Class clsDataset
     ''' <summary>A leave year (034's uiMstleave list and header).</summary>
     Public Shared Function CreateTblMstEmployeeleave() As DataTable
         Dim tbl As New DataTable
-        tbl.Columns.Add(New DataColumn("leave_id", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("leave_id", GetType(System.String)) With {.DefaultValue = ""})
         tbl.Columns.Add(New DataColumn("leave_year", GetType(System.String)))
-        tbl.Columns.Add(New DataColumn("isclosed", GetType(System.Boolean)))
+        tbl.Columns.Add(New DataColumn("isclosed", GetType(System.Boolean)) With {.DefaultValue = False})
         tbl.Columns.Add(New DataColumn("leave_createby", GetType(System.String)))
         tbl.Columns.Add(New DataColumn("leave_createdate", GetType(System.DateTime)))
         tbl.Columns.Add(New DataColumn("leave_modifyby", GetType(System.String)))

@@ -421,7 +421,8 @@ Partial Public Class uiTrnleave
                 End If
                 For top = 0 To tbl_Leavedetil.Rows.Count - 1
                     If tbl_Leavedetil.Rows(top).RowState = DataRowState.Added Then
-                        tbl_Leavedetil.Rows(top).Item("employee_leaveid") = employee_id
+                        ' New day rows take the saved header's id (the employee_id field is never set).
+                        tbl_Leavedetil.Rows(top).Item("employee_leaveid") = tbl_leave_Temp.Rows(0).Item("employee_leaveid")
                     End If
                 Next
                 tbl_Leavedetil.AcceptChanges()

@@ -42,14 +42,15 @@ Partial Public Class uiTrnleave
         AddHandler chkDepartment.CheckedChanged, AddressOf chkDepartment_CheckedChanged
     End Sub
 
-    ''' <summary>Reads the request's header into tbl_leave_Temp, which the header controls show.</summary>
+    ''' <summary>Reads the request's header into tbl_leave_Temp, which the header controls show
+    ''' (bound while it is empty, so the values reach them through the bindings' formatting).</summary>
     Private Function uiTrnLeave_OpenRowMaster(ByVal employee_leaveid As String, ByVal dbConn As OleDbConnection) As Boolean
         Dim tempDs As New DataSet
         wsDataset.uiTrnleave_OpenRowHeader(tempDs, employee_leaveid, UserName, UserNameweb, UserPassword)
         BindingStop()
         tbl_leave_Temp.Clear()
-        tbl_leave_Temp.Merge(tempDs.Tables(0))
         BindingStart()
+        tbl_leave_Temp.Merge(tempDs.Tables(0))
         tbl_leave_Temp.AcceptChanges()
         Return True
     End Function

@@ -132,11 +132,13 @@ Partial Public Class uiMstRecruitment
         If Not worker Then
             Throw New Exception("Cannot open record " & Recruitment_id)
         End If
+        ' The controls are bound to the emptied table first, so the record's values reach them
+        ' through the bindings' formatting (Mono formats no value pushed while a binding is added).
         BindingStop()
         tbl_MstRecruitment_Temp.Clear()
+        BindingStart()
         tbl_MstRecruitment_Temp.Merge(mdataset.Tables("tbl_MstRecruitment_Temp"))
         tbl_MstRecruitment_Temp.AcceptChanges()
-        BindingStart()
         tbl_MstRecruitment_Temp_Size = clsUtil.GetDataTableSize(tbl_MstRecruitment_Temp)
         Return True
     End Function

@@ -77,9 +77,6 @@ Partial Public Class uiTrnBidder
 
             ' And binds tighter than Or, so this reads (browser and MainControl) or (no browser
             ' and not TransBrowser). Both sides are always evaluated.
-            If Not Me.Browser Is Nothing And Me.Name = "MainControl" Or Me.Browser Is Nothing And Application.ProductName <> "TransBrowser" Then
-                Page = GetSetting("page")
-            End If
 
             ' The service URL and proxy must be set before any call through wsDataset below.
             wsDataset.Url = Me.ServiceUrl
@@ -99,6 +96,8 @@ Partial Public Class uiTrnBidder
             ' control or a standalone run.
             If Not Me.Browser Is Nothing And Me.Name = "MainControl" Or Me.Browser Is Nothing And Application.ProductName <> "TransBrowser" Then
                 Call MergeProgramSetting(_PROGID)
+                ' Read once the settings are loaded: before, "page" is empty and CInt of it ends Load.
+                Page = GetSetting("page")
                 Call DataFillFromCache(tbl_mstChannel, "adm03_MstChannel_Select", "", "")
                 Call DataFillFromCache(tbl_MstCurrency_FormHeader, "adm03_MstCurrency_SelectComboDefault", "", "")
                 Me.ComboLink(cboSearchChannel, "channel_id", "channel_name", tbl_mstChannel, True)

@@ -460,6 +460,8 @@ Namespace C1.Win.C1FlexGrid
                 Do While rows.Count > wanted
                     rows.RemoveAt(rows.Count - 1)
                 Loop
+                ' Left with the header alone, the grid has no cursor.
+                If wanted = 0 Then mGrid.Row = -1
                 If mGrid.ColumnCount = 0 Then
                     mGrid.RowsWanted = wanted
                 ElseIf rows.Count < wanted Then
@@ -484,6 +486,9 @@ Namespace C1.Win.C1FlexGrid
         Public Sub InsertNode(index As Integer, level As Integer)
             mGrid.BaseRows.Insert(index - 1, 1)
             mGrid.BaseRows(index - 1).Tag = New NodeInfo With {.Level = level}
+            ' A grid without a cursor puts it on the first row that comes in; a cursor set to the
+            ' header (Row = 0) stays there.
+            If mGrid.CurrentCell Is Nothing AndAlso mGrid.Row < 0 Then mGrid.Row = 1
         End Sub
 
         Public Sub Remove(index As Integer)
