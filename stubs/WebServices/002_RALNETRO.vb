@@ -29,18 +29,6 @@ Partial Public Class ws
     End Function
 
     ''' <summary>Stamps the audit columns (prefix_createby ...) of the added and modified rows.</summary>
-    Private Shared Sub RalStamp(ByVal table As DataTable, ByVal prefix As String, ByVal username As String)
-        For Each row As DataRow In table.Rows
-            If row.RowState = DataRowState.Added Then
-                row(prefix & "_createby") = username
-                row(prefix & "_createdate") = Now
-            ElseIf row.RowState = DataRowState.Modified Then
-                row(prefix & "_modifyby") = username
-                row(prefix & "_modifydate") = Now
-            End If
-        Next
-    End Sub
-
     <WebMethod()>
     Public Function uiMstAbsen_OpenRowHeader(ByRef dataset As DataSet, ByVal Employee_id As String, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String) As Boolean
         dataset = EmployeeHeader(Employee_id)
@@ -70,7 +58,7 @@ Partial Public Class ws
     Public Function uiMstAbsen_Save(ByRef objdst As DataSet, ByVal Employee_personalid As String, ByVal username As String) As Boolean
         Dim table As DataTable = objdst.Tables("tbl_MstAbsen_Temp")
         If table Is Nothing Then Return True
-        RalStamp(table, "absen", username)
+        StampAudit(table, "absen", username)
         objdst = New DataSet
         objdst.Tables.Add(SaveTable(table, "master_absen", "employee_personalid", "tahun", "bulan"))
         Return True
@@ -81,7 +69,7 @@ Partial Public Class ws
     Public Function uiMstinsentif_Save(ByRef objdst As DataSet, ByVal Employee_id As String, ByVal username As String) As Boolean
         Dim table As DataTable = objdst.Tables("tbl_Insentif_Temp")
         If table Is Nothing Then Return True
-        RalStamp(table, "insentif", username)
+        StampAudit(table, "insentif", username)
         objdst = New DataSet
         objdst.Tables.Add(SaveTable(table, "master_insentif", "employee_id", "tahun", "bulan"))
         Return True

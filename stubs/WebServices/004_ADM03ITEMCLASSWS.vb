@@ -38,18 +38,6 @@ Partial Public Class ws
     End Sub
 
     ''' <summary>Stamps createby/date on Added rows and modifyby/date on Modified rows of a master table.</summary>
-    Private Shared Sub StampRows(ByVal table As DataTable, ByVal prefix As String, ByVal username As String)
-        For Each row As DataRow In table.Rows
-            If row.RowState = DataRowState.Added Then
-                row(prefix & "_createby") = username
-                row(prefix & "_createdate") = Now
-            ElseIf row.RowState = DataRowState.Modified Then
-                row(prefix & "_modifyby") = username
-                row(prefix & "_modifydate") = Now
-            End If
-        Next
-    End Sub
-
     Private Shared Function ExecuteItemSql(ByVal sql As String, ParamArray values() As Object) As Integer
         Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand(sql, connection)
             For i As Integer = 0 To values.Length - 1
@@ -115,7 +103,7 @@ Partial Public Class ws
         Dim id As Object = iteminventory_id
         Dim master As DataTable = objdst.Tables("tbl_MstIteminventory_Temp")
         If master IsNot Nothing Then
-            StampRows(master, "iteminventory", username)
+            StampAudit(master, "iteminventory", username)
             result.Tables.Add(SaveTable(master, "master_iteminventory", "iteminventory_id"))
         End If
         For Each detail In {({"tbl_MstIteminventoryprop", "master_iteminventoryprop", "iteminventoryprop_line"}),
@@ -184,13 +172,13 @@ Partial Public Class ws
         Dim id As String = CStr(iteminventorygroup_id)
         Dim master As DataTable = objdst.Tables("tbl_MstIteminventorygroup_Temp")
         If master IsNot Nothing Then
-            StampRows(master, "iteminventorygroup", UserName)
+            StampAudit(master, "iteminventorygroup", UserName)
             result.Tables.Add(SaveTable(master, "master_iteminventorygroup", "iteminventorygroup_id"))
         End If
         Dim subgroups As DataTable = objdst.Tables("tbl_MstIteminventorysubgroup")
         If subgroups IsNot Nothing Then
             SetDetailKeys(subgroups, "master_iteminventorysubgroup", "iteminventorygroup_id", id, Nothing)
-            StampRows(subgroups, "iteminventorysubgroup", UserName)
+            StampAudit(subgroups, "iteminventorysubgroup", UserName)
             result.Tables.Add(SaveTable(subgroups, "master_iteminventorysubgroup", "iteminventorysubgroup_id"))
         End If
         For Each link In {({"tbl_MstIteminventorygroup_RegionUser", "master_iteminventorygroupregion", "region_id", "iteminventorygroupregion_selected"}),
@@ -231,7 +219,7 @@ Partial Public Class ws
     <WebMethod()>
     Public Function uiMstIteminventorysubgroup_Save(ByRef iteminventorysubgroup_id As Object, ByRef objdst As DataSet, ByVal channel_id As String, ByVal UserName As String) As Boolean
         Dim table As DataTable = objdst.Tables("tbl_MstIteminventorysubgroup_Temp")
-        StampRows(table, "iteminventorysubgroup", UserName)
+        StampAudit(table, "iteminventorysubgroup", UserName)
         objdst = New DataSet
         objdst.Tables.Add(SaveTable(table, "master_iteminventorysubgroup", "iteminventorysubgroup_id"))
         Return True

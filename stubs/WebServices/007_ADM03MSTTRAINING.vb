@@ -6,18 +6,6 @@ Imports Npgsql
 
 Partial Public Class ws
     ''' <summary>Stamps the rows of table as created or modified by username (columns prefix_createby ...).</summary>
-    Private Shared Sub Stamp(ByVal table As DataTable, ByVal prefix As String, ByVal username As String)
-        For Each row As DataRow In table.Rows
-            If row.RowState = DataRowState.Added Then
-                row(prefix & "_createby") = username
-                row(prefix & "_createdate") = Now
-            ElseIf row.RowState = DataRowState.Modified Then
-                row(prefix & "_modifyby") = username
-                row(prefix & "_modifydate") = Now
-            End If
-        Next
-    End Sub
-
     ''' <summary>Deletes the rows of table whose column equals id; True when one was.</summary>
     Private Shared Function DeleteWhere(ByVal table As String, ByVal column As String, ByVal id As Object) As Boolean
         Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand("DELETE FROM " & table & " WHERE " & column & " = @id", connection)
@@ -30,7 +18,7 @@ Partial Public Class ws
     <WebMethod()>
     Public Function uiMstComponent_Save(ByRef objdst As DataSet, ByVal Component_id As String, ByVal username As String) As Boolean
         Dim table As DataTable = objdst.Tables("tbl_MstComponent_Temp")
-        Stamp(table, "component", username)
+        StampAudit(table, "component", username)
         Dim saved As DataTable = SaveTable(table, "master_component", "component_id")
         objdst = New DataSet
         objdst.Tables.Add(saved)
@@ -52,7 +40,7 @@ Partial Public Class ws
         Dim result As New DataSet
         Dim header As DataTable = objdst.Tables("tbl_GroupSchema_Temp")
         If header IsNot Nothing Then
-            Stamp(header, "GroupSchema", username)
+            StampAudit(header, "GroupSchema", username)
             Dim saved As DataTable = SaveTable(header, "master_groupschema", "GroupSchema_id")
             If saved.Rows.Count > 0 Then GroupSchema_id = saved.Rows(0)("GroupSchema_id").ToString
             result.Tables.Add(saved)
@@ -96,7 +84,7 @@ Partial Public Class ws
     <WebMethod()>
     Public Function uiMstTrainingType_Save(ByRef objdst As DataSet, ByVal trainingtype_id As String, ByVal username As String) As Boolean
         Dim table As DataTable = objdst.Tables("tbl_TrainingType_Temp")
-        Stamp(table, "trainingtype", username)
+        StampAudit(table, "trainingtype", username)
         Dim saved As DataTable = SaveTable(table, "master_trainingtype", "trainingtype_id")
         objdst = New DataSet
         objdst.Tables.Add(saved)

@@ -10,15 +10,7 @@ Partial Public Class ws
     <WebMethod()>
     Public Function uiMstAsuransi_Save(ByRef objdst As DataSet, ByVal asuransi_id As String, ByVal username As String) As Boolean
         Dim table As DataTable = objdst.Tables("tbl_MstAsuransi_Temp")
-        For Each row As DataRow In table.Rows
-            If row.RowState = DataRowState.Added Then
-                row("asuransi_createby") = username
-                row("asuransi_createdate") = Now
-            ElseIf row.RowState = DataRowState.Modified Then
-                row("asuransi_modifyby") = username
-                row("asuransi_modifydate") = Now
-            End If
-        Next
+        StampAudit(table, "asuransi", username)
         Dim saved As DataTable = SaveTable(table, "master_asuransi", "asuransi_id")
         objdst = New DataSet
         objdst.Tables.Add(saved)

@@ -24,19 +24,6 @@ Partial Public Class ws
         Return result
     End Function
 
-    Private Shared Sub LeaveStamp(ByVal table As DataTable, ByVal prefix As String, ByVal username As String)
-        If table Is Nothing Then Return
-        For Each row As DataRow In table.Rows
-            If row.RowState = DataRowState.Added Then
-                row(prefix & "_createby") = username
-                row(prefix & "_createdate") = Now
-            ElseIf row.RowState = DataRowState.Modified Then
-                row(prefix & "_modifyby") = username
-                row(prefix & "_modifydate") = Now
-            End If
-        Next
-    End Sub
-
     Private Shared Function LeaveExecute(ByVal sql As String, ParamArray args() As Object) As Integer
         Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand(sql, connection)
             For i As Integer = 0 To args.Length - 1
@@ -98,7 +85,7 @@ Partial Public Class ws
         Dim detail As DataTable = objdst.Tables("tbl_MstEmployeeleaveyear_Temp")
         Dim id As String = leave_id
         If header IsNot Nothing Then
-            LeaveStamp(header, "leave", username)
+            StampAudit(header, "leave", username)
             Dim saved As DataTable = SaveTable(header, "master_employeeleave", "leave_id")
             If saved.Rows.Count > 0 Then id = CStr(saved.Rows(0)("leave_id"))
         End If
@@ -151,7 +138,7 @@ Partial Public Class ws
         Dim id As String = employee_leaveid
         Dim header As DataTable = objdst.Tables("tbl_leave_Temp")
         If header IsNot Nothing Then
-            LeaveStamp(header, "leave", username)
+            StampAudit(header, "leave", username)
             Dim saved As DataTable = SaveTable(header, "transaction_leave", "employee_leaveid")
             If saved.Rows.Count > 0 Then id = CStr(saved.Rows(0)("employee_leaveid"))
         End If
@@ -162,7 +149,7 @@ Partial Public Class ws
                 If row.RowState = DataRowState.Added Then row("employee_leaveid") = id
             Next
             If name = "tbl_Leavedetil" Then
-                LeaveStamp(rows, "leavedetil", username)
+                StampAudit(rows, "leavedetil", username)
                 SaveTable(rows, "transaction_leavedetil", "employee_leaveid", "leavedetil_line")
             Else
                 SaveTable(rows, "Transaction_leaveApproval", "employee_leaveid", "Leaveapproval_line")

@@ -20,7 +20,7 @@ Partial Public Class ws
     Public Function uiMstPremi_Save(ByRef objdst As DataSet, ByVal Employee_id As String, ByVal username As String) As Boolean
         Dim table As DataTable = objdst.Tables("tbl_MstItempajak_Temp")
         If table Is Nothing Then Return True
-        RalStamp(table, "itempajak", username)
+        StampAudit(table, "itempajak", username)
         objdst = New DataSet
         objdst.Tables.Add(SaveTable(table, "master_itempajak", "employee_id", "tahun", "bulan", "item"))
         Return True

@@ -101,6 +101,20 @@ Partial Public Class ws
         Return table
     End Function
 
+    ''' <summary>Sets prefix_createby/_createdate on added rows and prefix_modifyby/_modifydate on modified ones.</summary>
+    Friend Shared Sub StampAudit(ByVal table As DataTable, ByVal prefix As String, ByVal username As String)
+        If table Is Nothing Then Return
+        For Each row As DataRow In table.Rows
+            If row.RowState = DataRowState.Added Then
+                row(prefix & "_createby") = username
+                row(prefix & "_createdate") = Now
+            ElseIf row.RowState = DataRowState.Modified Then
+                row(prefix & "_modifyby") = username
+                row(prefix & "_modifydate") = Now
+            End If
+        Next
+    End Sub
+
     ''' <summary>
     ''' Applies the added, modified and deleted rows of table to the database table name, matched on
     ''' the key columns (original values), in one transaction. Columns the database table lacks are
