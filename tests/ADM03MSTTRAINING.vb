@@ -21,6 +21,15 @@ Public Class ADM03MSTTRAINING
         Return CType(Member(screen, name), Control).Text
     End Function
 
+    ''' <summary>Searches the list by a category, as the search box and the first-page button do; the column's values of the rows found in table.</summary>
+    Friend Shared Function Search(ByVal screen As Form, ByVal category As String, ByVal text As String, ByVal table As String, ByVal column As String) As String()
+        CType(Member(screen, "chkCategories"), CheckBox).Checked = True
+        CType(Member(screen, "cboCategories"), ComboBox).SelectedItem = category
+        CType(Member(screen, "txtSearchID"), TextBox).Text = text
+        Click(screen, "bnMoveFirstItem")
+        Return CType(Member(screen, table), DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(column)).Trim).ToArray
+    End Function
+
     Private Shared Function Count(ByVal sql As String, ParamArray args() As Object) As Integer
         Return CInt(Query("SELECT count(*) FROM " & sql, args).Rows(0)(0))
     End Function
@@ -70,6 +79,16 @@ Public Class ADM03MSTTRAINING
     End Sub
 
     <Fact>
+    Public Sub GroupSchemaAndTrainingTypeListsSearch()
+        Dim screen As Form = OpenList("ADM03MSTTRAINING", "uiMstGroupSchema")
+        Assert.Equal({"2"}, Search(screen, "ID", "2", "tbl_MstGroupSchema", "groupschema_id"))
+        screen.Close()
+        screen = OpenList("ADM03MSTTRAINING", "uiMstTraining")
+        Assert.Equal({"T03"}, Search(screen, "DESCRIPTION", "manajerial", "tbl_MstTrainingtype", "trainingtype_id"))
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub GroupSchemaOpensWithLinesAndSavesAnEditedLineOnMove()
         Dim screen As Form = OpenList("ADM03MSTTRAINING", "uiMstGroupSchema")
         OpenRecord(screen, "DgvMstGroupSchema", "DgvMstGroupSchema_CellDoubleClick", 1)
@@ -104,6 +123,12 @@ Public Class ADM03MSTTRAINING
         Dim id As String = Text(screen, "obj_GroupSchema_id")
         Assert.Equal(7500000D, CDec(Query("SELECT groupschemadetil_amount FROM master_groupschemadetil WHERE groupschema_id = ? AND component_id = '2'", id).Rows(0)(0)))
         Assert.Equal(1, lines.Rows.Count)
+        ' Row Delete on the line, then Save: the line goes from the database.
+        lines.CurrentCell = lines.Rows(0).Cells("groupschemadetil_amount")
+        Click(screen, "tbtnRowDel")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal(0, Count("master_groupschemadetil WHERE groupschema_id = ?", id))
         Answer(DialogResult.Yes)
         Click(screen, "tbtnDel")
         Assert.Equal(0, Count("master_groupschema WHERE groupschema_id = ?", id))

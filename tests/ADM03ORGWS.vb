@@ -38,6 +38,13 @@ Public Class ADM03ORGWS
         Next
     End Sub
 
+    ''' <summary>Selects the first row of a detail grid and deletes it through the toolbar.</summary>
+    Private Shared Sub DeleteFirstRow(ByVal screen As Form, ByVal grid As String)
+        Dim g As DataGridView = CType(Member(screen, grid), DataGridView)
+        g.CurrentCell = g.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Click(screen, "tbtnRowDel")
+    End Sub
+
     Private Shared Sub Tick(ByVal screen As Form, ByVal table As String, ByVal column As String, ByVal id As String)
         Dim t As DataTable = CType(Member(screen, table), DataTable)
         t.Rows.Cast(Of DataRow).First(Function(r) CStr(r(column)).Trim = id)("selected") = True
@@ -66,6 +73,10 @@ Public Class ADM03ORGWS
         Assert.Equal(1, Count("SELECT * FROM master_branch WHERE branch_id = ? AND branch_parent = 'BG01' AND branch_path = 'BG01   ' || rpad(branch_id, 7) AND branch_createby = 'admin'", id))
         Assert.Equal(1, Count("SELECT * FROM master_branchprop WHERE branch_id = ? AND branchprop_value = '45111' AND branchprop_line = 10", id))
         Assert.Equal(1, Count("SELECT * FROM master_regionbranch WHERE branch_id = ? AND region_id = 'R04'", id))
+        DeleteFirstRow(screen, "DgvMstBranchprop")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal(0, Count("SELECT * FROM master_branchprop WHERE branch_id = ?", id))
         Answer(DialogResult.Yes)
         Click(screen, "tbtnDel")
         Assert.Equal(0, Count("SELECT * FROM master_branch WHERE branch_id = ?", id))
@@ -116,6 +127,15 @@ Public Class ADM03ORGWS
         Assert.Equal(1, Count("SELECT * FROM master_region WHERE region_id = ? AND region_name = 'Malang' AND region_parent = 'RG1' AND region_createby = 'admin'", id))
         Assert.Equal(1, Count("SELECT * FROM master_regionprop WHERE region_id = ? AND regionprop_line = 10 AND regionprop_value = 'Barat'", id))
         Assert.Equal(1, Count("SELECT * FROM master_regionbranch WHERE region_id = ? AND branch_id = 'B04'", id))
+        ' Row Delete and an edit, saved by Yes on a move.
+        DeleteFirstRow(screen, "DgvMstRegionprop")
+        Type(screen, "obj_Region_nameshort", "MLG")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnFirst")
+        Assert.Equal("Data Saved", Messages(1))
+        Assert.Equal(0, Count("SELECT * FROM master_regionprop WHERE region_id = ?", id))
+        Assert.Equal(1, Count("SELECT * FROM master_region WHERE region_id = ? AND region_nameshort = 'MLG'", id))
+        OpenRecord(screen, "DgvMstRegion", "region_id", id)
         Answer(DialogResult.Yes)
         Click(screen, "tbtnDel")
         Assert.Equal(0, Count("SELECT * FROM master_region WHERE region_id = ?", id))
@@ -145,6 +165,8 @@ Public Class ADM03ORGWS
         Enter(screen, "obj_Strukturunit_parent", Sub(c) CType(c, ComboBox).SelectedValue = "100")
         Enter(screen, "obj_Strukturunitlevel_id", Sub(c) CType(c, ComboBox).SelectedValue = "L2")
         Enter(screen, "obj_Strukturunitcostcenter_id", Sub(c) CType(c, ComboBox).SelectedValue = "CC01")
+        DetailTab(screen, "ftabDataDetil_Detil")
+        AddRow(screen, "tbl_MstStrukturunitprop", "strukturunitprop_name", "Lokasi", "strukturunitprop_value", "Gedung B")
         DetailTab(screen, "ftabDataDetil_Approval")
         AddRow(screen, "tbl_MstStrukturunitApproval", "strukturunitapprovalauth_name", "Kepala", "username", "admin", "strukturunitapprovalauth_date", #3/1/2024#)
         Answer()
@@ -154,6 +176,15 @@ Public Class ADM03ORGWS
         Assert.Matches("^[0-9]+$", id)
         Assert.Equal(1, Count("SELECT * FROM master_strukturunit WHERE strukturunit_id = ? AND strukturunit_parent = '100' AND strukturlevel_id = 'L2' AND costcenter_id = 'CC01'", id))
         Assert.Equal(1, Count("SELECT * FROM master_strukturunitapprovalauth WHERE strukturunit_id = ? AND username = 'admin' AND strukturunitapprovalauth_date = '2024-03-01'", id))
+        Assert.Equal(1, Count("SELECT * FROM master_strukturunitprop WHERE strukturunit_id = ? AND strukturunitprop_value = 'Gedung B'", id))
+        ' Row Delete on each tab's grid, then Save.
+        DeleteFirstRow(screen, "DgvMstStrukturunitApproval")
+        DetailTab(screen, "ftabDataDetil_Detil")
+        DeleteFirstRow(screen, "DgvMstStrukturunitprop")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal(0, Count("SELECT * FROM master_strukturunitapprovalauth WHERE strukturunit_id = ?", id))
+        Assert.Equal(0, Count("SELECT * FROM master_strukturunitprop WHERE strukturunit_id = ?", id))
         Answer(DialogResult.Yes)
         Click(screen, "tbtnDel")
         Assert.Equal(0, Count("SELECT * FROM master_strukturunit WHERE strukturunit_id = ?", id))
@@ -161,7 +192,7 @@ Public Class ADM03ORGWS
     End Sub
 
     <Fact>
-    Public Sub UnitOpensWithItsApprovalsAndCancelKeepsTheEdit()
+    Public Sub UnitOpensWithItsApprovalsAndIsSavedOnMoveAfterCancel()
         Dim screen As Form = OpenList("uiMstStrukturunit")
         OpenRecord(screen, "DgvMstStrukturunit", "strukturunit_id", "110")
         Dim approvals As DataTable = CType(Member(screen, "tbl_MstStrukturunitApproval"), DataTable)
@@ -171,9 +202,11 @@ Public Class ADM03ORGWS
         Answer(DialogResult.Cancel)
         Click(screen, "tbtnNext")
         Assert.Equal("110", CType(Member(screen, "obj_Strukturunit_id"), TextBox).Text.Trim)
-        Answer()
-        Click(screen, "tbtnSave")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnNext")
+        Assert.Equal("Data Saved", Messages(1))
         Assert.Equal(1, Count("SELECT * FROM master_strukturunit WHERE strukturunit_id = '110' AND strukturunit_nameshort = 'Produksi'"))
+        Assert.NotEqual("110", CType(Member(screen, "obj_Strukturunit_id"), TextBox).Text.Trim)
         screen.Close()
     End Sub
 End Class

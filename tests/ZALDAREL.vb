@@ -27,6 +27,13 @@ Public Class ZALDAREL
     End Sub
 
     <Fact>
+    Public Sub ComponentListSearchesByName()
+        Dim screen As Form = OpenList("ZALDAREL", "uiMstComponent")
+        Assert.Equal({"Insentif"}, Search(screen, "NAME", "Insentif", "tbl_MstComponent", "component_name"))
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub TrainingOpensWithItsLines()
         Dim screen As Form = OpenList("ZALDAREL", "uiMstTraining")
         OpenRecord(screen, "DgvMstTraining", "DgvMstTraining_CellDoubleClick", 0)
@@ -60,7 +67,13 @@ Public Class ZALDAREL
         Answer(DialogResult.Yes)
         Click(screen, "tbtnFirst")
         Assert.Equal("Bogor", Query("SELECT training_location FROM master_training WHERE training_id = ?", id).Rows(0)(0))
+        ' Reopened, its line is removed by Row Delete and Save.
         Click(screen, "tbtnLast")
+        lines.CurrentCell = lines.Rows(0).Cells("trainingdetail_name")
+        Click(screen, "tbtnRowDel")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal(0, Query("SELECT * FROM master_trainingdetail WHERE training_id = ?", id).Rows.Count)
         Answer(DialogResult.Yes)
         Click(screen, "tbtnDel")
         Assert.Equal(0, Query("SELECT * FROM master_training WHERE training_id = ?", id).Rows.Count)

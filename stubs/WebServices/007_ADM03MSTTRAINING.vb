@@ -5,7 +5,6 @@ Imports System.Web.Services
 Imports Npgsql
 
 Partial Public Class ws
-    ''' <summary>Stamps the rows of table as created or modified by username (columns prefix_createby ...).</summary>
     ''' <summary>Deletes the rows of table whose column equals id; True when one was.</summary>
     Private Shared Function DeleteWhere(ByVal table As String, ByVal column As String, ByVal id As Object) As Boolean
         Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand("DELETE FROM " & table & " WHERE " & column & " = @id", connection)
