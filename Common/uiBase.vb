@@ -138,15 +138,22 @@ Partial Public Class uiBase
     End Sub
 
     ''' <summary>
-    ''' A disabled text box shows what the code set into it (an employee picked in a dialog, say);
-    ''' .NET's EndCurrentEdit pulls that into the record, Mono's does not, so it is written here.
+    ''' A disabled text box, or a read-only one on a new record, shows what the code set into it (an
+    ''' employee picked in a dialog, say); .NET's EndCurrentEdit pulls that into the record, Mono's
+    ''' does not, so it is written here.
     ''' </summary>
     Private Sub WriteCodeSetValues(ByVal parent As Control)
         For Each c As Control In parent.Controls
-            If TypeOf c Is TextBox AndAlso Not c.Enabled AndAlso c.DataBindings.Count > 0 Then WriteChangedValues(c)
+            If TypeOf c Is TextBox AndAlso c.DataBindings.Count > 0 AndAlso (Not c.Enabled OrElse (CType(c, TextBox).ReadOnly AndAlso OnNewRecord(c))) Then WriteChangedValues(c)
             WriteCodeSetValues(c)
         Next
     End Sub
+
+    Private Shared Function OnNewRecord(ByVal c As Control) As Boolean
+        Dim m As BindingManagerBase = c.DataBindings(0).BindingManagerBase
+        Dim view As DataRowView = If(m Is Nothing OrElse m.Position < 0 OrElse m.Count = 0, Nothing, TryCast(m.Current, DataRowView))
+        Return view IsNot Nothing AndAlso (view.IsNew OrElse view.Row.RowState = DataRowState.Added)
+    End Function
 
     Private Sub WriteChangedValues(ByVal c As Control)
         For Each b As Binding In c.DataBindings

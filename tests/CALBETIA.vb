@@ -73,4 +73,33 @@ Public Class CALBETIA
         Assert.Equal(0, Query("SELECT * FROM master_itempajak WHERE item = 'Premi Lembur'").Rows.Count)
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub NewLineOfAPickedEmployeeIsSaved()
+        Dim screen As Form = Open("uiMstEmployeepremi")
+        Click(screen, "tbtnLoad")
+        RALNETRO.ClickPicking(screen, "tbtnNew", "2018.002")
+        Assert.Equal("Siti Rahayu", CType(Member(screen, "obj_Employee_name"), TextBox).Text)
+        AddLine(screen, "2024", "2", "Premi Transport", 25000)
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", String.Join("|", Messages))
+        Assert.Equal(25000D, CDec(Query("SELECT amount FROM master_itempajak WHERE employee_id = ? AND item = 'Premi Transport'", "E0002").Rows(0)(0)))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FirstPrevNextLastOpenTheirEmployeeAndAskToSaveChanges()
+        RALNETRO.Navigates(OpenRecord(0), Sub(s) AddLine(s, "2024", "2", "Premi Malam", 1))
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewsTheLinesOfTheSelectedEmployee()
+        Dim screen As Form = Open("uiMstEmployeepremi")
+        Click(screen, "tbtnLoad")
+        Dim shown As DataTable = RALNETRO.Printed(screen, "E0001")
+        Assert.Equal(Query("SELECT * FROM master_itempajak WHERE employee_id = ?", "E0001").Rows.Count, shown.Rows.Count)
+        Assert.Contains(shown.Rows.Cast(Of DataRow), Function(r) CStr(r("item")) = "Premi Hadir")
+        screen.Close()
+    End Sub
 End Class
