@@ -96,7 +96,11 @@ Partial Public Class uiBase
             Case "tbtnPrintPreview" : btnPrintPreview_Click()
             Case "tbtnRefresh" : btnRefresh_Click()
             Case "tbtnRowAdd" : btnRowAdd_Click()
-            Case "tbtnRowDel" : btnRowDel_Click() : DeleteRowsGoneFromGrids(Me)
+            Case "tbtnRowDel"
+                Dim shown As New Dictionary(Of DataGridViewRow, DataRowView)
+                BoundRows(Me, shown)
+                btnRowDel_Click()
+                DeleteRowsGoneFromGrids(Me, shown)
             Case "tbtnFirst" : btnFirst_Click()
             Case "tbtnPrev" : btnPrev_Click()
             Case "tbtnNext" : btnNext_Click()
@@ -109,7 +113,8 @@ Partial Public Class uiBase
     ''' has no BindingSource; the screens page with their own handlers, so those roles are cleared.
     ''' Mono's DataGridView also generates the bound table's columns again when a screen clears them
     ''' to lay out its own, so grids stop generating while Load runs; a grid left with no columns
-    ''' generates them again afterwards.
+    ''' generates them again afterwards. A screen whose Load removes the selected tab page leaves, under
+    ''' Mono, the page selected in its place hidden; it is shown, as on .NET.
     ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Dim grids As New List(Of DataGridView)
@@ -117,6 +122,15 @@ Partial Public Class uiBase
         MyBase.OnLoad(e)
         For Each grid As DataGridView In grids
             If grid.Columns.Count = 0 Then grid.AutoGenerateColumns = True
+        Next
+        ShowSelectedTabs(Me)
+    End Sub
+
+    Private Sub ShowSelectedTabs(ByVal parent As Control)
+        For Each c As Control In parent.Controls
+            Dim tabs As TabControl = TryCast(c, TabControl)
+            If tabs IsNot Nothing AndAlso tabs.SelectedTab IsNot Nothing Then tabs.SelectedTab.Show()
+            ShowSelectedTabs(c)
         Next
     End Sub
 
@@ -174,22 +188,36 @@ Partial Public Class uiBase
 
     ''' <summary>
     ''' Mono's DataGridView drops a bound row from the grid but not from its table, so after Row
-    ''' Delete the table rows the grid no longer shows are deleted, as on .NET.
+    ''' Delete the table rows of the grid rows it dropped are deleted, as on .NET. Mono's DataBoundItem
+    ''' goes by row index, so the dropped rows are told by the grid rows shown before the click.
     ''' </summary>
-    Private Sub DeleteRowsGoneFromGrids(ByVal parent As Control)
+    Private Sub DeleteRowsGoneFromGrids(ByVal parent As Control, ByVal before As Dictionary(Of DataGridViewRow, DataRowView))
         For Each c As Control In parent.Controls
             Dim grid As DataGridView = TryCast(c, DataGridView)
             If grid IsNot Nothing AndAlso grid.DataSource IsNot Nothing Then
                 Dim cm As CurrencyManager = TryCast(grid.BindingContext(grid.DataSource, grid.DataMember), CurrencyManager)
-                Dim shown As New HashSet(Of Object)(From r As DataGridViewRow In grid.Rows Where r.DataBoundItem IsNot Nothing Select r.DataBoundItem)
-                If cm IsNot Nothing AndAlso shown.Count < cm.List.Count Then
-                    For Each view As DataRowView In cm.List.OfType(Of DataRowView).Where(Function(v) Not shown.Contains(v)).ToList
-                        view.Delete()
+                Dim shown As Integer = grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.DataBoundItem IsNot Nothing)
+                If cm IsNot Nothing AndAlso shown < cm.List.Count Then
+                    For Each kv In before.Where(Function(p) p.Value.DataView Is cm.List AndAlso Not grid.Rows.Contains(p.Key) AndAlso _
+                                                    p.Value.Row.RowState <> DataRowState.Deleted AndAlso p.Value.Row.RowState <> DataRowState.Detached).ToList
+                        kv.Value.Delete()
                     Next
                     cm.Refresh()
                 End If
             End If
-            DeleteRowsGoneFromGrids(c)
+            DeleteRowsGoneFromGrids(c, before)
+        Next
+    End Sub
+
+    Private Sub BoundRows(ByVal parent As Control, ByVal rows As Dictionary(Of DataGridViewRow, DataRowView))
+        For Each c As Control In parent.Controls
+            Dim grid As DataGridView = TryCast(c, DataGridView)
+            If grid IsNot Nothing AndAlso grid.DataSource IsNot Nothing Then
+                For Each r As DataGridViewRow In grid.Rows
+                    If TypeOf r.DataBoundItem Is DataRowView Then rows(r) = CType(r.DataBoundItem, DataRowView)
+                Next
+            End If
+            BoundRows(c, rows)
         Next
     End Sub
 
@@ -223,6 +251,13 @@ Partial Public Class uiBase
     Private Sub Binding_Format(ByVal sender As Object, ByVal e As ConvertEventArgs)
         Dim format As String = PickerFormat(CType(sender, Binding))
         If format IsNot Nothing AndAlso TypeOf e.Value Is Date Then e.Value = CDate(e.Value).ToString(format)
+        ' A number bound to a ComboBox's SelectedValue finds its item among text codes, as .NET's lookup converts it
+        ' (Mono compares the value as it is, so a stored month 2 does not select the code "2").
+        Dim combo As ComboBox = TryCast(CType(sender, Binding).Control, ComboBox)
+        Dim first As DataRowView = If(combo Is Nothing OrElse combo.Items.Count = 0, Nothing, TryCast(combo.Items(0), DataRowView))
+        If first IsNot Nothing AndAlso String.Equals(CType(sender, Binding).PropertyName, "SelectedValue", StringComparison.OrdinalIgnoreCase) _
+            AndAlso first.Row.Table.Columns.Contains(combo.ValueMember) AndAlso first.Row.Table.Columns(combo.ValueMember).DataType Is GetType(String) _
+            AndAlso e.Value IsNot Nothing AndAlso Not TypeOf e.Value Is String AndAlso Not TypeOf e.Value Is DBNull Then e.Value = Convert.ToString(e.Value)
     End Sub
 
     Private Sub Binding_Parse(ByVal sender As Object, ByVal e As ConvertEventArgs)
@@ -369,6 +404,8 @@ Partial Public Class uiBase
     ''' </summary>
     Public Function DataFillFromCache(ByRef datatable As DataTable, ByVal procedure As String, Optional ByVal criteria As String = "", _
                                       Optional ByVal message As String = "") As Boolean
+        ' A caller may hand in a table it has not created yet (006's uiMstWorkSchemaMonth); it gets a new one.
+        If datatable Is Nothing Then datatable = New DataTable
         datatable.Clear()
         Return DataFill(datatable, procedure, criteria, "", message)
     End Function

@@ -251,8 +251,9 @@ INSERT INTO master_area (area_id, area_name, area_description, company_id) VALUE
     ('1', 'Jabodetabek', 'Jakarta dan sekitarnya', 'C01'), ('2', 'Jawa Barat', 'Bandung', 'C01') ON CONFLICT DO NOTHING;
 INSERT INTO master_location (location_id, location_name, location_description, location_code, location_kpp, company_id) VALUES
     ('1', 'Kantor Pusat', 'Jakarta', 'JKT', 'KPP Jakarta', 'C01') ON CONFLICT DO NOTHING;
-INSERT INTO master_overtime (overtime_id, overtime_name, overtime_description, overtime_hour1, overtime_hour2) VALUES
-    ('1', 'Hari kerja', 'Lembur hari kerja', 1.5, 2) ON CONFLICT DO NOTHING;
+INSERT INTO master_overtime (overtime_id, overtime_name, overtime_description, overtime_hour1, overtime_hour2, overtime_hour3, overtime_hour4,
+    overtime_hour5, overtime_hour6, overtime_hour7, overtime_hour8, overtime_hour9, overtime_hour10) VALUES
+    ('1', 'Hari kerja', 'Lembur hari kerja', 1.5, 2, 2, 2, 2, 2, 2, 2, 2, 2) ON CONFLICT DO NOTHING;
 INSERT INTO master_overtimedetail (overtimedetail_id, overtime_id, overtimedetail_amount, overtimedetail_constanta, overtimedetail_maximum) VALUES
     ('1', '1', 10000, 1.5, 4) ON CONFLICT DO NOTHING;
 INSERT INTO master_pkp (pkp_id, pkp_name, pkp_description, pkp_min, pkp_max, pkp_percentage, pkp_amount, company_id) VALUES

@@ -15,6 +15,10 @@ Public Class ADM03ITEMCLASSWS
         Application.DoEvents()
     End Sub
 
+    Private Shared Function Count(ByVal sql As String, ParamArray args() As Object) As Integer
+        Return CInt(Query(sql, args).Rows(0)(0))
+    End Function
+
     <Fact>
     Public Sub GroupListShowsTheSubtypesGroups()
         Dim screen As Form = Open("uiMstIteminventorygroup")
@@ -61,6 +65,44 @@ Public Class ADM03ITEMCLASSWS
         Dim row As DataRow = Query("SELECT * FROM master_iteminventory WHERE iteminventory_id = ?", "PC0001").Rows(0)
         Assert.Equal("Desktop Pro", row("iteminventory_name").ToString)
         Assert.Equal("S25", row("season_id").ToString.Trim)
+        screen.Close()
+    End Sub
+
+    ''' <summary>Edits the first listed record, then Next: Cancel stays on it, Yes saves it and moves on.</summary>
+    Private Shared Sub EditAndMoveNext(ByVal program As String, ByVal gridName As String, ByVal handler As String, ByVal column As String, ByVal table As String)
+        Dim screen As Form = Open(program)
+        Click(screen, "tbtnLoad")
+        Dim list As DataGridView = Grid(screen, gridName)
+        Dim first As String = CStr(list.Rows(0).Cells(column).Value).Trim
+        Dim second As String = CStr(list.Rows(1).Cells(column).Value).Trim
+        OpenRecord(screen, gridName, handler, column, first)
+        Dim nameColumn As String = column.Replace("_id", "_name")
+        Enter(screen, "obj_" & Char.ToUpper(nameColumn(0)) & nameColumn.Substring(1), Sub(c) c.Text = "Moved " & first)
+        Dim shown As Control = CType(Member(screen, "obj_" & Char.ToUpper(column(0)) & column.Substring(1)), Control)
+        Answer(DialogResult.Cancel)
+        Click(screen, "tbtnNext")
+        Assert.StartsWith("Data has been changed.", Messages.Single)
+        Assert.Equal(first, shown.Text.Trim)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnNext")
+        Assert.Equal("Data Saved", Messages.Last)
+        Assert.Equal(second, shown.Text.Trim)
+        Assert.Equal("Moved " & first, Query("SELECT " & nameColumn & " FROM " & table & " WHERE " & column & " = ?", first).Rows(0)(0).ToString)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MovingOnFromAnEditedGroupAsksAndSaves()
+        EditAndMoveNext("uiMstIteminventorygroup", "DgvMstIteminventorygroup", "DgvMstIteminventorygroup_CellDoubleClick", "iteminventorygroup_id", "master_iteminventorygroup")
+    End Sub
+
+    <Fact>
+    Public Sub ItemListKeepsTheSearchRegionsItems()
+        Dim screen As Form = Open("uiMstIteminventory")
+        Assert.True(CType(Member(screen, "chkSearchRegion"), CheckBox).Checked)
+        CType(Member(screen, "cboSearchRegion"), ComboBox).SelectedValue = "R01"
+        Click(screen, "tbtnLoad")
+        Assert.Equal(Count("SELECT count(*) FROM master_iteminventory WHERE region_id = 'R01'"), Grid(screen, "DgvMstIteminventory").Rows.Count)
         screen.Close()
     End Sub
 End Class

@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>006_ADM03MSTPKWT: the twenty master screens of one template, driven through uiMstUmr.</summary>
+''' <summary>006_ADM03MSTPKWT: the twenty master screens of one template (uiMstUmr end to end, the others by theories).</summary>
 Public Class ADM03MSTPKWT
     Private Shared Function Grid(ByVal screen As Form) As DataGridView
         Return CType(Member(screen, "DgvMstUmr"), DataGridView)
@@ -8,6 +8,32 @@ Public Class ADM03MSTPKWT
 
     Private Shared Function Umr(ByVal city As String) As DataTable
         Return Query("SELECT * FROM master_umr WHERE umr_city = ?", city)
+    End Function
+
+    ' This part's program row of the screen (007 and 028 seed a uiMstTraining too), opened by its id.
+    Private Shared Function Open(ByVal program As String) As Form
+        Return Ui.Open(Query("SELECT program_id FROM master_program WHERE program_ns = 'ADM03MSTPKWT' AND program_instance = ?", program).Rows(0)(0).ToString)
+    End Function
+
+    ' A copy of the table's first stored row under the id given, for a test to open and change.
+    Private Shared Sub Copy(ByVal table As String, ByVal key As String, ByVal id As String)
+        Query("INSERT INTO " & table & " SELECT (jsonb_populate_record(NULL::" & table & ", to_jsonb(s) || jsonb_build_object('" & key & "', ?::text))).* FROM " & table & " s ORDER BY ctid LIMIT 1 RETURNING " & key, id)
+    End Sub
+
+    Private Shared Function FirstShown(ByVal grid As DataGridView) As Integer
+        Return grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index
+    End Function
+
+    ' Loads the list and double-clicks the row of the record with this id, as a user opens it.
+    Private Shared Function OpenRecord(ByVal program As String, ByVal key As String, ByVal id As String) As Form
+        Dim screen As Form = Open(program)
+        Click(screen, "tbtnLoad")
+        Dim list As DataGridView = CType(Member(screen, "Dgv" & program.Substring(2)), DataGridView)
+        Dim i As Integer = (From r As DataGridViewRow In list.Rows Where CType(r.DataBoundItem, DataRowView)(key).ToString.Trim = id).Single.Index
+        list.CurrentCell = list.Item(FirstShown(list), i)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(list, {New DataGridViewCellEventArgs(list.CurrentCell.ColumnIndex, i)})
+        Application.DoEvents()
+        Return screen
     End Function
 
     <Fact>
@@ -45,6 +71,20 @@ Public Class ADM03MSTPKWT
     <InlineData("uiMstGrade", "DgvMstGrade", "master_grade")>
     <InlineData("uiMstShift", "DgvMstShift", "master_shift")>
     <InlineData("uiMstPkwt", "DgvMstPkwt", "master_employeepkwt")>
+    <InlineData("uiMstAbsenceperiod", "DgvMstAbsencePeriod", "master_absenceperiod")>
+    <InlineData("uiMstAllowance", "DgvMstAllowance", "master_allowance")>
+    <InlineData("uiMstDepartment", "DgvMstDepartment", "master_department")>
+    <InlineData("uiMstEmployeetype", "DgvMstEmployeetype", "master_employeetype")>
+    <InlineData("uiMstLocation", "DgvMstLocation", "master_location")>
+    <InlineData("uiMstOvertime", "DgvMstOvertime", "master_overtime")>
+    <InlineData("uiMstPkp", "DgvMstPkp", "master_pkp")>
+    <InlineData("uiMstPlaceofbirth", "DgvMstPlaceofbirth", "master_placeofbirth")>
+    <InlineData("uiMstPtkp", "DgvMstPtkp", "master_ptkp")>
+    <InlineData("uiMstRace", "DgvMstRace", "master_race")>
+    <InlineData("uiMstSalaryperiod", "DgvMstSalaryperiod", "master_salaryperiod")>
+    <InlineData("uiMstThr", "DgvMstThr", "master_thr")>
+    <InlineData("uiMstTraining", "DgvMstTraining", "master_trainingtype")>
+    <InlineData("uiMstWorkSchemaMonth", "DgvMstWorkschemamonth", "master_workschemamonth")>
     Public Sub ListShowsTheMasterRows(ByVal program As String, ByVal grid As String, ByVal table As String)
         Dim screen As Form = Open(program)
         Click(screen, "tbtnLoad")
@@ -77,6 +117,82 @@ Public Class ADM03MSTPKWT
         Click(screen, "tbtnNew")
         Assert.Contains("Data Saved", Messages)
         Assert.Equal(1, Query("SELECT * FROM " & table & " WHERE " & column & " = ?", "Moved " & program).Rows.Count)
+        screen.Close()
+    End Sub
+    <Theory>
+    <InlineData("uiMstAbsenceperiod", "master_absenceperiod", "absenceperiod_id")>
+    <InlineData("uiMstAllowance", "master_allowance", "allowance_id")>
+    <InlineData("uiMstArea", "master_area", "area_id")>
+    <InlineData("uiMstDepartment", "master_department", "department_id")>
+    <InlineData("uiMstDivision", "master_division", "division_id")>
+    <InlineData("uiMstEmployeetype", "master_employeetype", "employeetype_id")>
+    <InlineData("uiMstGrade", "master_grade", "grade_id")>
+    <InlineData("uiMstLocation", "master_location", "location_id")>
+    <InlineData("uiMstOvertime", "master_overtime", "overtime_id")>
+    <InlineData("uiMstPkp", "master_pkp", "pkp_id")>
+    <InlineData("uiMstPkwt", "master_employeepkwt", "employee_id", "E0001")>
+    <InlineData("uiMstPlaceofbirth", "master_placeofbirth", "placeofbirth_id")>
+    <InlineData("uiMstPtkp", "master_ptkp", "ptkp_id")>
+    <InlineData("uiMstRace", "master_race", "race_id")>
+    <InlineData("uiMstSalaryperiod", "master_salaryperiod", "salaryperiod_id")>
+    <InlineData("uiMstShift", "master_shift", "shift_id")>
+    <InlineData("uiMstThr", "master_thr", "thr_id")>
+    <InlineData("uiMstTraining", "master_trainingtype", "trainingtype_id")>
+    <InlineData("uiMstWorkSchemaMonth", "master_workschemamonth", "workschemamonth_id")>
+    Public Sub RecordOpensFromTheListAndIsDeleted(ByVal program As String, ByVal table As String, ByVal key As String, Optional ByVal id As String = "9006")
+        Copy(table, key, id)
+        Dim screen As Form = OpenRecord(program, key, id)
+        Assert.Equal(id, CType(Member(screen, "obj_" & key), Control).Text.Trim)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Query("SELECT * FROM " & table & " WHERE " & key & " = ?", id).Rows.Count)
+        screen.Close()
+    End Sub
+
+    ' A stored detail row is shown with its record; Row Delete, Row Add and Save replace it in the database,
+    ' and deleting the record deletes its detail rows.
+    <Theory>
+    <InlineData("uiMstDepartment", "master_department", "department_id", "DgvMstUnit", "master_unit", "unit_name")>
+    <InlineData("uiMstDivision", "master_division", "division_id", "DgvMstDepartment", "master_department", "department_name")>
+    <InlineData("uiMstEmployeetype", "master_employeetype", "employeetype_id", "DgvMstEmployeetypedetail", "master_employeetypedetail", "employeetypedetail_name")>
+    <InlineData("uiMstGrade", "master_grade", "grade_id", "DgvMstPosition", "master_position", "position_name")>
+    <InlineData("uiMstOvertime", "master_overtime", "overtime_id", "DgvMstOvertimedetail", "master_overtimedetail", "overtimedetail_amount")>
+    Public Sub DetailRowsAreDeletedAddedAndSaved(ByVal program As String, ByVal table As String, ByVal key As String, ByVal grid As String, ByVal detail As String, ByVal column As String)
+        Copy(table, key, "9007")
+        Query("INSERT INTO " & detail & " (" & key & ", " & column & ") VALUES (?, '1') RETURNING " & key, "9007")
+        Dim screen As Form = OpenRecord(program, key, "9007")
+        Dim rows As DataGridView = CType(Member(screen, grid), DataGridView)
+        Assert.Equal(1, rows.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        rows.CurrentCell = rows.Item(FirstShown(rows), 0)
+        Click(screen, "tbtnRowDel")
+        Click(screen, "tbtnRowAdd")
+        rows.CurrentRow.Cells(column).Value = "2"
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Contains("Data Saved", Messages)
+        Assert.Equal(1, Query("SELECT * FROM " & detail & " WHERE " & key & " = ?", "9007").Rows.Count)
+        Assert.Equal(1, Query("SELECT * FROM " & detail & " WHERE " & key & " = ? AND " & column & " = '2'", "9007").Rows.Count)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Query("SELECT * FROM " & detail & " WHERE " & key & " = ?", "9007").Rows.Count)
+        screen.Close()
+    End Sub
+
+    ' Generate saves the new month first, then makes a day row for each of its dates.
+    <Fact>
+    Public Sub WorkSchemaGenerateSavesTheMonthAndMakesItsDays()
+        Dim screen As Form = Open("uiMstWorkSchemaMonth")
+        Click(screen, "tbtnLoad")
+        Click(screen, "tbtnNew")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Workschemamonth_month", Sub(c) CType(c, ComboBox).SelectedValue = "2")
+        Enter(screen, "obj_Workschemamonth_year", Sub(c) CType(c, ComboBox).SelectedIndex = 0)
+        Answer()
+        Enter(screen, "btnGenerate", Sub(c) CType(c, Button).PerformClick())
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim days As Integer = Date.DaysInMonth(Now.Year + 2, 2)
+        Assert.Equal(days, Query("SELECT d.* FROM master_workschemamonthdetail d JOIN master_workschemamonth m USING (workschemamonth_id) WHERE m.workschemamonth_month = 2 AND m.workschemamonth_year = " & (Now.Year + 2)).Rows.Count)
+        Assert.Equal(days, CType(Member(screen, "DgvMstWorkschemamonthdetail"), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         screen.Close()
     End Sub
 End Class

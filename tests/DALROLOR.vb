@@ -54,4 +54,30 @@ Public Class DALROLOR
         Assert.Equal(0, Grid(screen).Rows.Count)
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub OpenShowsTheProposalAndSaveStoresAnEdit()
+        Dim screen As Form = OpenProposal("uiTrnBidder", "BD-SEED-2")
+        Assert.Empty(Messages)
+        Assert.Equal("Penawaran atap", CType(Member(screen, "obj_Bidder_descr"), TextBox).Text)
+        Enter(screen, "obj_Bidder_descr", Sub(c) c.Text = "Penawaran atap baja")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Last)
+        Assert.Equal("Penawaran atap baja", Query("SELECT bidder_descr FROM transaksi_bidder WHERE bidder_id = ?", "BD-SEED-2").Rows(0)(0))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LineDeletedIsRemovedOnSave()
+        Dim screen As Form = OpenProposal("uiTrnBidder", "BD-SEED-1")
+        Dim lines As DataGridView = CType(Member(screen, "DgvTrnBidderdetil"), DataGridView)
+        lines.CurrentCell = lines.Rows(0).Cells("bidderdetil_descr")
+        Click(screen, "tbtnRowDel")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Last)
+        Assert.Equal(0, Query("SELECT * FROM transaksi_bidderdetil WHERE bidder_id = ?", "BD-SEED-1").Rows.Count)
+        screen.Close()
+    End Sub
 End Class

@@ -110,4 +110,60 @@ Public Class PAY01HR
         Assert.Equal("Data sudah Posting", Messages.First.Trim)
         screen.Close()
     End Sub
+
+    ''' <summary>Loads the periods and opens year/month from the list by double-click.</summary>
+    Private Shared Function OpenPeriod(ByVal year As String, ByVal month As String) As Form
+        Dim screen As Form = Open("uiTrnPayroll")
+        Click(screen, "tbtnLoad")
+        Dim list As DataGridView = EMP01HR.Grid(screen, "DgvTrnPayroll")
+        Dim i As Integer = (From r As DataGridViewRow In list.Rows Where CStr(r.Cells("payroll_year").Value) = year AndAlso CStr(r.Cells("payroll_month").Value) = month).First.Index
+        list.CurrentCell = list.Item(1, i)
+        Invoke(screen, "DgvMstEmployee_CellDoubleClick", list, New DataGridViewCellEventArgs(1, i))
+        Return screen
+    End Function
+
+    ''' <summary>Moves with the toolbar button; the screen then shows the list row at index: its month, year and lines.</summary>
+    Private Shared Sub Move(ByVal screen As Form, ByVal button As String, ByVal index As Integer)
+        Click(screen, button)
+        Dim row As DataGridViewRow = EMP01HR.Grid(screen, "DgvTrnPayroll").CurrentRow
+        Assert.Equal(index, row.Index)
+        Assert.Equal(CStr(row.Cells("payroll_year").Value), CType(Member(screen, "obj_Year"), ComboBox).Text)
+        Assert.Equal(CStr(row.Cells("payroll_month").Value), CStr(CType(Member(screen, "obj_Month"), ComboBox).SelectedValue))
+        Assert.All(CType(Member(screen, "tbl_TrnPayrollDetil"), DataTable).Rows.Cast(Of DataRow), Sub(r) Assert.Equal(CStr(row.Cells("payroll_month").Value), CStr(r("payroll_month"))))
+    End Sub
+
+    <Fact>
+    Public Sub PeriodsAreOpenedDeletedAndBrowsed()
+        Dim screen As Form = OpenPeriod("2022", "11")
+        Assert.Equal({"DEP1", "DEP2"}, From r As DataRow In CType(Member(screen, "tbl_TrnPayrollDetil"), DataTable).Rows Select CStr(r("department_id")).Trim)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Query("SELECT * FROM trn_payroll WHERE payroll_year = '2022' AND payroll_month = '11'").Rows.Count)
+        Dim count As Integer = EMP01HR.Grid(screen, "DgvTrnPayroll").Rows.Count
+        Move(screen, "tbtnLast", count - 1)
+        Move(screen, "tbtnPrev", count - 2)
+        Move(screen, "tbtnFirst", 0)
+        Move(screen, "tbtnNext", 1)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LinesAreAddedOnceRemovedAndSaved()
+        Dim screen As Form = OpenPeriod("2022", "12")
+        Dim detil As DataGridView = EMP01HR.Grid(screen, "DgvTrnPayrollDetil")
+        Enter(screen, "DgvTrnPayrollDetil", Sub(c) c.Select())
+        EMP01HR.OnDialogs(EMP01HR.Pick("DgvEmployee", "employee_id", "E0001"))
+        Click(screen, "tbtnRowAdd")
+        EMP01HR.OnDialogs(EMP01HR.Pick("DgvEmployee", "employee_id", "E0001"))
+        Answer()
+        Click(screen, "tbtnRowAdd")
+        Assert.Contains("Sudah ada di Periode tersebut", Messages.Single)
+        detil.CurrentCell = detil.Item("department_name", (From r As DataGridViewRow In detil.Rows Where CStr(r.Cells("department_id").Value).Trim = "DEP2").First.Index)
+        Click(screen, "tbtnRowDel")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal({"DEP1", "E0001"}, From r As DataRow In Query("SELECT coalesce(department_id, employee_id) FROM trn_payroll WHERE payroll_year = '2022' AND payroll_month = '12' ORDER BY 1").Rows Select CStr(r(0)).Trim)
+        screen.Close()
+    End Sub
 End Class

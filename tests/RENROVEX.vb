@@ -110,4 +110,35 @@ Public Class RENROVEX
         Assert.Equal(0, Query("SELECT * FROM master_pasal WHERE pasal_id = ?", id).Rows.Count)
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub RemovedLineIsDeletedOnSave()
+        Dim id As String = Query("INSERT INTO master_pasal (pasal_name) VALUES ('baris') RETURNING pasal_id").Rows(0)(0).ToString
+        Query("INSERT INTO master_pasaldetail (pasal_id, pasal_line, pasal_description) VALUES (?, 10, 'a'), (?, 20, 'b') RETURNING pasal_id", id, id)
+        Dim screen As Form = OpenList()
+        OpenPasal(screen, id)
+        Dim dgv As DataGridView = Grid(screen, "Dgvpasaldetil")
+        dgv.CurrentCell = dgv.Rows(0).Cells("pasal_description")
+        Click(screen, "tbtnRowDel")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal({"20:b"}, Lines(id))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ListPagesAndOpensTheCurrentRowOnTheDataTab()
+        Dim screen As Form = Open("uiRenroVex")
+        CType(Member(screen, "bnrow"), ToolStripItem).Text = "1"
+        Click(screen, "tbtnLoad")
+        Dim all As DataTable = Query("SELECT pasal_id FROM master_pasal ORDER BY pasal_id")
+        Assert.Equal(all.Rows.Count.ToString, CType(Member(screen, "bntotalPages"), ToolStripItem).Text)
+        Click(screen, "bnMoveNextItem")
+        Dim id As String = CStr(Grid(screen, "DgvPasal").Rows.Cast(Of DataGridViewRow).Single.Cells("pasal_id").Value)
+        Assert.Equal(all.Rows(1)(0).ToString, id)
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 1
+        Assert.Equal(id, CType(Member(screen, "obj_Pasal_id"), TextBox).Text)
+        screen.Close()
+    End Sub
 End Class

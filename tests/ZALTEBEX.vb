@@ -159,4 +159,49 @@ Public Class ZALTEBEX
         Assert.Equal("Siti Rahayu", CStr(shown.Rows(0).Cells("employee_name").Value))
         screen.Close()
     End Sub
+    <Fact>
+    Public Sub LinesNeedADepartmentFirst()
+        Dim screen As Form = OpenList()
+        Click(screen, "tbtnNew")
+        Answer()
+        Click(screen, "tbtnRowAdd")
+        Assert.Equal("Department Must be enter !!", Messages.Single)
+        Assert.Equal(0, Grid(screen, "DgvTrnPkwtdetail").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ListPagesAndOpensTheCurrentRowOnTheDataTab()
+        Dim screen As Form = Open("uiTrnpkwt")
+        CType(Member(screen, "bnrow"), ToolStripItem).Text = "1"
+        Click(screen, "tbtnLoad")
+        Dim all As DataTable = Query("SELECT pkwt_id FROM trn_pkwt ORDER BY pkwt_id")
+        Assert.Equal(all.Rows.Count.ToString, CType(Member(screen, "bntotalPages"), ToolStripItem).Text)
+        Click(screen, "bnMoveNextItem")
+        Dim id As String = CStr(Grid(screen, "DgvTrnpkwt").Rows.Cast(Of DataGridViewRow).Single.Cells("pkwt_id").Value)
+        Assert.Equal(all.Rows(1)(0).ToString, id)
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 1
+        Assert.Equal(id, CType(Member(screen, "obj_pkwt_id"), TextBox).Text)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EmployeePickerFiltersByName()
+        Dim screen As Form = OpenList()
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_pkwt_dept", Sub(c) CType(c, ComboBox).SelectedValue = "DEP2")
+        Dim names As List(Of String) = Nothing
+        OnForm(Function(f) f.Name = "dlgSelect_Employee",
+               Sub(dlg)
+                   CType(Member(dlg, "chkName"), CheckBox).Checked = True
+                   CType(Member(dlg, "txtEmloyeeName"), TextBox).Text = "Sari"
+                   Invoke(dlg, "btn_Load_Click", Nothing, EventArgs.Empty)
+                   names = (From r As DataGridViewRow In CType(Member(dlg, "DgvEmployee"), DataGridView).Rows Select CStr(r.Cells("employee_name").Value)).ToList
+                   dlg.Close()
+               End Sub)
+        Click(screen, "tbtnRowAdd")
+        If Failure IsNot Nothing Then Throw Failure
+        Assert.Equal({"Kartika Sari"}, names)
+        screen.Close()
+    End Sub
 End Class

@@ -370,7 +370,7 @@ Partial Public Class uiTrnAbsenceSearch
                 End If
 
                 tbl_MstEmployee_Temp.AcceptChanges()
-                tbl_Absenceovertime.AcceptChanges()
+                uiTrnOvertime_OpenRowDetil(CStr(tbl_MstEmployee_Temp.Rows(0)("employee_fingerid")))
                 SaveResult = uiBase.FormSaveResult.SaveSuccess
 
                 If True Then MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)

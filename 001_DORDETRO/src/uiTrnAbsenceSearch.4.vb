@@ -120,23 +120,33 @@ Partial Public Class uiTrnAbsenceSearch
                 tbl_MstEmployee_Temp.ImportRow(r)
             Next
             tbl_MstEmployee_Temp.AcceptChanges()
-            DateStart = obj_Start_Date.Value.Date
-            DateEnd = obj_end_date.Value.Date
-            result_Start_date = DateStart.Year & "/" & DateStart.Month & "/" & DateStart.Day
-            result_End_date = DateEnd.Year & "/" & DateEnd.Month & "/" & DateEnd.Day
-            ds = New DataSet
-            wsDataset.uiTrnOvertime_OpenRowDetil(ds, CStr(DgvMstAbsence.Rows(rowIndex).Cells("employee_fingerid").Value), result_Start_date, result_End_date)
-            tbl_Absenceovertime.Clear()
-            For Each r As DataRow In ds.Tables("tbl_Absenceovertime").Rows
-                tbl_Absenceovertime.ImportRow(r)
-            Next
-            tbl_Absenceovertime.AcceptChanges()
-            DgvAbsenceovertime.DataSource = tbl_Absenceovertime
+            uiTrnOvertime_OpenRowDetil(CStr(DgvMstAbsence.Rows(rowIndex).Cells("employee_fingerid").Value))
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Overtime Transaction: uiTrnOvertime_OpenRow()", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         RaiseEvent FormAfterOpenRow(employee_id)
         Me.Cursor = Cursors.Arrow
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Loads the finger id's overtime in the chosen period (again after a save, so saved rows carry
+    ''' their ids); the grid is unbound meanwhile, so it does not start a new row on the emptied table.
+    ''' </summary>
+    Private Function uiTrnOvertime_OpenRowDetil(ByVal employee_fingerid As String) As Boolean
+        Dim ds As New DataSet
+        DateStart = obj_Start_Date.Value.Date
+        DateEnd = obj_end_date.Value.Date
+        result_Start_date = DateStart.Year & "/" & DateStart.Month & "/" & DateStart.Day
+        result_End_date = DateEnd.Year & "/" & DateEnd.Month & "/" & DateEnd.Day
+        wsDataset.uiTrnOvertime_OpenRowDetil(ds, employee_fingerid, result_Start_date, result_End_date)
+        DgvAbsenceovertime.DataSource = Nothing
+        tbl_Absenceovertime.Clear()
+        For Each r As DataRow In ds.Tables("tbl_Absenceovertime").Rows
+            tbl_Absenceovertime.ImportRow(r)
+        Next
+        tbl_Absenceovertime.AcceptChanges()
+        DgvAbsenceovertime.DataSource = tbl_Absenceovertime
         Return True
     End Function
 

@@ -349,7 +349,7 @@ Partial Public Class uiTrnOvertime
 				End If
 
 				tbl_MstEmployee_Temp.AcceptChanges()
-				tbl_Absenceovertime.AcceptChanges()
+				uiTrnOvertime_OpenRowDetil(CStr(tbl_MstEmployee_Temp.Rows(0)("employee_fingerid")))
 				saveResult = FormSaveResult.SaveSuccess
 				If True Then MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
 

@@ -1119,6 +1119,8 @@ CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "allowance_modifydate", 
 
         If Not Browser Is Nothing And Me.Name = "MainControl" Or Browser Is Nothing And Not Application.ProductName = "TransBrowser" Then
 
+            ' The settings are loaded before the page size is read from them, as the other screens do.
+            MergeProgramSetting(_PROGID)
             Page = Me.GetSetting("page")
 
         End If

@@ -138,7 +138,7 @@ Public Class clsDataset
         Return tbl
     End Function
 
-    ''' <summary>A period's line per department, posted or not.</summary>
+    ''' <summary>A period's line per department (or per employee picked by Row Add), posted or not.</summary>
     Public Shared Function CreateTblTrnPayrollDetil() As DataTable
         Dim tbl As New DataTable
         tbl.Columns.Add(New DataColumn("payroll_id", GetType(System.Int64)))
@@ -151,7 +151,10 @@ Public Class clsDataset
         tbl.Columns.Add(New DataColumn("payroll_createby", GetType(System.String)))
         tbl.Columns.Add(New DataColumn("payroll_modifydate", GetType(System.DateTime)))
         tbl.Columns.Add(New DataColumn("payroll_modifyby", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("employee_id", GetType(System.String)))
+        tbl.Columns.Add(New DataColumn("employee_name", GetType(System.String)))
         tbl.Columns("isposted").DefaultValue = False
+        tbl.Columns("employee_id").DefaultValue = ""
         Return tbl
     End Function
 End Class

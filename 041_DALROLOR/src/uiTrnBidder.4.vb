@@ -222,14 +222,12 @@ Partial Public Class uiTrnBidder
         fLoadingIndicator.Refresh()
 
         Try
-            ' Bindings are stopped while tbl_TrnBidder_Temp is replaced by a new table object,
-            ' then restarted so the controls bind to the new instance.
+            ' The controls are bound to the emptied table first, so the record's values reach them
+            ' through the bindings' formatting (Mono formats no value pushed while a binding is added).
             BindingStop()
             wsDataset.uiTrnBidder_OpenRowMaster(tbl, bidder_id)                    '----To Open New Data that has been Selected
-            ' This replaces the reference rather than filling the old table, so the Clear above
-            ' only empties the table being discarded.
-            tbl_TrnBidder_Temp = tbl.Tables("tbl_TrnBidder_Temp")                  '
             BindingStart()                                                        '----To Begin Binding Property
+            tbl_TrnBidder_Temp.Merge(tbl.Tables("tbl_TrnBidder_Temp"))
         Catch Exception As Exception
             Throw New Exception("Vendor Proposal: uiTrnBidder_OpenRowMaster()" & vbCrLf & Exception.Message)
         End Try
@@ -620,6 +618,8 @@ Partial Public Class uiTrnBidder
 
         ' Commits the copied tender fields to the row before its size is measured.
         BindingContext(tbl_TrnBidder_Temp).EndCurrentEdit()
+        ' Shows them in the bound boxes (Mono's bindings do not follow a value set into the row).
+        CType(BindingContext(tbl_TrnBidder_Temp), CurrencyManager).Refresh()
         ' Records the size baseline after the tender fields are filled in, so
         ' ConfirmSaveBeforeMove does not count these prefilled values as an edit.
         tbl_TrnBidder_Temp_Size = clsUtil.GetDataTableSize(tbl_TrnBidder_Temp)

@@ -5,6 +5,7 @@ Namespace FlatTabControl
 
     Public Class FlatTabControl
         Inherits TabControl
+        Implements System.ComponentModel.ISupportInitialize
 
         Private mBackColor As Color = SystemColors.Control
 
@@ -33,6 +34,13 @@ Namespace FlatTabControl
             TextRenderer.DrawText(e.Graphics, page.Text, Font, e.Bounds, page.ForeColor,
                                   TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
             MyBase.OnDrawItem(e)
+        End Sub
+
+        ' Designers wrap their initialisation in BeginInit/EndInit on the control; nothing to defer here.
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
         End Sub
 
     End Class

@@ -399,7 +399,7 @@ Partial Public Class ws
         End Using
     End Function
 
-    ''' <summary>Returns in dataset, as table name, the rows of source whose column equals id.</summary>
+    ''' <summary>Returns in dataset, as table name, the rows of source whose column equals id (texts default to blank).</summary>
     Private Shared Function OpenRows(ByRef dataset As DataSet, ByVal name As String, ByVal source As String, ByVal column As String, ByVal id As String) As Boolean
         dataset = New DataSet
         Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand("SELECT * FROM " & source & " WHERE " & column & " = @id", connection)
@@ -408,6 +408,10 @@ Partial Public Class ws
                 adapter.Fill(dataset, name)
             End Using
         End Using
+        ' As in the screens' own tables, a text the user leaves out of a new row is blank, not null.
+        For Each c As DataColumn In dataset.Tables(name).Columns
+            If c.DataType Is GetType(String) Then c.DefaultValue = ""
+        Next
         Return True
     End Function
 End Class
