@@ -2,7 +2,7 @@ Imports Xunit
 
 ''' <summary>036_RENROVEX: uiRenroVex, the contract articles (pasal) master.</summary>
 Public Class RENROVEX
-    Private Shared Function Grid(ByVal screen As Form, ByVal name As String) As DataGridView
+    Friend Shared Function Grid(ByVal screen As Form, ByVal name As String) As DataGridView
         Return CType(Member(screen, name), DataGridView)
     End Function
 
@@ -127,18 +127,23 @@ Public Class RENROVEX
         screen.Close()
     End Sub
 
-    <Fact>
-    Public Sub ListPagesAndOpensTheCurrentRowOnTheDataTab()
-        Dim screen As Form = Open("uiRenroVex")
+    ''' <summary>One row a page: the page count is the table's row count, Next shows the second row, the data tab opens it.</summary>
+    Friend Shared Sub ListPagesAndOpensTheCurrentRow(ByVal program As String, ByVal table As String, ByVal column As String, ByVal grid As String, ByVal field As String)
+        Dim screen As Form = Open(program)
         CType(Member(screen, "bnrow"), ToolStripItem).Text = "1"
         Click(screen, "tbtnLoad")
-        Dim all As DataTable = Query("SELECT pasal_id FROM master_pasal ORDER BY pasal_id")
+        Dim all As DataTable = Query("SELECT " & column & " FROM " & table & " ORDER BY " & column)
         Assert.Equal(all.Rows.Count.ToString, CType(Member(screen, "bntotalPages"), ToolStripItem).Text)
         Click(screen, "bnMoveNextItem")
-        Dim id As String = CStr(Grid(screen, "DgvPasal").Rows.Cast(Of DataGridViewRow).Single.Cells("pasal_id").Value)
+        Dim id As String = CStr(RENROVEX.Grid(screen, grid).Rows.Cast(Of DataGridViewRow).Single.Cells(column).Value)
         Assert.Equal(all.Rows(1)(0).ToString, id)
         CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 1
-        Assert.Equal(id, CType(Member(screen, "obj_Pasal_id"), TextBox).Text)
+        Assert.Equal(id, CType(Member(screen, field), TextBox).Text)
         screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ListPagesAndOpensTheCurrentRowOnTheDataTab()
+        ListPagesAndOpensTheCurrentRow("uiRenroVex", "master_pasal", "pasal_id", "DgvPasal", "obj_Pasal_id")
     End Sub
 End Class

@@ -159,6 +159,7 @@ Public Class ZALTEBEX
         Assert.Equal("Siti Rahayu", CStr(shown.Rows(0).Cells("employee_name").Value))
         screen.Close()
     End Sub
+
     <Fact>
     Public Sub LinesNeedADepartmentFirst()
         Dim screen As Form = OpenList()
@@ -172,17 +173,7 @@ Public Class ZALTEBEX
 
     <Fact>
     Public Sub ListPagesAndOpensTheCurrentRowOnTheDataTab()
-        Dim screen As Form = Open("uiTrnpkwt")
-        CType(Member(screen, "bnrow"), ToolStripItem).Text = "1"
-        Click(screen, "tbtnLoad")
-        Dim all As DataTable = Query("SELECT pkwt_id FROM trn_pkwt ORDER BY pkwt_id")
-        Assert.Equal(all.Rows.Count.ToString, CType(Member(screen, "bntotalPages"), ToolStripItem).Text)
-        Click(screen, "bnMoveNextItem")
-        Dim id As String = CStr(Grid(screen, "DgvTrnpkwt").Rows.Cast(Of DataGridViewRow).Single.Cells("pkwt_id").Value)
-        Assert.Equal(all.Rows(1)(0).ToString, id)
-        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 1
-        Assert.Equal(id, CType(Member(screen, "obj_pkwt_id"), TextBox).Text)
-        screen.Close()
+        RENROVEX.ListPagesAndOpensTheCurrentRow("uiTrnpkwt", "trn_pkwt", "pkwt_id", "DgvTrnpkwt", "obj_pkwt_id")
     End Sub
 
     <Fact>
