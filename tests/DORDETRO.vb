@@ -208,4 +208,15 @@ Public Class DORDETRO
         Assert.Equal("Siti Rahayu", CStr(picked("Employee_name")))
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub UploadDataShowsSheet1OfTheChosenWorkbook()
+        Dim screen As New Global.DORDETRO.uiUploadData()
+        screen.Show()
+        CType(Member(screen, "TextBox1"), TextBox).Text = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "uiUploadData.xls")
+        CType(Member(screen, "Button2"), Button).PerformClick()
+        Dim rows = Grid(screen, "DataGridView1").Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("name").Value)).ToList()
+        Assert.Equal({"Budi Santoso", "Siti Rahayu"}, rows)
+        screen.Close()
+    End Sub
 End Class
