@@ -99,7 +99,8 @@ Public Class ADM03LOC
     <Fact>
     Public Sub DeleteRemovesTheInstallmentOnlyWhenConfirmed()
         Dim screen As Form = OpenList()
-        OpenRecord(screen, 0)
+        ' The last of the page: the first type is the seeded loan's, which 013's tests need.
+        OpenRecord(screen, 9)
         Dim id As String = Text(screen, "obj_Installment_id").Text
         Answer(DialogResult.No)
         Click(screen, "tbtnDel")
@@ -107,7 +108,7 @@ Public Class ADM03LOC
         Answer(DialogResult.Yes)
         Click(screen, "tbtnDel")
         Assert.Null(Saved(id))
-        Assert.Equal(Grid(screen).Rows(0).Cells("installment_id").Value, Text(screen, "obj_Installment_id").Text)
+        Assert.Equal(Grid(screen).CurrentRow.Cells("installment_id").Value, Text(screen, "obj_Installment_id").Text)
         screen.Close()
     End Sub
 End Class

@@ -1,18 +1,60 @@
+Imports System.Reflection
 Imports C1.Win.C1FlexGrid
 Imports Xunit
 
 ''' <summary>010_GALREZA: uiTrnMaster_Project and its stage screens, the project budget tree.</summary>
 Public Class GALREZA
     ''' <summary>Opens a stage screen and loads the seeded project's tree.</summary>
-    Private Shared Function OpenProject(ByVal program As String) As Form
+    Private Shared Function OpenProject(ByVal program As String, Optional ByVal id As String = "PJ00000000001") As Form
         Dim screen As Form = Open(program)
-        CType(Member(screen, "obj_Project_id"), TextBox).Text = "PJ00000000001"
+        CType(Member(screen, "obj_Project_id"), TextBox).Text = id
         Click(screen, "tbtnLoad")
         Return screen
     End Function
 
     Private Shared Function Grid(ByVal screen As Form) As C1FlexGrid
         Return CType(Member(screen, "DgvMstProject"), C1FlexGrid)
+    End Function
+
+    Private Shared Function RowOf(ByVal screen As Form, ByVal id As String) As Integer
+        For i As Integer = 1 To Grid(screen).Rows.Count - 1
+            If CStr(Grid(screen)(i, 1)).Trim = id Then Return i
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>Types value into the cell of the project's row, as the grid's editor ends (AfterEdit).</summary>
+    Private Shared Sub Edit(ByVal screen As Form, ByVal id As String, ByVal col As Integer, ByVal value As Object)
+        Grid(screen).Row = RowOf(screen, id)
+        Grid(screen)(Grid(screen).Row, col) = value
+        Invoke(screen, "DgvMstProject_AfterEdit", Grid(screen), Activator.CreateInstance(GetType(RowColEventArgs),
+            BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {Grid(screen).Row, col}, Nothing))
+    End Sub
+
+    ''' <summary>Runs click while a timer acts on the one visible form that match picks; the timer is gone after.</summary>
+    Private Shared Sub WithDialog(ByVal match As Func(Of Form, Boolean), ByVal action As Action(Of Form), ByVal click As Action)
+        Dim failure As Exception = Nothing
+        Using t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso match(x))
+                                   If f Is Nothing Then Return
+                                   t.Stop()
+                                   Try
+                                       action(f)
+                                   Catch ex As Exception
+                                       failure = ex
+                                       f.Close()
+                                   End Try
+                               End Sub
+            t.Start()
+            click()
+            t.Stop()
+        End Using
+        If failure IsNot Nothing Then Throw failure
+    End Sub
+
+    Private Shared Function Stage(ByVal id As String) As Integer
+        Return CInt(Query("SELECT project_isclosed FROM master_project WHERE project_id = ?", id).Rows(0)(0))
     End Function
 
     <Fact>
@@ -64,6 +106,160 @@ Public Class GALREZA
         CType(Member(screen, "btnClosed"), ToolStripItem).PerformClick()
         Application.DoEvents()
         Assert.Equal(1, CInt(Query("SELECT project_isclosed FROM master_project WHERE project_id = ?", "PJ00000000002").Rows(0)(0)))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewProjectIsSavedAsARoot()
+        Dim screen As Form = OpenProject("uiTrnMaster_Project")
+        Click(screen, "tbtnNew")
+        Assert.Equal(1, Grid(screen).Rows.Count)
+        Assert.Equal("", CType(Member(screen, "obj_Project_id"), TextBox).Text)
+        Click(screen, "tbtnRowAdd")
+        Dim id As String = Grid(screen)(1, 1).ToString
+        Grid(screen)(1, 0) = "Jembatan"
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Last)
+        Assert.Equal("0", Query("SELECT project_parent FROM master_project WHERE project_id = ?", id).Rows(0)(0).ToString.Trim)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UpAndDownReorderSiblingsThatStaySaved()
+        Dim screen As Form = OpenProject("uiTrnMaster_Project", "PJ00000000011")
+        Grid(screen).Row = RowOf(screen, "PJ00000000013")
+        Invoke(screen, "btnUp_Click", Nothing, EventArgs.Empty)
+        Assert.True(RowOf(screen, "PJ00000000013") < RowOf(screen, "PJ00000000012"))
+        Answer()
+        Click(screen, "tbtnSave")
+        Click(screen, "tbtnLoad")
+        Assert.True(RowOf(screen, "PJ00000000013") < RowOf(screen, "PJ00000000012"))
+        Grid(screen).Row = RowOf(screen, "PJ00000000013")
+        Invoke(screen, "btnDown_Click", Nothing, EventArgs.Empty)
+        Assert.True(RowOf(screen, "PJ00000000012") < RowOf(screen, "PJ00000000013"))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SaveTemplateStoresTheTree()
+        Dim screen As Form = OpenProject("uiTrnMaster_Project", "PJ00000000011")
+        Answer()
+        Click(screen, "btnsavetemplate")
+        Assert.Equal("Template Saved", Messages.Last)
+        Assert.Equal("PJ00000000011", Query("SELECT projecttemplate_parent FROM master_projecttemplate WHERE projecttemplate_id = ?", "PJ00000000012").Rows(0)(0).ToString.Trim)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RestoreTemplateAddsItsTreeWithNewIds()
+        Dim screen As Form = Open("uiTrnMaster_Project")
+        WithDialog(Function(f) f.GetType.Name = "dlg_template",
+                   Sub(f)
+                       Dim dgv As DataGridView = CType(Member(f, "Dgv"), DataGridView)
+                       Dim i As Integer = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("projecttemplate_id").Value).Trim = "TP00000000001").Index
+                       Invoke(f, "Dgv_CellClick", dgv, New DataGridViewCellEventArgs(0, i))
+                       Invoke(f, "btnclose_Click", Nothing, EventArgs.Empty)
+                   End Sub,
+                   Sub() Click(screen, "btnrestoretemplate"))
+        Assert.Equal({"Rumah", "Pagar"}, {Grid(screen)(1, 0), Grid(screen)(2, 0)})
+        Assert.Equal(Grid(screen)(1, 1), Grid(screen)(2, 25))
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Pagar", Query("SELECT project_name FROM master_project WHERE project_id = ?", Grid(screen)(2, 1)).Rows(0)(0))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewShowsTheSelectedProjectTree()
+        Dim screen As Form = OpenProject("uiTrnMaster_Project", "PJ00000000011")
+        Grid(screen).Row = 1
+        Dim rows As ArrayList = Nothing
+        WithDialog(Function(f) f.Owner Is screen AndAlso f.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer).Any,
+                   Sub(f)
+                       rows = CType(f.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer).Single.LocalReport.DataSources(0).Value, ArrayList)
+                       f.Close()
+                   End Sub,
+                   Sub() Click(screen, "tbtnPrintPreview"))
+        Assert.Equal({"PJ00000000011", "PJ00000000012", "PJ00000000013"}, (From r As Object In rows Select CStr(r.project_id).Trim).ToArray)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ApprovalProposeMarksTheProject()
+        Dim screen As Form = OpenProject("uiTrnMaster_Project_budget", "PJ00000000011")
+        Answer()
+        Click(screen, "btnApprovalPropose")
+        Assert.Equal("Success", Messages.Last)
+        Assert.True(CBool(Query("SELECT project_isapproved FROM master_project WHERE project_id = ?", "PJ00000000013").Rows(0)(0)))
+        screen.Close()
+    End Sub
+
+    ''' <summary>Revision 1 and 2 amounts roll up to the parent and are saved.</summary>
+    <Fact>
+    Public Sub RevisionAmountsAreSavedWithTheirTotals()
+        For Each revision As Object() In {New Object() {"uiTrnMaster_project_revisi1", 18, "project_idr_rev1"}, New Object() {"uiTrnMaster_project_revisi2", 21, "project_idr_rev2"}}
+            Dim screen As Form = OpenProject(CStr(revision(0)), "PJ00000000021")
+            Edit(screen, "PJ00000000022", CInt(revision(1)), 45000000D)
+            Answer()
+            Click(screen, "tbtnSave")
+            Assert.Equal("Data Saved", Messages.Last)
+            Dim saved As DataTable = Query("SELECT " & CStr(revision(2)) & " FROM master_project WHERE project_id IN ('PJ00000000021', 'PJ00000000022')")
+            Assert.Equal({45000000D, 45000000D}, {CDec(saved.Rows(0)(0)), CDec(saved.Rows(1)(0))})
+            screen.Close()
+        Next
+    End Sub
+
+    ''' <summary>Each stage's Close screen closes its stage and reopens it (UnClose), from stage 1 up to 3 and back to 0.</summary>
+    <Fact>
+    Public Sub StagesCloseAndUnclose()
+        For Each [step] As Object() In {New Object() {"uiTrnMaster_project_revisi1_Close", "btnClosed", 2}, New Object() {"uiTrnMaster_project_revisi2_Close", "btnClosed", 3},
+                                       New Object() {"uiTrnMaster_project_revisi2_Close", "btnUnClosed", 2}, New Object() {"uiTrnMaster_project_revisi1_Close", "btnUnClosed", 1},
+                                       New Object() {"uiTrnMaster_Project_budget_Close", "btnUnClosed", 0}}
+            Dim screen As Form = OpenProject(CStr([step](0)), "PJ00000000031")
+            Answer()
+            Click(screen, CStr([step](1)))
+            Assert.Equal(CInt([step](2)), Stage("PJ00000000032"))
+            screen.Close()
+        Next
+    End Sub
+
+    Private Shared Sub ClickCellButton(ByVal screen As Form, ByVal row As Integer, ByVal col As Integer)
+        Invoke(screen, "DgvMstProject_CellButtonClick", Grid(screen), Activator.CreateInstance(GetType(RowColEventArgs),
+            BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {row, col}, Nothing))
+    End Sub
+
+    <Fact>
+    Public Sub RequirementPickerSetsTheRequirementAndStart()
+        Dim screen As Form = OpenProject("uiTrnMaster_Project", "PJ00000000011")
+        Dim row As Integer = RowOf(screen, "PJ00000000013")
+        WithDialog(Function(f) f.GetType.Name = "dlgRequirement",
+                   Sub(f)
+                       Dim tree As C1FlexGrid = CType(Member(f, "DgvMstProject"), C1FlexGrid)
+                       For i As Integer = 1 To tree.Rows.Count - 1
+                           If CStr(tree(i, 0)).Trim = "PJ00000000012" Then tree(i, 18) = True
+                       Next
+                       Invoke(f, "btnclose_Click", Nothing, EventArgs.Empty)
+                   End Sub,
+                   Sub() ClickCellButton(screen, row, 26))
+        Assert.Equal({"PJ00000000012", "Lantai"}, {CStr(Grid(screen)(row, 27)).Trim, CStr(Grid(screen)(row, 26)).Trim})
+        Assert.Equal(Grid(screen)(RowOf(screen, "PJ00000000012"), 12), Grid(screen)(row, 12))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProgressPickerListsTheRowsProgress()
+        Dim screen As Form = OpenProject("uiTrnMaster_Project")
+        Dim shown As New List(Of String)
+        WithDialog(Function(f) f.GetType.Name = "dlgSelect_ProjectProgress",
+                   Sub(f)
+                       For Each r As DataGridViewRow In CType(Member(f, "DgvMstProjectProgress"), DataGridView).Rows
+                           shown.Add(CStr(r.Cells("projectprogress_descr").Value))
+                       Next
+                       f.Close()
+                   End Sub,
+                   Sub() ClickCellButton(screen, RowOf(screen, "PJ00000000002"), 39))
+        Assert.Equal({"Galian selesai"}, shown)
         screen.Close()
     End Sub
 End Class
