@@ -197,10 +197,11 @@ Partial Public Class uiBase
             If grid IsNot Nothing AndAlso grid.DataSource IsNot Nothing Then
                 Dim cm As CurrencyManager = TryCast(grid.BindingContext(grid.DataSource, grid.DataMember), CurrencyManager)
                 Dim shown As Integer = grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.DataBoundItem IsNot Nothing)
-                If cm IsNot Nothing AndAlso shown < cm.List.Count Then
+                If cm IsNot Nothing AndAlso (shown < cm.List.Count OrElse before.Any(Function(p) p.Value.IsNew AndAlso p.Value.DataView Is cm.List AndAlso Not grid.Rows.Contains(p.Key))) Then
                     For Each kv In before.Where(Function(p) p.Value.DataView Is cm.List AndAlso Not grid.Rows.Contains(p.Key) AndAlso _
-                                                    p.Value.Row.RowState <> DataRowState.Deleted AndAlso p.Value.Row.RowState <> DataRowState.Detached).ToList
-                        kv.Value.Delete()
+                                                    p.Value.Row.RowState <> DataRowState.Deleted AndAlso (p.Value.IsNew OrElse p.Value.Row.RowState <> DataRowState.Detached)).ToList
+                        ' A row added and not yet committed is dropped from the table, as .NET's grid cancels it.
+                        If kv.Value.IsNew Then kv.Value.CancelEdit() Else kv.Value.Delete()
                     Next
                     cm.Refresh()
                 End If
@@ -258,6 +259,8 @@ Partial Public Class uiBase
         If first IsNot Nothing AndAlso String.Equals(CType(sender, Binding).PropertyName, "SelectedValue", StringComparison.OrdinalIgnoreCase) _
             AndAlso first.Row.Table.Columns.Contains(combo.ValueMember) AndAlso first.Row.Table.Columns(combo.ValueMember).DataType Is GetType(String) _
             AndAlso e.Value IsNot Nothing AndAlso Not TypeOf e.Value Is String AndAlso Not TypeOf e.Value Is DBNull Then e.Value = Convert.ToString(e.Value)
+        ' An empty flag shows an unticked box, as on .NET (Mono's binding throws converting DBNull to Boolean).
+        If TypeOf e.Value Is DBNull AndAlso e.DesiredType Is GetType(Boolean) Then e.Value = False
     End Sub
 
     Private Sub Binding_Parse(ByVal sender As Object, ByVal e As ConvertEventArgs)

@@ -15,7 +15,8 @@ CREATE TABLE IF NOT EXISTS master_iteminventorysubgroup (iteminventorysubgroup_i
     region_id bpchar, iteminventorysubgroup_nameshort varchar, iteminventorysubgroup_descr varchar,
     iteminventorysubgroup_isdisabled boolean DEFAULT false, iteminventorysubgroup_isgroup boolean DEFAULT false, budgetacc_id bpchar,
     acc_id_buy bpchar, acc_id_sale bpchar, acc_id_saledisc bpchar, iteminventorysubgroup_createby varchar,
-    iteminventorysubgroup_createdate datetime, iteminventorysubgroup_modifyby varchar, iteminventorysubgroup_modifydate datetime, rowid varchar);
+    iteminventorysubgroup_createdate datetime, iteminventorysubgroup_modifyby varchar, iteminventorysubgroup_modifydate datetime, rowid varchar,
+    iteminventorysubgroup_parent bpchar, iteminventorysubgroup_path varchar);
 CREATE TABLE IF NOT EXISTS master_iteminventorygroupregion (iteminventorygroup_id bpchar, region_id bpchar,
     iteminventorygroupregion_default boolean DEFAULT false, PRIMARY KEY (iteminventorygroup_id, region_id));
 CREATE TABLE IF NOT EXISTS master_transaksi (transaksi_id bpchar PRIMARY KEY, transaksi_name varchar, transaksitype_id bpchar,
@@ -124,7 +125,7 @@ INSERT INTO master_iteminventoryprop VALUES ('PC0001', 10, 'CPU', '4 core', '', 
 
 INSERT INTO master_program (program_title, program_ns, program_dll, program_instance, program_parameter)
 VALUES ('Master Item Inventory', 'ADM03ITEMCLASSWS', 'ADM03ITEMCLASSWS.dll', 'uiMstIteminventory',
-        'CHANNEL=HO;CHANNEL_CANBE_CHANGED=True;CHANNEL_CANBE_BROWSED=True;IMGSERVER=http://127.0.0.1:18080/img;ITEMINVENTORYTYPE=AST;ITEMINVENTORYSUBTYPE=ASTGAHRD'),
+        'CHANNEL=HO;CHANNEL_CANBE_CHANGED=True;CHANNEL_CANBE_BROWSED=True;IMGSERVER=http://127.0.0.1:18080/Image;ITEMINVENTORYTYPE=AST;ITEMINVENTORYSUBTYPE=ASTGAHRD'),
        ('Master Item Inventory Group', 'ADM03ITEMCLASSWS', 'ADM03ITEMCLASSWS.dll', 'uiMstIteminventorygroup',
         'CHANNEL=HO;CHANNEL_CANBE_CHANGED=True;CHANNEL_CANBE_BROWSED=True;ITEMINVENTORYTYPE=AST;ITEMINVENTORYSUBTYPE=ASTGAHRD'),
        ('Master Item Inventory Subgroup', 'ADM03ITEMCLASSWS', 'ADM03ITEMCLASSWS.dll', 'uiMstIteminventorysubgroup',

@@ -15,6 +15,42 @@ Public Class ADM03ITEMCLASSWS
         Application.DoEvents()
     End Sub
 
+    Private Shared WithEvents DialogTimer As Timer
+    Private Shared ReadOnly DialogActions As New Queue(Of Action(Of Form))
+
+    ''' <summary>The next new-item dialog of this part shown gets this action.</summary>
+    Private Shared Sub OnDialog(ByVal action As Action(Of Form))
+        DialogActions.Enqueue(action)
+        If DialogTimer Is Nothing Then DialogTimer = New Timer With {.Interval = 50} : DialogTimer.Start()
+    End Sub
+
+    Private Shared Sub DialogTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles DialogTimer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If f.Name.StartsWith("dlgMstIteminventory") AndAlso f.Visible AndAlso DialogActions.Count > 0 Then
+                Try
+                    DialogActions.Dequeue()(f)
+                Catch ex As Exception
+                    f.Close() ' the test fails on what the screen lacks then
+                End Try
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Sets the dialog's combos (name, value, ...), loads its list, picks the row holding id and presses OK.</summary>
+    Private Shared Function PickNew(ByVal grid As String, ByVal column As String, ByVal id As String, ParamArray combos() As String) As Action(Of Form)
+        Return Sub(dlg)
+                   For i As Integer = 0 To combos.Length - 1 Step 2
+                       CType(Member(dlg, combos(i)), ComboBox).Focus()
+                       CType(Member(dlg, combos(i)), ComboBox).SelectedValue = combos(i + 1)
+                   Next
+                   CType(Member(dlg, "btnLoad"), Control).Focus()
+                   Invoke(dlg, "btnLoad_Click", Nothing, EventArgs.Empty)
+                   Dim g As DataGridView = CType(Member(dlg, grid), DataGridView)
+                   g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(column).Value).Trim = id).Cells(column)
+                   Invoke(dlg, "btnOK_Click", Nothing, EventArgs.Empty)
+               End Sub
+    End Function
+
     Private Shared Function Count(ByVal sql As String, ParamArray args() As Object) As Integer
         Return CInt(Query(sql, args).Rows(0)(0))
     End Function
@@ -103,6 +139,125 @@ Public Class ADM03ITEMCLASSWS
         CType(Member(screen, "cboSearchRegion"), ComboBox).SelectedValue = "R01"
         Click(screen, "tbtnLoad")
         Assert.Equal(Count("SELECT count(*) FROM master_iteminventory WHERE region_id = 'R01'"), Grid(screen, "DgvMstIteminventory").Rows.Count)
+        screen.Close()
+    End Sub
+    <Fact>
+    Public Sub NewGroupWithSubgroupAndRegionsIsSavedThenDeleted()
+        Dim screen As Form = Open("uiMstIteminventorygroup")
+        Click(screen, "tbtnLoad")
+        OpenRecord(screen, "DgvMstIteminventorygroup", "DgvMstIteminventorygroup_CellDoubleClick", "iteminventorygroup_id", "PRN")
+        OnDialog(PickNew("DgvMstIteminventorysubtype", "iteminventorysubtype_id", "ASTGAHRD", "obj_Iteminventorytype_id", "AST"))
+        Answer()
+        Click(screen, "tbtnNew")
+        Assert.Empty(Messages)
+        Enter(screen, "obj_Iteminventorygroup_id", Sub(c) c.Text = "NET")
+        Enter(screen, "obj_Iteminventorygroup_name", Sub(c) c.Text = "Network")
+        Enter(screen, "obj_Region_id", Sub(c) CType(c, ComboBox).SelectedValue = "R01")
+        Click(screen, "tbtnRowAdd")
+        Click(screen, "tbtnRowAdd")
+        Dim subgroups As DataGridView = Grid(screen, "DgvMstIteminventorysubgroup")
+        For i As Integer = 0 To 1
+            subgroups.Rows(i).Cells("iteminventorysubgroup_id").Value = "NET" & i
+            subgroups.Rows(i).Cells("iteminventorysubgroup_name").Value = "Switch " & i
+        Next
+        subgroups.CurrentCell = subgroups.Rows(1).Cells("iteminventorysubgroup_name")
+        Click(screen, "tbtnRowDel")
+        Dim tabs As TabControl = CType(Member(screen, "ftabDataDetil"), TabControl)
+        For Each tab As Integer In {1, 2}
+            tabs.SelectedIndex = tab
+            Invoke(screen, "lnkSelectAll_LinkClicked", Nothing, Nothing)
+            Invoke(screen, "lnkCheckSelected_LinkClicked", Nothing, Nothing)
+        Next
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim row As DataRow = Query("SELECT * FROM master_iteminventorygroup WHERE iteminventorygroup_id = ?", "NET").Rows(0)
+        Assert.Equal("AST ASTGAHRD R01", row("iteminventorytype_id").ToString.Trim & " " & row("iteminventorysubtype_id").ToString.Trim & " " & row("region_id").ToString.Trim)
+        Assert.Equal("NET0", Query("SELECT iteminventorysubgroup_id FROM master_iteminventorysubgroup WHERE iteminventorygroup_id = ?", "NET").Rows.Cast(Of DataRow).Single()(0).ToString.Trim)
+        Assert.Equal(Count("SELECT count(*) FROM master_region"), Count("SELECT count(*) FROM master_iteminventorygroupregion WHERE iteminventorygroup_id = ?", "NET"))
+        Assert.Equal(Count("SELECT count(*) FROM master_transaksi"), Count("SELECT count(*) FROM master_iteminventorygrouptransaksi WHERE iteminventorygroup_id = ?", "NET"))
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
+        Click(screen, "tbtnLoad")
+        OpenRecord(screen, "DgvMstIteminventorygroup", "DgvMstIteminventorygroup_CellDoubleClick", "iteminventorygroup_id", "NET")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventorygroup WHERE iteminventorygroup_id = ?", "NET"))
+        Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventorysubgroup WHERE iteminventorygroup_id = ?", "NET"))
+        screen.Close()
+    End Sub
+    <Fact>
+    Public Sub MovingOnFromAnEditedSubgroupAsksAndSaves()
+        EditAndMoveNext("uiMstIteminventorysubgroup", "DgvMstIteminventorysubgroup", "DgvMstIteminventorysubgroup_CellDoubleClick", "iteminventorysubgroup_id", "master_iteminventorysubgroup")
+    End Sub
+
+    ''' <summary>Deletes the list row holding id, answering Yes.</summary>
+    Private Shared Sub DeleteListed(ByVal screen As Form, ByVal gridName As String, ByVal column As String, ByVal id As String)
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
+        Click(screen, "tbtnLoad")
+        Dim g As DataGridView = Grid(screen, gridName)
+        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(column).Value).Trim = id).Cells(column)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+    End Sub
+
+    <Fact>
+    Public Sub NewSubgroupTakesTheDialogsGroupThenIsDeleted()
+        Dim screen As Form = Open("uiMstIteminventorysubgroup")
+        OnDialog(PickNew("DgvMstIteminventorygroup", "iteminventorygroup_id", "PRN"))
+        Answer()
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Iteminventorysubgroup_id", Sub(c) c.Text = "PRNINK")
+        Enter(screen, "obj_Iteminventorysubgroup_name", Sub(c) c.Text = "Inkjet")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim row As DataRow = Query("SELECT * FROM master_iteminventorysubgroup WHERE iteminventorysubgroup_id = ?", "PRNINK").Rows(0)
+        Assert.Equal("PRN ASTGAHRD R01", row("iteminventorygroup_id").ToString.Trim & " " & row("iteminventorysubtype_id").ToString.Trim & " " & row("region_id").ToString.Trim)
+        DeleteListed(screen, "DgvMstIteminventorysubgroup", "iteminventorysubgroup_id", "PRNINK")
+        Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventorysubgroup WHERE iteminventorysubgroup_id = ?", "PRNINK"))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewItemTakesTheDialogsGroupThenIsDeleted()
+        Dim screen As Form = Open("uiMstIteminventory")
+        CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False
+        OnDialog(PickNew("DgvMstIteminventorysubgroup", "iteminventorysubgroup_id", "PRNLASER", "obj_Iteminventorygroup_id", "PRN"))
+        Answer()
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Iteminventory_id", Sub(c) c.Text = "PRN0001")
+        Enter(screen, "obj_Iteminventory_name", Sub(c) c.Text = "Laser 1")
+        Enter(screen, "obj_Season_id", Sub(c) c.Text = "S25")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Last)
+        Dim row As DataRow = Query("SELECT * FROM master_iteminventory WHERE iteminventory_id = ?", "PRN0001").Rows(0)
+        Assert.Equal("PRN PRNLASER ASTGAHRD", row("iteminventorygroup_id").ToString.Trim & " " & row("iteminventorysubgroup_id").ToString.Trim & " " & row("iteminventorysubtype_id").ToString.Trim)
+        DeleteListed(screen, "DgvMstIteminventory", "iteminventory_id", "PRN0001")
+        Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventory WHERE iteminventory_id = ?", "PRN0001"))
+        screen.Close()
+    End Sub
+    <Fact>
+    Public Sub BrowsedPictureIsUploadedOnSaveAndShownWhenOpened()
+        Dim screen As Form = Open("uiMstIteminventory")
+        Dim server As String = CStr(Member(screen, "ServiceUrl")).Replace("ws.asmx", "Image")
+        screen.GetType.GetField("_IMGSERVER", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).SetValue(screen, server)
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "item-picture.jpg")
+        Using picture As New Bitmap(37, 23)
+            picture.Save(file, Imaging.ImageFormat.Jpeg)
+        End Using
+        CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False
+        Click(screen, "tbtnLoad")
+        OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", "PC0003")
+        CType(Member(screen, "txtImageAddress"), TextBox).Text = file
+        Enter(screen, "obj_Iteminventory_name", Sub(c) c.Text = "Desktop with picture")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Last)
+        Assert.Equal(IO.File.ReadAllBytes(file), New Net.WebClient().DownloadData(server & "/PC0003.jpg"))
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
+        OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", "PC0003")
+        Assert.Equal(New Size(37, 23), CType(Member(screen, "obj_Picture"), PictureBox).Image.Size)
         screen.Close()
     End Sub
 End Class

@@ -1619,6 +1619,8 @@ Public Class uiMstIteminventorygroup
             row = dt_temp.Rows(0)
             tbl_MstIteminventorygroup_Temp.Rows(0)("iteminventorytype_id") = row("iteminventorytype_id")
             tbl_MstIteminventorygroup_Temp.Rows(0)("iteminventorysubtype_id") = row("iteminventorysubtype_id")
+            ' Mono's bound boxes show a value written to the row by code only on a reset.
+            CType(BindingContext(tbl_MstIteminventorygroup_Temp), CurrencyManager).Refresh()
             bolLimited = CBool(row("limited"))
             ' Recorded after the dialog's type and subtype are written, so those values do not
             ' count as user changes when the size comparison runs.

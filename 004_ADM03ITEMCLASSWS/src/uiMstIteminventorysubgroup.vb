@@ -834,6 +834,8 @@ Public Class uiMstIteminventorysubgroup
             tbl_MstIteminventorysubgroup_Temp.Rows(0).Item("iteminventorysubtype_id") = drRow.Item("iteminventorysubtype_id")
             tbl_MstIteminventorysubgroup_Temp.Rows(0).Item("iteminventorygroup_id") = drRow.Item("iteminventorygroup_id")
             tbl_MstIteminventorysubgroup_Temp.Rows(0).Item("region_id") = drRow.Item("region_id")
+            ' Mono's bound boxes show a value written to the row by code only on a reset.
+            CType(BindingContext(tbl_MstIteminventorysubgroup_Temp), CurrencyManager).Refresh()
             ' The snapshot is taken again after the dialog values are copied in, so those values
             ' alone do not count as user edits.
             tbl_MstIteminventorysubgroup_Temp_Size = GetDataTableSize(tbl_MstIteminventorysubgroup_Temp)

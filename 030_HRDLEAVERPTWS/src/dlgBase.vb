@@ -80,6 +80,26 @@ Public Class dlgBase
         Return True
     End Function
 
+    ''' <summary>
+    ''' .NET's EndCurrentEdit pulls the values that code sets into a dialog's bound controls (channel, preset
+    ''' type, picked row ...) into the result's row; Mono's does not, so each binding writes on change.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        WatchBindings(Me)
+        MyBase.OnLoad(e)
+    End Sub
+
+    Private Sub WatchBindings(ByVal parent As Control)
+        For Each c As Control In parent.Controls
+            AddHandler c.DataBindings.CollectionChanged, AddressOf DataBindings_CollectionChanged
+            WatchBindings(c)
+        Next
+    End Sub
+
+    Private Sub DataBindings_CollectionChanged(ByVal sender As Object, ByVal e As System.ComponentModel.CollectionChangeEventArgs)
+        If e.Action = System.ComponentModel.CollectionChangeAction.Add Then CType(e.Element, Binding).DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
+    End Sub
+
     Private Sub dlgBase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub

@@ -100,6 +100,19 @@ Public Class Host
                     Select New String() {name, context.Request.Headers(name)}).ToArray()
         End Function
 
+        ''' <summary>The whole path names the file (Mono's base makes all after the first "/" path info).</summary>
+        Public Overrides Function GetPathInfo() As String
+            Return ""
+        End Function
+
+        Public Overrides Function GetFilePath() As String
+            Return context.Request.Url.AbsolutePath
+        End Function
+
+        Public Overrides Function GetFilePathTranslated() As String
+            Return Path.Combine(HttpRuntime.AppDomainAppPath, context.Request.Url.AbsolutePath.TrimStart("/"c))
+        End Function
+
         Public Overrides Function GetPreloadedEntityBody() As Byte()
             Return body
         End Function
@@ -123,6 +136,12 @@ Public Class Host
 
         Public Overrides Sub SendResponseFromMemory(ByVal data As Byte(), ByVal length As Integer)
             output.Write(data, 0, length)
+        End Sub
+
+        ''' <summary>A static file (an uploaded image) is sent as its bytes (Mono's base sends nothing).</summary>
+        Public Overrides Sub SendResponseFromFile(ByVal filename As String, ByVal offset As Long, ByVal length As Long)
+            Dim data As Byte() = File.ReadAllBytes(filename)
+            output.Write(data, CInt(offset), CInt(If(length < 0, data.Length - offset, length)))
         End Sub
 
         Public Overrides Sub FlushResponse(ByVal finalFlush As Boolean)
