@@ -26,7 +26,7 @@ Public Class ADM03ITEMCLASSWS
 
     Private Shared Sub DialogTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles DialogTimer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If f.Name.StartsWith("dlgMstIteminventory") AndAlso f.Visible AndAlso DialogActions.Count > 0 Then
+            If (f.Name.StartsWith("dlgMstIteminventory") OrElse f.Name = "dlgTrnInventorymoving_SelectItem") AndAlso f.Visible AndAlso DialogActions.Count > 0 Then
                 Try
                     DialogActions.Dequeue()(f)
                 Catch ex As Exception
@@ -258,6 +258,86 @@ Public Class ADM03ITEMCLASSWS
         CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
         OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", "PC0003")
         Assert.Equal(New Size(37, 23), CType(Member(screen, "obj_Picture"), PictureBox).Image.Size)
+        screen.Close()
+    End Sub
+
+    Private Shared Function ListedIds(ByVal screen As Form) As List(Of String)
+        Return Grid(screen, "DgvMstIteminventory").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("iteminventory_id").Value).Trim).ToList
+    End Function
+
+    <Fact>
+    Public Sub ItemListPagesWithTheNavigator()
+        Dim screen As Form = Open("uiMstIteminventory")
+        CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False
+        CType(Member(screen, "bnrow"), ToolStripItem).Text = "5"
+        Click(screen, "tbtnLoad")
+        Dim ids As List(Of String) = Query("SELECT iteminventory_id FROM master_iteminventory ORDER BY iteminventory_id").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).ToList
+        Assert.Equal(ids.Take(5), ListedIds(screen))
+        Click(screen, "bnMoveNextItem")
+        Assert.Equal(ids.Skip(5).Take(5), ListedIds(screen))
+        Click(screen, "bnRefresh")
+        Assert.Equal(ids.Skip(5).Take(5), ListedIds(screen))
+        Click(screen, "bnMovePreviousItem")
+        Assert.Equal(ids.Take(5), ListedIds(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ItemNavigatorSavesTheEditOnceThenMoves()
+        Dim screen As Form = Open("uiMstIteminventory")
+        CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False
+        Click(screen, "tbtnLoad")
+        Dim ids As List(Of String) = ListedIds(screen)
+        OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", "PC0004")
+        Enter(screen, "obj_Iteminventory_name", Sub(c) c.Text = "Desktop moved")
+        Dim shown As TextBox = CType(Member(screen, "obj_Iteminventory_id"), TextBox)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnNext")
+        Assert.Equal(ids(ids.IndexOf("PC0004") + 1), shown.Text.Trim)
+        Click(screen, "tbtnLast")
+        Assert.Equal(ids.Last, shown.Text.Trim)
+        Click(screen, "tbtnPrev")
+        Assert.Equal(ids(ids.Count - 2), shown.Text.Trim)
+        Click(screen, "tbtnFirst")
+        Assert.Equal(ids.First, shown.Text.Trim)
+        Assert.Equal(2, Messages.Count)
+        Assert.StartsWith("Data has been changed.", Messages(0))
+        Assert.Equal("Desktop moved", Query("SELECT iteminventory_name FROM master_iteminventory WHERE iteminventory_id = ?", "PC0004").Rows(0)(0).ToString)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ItemPriceRuleAndPickedComponentAreSaved()
+        Dim screen As Form = Open("uiMstIteminventory")
+        CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False
+        Click(screen, "tbtnLoad")
+        OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", "PC0006")
+        Dim tabs As TabControl = CType(Member(screen, "ftabDataDetil"), TabControl)
+        tabs.SelectedTab = CType(Member(screen, "ftabDataDetil_PricingRule"), TabPage)
+        Click(screen, "tbtnRowAdd")
+        Dim prices As DataGridView = Grid(screen, "DgvMstIteminventoryruleprice")
+        prices.Rows(0).Cells("iteminventoryruleprice_descr").Value = "Promo"
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim sql As String = "SELECT count(*) FROM master_iteminventoryruleprice WHERE iteminventory_id = ? AND iteminventoryruleprice_descr = 'Promo'"
+        Assert.Equal(1, Count(sql, "PC0006"))
+        prices.CurrentCell = prices.Rows(0).Cells("iteminventoryruleprice_descr")
+        Click(screen, "tbtnRowDel")
+        Click(screen, "tbtnSave")
+        Assert.Equal(0, Count(sql, "PC0006"))
+        Enter(screen, "obj_Iteminventory_isassembly", Sub(c) CType(c, CheckBox).Checked = True)
+        tabs.SelectedTab = CType(Member(screen, "ftabDataDetil_Component"), TabPage)
+        OnDialog(Sub(dlg)
+                     For Each pick In {({"obj_iteminventorysubtype_id", "ASTGAHRD"}), ({"obj_iteminventorygroup_id", "PC"}), ({"obj_iteminventorysubgroup_id", "PCDESK"}), ({"obj_iteminventory_id", "PC0001"})}
+                         CType(Member(dlg, pick(0)), ComboBox).SelectedValue = pick(1)
+                     Next
+                     Invoke(dlg, "btnOk_Click", Nothing, EventArgs.Empty)
+                 End Sub)
+        Click(screen, "tbtnRowAdd")
+        Click(screen, "tbtnSave")
+        Assert.Equal({"Data Saved", "Data Saved", "Data Saved"}, Messages)
+        Dim part As DataRow = Query("SELECT * FROM master_iteminventoryassembly WHERE iteminventory_id = ?", "PC0006").Rows.Cast(Of DataRow).Single
+        Assert.Equal("PC0001 UNIT", part("iteminventory_assid").ToString.Trim & " " & part("iteminventoryunit_id").ToString.Trim)
         screen.Close()
     End Sub
 End Class
