@@ -220,6 +220,12 @@ CREATE OR REPLACE VIEW gcMstPkp_SelectWS AS SELECT * FROM master_pkp ORDER BY pk
 CREATE OR REPLACE VIEW gcMstPlaceofbirth_SelectWS AS SELECT * FROM master_placeofbirth ORDER BY placeofbirth_id;
 CREATE OR REPLACE VIEW gcMstPtkp_SelectWS AS SELECT * FROM master_ptkp ORDER BY ptkp_id;
 CREATE OR REPLACE VIEW gcMstRace_SelectWS AS SELECT * FROM master_race ORDER BY race_id;
+-- The TAHUN search compares the numeric year with LIKE '%..%', as SQL Server converts it implicitly.
+CREATE OR REPLACE FUNCTION like006(bigint, text) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1::text LIKE $2';
+DO $$ BEGIN
+    CREATE OPERATOR ~~ (LEFTARG = bigint, RIGHTARG = text, FUNCTION = like006);
+EXCEPTION WHEN duplicate_function THEN NULL;
+END $$;
 CREATE OR REPLACE VIEW gcMstSalaryperiod_SelectWS AS SELECT * FROM master_salaryperiod ORDER BY salaryperiod_id;
 CREATE OR REPLACE VIEW gcMstShift_SelectWS AS SELECT * FROM master_shift ORDER BY shift_id;
 CREATE OR REPLACE VIEW gcMstThr_SelectWS AS SELECT * FROM master_thr ORDER BY thr_id;

@@ -195,4 +195,144 @@ Public Class ADM03MSTPKWT
         Assert.Equal(days, CType(Member(screen, "DgvMstWorkschemamonthdetail"), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         screen.Close()
     End Sub
+    ' Types each "control=value" of fields into the screen (a bound combo takes the value as its SelectedValue).
+    Private Shared Sub Fill(ByVal screen As Form, ByVal fields As String)
+        For Each f As String In fields.Split("|"c)
+            Dim v As String = f.Substring(f.IndexOf("="c) + 1)
+            Enter(screen, f.Split("="c)(0), Sub(c) If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DataSource IsNot Nothing Then CType(c, ComboBox).SelectedValue = v Else c.Text = v)
+        Next
+    End Sub
+
+    ' New, the required fields, Save: the record lands in the master table.
+    <Theory>
+    <InlineData("uiMstAbsenceperiod", "master_absenceperiod", "absenceperiod_year", "obj_Absenceperiod_tahun=2031|obj_Absenceperiod_startdate=21|obj_Absenceperiod_enddate=20")>
+    <InlineData("uiMstAllowance", "master_allowance", "allowance_name", "obj_Allowance_name=New allowance|obj_Allowance_description=d|obj_allowance_amount=1000")>
+    <InlineData("uiMstArea", "master_area", "area_name", "obj_Area_name=New area")>
+    <InlineData("uiMstDivision", "master_division", "division_name", "obj_Division_name=New division|obj_Company_id=C01|obj_Office_id=HO")>
+    <InlineData("uiMstEmployeetype", "master_employeetype", "employeetype_name", "obj_Employeetype_name=New type")>
+    <InlineData("uiMstGrade", "master_grade", "grade_name", "obj_Grade_name=New grade|obj_Grade_level=3")>
+    <InlineData("uiMstLocation", "master_location", "location_name", "obj_Location_name=New location|obj_Location_code=NL|obj_Location_kpp=KPP")>
+    <InlineData("uiMstOvertime", "master_overtime", "overtime_name", "obj_Overtime_name=New overtime|obj_Overtime_hour1=1|obj_Overtime_hour2=1|obj_Overtime_hour3=1|obj_Overtime_hour4=1|obj_Overtime_hour5=1|obj_Overtime_hour6=1|obj_Overtime_hour7=1|obj_Overtime_hour8=1|obj_Overtime_hour9=1|obj_Overtime_hour10=1")>
+    <InlineData("uiMstPkp", "master_pkp", "pkp_name", "obj_Pkp_name=New pkp|obj_Pkp_min=1|obj_Pkp_max=100|obj_Pkp_percentage=5|obj_Pkp_amount=1")>
+    <InlineData("uiMstPlaceofbirth", "master_placeofbirth", "placeofbirth_name", "obj_Placeofbirth_name=New place")>
+    <InlineData("uiMstPtkp", "master_ptkp", "ptkp_name", "obj_Ptkp_name=New ptkp|obj_Ptkp_amount=1000")>
+    <InlineData("uiMstRace", "master_race", "race_name", "obj_Race_name=New race")>
+    <InlineData("uiMstSalaryperiod", "master_salaryperiod", "salaryperiod_tahun", "obj_Salaryperiod_tahun=2031|obj_Salaryperiod_startdate=21|obj_Salaryperiod_enddate=20")>
+    <InlineData("uiMstShift", "master_shift", "shift_name", "obj_Shift_Name=New shift|obj_Shift_id=S9|obj_Shift_Starttime=08:00:00|obj_Shift_endtime=17:00:00")>
+    <InlineData("uiMstThr", "master_thr", "thr_religion", "obj_Thr_religion=New religion")>
+    <InlineData("uiMstTraining", "master_trainingtype", "trainingtype_name", "obj_Trainingtype_name=New training")>
+    Public Sub NewRecordIsSaved(ByVal program As String, ByVal table As String, ByVal column As String, ByVal fields As String)
+        Dim screen As Form = Open(program)
+        Click(screen, "tbtnNew")
+        Click(screen, "tbtnNew")
+        Fill(screen, fields)
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Contains("Data Saved", Messages)
+        ' Deleted again: other parts' tests list these masters.
+        Assert.Equal(1, Query("DELETE FROM " & table & " WHERE " & column & "::text = ? RETURNING 1", fields.Split("|"c)(0).Split("="c)(1)).Rows.Count)
+        screen.Close()
+    End Sub
+
+    ' FormError refuses a record without its required field, and nothing is written.
+    <Fact>
+    Public Sub SaveRefusesAnEmptyRequiredField()
+        Dim screen As Form = Open("uiMstRace")
+        Dim before As Object = Query("SELECT count(*) FROM master_race").Rows(0)(0)
+        Click(screen, "tbtnNew")
+        Click(screen, "tbtnNew")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Race Name Can't be Empty!!!", Messages.Single)
+        Assert.Equal(before, Query("SELECT count(*) FROM master_race").Rows(0)(0))
+        screen.Close()
+    End Sub
+
+    ' A category search lists the rows whose column matches the text (ID/TAHUN exactly or as a part, NAME/DESCRIPTION as a part).
+    <Theory>
+    <InlineData("uiMstArea", "NAME", "master_area", "area_id", "area_name", "Jawa")>
+    <InlineData("uiMstAllowance", "DESCRIPTION", "master_allowance", "allowance_id", "allowance_description", "makan")>
+    <InlineData("uiMstLocation", "ID", "master_location", "location_id", "location_id", "1")>
+    <InlineData("uiMstSalaryperiod", "TAHUN", "master_salaryperiod", "salaryperiod_id", "salaryperiod_tahun", "2025")>
+    Public Sub CategorySearchFilters(ByVal program As String, ByVal category As String, ByVal table As String, ByVal key As String, ByVal column As String, ByVal text As String)
+        Query("INSERT INTO " & table & " (" & key & If(column = key, ") VALUES ('9008')", ", " & column & ") VALUES ('9008', '1999')") & " ON CONFLICT DO NOTHING RETURNING " & key)
+        Dim screen As Form = Open(program)
+        CType(Member(screen, "chkCategories"), CheckBox).Checked = True
+        CType(Member(screen, "cboCategories"), ComboBox).SelectedItem = category
+        CType(Member(screen, "txtSearchID"), TextBox).Text = text
+        Click(screen, "tbtnLoad")
+        Dim expected As Integer = CInt(Query("SELECT count(*) FROM " & table & " WHERE " & column & "::text " & If(category = "ID", "= ?", "LIKE '%' || ? || '%'"), text).Rows(0)(0))
+        Assert.InRange(expected, 1, CInt(Query("SELECT count(*) FROM " & table).Rows(0)(0)) - 1)
+        Assert.Equal(expected, CType(Member(screen, "Dgv" & program.Substring(2)), DataGridView).Rows.Count)
+        screen.Close()
+        Query("DELETE FROM " & table & " WHERE " & key & "::text = ? RETURNING " & key, "9008")
+    End Sub
+
+    ' Choosing a company limits the offices, an office the divisions; the department is then saved under them.
+    <Fact>
+    Public Sub DepartmentCombosCascadeAndSave()
+        Query("INSERT INTO master_office (office_id, company_id, office_name) VALUES ('O99', 'C99', 'Other') ON CONFLICT DO NOTHING RETURNING office_id")
+        Dim screen As Form = Open("uiMstDepartment")
+        Click(screen, "tbtnNew")
+        Click(screen, "tbtnNew")
+        Fill(screen, "obj_Department_name=New department|obj_Company_id=C01")
+        Invoke(screen, "obj_Office_id_DropDown", Nothing, EventArgs.Empty)
+        Dim offices As DataTable = CType(CType(Member(screen, "obj_Office_id"), ComboBox).DataSource, DataTable)
+        Assert.Equal(Query("SELECT office_id FROM master_office WHERE company_id = 'C01'").Rows.Count, offices.Select("office_id <> '0'").Length)
+        Fill(screen, "obj_Office_id=HO")
+        Invoke(screen, "obj_Division_id_DropDown", Nothing, EventArgs.Empty)
+        Dim divisions As DataTable = CType(CType(Member(screen, "obj_Division_id"), ComboBox).DataSource, DataTable)
+        Assert.Equal(Query("SELECT division_id FROM master_division WHERE office_id = 'HO'").Rows.Count, divisions.Select("division_id <> '0'").Length)
+        Fill(screen, "obj_Division_id=DIV2")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Contains("Data Saved", Messages)
+        Assert.Equal("DIV2", Query("DELETE FROM master_department WHERE department_name = 'New department' RETURNING division_id").Rows(0)(0).ToString.Trim)
+        Query("DELETE FROM master_office WHERE office_id = 'O99' RETURNING 1")
+        screen.Close()
+    End Sub
+
+    ' The Office filter of the PKWT list keeps the contracts of that office's employees (criteria on a.).
+    <Fact>
+    Public Sub PkwtListFiltersByOffice()
+        Dim office As String = Query("SELECT office_id FROM master_employee WHERE employee_id = 'E0002'").Rows(0)(0).ToString.Trim
+        Query("INSERT INTO master_employeepkwt (employee_id) SELECT employee_id FROM master_employee WHERE office_id <> ? ORDER BY employee_id DESC LIMIT 1 ON CONFLICT DO NOTHING RETURNING employee_id", office)
+        Dim screen As Form = Open("uiMstPkwt")
+        CType(Member(screen, "chkOffice"), CheckBox).Checked = True
+        Invoke(screen, "cboOffice_DropDown", Nothing, EventArgs.Empty)
+        CType(Member(screen, "cboOffice"), ComboBox).SelectedValue = office
+        Click(screen, "tbtnLoad")
+        Dim expected As Integer = CInt(Query("SELECT count(*) FROM master_employeepkwt p JOIN master_employee a USING (employee_id) WHERE a.office_id = ?", office).Rows(0)(0))
+        Assert.InRange(expected, 1, CInt(Query("SELECT count(*) FROM master_employeepkwt").Rows(0)(0)) - 1)
+        Assert.Equal(expected, CType(Member(screen, "DgvMstPkwt"), DataGridView).Rows.Count)
+        screen.Close()
+    End Sub
+
+    ' A department's Unit button opens dlgTrnuom with that department's units; an added unit is saved under it.
+    <Fact>
+    Public Sub DivisionUnitButtonOpensAndSavesUnits()
+        Dim screen As Form = OpenRecord("uiMstDivision", "division_id", "DIV1")
+        Dim departments As DataGridView = CType(Member(screen, "DgvMstDepartment"), DataGridView)
+        Dim row As Integer = (From r As DataGridViewRow In departments.Rows Where Not r.IsNewRow AndAlso r.Cells("department_id").Value.ToString.Trim = "DEP1").Single.Index
+        Dim shown As Integer = -1
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Name = "dlgTrnuom" AndAlso f.Visible)
+                                   If dlg Is Nothing Then Return
+                                   timer.Stop()
+                                   Dim units As DataGridView = CType(Member(dlg, "DgvMstUnit"), DataGridView)
+                                   shown = units.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+                                   Click(dlg, "tbtnRowAdd")
+                                   units.Rows(units.Rows.Count - 1 - If(units.AllowUserToAddRows, 1, 0)).Cells("unit_name").Value = "New unit"
+                                   Answer()
+                                   Click(dlg, "tbtnSave")
+                                   dlg.Close()
+                               End Sub
+        timer.Start()
+        Invoke(screen, "DgvMstDepartment_CellClick", departments, New DataGridViewCellEventArgs(departments.Columns("btnUnit").Index, row))
+        Assert.Equal(Query("SELECT * FROM master_unit WHERE department_id = 'DEP1' AND unit_name <> 'New unit'").Rows.Count, shown)
+        Assert.Contains("Data Saved", Messages)
+        Assert.Equal(1, Query("DELETE FROM master_unit WHERE department_id = 'DEP1' AND unit_name = 'New unit' RETURNING 1").Rows.Count)
+        screen.Close()
+    End Sub
 End Class
