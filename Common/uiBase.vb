@@ -472,7 +472,8 @@ Partial Public Class uiBase
         column.Name = name
         column.HeaderText = header
         column.DataPropertyName = dataPropertyName
-        column.Width = width
+        ' A width of 0 (the lookup dialogs' text columns) keeps the column's own width: Width cannot go below MinimumWidth.
+        If width > 0 Then column.Width = width
         Return column
     End Function
 

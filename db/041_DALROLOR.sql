@@ -110,10 +110,12 @@ CREATE OR REPLACE VIEW adm03_MstIteminventorytype_Select AS SELECT * FROM master
 CREATE OR REPLACE VIEW adm03_MstIteminventorysubtype_Select AS SELECT * FROM master_iteminventorysubtype;
 CREATE OR REPLACE VIEW adm03_MstIteminventorygroup_Select AS SELECT * FROM master_iteminventorygroup;
 CREATE OR REPLACE VIEW adm03_MstIteminventorysubgroup_Select AS SELECT * FROM master_iteminventorysubgroup;
-CREATE OR REPLACE VIEW adm03_MstIteminventory_SelectBYWS AS SELECT * FROM master_iteminventory ORDER BY iteminventory_id;
+-- cPilih: the picker grid's tick column is bound to it.
+CREATE OR REPLACE VIEW adm03_MstIteminventory_SelectBYWS AS SELECT *, false AS cpilih FROM master_iteminventory ORDER BY iteminventory_id;
 
-INSERT INTO master_rekanan VALUES ('RK001', 'PT Bangun Jaya'), ('RK002', 'CV Sinar Baja') ON CONFLICT DO NOTHING;
-INSERT INTO master_rekananevaluation VALUES ('RK001', 85, now()), ('RK002', 40, now());
+INSERT INTO master_rekanan (rekanan_id, rekanan_name) VALUES ('RK001', 'PT Bangun Jaya'), ('RK002', 'CV Sinar Baja') ON CONFLICT DO NOTHING;
+-- Ratings on the 0 (Negative) to 5 (Very Good) scale that uiTrnBidder's lblRating shows.
+INSERT INTO master_rekananevaluation VALUES ('RK001', 4, now()), ('RK002', 2, now());
 INSERT INTO master_tender VALUES ('TD001', 'Tender Pondasi', now(), 100000000, 0, 0, 'Pekerjaan pondasi', 'PJ00000000001', 'SU01', 'IDR', false, true),
                                  ('TD002', 'Tender Atap', now(), 50000000, 0, 0, 'Pekerjaan atap', 'PJ00000000001', 'SU01', 'IDR', false, true)
 ON CONFLICT DO NOTHING;
@@ -129,7 +131,8 @@ VALUES ('BD-SEED-1', now(), 'Penawaran pondasi', true, 'PJ00000000001', 'RK001',
        ('BD-SEED-2', now(), 'Penawaran atap', false, 'PJ00000000001', 'RK002', 'TD002', 'SU01', 'admin', now()),
        ('BD-SEED-3', now(), 'Penawaran batal', false, 'PJ00000000001', 'RK002', 'TD002', 'SU01', 'admin', now())
 ON CONFLICT DO NOTHING;
-INSERT INTO transaksi_bidderdetil VALUES ('BD-SEED-1', 10, 'Semen 50kg', 100, 6500000, 'SAK', 65000, 0, 0, '30 hari', '1 minggu', 'IDR')
+INSERT INTO transaksi_bidderdetil VALUES ('BD-SEED-1', 10, 'Semen 50kg', 100, 6500000, 'SAK', 65000, 0, 0, '30 hari', '1 minggu', 'IDR'),
+                                         ('BD-SEED-2', 10, 'Rangka atap', 1, 2000000, 'SET', 2000000, 0, 0, '30 hari', '2 minggu', 'IDR')
 ON CONFLICT DO NOTHING;
 INSERT INTO transaksi_bidderapproval VALUES ('BD-SEED-1', 10, 1, 'Approve', 'Manager', 'Administrator', 'Manager', 'admin', 0, NULL, 0, '')
 ON CONFLICT DO NOTHING;

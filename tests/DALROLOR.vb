@@ -2,6 +2,56 @@ Imports Xunit
 
 ''' <summary>041_DALROLOR: uiTrnBidder and its approval and winner screens, vendor proposals.</summary>
 Public Class DALROLOR
+    Implements IDisposable
+    Private Shared WithEvents DialogTimer As Timer
+    Private Shared PendingDialog As String
+    Private Shared Pending As Action(Of Form)
+    Private Shared Ready As Func(Of Form, Boolean)
+    Private Shared Failure As Exception
+
+    ''' <summary>The running test's action on the next visible modal dialog of this class once ready; taken before it runs.</summary>
+    Private Shared Sub OnDialog(ByVal dialog As String, ByVal action As Action(Of Form), Optional ByVal isReady As Func(Of Form, Boolean) = Nothing)
+        PendingDialog = dialog
+        Ready = If(isReady, Function(f) True)
+        Pending = action
+        If DialogTimer Is Nothing Then DialogTimer = New Timer With {.Interval = 50} : DialogTimer.Start()
+    End Sub
+
+    Private Shared Sub DialogTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles DialogTimer.Tick
+        If Pending Is Nothing Then Return
+        Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = PendingDialog AndAlso f.Visible AndAlso f.Modal)
+        Try
+            If dlg Is Nothing OrElse Not Ready(dlg) Then Return
+            Dim action As Action(Of Form) = Pending
+            Pending = Nothing
+            action(dlg)
+        Catch ex As Exception
+            Pending = Nothing
+            Failure = ex
+            dlg.Close()
+        End Try
+    End Sub
+
+    ''' <summary>Asserts the dialog action ran, dropping it if not so nothing stays queued for other tests.</summary>
+    Private Shared Sub AssertDialogDone()
+        Dim left As Boolean = Pending IsNot Nothing, ex As Exception = Failure
+        Pending = Nothing
+        Failure = Nothing
+        If ex IsNot Nothing Then Throw New Exception("in " & PendingDialog, ex)
+        Assert.False(left, PendingDialog & " was not shown")
+    End Sub
+
+    ''' <summary>After each test: no dialog action is left for the next one.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Pending = Nothing
+        Failure = Nothing
+    End Sub
+
+    ''' <summary>Index of the first grid row whose column holds this value.</summary>
+    Private Shared Function RowOf(ByVal dgv As DataGridView, ByVal column As String, ByVal value As String) As Integer
+        Return (From r As DataGridViewRow In dgv.Rows Where CStr(r.Cells(column).Value).Trim = value).First.Index
+    End Function
+
     Private Shared Function Grid(ByVal screen As Form) As DataGridView
         Return CType(Member(screen, "DgvTrnBidder"), DataGridView)
     End Function
@@ -78,6 +128,106 @@ Public Class DALROLOR
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Last)
         Assert.Equal(0, Query("SELECT * FROM transaksi_bidderdetil WHERE bidder_id = ?", "BD-SEED-1").Rows.Count)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewProposalForAPickedTenderIsSavedWithItsLine()
+        Dim screen As Form = Open("uiTrnBidder")
+        OnDialog("dlgTrnBidderNew", Sub(f)
+                                        Invoke(f, "btnLoad_Click", Nothing, EventArgs.Empty)
+                                        Dim dgv As DataGridView = CType(Member(f, "DgvMstTender"), DataGridView)
+                                        Invoke(f, "DgvMstTender_CellDoubleClick", dgv, New DataGridViewCellEventArgs(0, RowOf(dgv, "tender_id", "TD001")))
+                                    End Sub)
+        Answer()
+        Click(screen, "tbtnNew")
+        AssertDialogDone()
+        Assert.Equal("TD001", CType(Member(screen, "obj_Tender_id"), TextBox).Text.Trim)
+        Enter(screen, "obj_Bidder_descr", Sub(c) c.Text = "Penawaran baru")
+        Click(screen, "tbtnRowAdd")
+        Dim lines As DataGridView = CType(Member(screen, "DgvTrnBidderdetil"), DataGridView)
+        lines.CurrentCell = lines.Rows(0).Cells("bidderdetil_descr")
+        lines.CurrentCell.Value = "Besi 12mm"
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Last)
+        Dim saved As DataTable = Query("SELECT b.tender_id, b.project_id, d.bidderdetil_line, d.bidderdetil_descr FROM transaksi_bidder b " & _
+                                       "JOIN transaksi_bidderdetil d ON d.bidder_id = b.bidder_id WHERE b.bidder_descr = ?", "Penawaran baru")
+        Assert.Equal("TD001|PJ00000000001|10|Besi 12mm", String.Join("|", saved.Rows.Cast(Of DataRow).Single.ItemArray.Select(Function(v) v.ToString.Trim)))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LineAddedToAnOpenedProposalGetsTheNextNumber()
+        Dim screen As Form = OpenProposal("uiTrnBidder", "BD-SEED-2")
+        Click(screen, "tbtnRowAdd")
+        Dim lines As DataGridView = CType(Member(screen, "DgvTrnBidderdetil"), DataGridView)
+        lines.CurrentCell = lines.Rows(RowOf(lines, "bidderdetil_descr", "")).Cells("bidderdetil_descr")
+        lines.CurrentCell.Value = "Genteng"
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Last)
+        Assert.Equal("20", Query("SELECT bidderdetil_line FROM transaksi_bidderdetil WHERE bidder_id = ? AND bidderdetil_descr = 'Genteng'", "BD-SEED-2").Rows(0)(0).ToString)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub VendorPickedInThePagedLookupShowsItsRating()
+        Dim screen As Form = OpenProposal("uiTrnBidder", "BD-SEED-2")
+        OnDialog("dlgPage", Sub(f)
+                                Dim dgv As DataGridView = CType(Member(f, "Dgv"), DataGridView)
+                                Invoke(f, "DgvTrnuom_CellClick", dgv, New DataGridViewCellEventArgs(0, RowOf(dgv, "rekanan_id", "RK001")))
+                                Invoke(f, "btnclose_Click", Nothing, EventArgs.Empty)
+                            End Sub, Function(f) CType(Member(f, "Dgv"), DataGridView).Rows.Count > 0)
+        Invoke(screen, "btn_Rekanan_id_Click", Nothing, EventArgs.Empty)
+        AssertDialogDone()
+        Assert.Equal("RK001", CType(Member(screen, "obj_Rekanan_id"), TextBox).Text.Trim)
+        Assert.Equal("Good", CType(Member(screen, "lblValue"), Label).Text)
+        screen.Close()
+    End Sub
+
+    ''' <summary>Opens a winner screen, picks tender TD002 in the tender lookup, loads and marks BD-SEED-2 with its button.</summary>
+    Private Shared Sub MarkForTender2(ByVal program As String, ByVal button As String)
+        Dim screen As Form = Open(program)
+        OnDialog("dlg", Sub(f)
+                            Dim dgv As DataGridView = CType(Member(f, "Dgv"), DataGridView)
+                            Invoke(f, "DgvTrnuom_CellClick", dgv, New DataGridViewCellEventArgs(0, RowOf(dgv, "tender_id", "TD002")))
+                            Invoke(f, "btnclose_Click", Nothing, EventArgs.Empty)
+                        End Sub, Function(f) CType(Member(f, "Dgv"), DataGridView).Rows.Count > 0)
+        Invoke(screen, "btnSearchTender_Click", Nothing, EventArgs.Empty)
+        AssertDialogDone()
+        Answer()
+        Click(screen, "tbtnLoad")
+        Assert.Empty(Messages)
+        Assert.All(Grid(screen).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("TD002", CStr(r.Cells("tender_id").Value).Trim))
+        Grid(screen).ClearSelection()
+        Grid(screen).Rows(RowOf(Grid(screen), "bidder_id", "BD-SEED-2")).Selected = True
+        CType(Member(screen, button), ToolStripItem).PerformClick()
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub WinnerAndUnwinnerMarkAndClearAProposalOfThePickedTender()
+        MarkForTender2("uiTrnBidder_Winner", "btnWinner")
+        Assert.Equal(True, Query("SELECT bidder_iswinner FROM transaksi_bidder WHERE bidder_id = ?", "BD-SEED-2").Rows(0)(0))
+        MarkForTender2("uiTrnBidder_Unwinner", "btnUnWinner")
+        Assert.Equal(False, Query("SELECT bidder_iswinner FROM transaksi_bidder WHERE bidder_id = ?", "BD-SEED-2").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub ItemPickedForALineNamesIt()
+        Dim screen As Form = OpenProposal("uiTrnBidder", "BD-SEED-2")
+        Dim lines As DataGridView = CType(Member(screen, "DgvTrnBidderdetil"), DataGridView)
+        OnDialog("dlgSelect_ItemInventory", Sub(f)
+                                                Invoke(f, "btnLoadFilter_Click", Nothing, EventArgs.Empty)
+                                                Dim dgv As DataGridView = CType(Member(f, "DgvMstItemInventory"), DataGridView)
+                                                Invoke(f, "DgvMstItemInventory_CellClick", dgv, New DataGridViewCellEventArgs(0, RowOf(dgv, "iteminventory_id", "IT002")))
+                                                Invoke(f, "btnOK_Click", Member(f, "btnOK"), EventArgs.Empty)
+                                            End Sub, Function(f) Not CType(Member(f, "cmbItemType"), ComboBox).Enabled)
+        Dim row As Integer = RowOf(lines, "bidderdetil_line", "10")
+        Invoke(screen, "DgvTrnBidderdetil_CellClick", lines, New DataGridViewCellEventArgs(lines.Columns("btn_iteminventory_id").Index, row))
+        AssertDialogDone()
+        Assert.Equal("Besi 12mm", CStr(lines.Rows(row).Cells("bidderdetil_descr").Value))
+        Answer()
         screen.Close()
     End Sub
 End Class

@@ -242,9 +242,13 @@ Partial Public Class uiTrnBidder
         fLoadingIndicator.Refresh()
         Try
             wsDataset.uiTrnBidder_OpenRowDetil(tbl, bidder_id)
-            tbl_TrnBidderdetil = tbl.Tables("tbl_TrnBidderdetil")
-            ' The grid must be pointed at the new table object, since the field no longer refers
-            ' to the one previously bound.
+            ' Merged into the screen's own table, numbered as uiTrnBidder_NewData numbers it, so its defaults stay
+            ' and an added line gets the number after the proposal's last one.
+            tbl_TrnBidderdetil.Columns("bidderdetil_line").DefaultValue = DBNull.Value
+            tbl_TrnBidderdetil.Columns("bidderdetil_line").AutoIncrement = True
+            tbl_TrnBidderdetil.Columns("bidderdetil_line").AutoIncrementSeed = 10
+            tbl_TrnBidderdetil.Columns("bidderdetil_line").AutoIncrementStep = 10
+            tbl_TrnBidderdetil.Merge(tbl.Tables("tbl_TrnBidderdetil"))
             DgvTrnBidderdetil.DataSource = tbl_TrnBidderdetil
         Catch Exception As Exception
             Throw New Exception("Vendor Proposal: uiTrnBidder_OpenRowDetil()" & vbCrLf & Exception.Message)
