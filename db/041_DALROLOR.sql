@@ -134,7 +134,8 @@ ON CONFLICT DO NOTHING;
 INSERT INTO transaksi_bidderdetil VALUES ('BD-SEED-1', 10, 'Semen 50kg', 100, 6500000, 'SAK', 65000, 0, 0, '30 hari', '1 minggu', 'IDR'),
                                          ('BD-SEED-2', 10, 'Rangka atap', 1, 2000000, 'SET', 2000000, 0, 0, '30 hari', '2 minggu', 'IDR')
 ON CONFLICT DO NOTHING;
-INSERT INTO transaksi_bidderapproval VALUES ('BD-SEED-1', 10, 1, 'Approve', 'Manager', 'Administrator', 'Manager', 'admin', 0, NULL, 0, '')
+INSERT INTO transaksi_bidderapproval VALUES ('BD-SEED-1', 10, 1, 'Approve', 'Manager', 'Administrator', 'Manager', 'admin', 0, NULL, 0, ''),
+       ('BD-SEED-2', 10, 1, 'Approve', 'Manager', 'Administrator', 'Manager', 'admin', 1, now(), 0, '')
 ON CONFLICT DO NOTHING;
 
 INSERT INTO master_program (program_title, program_ns, program_dll, program_instance, program_parameter)

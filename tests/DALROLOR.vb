@@ -230,4 +230,77 @@ Public Class DALROLOR
         Answer()
         screen.Close()
     End Sub
+
+    ''' <summary>The list searched by a vendor or a tender picked in its lookup shows just that one's proposals.</summary>
+    <Theory>
+    <InlineData("btnSearchRekanan_Click", "dlgPage", "rekanan_id", "RK002")>
+    <InlineData("btnSearchTender_Click", "dlg", "tender_id", "TD001")>
+    Public Sub SearchListsOnlyTheMatchingProposals(ByVal button As String, ByVal dialog As String, ByVal column As String, ByVal value As String)
+        Dim screen As Form = Open("uiTrnBidder")
+        Click(screen, "tbtnQuery")
+        OnDialog(dialog, Sub(f)
+                             Dim dgv As DataGridView = CType(Member(f, "Dgv"), DataGridView)
+                             Invoke(f, "DgvTrnuom_CellClick", dgv, New DataGridViewCellEventArgs(0, RowOf(dgv, column, value)))
+                             Invoke(f, "btnclose_Click", Nothing, EventArgs.Empty)
+                         End Sub, Function(f) CType(Member(f, "Dgv"), DataGridView).Rows.Count > 0)
+        Invoke(screen, button, Nothing, EventArgs.Empty)
+        AssertDialogDone()
+        CType(Member(screen, "chkSearchRekanan"), CheckBox).Checked = column = "rekanan_id"
+        CType(Member(screen, "chkSearchTender"), CheckBox).Checked = column = "tender_id"
+        Answer()
+        Click(screen, "tbtnLoad")
+        Assert.Empty(Messages)
+        Dim expected As DataTable = Query("SELECT bidder_id FROM transaksi_bidder WHERE " & column & " = ? ORDER BY bidder_id", value)
+        Assert.NotEqual(0, expected.Rows.Count)
+        Assert.Equal((From r As DataRow In expected.Rows Select CStr(r(0)).Trim).ToList, (From g As DataGridViewRow In Grid(screen).Rows Select CStr(g.Cells("bidder_id").Value).Trim).ToList)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PagerWalksPagesOfOneRow()
+        Dim screen As Form = Open("uiTrnBidder")
+        CType(Member(screen, "bnrow"), ToolStripTextBox).Text = "1"
+        Answer()
+        Click(screen, "tbtnLoad")
+        Dim ids As List(Of String) = (From r As DataRow In Query("SELECT bidder_id FROM transaksi_bidder ORDER BY bidder_id").Rows Select CStr(r(0)).Trim).ToList
+        Assert.Equal(ids.Count.ToString, CType(Member(screen, "bntotalPages"), ToolStripItem).Text)
+        Dim shown As New List(Of String)
+        For Each button As String In {"bnMoveNextItem", "bnMoveLastItem", "bnMovePreviousItem", "bnMoveFirstItem"}
+            Click(screen, button)
+            shown.Add(CStr(Grid(screen).Rows.Cast(Of DataGridViewRow).Single.Cells("bidder_id").Value).Trim)
+        Next
+        Assert.Equal({ids(1), ids.Last, ids(ids.Count - 2), ids(0)}, shown)
+        Assert.Empty(Messages)
+        screen.Close()
+    End Sub
+
+    ''' <summary>First/Prev/Next/Last on an opened proposal open the list row they move to.</summary>
+    <Theory>
+    <InlineData("tbtnFirst")>
+    <InlineData("tbtnPrev")>
+    <InlineData("tbtnNext")>
+    <InlineData("tbtnLast")>
+    Public Sub NavigatorOpensTheRowMovedTo(ByVal button As String)
+        Dim screen As Form = OpenProposal("uiTrnBidder", "BD-SEED-2")
+        Dim i As Integer = RowOf(Grid(screen), "bidder_id", "BD-SEED-2"), last As Integer = Grid(screen).Rows.Count - 1
+        Dim target As Integer = If(button = "tbtnFirst", 0, If(button = "tbtnPrev", i - 1, If(button = "tbtnNext", Math.Min(i + 1, last), last)))
+        Answer()
+        Click(screen, button)
+        Assert.Empty(Messages)
+        Assert.Equal(CStr(Grid(screen).Rows(target).Cells("bidder_id").Value).Trim, CType(Member(screen, "obj_Bidder_id"), TextBox).Text.Trim)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UnapproveWithdrawsTheUsersApproval()
+        Dim screen As Form = Open("uiTrnBidder_Unapproval")
+        Answer()
+        Click(screen, "tbtnLoad")
+        Grid(screen).ClearSelection()
+        Grid(screen).Rows(RowOf(Grid(screen), "bidder_id", "BD-SEED-2")).Selected = True
+        Click(screen, "btnUnApprove")
+        Assert.Equal("ID(s) has been UnApproved.", Messages.Last)
+        Assert.Equal(0, CInt(Query("SELECT bidderapproval_iscommited FROM transaksi_bidderapproval WHERE bidder_id = ? AND bidderapproval_username = 'admin'", "BD-SEED-2").Rows(0)(0)))
+        screen.Close()
+    End Sub
 End Class

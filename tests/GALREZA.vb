@@ -262,4 +262,34 @@ Public Class GALREZA
         Assert.Equal({"Galian selesai"}, shown)
         screen.Close()
     End Sub
+
+    ''' <summary>Picks the row of id in the lookup (dlg) that click opens.</summary>
+    Private Shared Sub PickInDlg(ByVal column As String, ByVal id As String, ByVal click As Action)
+        WithDialog(Function(f) f.GetType.Name = "dlg" AndAlso CType(Member(f, "Dgv"), DataGridView).Rows.Count > 0,
+                   Sub(f)
+                       Dim dgv As DataGridView = CType(Member(f, "Dgv"), DataGridView)
+                       Dim i As Integer = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(column).Value).Trim = id).Index
+                       Invoke(f, "DgvTrnuom_CellClick", dgv, New DataGridViewCellEventArgs(0, i))
+                       Invoke(f, "btnclose_Click", Nothing, EventArgs.Empty)
+                   End Sub, click)
+    End Sub
+
+    <Theory>
+    <InlineData("obj_btn_project_Click", "project_id", "PJ00000000011", "obj_Project_id")>
+    <InlineData("obj_btn_strukturunittarget_Click", "strukturunit_id", "SU01", "obj_Strukturunit_id")>
+    Public Sub LookupButtonShowsThePickedId(ByVal handler As String, ByVal column As String, ByVal id As String, ByVal box As String)
+        Dim screen As Form = Open("uiTrnMaster_Project")
+        PickInDlg(column, id, Sub() Invoke(screen, handler, Nothing, EventArgs.Empty))
+        Assert.Equal(id, CType(Member(screen, box), TextBox).Text.Trim)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CurrencyPickedForARowIsSet()
+        Dim screen As Form = OpenProject("uiTrnMaster_Project", "PJ00000000011")
+        Dim row As Integer = RowOf(screen, "PJ00000000012")
+        PickInDlg("currency_id", "USD", Sub() ClickCellButton(screen, row, 29))
+        Assert.Equal("USD", CStr(Grid(screen)(row, 29)).Trim)
+        screen.Close()
+    End Sub
 End Class
