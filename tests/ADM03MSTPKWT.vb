@@ -107,6 +107,7 @@ Public Class ADM03MSTPKWT
     <InlineData("uiMstShift", "obj_Shift_Name", "master_shift", "shift_name")>
     <InlineData("uiMstThr", "obj_Thr_religion", "master_thr", "thr_religion")>
     <InlineData("uiMstUmr", "obj_Umr_city", "master_umr", "umr_city")>
+    <InlineData("uiMstPkwt", "obj_Employee_id", "master_employeepkwt", "employee_id")>
     Public Sub MoveAwayYesSavesTheRecord(ByVal program As String, ByVal field As String, ByVal table As String, ByVal column As String)
         Dim screen As Form = Open(program)
         Click(screen, "tbtnLoad")
@@ -116,7 +117,9 @@ Public Class ADM03MSTPKWT
         Answer(DialogResult.Yes)
         Click(screen, "tbtnNew")
         Assert.Contains("Data Saved", Messages)
-        Assert.Equal(1, Query("SELECT * FROM " & table & " WHERE " & column & " = ?", "Moved " & program).Rows.Count)
+        Assert.Equal("", CType(Member(screen, field), Control).Text)
+        ' Deleted again: the lists of other tests count these masters.
+        Assert.Equal(1, Query("DELETE FROM " & table & " WHERE " & column & "::text = ? RETURNING 1", "Moved " & program).Rows.Count)
         screen.Close()
     End Sub
     <Theory>
@@ -305,6 +308,23 @@ Public Class ADM03MSTPKWT
         Dim expected As Integer = CInt(Query("SELECT count(*) FROM master_employeepkwt p JOIN master_employee a USING (employee_id) WHERE a.office_id = ?", office).Rows(0)(0))
         Assert.InRange(expected, 1, CInt(Query("SELECT count(*) FROM master_employeepkwt").Rows(0)(0)) - 1)
         Assert.Equal(expected, CType(Member(screen, "DgvMstPkwt"), DataGridView).Rows.Count)
+        screen.Close()
+    End Sub
+
+    ' New PKWT: the typed employee's contract is saved with today as its start and the end chosen.
+    <Fact>
+    Public Sub PkwtNewContractIsSaved()
+        Dim screen As Form = Open("uiMstPkwt")
+        Click(screen, "tbtnNew")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Employee_id", Sub(c) c.Text = "E0014")
+        Enter(screen, "obj_Employee_periode2", Sub(c) CType(c, DateTimePicker).Value = #1/31/2031#)
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim saved As DataRow = Query("DELETE FROM master_employeepkwt WHERE employee_id = 'E0014' RETURNING *").Rows(0)
+        Assert.Equal(#1/31/2031#, CDate(saved("employee_periode2")).Date)
+        Assert.Equal(Now.Date, CDate(saved("employee_periode1")).Date)
         screen.Close()
     End Sub
 

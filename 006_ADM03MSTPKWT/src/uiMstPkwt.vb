@@ -474,6 +474,7 @@ Public Class uiMstPkwt
         ' Raise event after save
         RaiseEvent FormAfterSave(MasterKeyFieldID, iReply)
         Me.Cursor = Cursors.Arrow
+        Return iReply = FormSaveResult.SaveSuccess
     End Function
 
     Private Function uiMstTrainingType_SaveMaster(ByRef dbConn As OleDb.OleDbConnection, ByRef dbTrans As OleDbTransaction, ByRef trainingtype_id As Object, ByVal objTbl As DataTable, ByVal MasterDataState As DataRowState) As Boolean
