@@ -141,6 +141,7 @@ Public Class ADM03ITEMCLASSWS
         Assert.Equal(Count("SELECT count(*) FROM master_iteminventory WHERE region_id = 'R01'"), Grid(screen, "DgvMstIteminventory").Rows.Count)
         screen.Close()
     End Sub
+
     <Fact>
     Public Sub NewGroupWithSubgroupAndRegionsIsSavedThenDeleted()
         Dim screen As Form = Open("uiMstIteminventorygroup")
@@ -185,6 +186,7 @@ Public Class ADM03ITEMCLASSWS
         Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventorysubgroup WHERE iteminventorygroup_id = ?", "NET"))
         screen.Close()
     End Sub
+
     <Fact>
     Public Sub MovingOnFromAnEditedSubgroupAsksAndSaves()
         EditAndMoveNext("uiMstIteminventorysubgroup", "DgvMstIteminventorysubgroup", "DgvMstIteminventorysubgroup_CellDoubleClick", "iteminventorysubgroup_id", "master_iteminventorysubgroup")
@@ -237,6 +239,7 @@ Public Class ADM03ITEMCLASSWS
         Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventory WHERE iteminventory_id = ?", "PRN0001"))
         screen.Close()
     End Sub
+
     <Fact>
     Public Sub BrowsedPictureIsUploadedOnSaveAndShownWhenOpened()
         Dim screen As Form = Open("uiMstIteminventory")

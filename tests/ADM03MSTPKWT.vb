@@ -65,6 +65,7 @@ Public Class ADM03MSTPKWT
         Assert.Equal(0, Umr("Bogor").Rows.Count)
         screen.Close()
     End Sub
+
     <Theory>
     <InlineData("uiMstArea", "DgvMstArea", "master_area")>
     <InlineData("uiMstDivision", "DgvMstDivision", "master_division")>
@@ -122,6 +123,7 @@ Public Class ADM03MSTPKWT
         Assert.Equal(1, Query("DELETE FROM " & table & " WHERE " & column & "::text = ? RETURNING 1", "Moved " & program).Rows.Count)
         screen.Close()
     End Sub
+
     <Theory>
     <InlineData("uiMstAbsenceperiod", "master_absenceperiod", "absenceperiod_id")>
     <InlineData("uiMstAllowance", "master_allowance", "allowance_id")>

@@ -85,6 +85,7 @@ Public Class EMP01HR
         Assert.Equal(0, list.CurrentRow.Index)
         screen.Close()
     End Sub
+
     <Fact>
     Public Sub ExitIsEnteredWithAssetsSavedListedOpenedAndDeleted()
         Dim screen As Form = Open("uiMstEmployeeExit")

@@ -178,6 +178,7 @@ Public Class EMP01HRINFO
         Assert.Equal(1, shown("EMP01HRINFO_Datasource_clsMstEmployeeMutation"))
         screen.Close()
     End Sub
+
     <Fact>
     Public Sub PhotoIsUploadedToTheServiceHostAfterTheSave()
         Dim photo As String = IO.Path.Combine(IO.Path.GetTempPath(), "emp021.png")

@@ -73,6 +73,7 @@ Public Class HRDSLIPRPTWS
         Assert.Contains("2015.001", lines(1))
         screen.Close()
     End Sub
+
     <Fact>
     Public Sub RekapGajiAllListsTheUnitsEmployeesAndExportsThem()
         Dim screen As Form = Nothing
