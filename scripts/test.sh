@@ -13,7 +13,8 @@ RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.cons
 set +e
 # Mono's runner can crash or hang while it unloads the test domain after the last test, before it
 # writes its summary; so the results are read from its JSON stream as the tests finish, and the
-# runner is stopped once the last test collection has finished and it falls silent.
+# runner is stopped once the last test collection has finished and it falls silent, or after ten minutes
+# without a word in the middle of a test (a dialog left open), which is then reported.
 python3 - "$RUNNER" <<'PY'
 import json, subprocess, sys, threading, queue, time
 p = subprocess.Popen(["mono", sys.argv[1], "tests/bin/Tests.dll", "-parallel", "none", "-noshadow", "-json"],
@@ -24,7 +25,7 @@ passed = failed = skipped = 0
 name, last = "", ""
 while True:
     try:
-        line = lines.get(timeout=30 if last == "testCollectionFinished" else 1800)
+        line = lines.get(timeout=30 if last == "testCollectionFinished" else 600)
     except queue.Empty:
         break
     if line is None:
