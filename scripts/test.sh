@@ -9,6 +9,8 @@ trap stop_all EXIT
 start_db
 start_ws
 start_xvfb
+# Mono's file dialogs open on the desktop folder and stop on a missing one (the export tests save through them).
+mkdir -p "$HOME/Desktop"
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 set +e
 # Mono's runner can crash or hang while it unloads the test domain after the last test, before it
