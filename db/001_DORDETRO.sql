@@ -71,4 +71,5 @@ INSERT INTO master_program (program_title, program_ns, program_dll, program_inst
     ('Overtime Transaction', 'DORDETRO', 'DORDETRO.dll', 'uiTrnOvertime', 'Company=C01;CHANNEL=TTV'),
     ('Absence Upload Outlet', 'DORDETRO', 'DORDETRO.dll', 'uiTrnAbsenceOutlet', 'Company=C01;CHANNEL=TTV'),
     ('Absence Upload', 'DORDETRO', 'DORDETRO.dll', 'uiTrnAbsenceUpload', 'Company=C01;CHANNEL=TTV'),
-    ('Absence Upload 2', 'DORDETRO', 'DORDETRO.dll', 'uiTrnAbsenceUploadV2', 'Company=C01;CHANNEL=ZALRIMEX');
+    ('Absence Upload 2', 'DORDETRO', 'DORDETRO.dll', 'uiTrnAbsenceUploadV2', 'Company=C01;CHANNEL=ZALRIMEX'),
+    ('Upload Data', 'DORDETRO', 'DORDETRO.dll', 'uiUploadData', '');

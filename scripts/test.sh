@@ -15,10 +15,16 @@ RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.cons
 set +e
 # Mono's runner can crash or hang while it unloads the test domain after the last test, before it
 # writes its summary; so the results are read from its JSON stream as the tests finish, and the
-# runner is stopped once the last test collection has finished and it falls silent, or after ten minutes
-# without a word in the middle of a test (a dialog left open), which is then reported.
+# runner is stopped once every test class (a collection each) has finished, or after ten minutes
+# without a word in the middle of a test (a dialog left open); a run that stopped before every class
+# finished fails and names the classes that did not.
 python3 - "$RUNNER" <<'PY'
-import json, subprocess, sys, threading, queue, time
+import glob, json, re, subprocess, sys, threading, queue, time
+classes = set()
+for f in glob.glob("tests/*.vb"):
+    text = open(f, encoding="utf-8-sig").read()
+    if re.search(r"<(Fact|Theory)", text): classes.update(re.findall(r"^Public Class (\w+)", text, re.M))
+finished = set()
 p = subprocess.Popen(["mono", sys.argv[1], "tests/bin/Tests.dll", "-parallel", "none", "-noshadow", "-json"],
                      stdout=subprocess.PIPE, stderr=subprocess.STDOUT, text=True, errors="replace")
 lines = queue.Queue()
@@ -27,7 +33,7 @@ passed = failed = skipped = 0
 name, last = "", ""
 while True:
     try:
-        line = lines.get(timeout=30 if last == "testCollectionFinished" else 600)
+        line = lines.get(timeout=600)
     except queue.Empty:
         break
     if line is None:
@@ -40,12 +46,15 @@ while True:
     if last == "testStarting": name = m.get("testName", "")
     elif last == "testPassed": passed += 1
     elif last == "testSkipped": skipped += 1
+    elif last == "testCollectionFinished":
+        finished.add(m.get("collectionName", "").rsplit(".", 1)[-1])
+        if classes <= finished: break
     elif last == "testFailed":
         failed += 1
         print(f"    {name} [FAIL]\n      " + " ".join(m.get("errorMessages") or [m.get("message", "")])[:2000].replace("\n", "\n      "))
 p.kill()
-if last != "testCollectionFinished":
-    print(f"runner stopped in the middle of a test collection (after {name})")
+if classes - finished:
+    print(f"runner stopped (after {name}) before these test classes finished: " + ", ".join(sorted(classes - finished)))
 print(f"tests: {passed} passed, {failed} failed" + (f", {skipped} skipped" if skipped else ""))
-sys.exit(1 if failed or not passed else 0)
+sys.exit(1 if failed or not passed or classes - finished else 0)
 PY

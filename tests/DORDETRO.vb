@@ -211,8 +211,7 @@ Public Class DORDETRO
 
     <Fact>
     Public Sub UploadDataShowsSheet1OfTheChosenWorkbook()
-        Dim screen As New Global.DORDETRO.uiUploadData()
-        screen.Show()
+        Dim screen As Form = Open("uiUploadData")
         CType(Member(screen, "TextBox1"), TextBox).Text = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "uiUploadData.xls")
         CType(Member(screen, "Button2"), Button).PerformClick()
         Dim rows = Grid(screen, "DataGridView1").Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("name").Value)).ToList()

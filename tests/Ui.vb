@@ -11,6 +11,7 @@ Public Module Ui
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly Answers As New Queue(Of DialogResult)
     Private WithEvents AnswerTimer As Timer
+    Private AnswerThread As Threading.Thread
 
     Public Function Browser() As TransBrowser.frmBrowser
         If mBrowser Is Nothing Then
@@ -25,6 +26,7 @@ Public Module Ui
     Public Function Open(ByVal program As String) As Form
         Dim screen As Form = Browser().CreateProgram(program)
         If screen Is Nothing Then Throw New Exception(program & " is not granted")
+        AnswerOnThisThread()
         screen.Show()
         Application.DoEvents()
         Return screen
@@ -79,10 +81,20 @@ Public Module Ui
         For Each r As DialogResult In results
             Answers.Enqueue(r)
         Next
-        If AnswerTimer Is Nothing Then
-            AnswerTimer = New Timer With {.Interval = 50}
-            AnswerTimer.Start()
-        End If
+        AnswerOnThisThread()
+    End Sub
+
+    ''' <summary>
+    ''' Mono runs a timer's ticks only in the message loop of the thread that started it, and xunit may run a
+    ''' test on another thread than the one before (seen on a loaded machine: a message box left open), so the
+    ''' timer is started again on the test's thread.
+    ''' </summary>
+    Private Sub AnswerOnThisThread()
+        If AnswerTimer IsNot Nothing AndAlso AnswerThread Is Threading.Thread.CurrentThread Then Exit Sub
+        If AnswerTimer IsNot Nothing Then AnswerTimer.Dispose()
+        AnswerThread = Threading.Thread.CurrentThread
+        AnswerTimer = New Timer With {.Interval = 50}
+        AnswerTimer.Start()
     End Sub
 
     Private Sub AnswerTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles AnswerTimer.Tick
