@@ -186,6 +186,35 @@ Public Class GALREZA
     End Sub
 
     <Fact>
+    Public Sub PrintPreviewOfAChildShowsItsSubtree()
+        Dim screen As Form = OpenProject("uiTrnMaster_Project", "PJ00000000011")
+        Grid(screen).Row = RowOf(screen, "PJ00000000012")
+        Dim rows As ArrayList = Nothing
+        WithDialog(Function(f) f.Owner Is screen AndAlso f.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer).Any,
+                   Sub(f)
+                       rows = CType(f.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer).Single.LocalReport.DataSources(0).Value, ArrayList)
+                       f.Close()
+                   End Sub,
+                   Sub() Click(screen, "tbtnPrintPreview"))
+        Assert.Equal({"PJ00000000012"}, (From r As Object In rows Select CStr(r.project_id).Trim).ToArray)
+        screen.Close()
+    End Sub
+
+    ''' <summary>A new node takes the domestic currency (setting currency_id) and is saved with it.</summary>
+    <Fact>
+    Public Sub RowAddedTakesTheDomesticCurrency()
+        Dim screen As Form = OpenProject("uiTrnMaster_Project")
+        Grid(screen).Row = 1
+        Click(screen, "tbtnRowAdd")
+        Dim id As String = Grid(screen)(2, 1).ToString
+        Grid(screen)(2, 0) = "Listrik"
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("IDR", Query("SELECT currency_id FROM master_project WHERE project_id = ?", id).Rows(0)(0).ToString.Trim)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub ApprovalProposeMarksTheProject()
         Dim screen As Form = OpenProject("uiTrnMaster_Project_budget", "PJ00000000011")
         Answer()

@@ -243,16 +243,6 @@ Partial Public Class uiTrnMaster_Project
 
         End If
 
-        ' This condition is true when this form is the main control inside a browser, or when it
-        ' runs outside TransBrowser. Both sides of And and Or are always evaluated; that is
-        ' harmless here because the operands only read properties.
-        If (Me.Browser IsNot Nothing And Me.Name = "MainControl") Or _
-                        (Me.Browser Is Nothing And Application.ProductName <> "TransBrowser") Then
-            ' The domestic currency comes from settings only in this case; otherwise
-            ' Domestic_Currency stays Nothing.
-            Me.Domestic_Currency = GetSetting("currency_id")
-        End If
-
         ' The service address is set on every load, before any web-service call such as a delete.
         Me.wsDataset.Url = ServiceUrl
         ' Any value other than "noproxy" turns on a proxy. CInt throws if proxyport is not
@@ -292,6 +282,9 @@ Partial Public Class uiTrnMaster_Project
             ' The program settings are merged using the PROGID read from the launch parameters;
             ' standalone, that id is Nothing.
             Call MergeProgramSetting(_PROGID)
+            ' The domestic currency comes from the settings just merged; otherwise
+            ' Domestic_Currency stays Nothing.
+            Me.Domestic_Currency = GetSetting("currency_id")
             ' The combo table is filled only with rows whose project_parent is '0', through the
             ' cached select.
             Me.DataFillFromCache(Me.tbl_MstProject_cbo, "bgt03_MstProject_Select", " project_parent='0'", "")

@@ -105,7 +105,7 @@ Public Class clsPrintForm
 
     Public Overridable Function Prepare(ByVal sender As Object, ByVal project_id As String) As Boolean
         Prepare(sender, CType(Nothing, DataGridViewSelectedRowCollection))
-        ID = "project_path LIKE '" & Replace(project_id, "'", "''") & "%'"
+        ID = "project_path LIKE '%" & Replace(project_id, "'", "''") & "%'"
         Return True
     End Function
 
