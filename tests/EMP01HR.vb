@@ -87,6 +87,18 @@ Public Class EMP01HR
     End Sub
 
     <Fact>
+    Public Sub ReminderOpenedShowsTheEmployeesContract()
+        Dim screen As Form = Open("uiMstEmployeeReminder")
+        Click(screen, "tbtnLoad")
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 1
+        Application.DoEvents()
+        Assert.Equal("E0001", CType(Member(screen, "obj_Employeereminder_id"), TextBox).Text.Trim)
+        Assert.Equal(Query("SELECT employee_name FROM master_employee WHERE employee_id = ?", "E0001").Rows(0)(0), CType(Member(screen, "obj_Employee_id"), TextBox).Text)
+        Assert.NotEqual("", CType(Member(screen, "obj_reminder_enddate"), TextBox).Text)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub ExitIsEnteredWithAssetsSavedListedOpenedAndDeleted()
         Dim screen As Form = Open("uiMstEmployeeExit")
         OnDialogs(Pick("DgvEmployee", "employee_id", "E0002"))

@@ -516,11 +516,11 @@ Public Class uiMstEmployeeReminder
     End Function
 
     Private Function uiMstEmployeereminder_OpenRowMaster(ByVal Employeereminder_id As String, ByVal dbConn As OleDbConnection) As Boolean
-        Dim Result As Boolean
-
-        Return Result
-
-
+        tbl_MstEmployeereminder_Temp.Clear()
+        DataFill(tbl_MstEmployeereminder_Temp, "emp_MstEmployeeContract_SelectReminder", "employee_id = '" & Replace(Employeereminder_id, "'", "''") & "'", "")
+        tbl_MstEmployeereminder_Temp.AcceptChanges()
+        tbl_MstEmployeereminder_Temp_Size = clsUtil.GetDataTableSize(tbl_MstEmployeereminder_Temp)
+        Return True
     End Function
 #End Region
 
@@ -859,6 +859,7 @@ Public Class uiMstEmployeeReminder
         End If
 
         InitLayoutUI()
+        BindingStart()
 
         ' This gives the temp table a baseline row and size before the first confirmation check.
         uiMstEmployeereminder_NewData()
