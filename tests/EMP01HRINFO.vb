@@ -193,4 +193,54 @@ Public Class EMP01HRINFO
         Assert.Equal(IO.File.ReadAllBytes(photo), IO.File.ReadAllBytes(stored))
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub NewEmployeeStaysShownAndListedAfterSave()
+        Dim screen As Form = Open("uiMstEmployee")
+        Click(screen, "tbtnLoad")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Employee_name", Sub(c) c.Text = "Maya Anggraini")
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim id As String = Query("SELECT max(employee_id) FROM master_employee WHERE employee_name = ?", "Maya Anggraini").Rows(0)(0).ToString.Trim
+        Assert.Equal("Maya Anggraini", Text(screen, "obj_Employee_name"))
+        Assert.Equal(id, CStr(Grid(screen).CurrentRow.Cells("employee_id").Value).Trim)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Query("SELECT 1 FROM master_employee WHERE employee_id = ?", id).Rows.Count)
+        Assert.Equal(1, Query("SELECT 1 FROM master_employee WHERE employee_id = ?", "E0001").Rows.Count)
+        screen.Close()
+    End Sub
+
+    ''' <summary>A new employee's photo, place of birth and race are picked with the screen's buttons; Save stores the ids and uploads the photo.</summary>
+    <Fact>
+    Public Sub PickedPhotoPlaceOfBirthAndRaceAreSaved()
+        Dim photo As String = IO.Path.Combine(IO.Path.GetTempPath(), "emp021-picked.png")
+        Using bmp As New Drawing.Bitmap(5, 3) : bmp.Save(photo, Drawing.Imaging.ImageFormat.Png) : End Using
+        Dim screen As Form = Open("uiMstEmployee")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Employee_name", Sub(c) c.Text = "Nanda Pratama")
+        CType(Member(screen, "ftabDataDetil"), TabControl).SelectedTab = CType(Member(screen, "ftabDataDetil_Personal"), TabPage)
+        Assert.All({"btn_placeofbirth", "btn_race", "btnPhoto"}, Sub(b) Assert.True(CType(Member(screen, b), Button).Visible))
+        OnDialogs(Pick("DgvPlaceofBirth", "placeofbirth_id", "BDG"))
+        CType(Member(screen, "btn_placeofbirth"), Button).PerformClick()
+        OnDialogs(Pick("DgvRace", "race_id", "2"))
+        CType(Member(screen, "btn_race"), Button).PerformClick()
+        OnDialogs(Sub(f)
+                      Dim dlg As Object = f.GetType.GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                      Dim field = Function(n As String) GetType(FileDialog).GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlg)
+                      CType(field("fileNameComboBox"), ComboBox).Text = photo
+                      CType(field("openSaveButton"), Button).PerformClick()
+                  End Sub)
+        CType(Member(screen, "btnPhoto"), Button).PerformClick()
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim saved As DataRow = Query("SELECT employee_id, employee_placeofbirthid, race_id FROM master_employee WHERE employee_name = ? ORDER BY employee_id DESC", "Nanda Pratama").Rows(0)
+        Dim stored As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "WebServices", "bin", "Image", saved(0).ToString.Trim & ".png")
+        Assert.Equal(IO.File.ReadAllBytes(photo), IO.File.ReadAllBytes(stored))
+        Assert.Equal("BDG 2", saved(1).ToString.Trim & " " & saved(2).ToString.Trim)
+        Assert.Equal("Bandung", Text(screen, "obj_Employee_placeofbirthname"))
+        screen.Close()
+    End Sub
 End Class

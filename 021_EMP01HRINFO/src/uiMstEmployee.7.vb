@@ -227,6 +227,19 @@ Partial Public Class uiMstEmployee
                     Me.tbl_MstEmployee_Temp.Clear()
                     Me.tbl_MstEmployee_Temp.Load(objDs.Tables("tbl_MstEmployee_Temp").CreateDataReader())
                     KeyValue = tbl_MstEmployee_Temp.Rows(0)("employee_id")
+                    ' The saved record stands in the list as the list shows it: a new one is added and
+                    ' made current, so the reopen below (and a Delete) finds it.
+                    Dim criteria As String = "employee_id = '" & Replace(CStr(KeyValue), "'", "''") & "'"
+                    Dim saved As DataTable = tbl_MstEmployee.Clone
+                    DataFill(saved, "empMstEmployee_SelectWS", criteria, _CHANNEL)
+                    Dim listed() As DataRow = tbl_MstEmployee.Select(criteria)
+                    If listed.Length = 0 Then
+                        tbl_MstEmployee.ImportRow(saved.Rows(0))
+                        DgvMstEmployee.CurrentCell = DgvMstEmployee(1, DgvMstEmployee.Rows.Count - 1)
+                    Else
+                        listed(0).ItemArray = saved.Rows(0).ItemArray
+                    End If
+                    tbl_MstEmployee.AcceptChanges()
                 End If
                 Me.tbl_MstEmployee_Temp.AcceptChanges()
                 For i = 0 To details.Length - 1

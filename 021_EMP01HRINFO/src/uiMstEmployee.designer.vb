@@ -796,7 +796,6 @@ Partial Class uiMstEmployee
         Me.btn_race.TabIndex = 27
         Me.btn_race.Text = "..."
         Me.btn_race.UseVisualStyleBackColor = True
-        Me.btn_race.Visible = False
         '
         'btn_placeofbirth
         '
@@ -806,7 +805,6 @@ Partial Class uiMstEmployee
         Me.btn_placeofbirth.TabIndex = 26
         Me.btn_placeofbirth.Text = "..."
         Me.btn_placeofbirth.UseVisualStyleBackColor = True
-        Me.btn_placeofbirth.Visible = False
         '
         'obj_Employee_placeofbirthid
         '
@@ -1511,7 +1509,6 @@ Partial Class uiMstEmployee
         Me.btnPhoto.TabIndex = 16
         Me.btnPhoto.Text = "Browse"
         Me.btnPhoto.UseVisualStyleBackColor = True
-        Me.btnPhoto.Visible = False
         '
         'Label1
         '
