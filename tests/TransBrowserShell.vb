@@ -6,6 +6,7 @@ Public Class TransBrowserShell
     ''' <summary>Opens the shell as TransBrowser.exe does, with a program named at start.</summary>
     Private Shared Function StartShell(ByVal program As String) As TransBrowser.frmBrowser
         Dim shell As New TransBrowser.frmBrowser With {.StartProgram = program}
+        Answer()
         shell.Show()
         Application.DoEvents()
         Return shell
@@ -45,10 +46,13 @@ Public Class TransBrowserShell
 
     <Fact>
     Public Sub LeavingAHostedScreenWithChangesAsksToSaveThem()
-        Dim shell As TransBrowser.frmBrowser = StartShell("uiTrnOvertime")
+        Dim shell As TransBrowser.frmBrowser = StartShell("uiTrnAbsenceSearch")
         Dim screen As Form = Hosted(shell)
+        Dim first As New Date(Now.Year, Now.Month, 1)
+        CType(Member(screen, "obj_Start_Date"), DateTimePicker).Value = first
+        CType(Member(screen, "obj_end_date"), DateTimePicker).Value = first.AddMonths(1).AddDays(-1)
         Click(screen, "tbtnLoad")
-        Dim list As DataGridView = CType(Member(screen, "DgvMstEmployee"), DataGridView)
+        Dim list As DataGridView = CType(Member(screen, "DgvMstAbsence"), DataGridView)
         list.CurrentCell = list.Item(1, 0)
         CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 1
         Click(screen, "tbtnRowAdd")
