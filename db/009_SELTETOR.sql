@@ -76,15 +76,6 @@ CREATE OR REPLACE FUNCTION ms_MstBranch_Select(criteria text) RETURNS SETOF mast
 BEGIN
     RETURN QUERY EXECUTE 'SELECT * FROM master_branch' || CASE WHEN coalesce(criteria, '') <> '' THEN ' WHERE ' || criteria ELSE '' END || ' ORDER BY branch_id';
 END $$;
-CREATE OR REPLACE FUNCTION ms_MstBranch_Insert(p_branch_id bpchar, p_branch_name varchar, p_branch_address varchar, p_branch_city varchar, p_branch_telp varchar, p_branch_type varchar, p_branch_extid varchar, p_branch_isdisabled boolean) RETURNS SETOF master_branch LANGUAGE sql AS $$
-    INSERT INTO master_branch (branch_id, branch_name, branch_address, branch_city, branch_telp, branch_type, branch_extid, branch_isdisabled) VALUES (p_branch_id, p_branch_name, p_branch_address, p_branch_city, p_branch_telp, p_branch_type, p_branch_extid, p_branch_isdisabled) RETURNING *;
-$$;
-CREATE OR REPLACE FUNCTION ms_MstBranch_Update(p_branch_id bpchar, p_branch_name varchar, p_branch_address varchar, p_branch_city varchar, p_branch_telp varchar, p_branch_type varchar, p_branch_extid varchar, p_branch_isdisabled boolean) RETURNS SETOF master_branch LANGUAGE sql AS $$
-    UPDATE master_branch SET branch_name = p_branch_name, branch_address = p_branch_address, branch_city = p_branch_city, branch_telp = p_branch_telp, branch_type = p_branch_type, branch_extid = p_branch_extid, branch_isdisabled = p_branch_isdisabled WHERE branch_id = p_branch_id RETURNING *;
-$$;
-CREATE OR REPLACE FUNCTION ms_MstBranch_Delete(p_branch_id bpchar, p_branch_name varchar, p_branch_address varchar, p_branch_city varchar, p_branch_telp varchar, p_branch_type varchar, p_branch_extid varchar, p_branch_isdisabled boolean) RETURNS void LANGUAGE sql AS $$
-    DELETE FROM master_branch WHERE branch_id = p_branch_id;
-$$;
 CREATE OR REPLACE FUNCTION ms_MstChannel_Select(criteria text) RETURNS SETOF master_channel LANGUAGE plpgsql AS $$
 BEGIN
     RETURN QUERY EXECUTE 'SELECT * FROM master_channel' || CASE WHEN coalesce(criteria, '') <> '' THEN ' WHERE ' || criteria ELSE '' END || ' ORDER BY channel_id';
@@ -128,15 +119,6 @@ CREATE OR REPLACE FUNCTION ms_MstRegion_Select(criteria text) RETURNS SETOF mast
 BEGIN
     RETURN QUERY EXECUTE 'SELECT * FROM master_region' || CASE WHEN coalesce(criteria, '') <> '' THEN ' WHERE ' || criteria ELSE '' END || ' ORDER BY region_id';
 END $$;
-CREATE OR REPLACE FUNCTION ms_MstRegion_Insert(p_region_id bpchar, p_region_name varchar, p_region_isdisabled boolean) RETURNS SETOF master_region LANGUAGE sql AS $$
-    INSERT INTO master_region (region_id, region_name, region_isdisabled) VALUES (p_region_id, p_region_name, p_region_isdisabled) RETURNING *;
-$$;
-CREATE OR REPLACE FUNCTION ms_MstRegion_Update(p_region_id bpchar, p_region_name varchar, p_region_isdisabled boolean) RETURNS SETOF master_region LANGUAGE sql AS $$
-    UPDATE master_region SET region_name = p_region_name, region_isdisabled = p_region_isdisabled WHERE region_id = p_region_id RETURNING *;
-$$;
-CREATE OR REPLACE FUNCTION ms_MstRegion_Delete(p_region_id bpchar, p_region_name varchar, p_region_isdisabled boolean) RETURNS void LANGUAGE sql AS $$
-    DELETE FROM master_region WHERE region_id = p_region_id;
-$$;
 CREATE OR REPLACE FUNCTION ms_MstRekanantype_Select(criteria text) RETURNS SETOF master_rekanantype LANGUAGE plpgsql AS $$
 BEGIN
     RETURN QUERY EXECUTE 'SELECT * FROM master_rekanantype' || CASE WHEN coalesce(criteria, '') <> '' THEN ' WHERE ' || criteria ELSE '' END || ' ORDER BY rekanantype_id';
@@ -167,15 +149,6 @@ CREATE OR REPLACE FUNCTION ms_MstStrukturunit_Select(criteria text) RETURNS SETO
 BEGIN
     RETURN QUERY EXECUTE 'SELECT * FROM master_strukturunit' || CASE WHEN coalesce(criteria, '') <> '' THEN ' WHERE ' || criteria ELSE '' END || ' ORDER BY strukturunit_id';
 END $$;
-CREATE OR REPLACE FUNCTION ms_MstStrukturunit_Insert(p_strukturunit_id bpchar, p_strukturunit_name varchar, p_strukturunit_nameshort varchar, p_strukturunit_namereport varchar, p_strukturunit_pic bpchar, p_strukturunit_parent bpchar, p_strukturunit_path varchar, p_strukturunit_isgroup boolean, p_strukturunit_isdisabled boolean, p_strukturlevel_id bpchar, p_costcenter_id bpchar) RETURNS SETOF master_strukturunit LANGUAGE sql AS $$
-    INSERT INTO master_strukturunit (strukturunit_id, strukturunit_name, strukturunit_nameshort, strukturunit_namereport, strukturunit_pic, strukturunit_parent, strukturunit_path, strukturunit_isgroup, strukturunit_isdisabled, strukturlevel_id, costcenter_id) VALUES (p_strukturunit_id, p_strukturunit_name, p_strukturunit_nameshort, p_strukturunit_namereport, p_strukturunit_pic, p_strukturunit_parent, p_strukturunit_path, p_strukturunit_isgroup, p_strukturunit_isdisabled, p_strukturlevel_id, p_costcenter_id) RETURNING *;
-$$;
-CREATE OR REPLACE FUNCTION ms_MstStrukturunit_Update(p_strukturunit_id bpchar, p_strukturunit_name varchar, p_strukturunit_nameshort varchar, p_strukturunit_namereport varchar, p_strukturunit_pic bpchar, p_strukturunit_parent bpchar, p_strukturunit_path varchar, p_strukturunit_isgroup boolean, p_strukturunit_isdisabled boolean, p_strukturlevel_id bpchar, p_costcenter_id bpchar) RETURNS SETOF master_strukturunit LANGUAGE sql AS $$
-    UPDATE master_strukturunit SET strukturunit_name = p_strukturunit_name, strukturunit_nameshort = p_strukturunit_nameshort, strukturunit_namereport = p_strukturunit_namereport, strukturunit_pic = p_strukturunit_pic, strukturunit_parent = p_strukturunit_parent, strukturunit_path = p_strukturunit_path, strukturunit_isgroup = p_strukturunit_isgroup, strukturunit_isdisabled = p_strukturunit_isdisabled, strukturlevel_id = p_strukturlevel_id, costcenter_id = p_costcenter_id WHERE strukturunit_id = p_strukturunit_id RETURNING *;
-$$;
-CREATE OR REPLACE FUNCTION ms_MstStrukturunit_Delete(p_strukturunit_id bpchar, p_strukturunit_name varchar, p_strukturunit_nameshort varchar, p_strukturunit_namereport varchar, p_strukturunit_parent bpchar, p_strukturunit_path varchar, p_strukturunit_isgroup boolean, p_strukturunit_isdisabled boolean, p_strukturlevel_id bpchar, p_costcenter_id bpchar) RETURNS void LANGUAGE sql AS $$
-    DELETE FROM master_strukturunit WHERE strukturunit_id = p_strukturunit_id;
-$$;
 CREATE OR REPLACE FUNCTION ms_MstSub1_Select(criteria text) RETURNS SETOF master_sub1 LANGUAGE plpgsql AS $$
 BEGIN
     RETURN QUERY EXECUTE 'SELECT * FROM master_sub1' || CASE WHEN coalesce(criteria, '') <> '' THEN ' WHERE ' || criteria ELSE '' END || ' ORDER BY sub1_id';
@@ -245,14 +218,11 @@ WHERE NOT EXISTS (SELECT 1 FROM master_group WHERE group_name = 'Staff');
 INSERT INTO master_userregion VALUES ('admin', 'R01', true) ON CONFLICT DO NOTHING;
 
 INSERT INTO master_program (program_title, program_ns, program_dll, program_instance, program_parameter)
-VALUES ('Master Branch', 'SELTETOR', 'SELTETOR.dll', 'uiMstBranch', ''),
-       ('Master Channel', 'SELTETOR', 'SELTETOR.dll', 'uiMstChannel', ''),
+VALUES ('Master Channel', 'SELTETOR', 'SELTETOR.dll', 'uiMstChannel', ''),
        ('Master Cost Center', 'SELTETOR', 'SELTETOR.dll', 'uiMstCostcenter', ''),
        ('Master Currency', 'SELTETOR', 'SELTETOR.dll', 'uiMstCurrency', ''),
-       ('Master Region', 'SELTETOR', 'SELTETOR.dll', 'uiMstRegion', ''),
        ('Master Rekanan Type', 'SELTETOR', 'SELTETOR.dll', 'uiMstRekanantype', ''),
        ('Master Struktur Level', 'SELTETOR', 'SELTETOR.dll', 'uiMstStrukturlevel', ''),
-       ('Master Struktur Unit', 'SELTETOR', 'SELTETOR.dll', 'uiMstStrukturunit', ''),
        ('Master Sub 1', 'SELTETOR', 'SELTETOR.dll', 'uiMstSub1', ''),
        ('Master Sub 2', 'SELTETOR', 'SELTETOR.dll', 'uiMstSub2', ''),
        ('Master Rekanan', 'SELTETOR', 'SELTETOR.dll', 'uiMstRekanan', 'CHANNEL=HO;FORMMODE=ENTRY'),

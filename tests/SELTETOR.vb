@@ -28,16 +28,13 @@ Public Class SELTETOR
         Return Query("SELECT * FROM " & table & " WHERE " & where, args).Rows.Count
     End Function
 
-    ''' <summary>The ten OleDb masters: list, new + save, delete of the saved record.</summary>
+    ''' <summary>The seven OleDb masters: list, new + save, delete of the saved record.</summary>
     <Theory>
-    <InlineData("Branch")>
     <InlineData("Channel")>
     <InlineData("Costcenter")>
     <InlineData("Currency")>
-    <InlineData("Region")>
     <InlineData("Rekanantype")>
     <InlineData("Strukturlevel")>
-    <InlineData("Strukturunit")>
     <InlineData("Sub1")>
     <InlineData("Sub2")>
     Public Sub MasterRecordIsListedSavedAndDeleted(ByVal x As String)
@@ -48,7 +45,6 @@ Public Class SELTETOR
         Click(screen, "tbtnNew")
         Type(screen, "obj_" & x & "_id", "T9")
         Type(screen, "obj_" & x & "_name", "Test " & x)
-        If x = "Branch" Then Type(screen, "obj_Branch_type", "Cabang")
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal(1, Rows(table, x & "_id = ? AND " & x & "_name = ?", "T9", "Test " & x))
@@ -64,14 +60,11 @@ Public Class SELTETOR
 
     ''' <summary>Moving off an edited record asks; Yes saves it and moves on.</summary>
     <Theory>
-    <InlineData("Branch")>
     <InlineData("Channel")>
     <InlineData("Costcenter")>
     <InlineData("Currency")>
-    <InlineData("Region")>
     <InlineData("Rekanantype")>
     <InlineData("Strukturlevel")>
-    <InlineData("Strukturunit")>
     <InlineData("Sub1")>
     <InlineData("Sub2")>
     Public Sub EditedMasterIsSavedOnMoveWhenAnsweredYes(ByVal x As String)
@@ -86,18 +79,6 @@ Public Class SELTETOR
         Click(screen, "tbtnPrev")
         Assert.Equal(1, Rows("master_" & x.ToLower, x & "_id = ? AND " & x & "_name = ?", id, "Moved " & x))
         Assert.Equal(CStr(g.Rows(last - 1).Cells(x.ToLower & "_id").Value).Trim, CType(Member(screen, "obj_" & x & "_id"), TextBox).Text.Trim)
-        screen.Close()
-    End Sub
-
-    <Fact>
-    Public Sub BranchWithoutTypeIsRefused()
-        Dim screen As Form = Open("uiMstBranch")
-        Click(screen, "tbtnNew")
-        Type(screen, "obj_Branch_id", "T8")
-        Answer()
-        Click(screen, "tbtnSave")
-        Assert.Contains("Branch Type Belum diisi!", Messages)
-        Assert.Equal(0, Rows("master_branch", "branch_id = ?", "T8"))
         screen.Close()
     End Sub
 
