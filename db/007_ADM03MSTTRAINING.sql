@@ -1,7 +1,7 @@
--- Part 007_ADM03MSTTRAINING: salary component (uiMstComponent, also 028's), group schema
--- (uiMstGroupSchema) and training type (uiMstTraining) masters.
+-- Part 007_ADM03MSTTRAINING: group schema (uiMstGroupSchema); the salary components of 028's
+-- uiMstComponent and the training types of 006's uiMstTraining (the screens built of the two).
 
--- Salary components: master_component is in 000_core.sql; 028's screen also keeps these.
+-- Salary components (028's uiMstComponent): master_component is in 000_core.sql.
 ALTER TABLE master_component ADD COLUMN IF NOT EXISTS component_isdaily boolean DEFAULT false;
 ALTER TABLE master_component ADD COLUMN IF NOT EXISTS component_isprint boolean DEFAULT false;
 ALTER TABLE master_component ADD COLUMN IF NOT EXISTS rowid varchar DEFAULT gen_random_uuid()::varchar;
@@ -75,7 +75,7 @@ INSERT INTO master_groupschemadetil (groupschema_id, component_id, groupschemade
 SELECT g, c, a FROM (VALUES ('1', '1', 4000000), ('1', '3', 500000), ('2', '1', 9000000), ('2', '2', 2500000)) AS seed (g, c, a)
 WHERE NOT EXISTS (SELECT 1 FROM master_groupschemadetil);
 
--- Training types (also 006's uiMstTraining).
+-- Training types (006's uiMstTraining).
 CREATE SEQUENCE IF NOT EXISTS master_trainingtype_seq;
 CREATE TABLE IF NOT EXISTS master_trainingtype (
     trainingtype_id varchar PRIMARY KEY DEFAULT nextval('master_trainingtype_seq')::varchar,
@@ -87,13 +87,6 @@ CREATE TABLE IF NOT EXISTS master_trainingtype (
     trainingtype_modifyby varchar,
     trainingtype_modifydate datetime
 );
-CREATE OR REPLACE VIEW gcMstTraining_SelectWS AS
-    SELECT * FROM master_trainingtype ORDER BY trainingtype_id;
-CREATE OR REPLACE FUNCTION emp_MstTrainingtype_Select(criteria text) RETURNS SETOF master_trainingtype
-    LANGUAGE plpgsql STABLE AS $$
-BEGIN
-    RETURN QUERY EXECUTE 'SELECT * FROM master_trainingtype WHERE ' || coalesce(nullif(criteria, ''), 'true');
-END $$;
 CREATE OR REPLACE FUNCTION emp_MstTrainingtype_Insert(p_id varchar, p_name varchar, p_description varchar, p_category varchar,
         p_createby varchar, p_createdate datetime, p_modifyby varchar, p_modifydate datetime)
     RETURNS SETOF master_trainingtype LANGUAGE sql AS $$
@@ -115,6 +108,4 @@ INSERT INTO master_trainingtype VALUES
 ON CONFLICT DO NOTHING;
 
 INSERT INTO master_program (program_title, program_ns, program_dll, program_instance, program_parameter) VALUES
-    ('Master Component', 'ADM03MSTTRAINING', 'ADM03MSTTRAINING.dll', 'uiMstComponent', 'Company=C01;CHANNEL=HR'),
-    ('Master Group Schema', 'ADM03MSTTRAINING', 'ADM03MSTTRAINING.dll', 'uiMstGroupSchema', 'Company=C01;CHANNEL=HR'),
-    ('Master Training Type', 'ADM03MSTTRAINING', 'ADM03MSTTRAINING.dll', 'uiMstTraining', 'Company=C01;CHANNEL=HR');
+    ('Master Group Schema', 'ADM03MSTTRAINING', 'ADM03MSTTRAINING.dll', 'uiMstGroupSchema', 'Company=C01;CHANNEL=HR');

@@ -10,7 +10,7 @@ Public Class ADM03MSTPKWT
         Return Query("SELECT * FROM master_umr WHERE umr_city = ?", city)
     End Function
 
-    ' This part's program row of the screen (007 and 028 seed a uiMstTraining too), opened by its id.
+    ' This part's program row of the screen (028 seeds another uiMstTraining), opened by its id.
     Private Shared Function Open(ByVal program As String) As Form
         Return Ui.Open(Query("SELECT program_id FROM master_program WHERE program_ns = 'ADM03MSTPKWT' AND program_instance = ?", program).Rows(0)(0).ToString)
     End Function
@@ -107,6 +107,7 @@ Public Class ADM03MSTPKWT
     <InlineData("uiMstRace", "obj_Race_name", "master_race", "race_name")>
     <InlineData("uiMstShift", "obj_Shift_Name", "master_shift", "shift_name")>
     <InlineData("uiMstThr", "obj_Thr_religion", "master_thr", "thr_religion")>
+    <InlineData("uiMstTraining", "obj_Trainingtype_name", "master_trainingtype", "trainingtype_name")>
     <InlineData("uiMstUmr", "obj_Umr_city", "master_umr", "umr_city")>
     <InlineData("uiMstPkwt", "obj_Employee_id", "master_employeepkwt", "employee_id")>
     Public Sub MoveAwayYesSavesTheRecord(ByVal program As String, ByVal field As String, ByVal table As String, ByVal column As String)

@@ -1,8 +1,8 @@
 Imports Xunit
 
-''' <summary>007_ADM03MSTTRAINING: salary component, group schema and training type masters.</summary>
+''' <summary>007_ADM03MSTTRAINING: the group schema master (its component and training type screens are 028's and 006's).</summary>
 Public Class ADM03MSTTRAINING
-    ''' <summary>Opens a screen of the part ns (by program id: 007 and 028 share screen names) with its list loaded.</summary>
+    ''' <summary>Opens a screen of the part ns (by program id: 006 and 028 both hold a uiMstTraining) with its list loaded.</summary>
     Friend Shared Function OpenList(ByVal ns As String, ByVal instance As String) As Form
         Dim screen As Form = Open(Query("SELECT program_id FROM master_program WHERE program_ns = ? AND program_instance = ?", ns, instance).Rows(0)(0).ToString)
         Click(screen, "tbtnLoad")
@@ -35,56 +35,9 @@ Public Class ADM03MSTTRAINING
     End Function
 
     <Fact>
-    Public Sub ComponentListPagesAndSearchesByName()
-        Dim total As Integer = Count("master_component")
-        Dim screen As Form = OpenList("ADM03MSTTRAINING", "uiMstComponent")
-        Dim grid As DataGridView = CType(Member(screen, "DgvMstComponent"), DataGridView)
-        Assert.Equal(Math.Min(total, 10), grid.Rows.Count)
-        Click(screen, "bnMoveNextItem")
-        Assert.Equal(total - 10, grid.Rows.Count)
-        CType(Member(screen, "chkCategories"), CheckBox).Checked = True
-        CType(Member(screen, "cboCategories"), ComboBox).SelectedItem = "DESCRIPTION"
-        CType(Member(screen, "txtSearchID"), TextBox).Text = "Lembur"
-        Click(screen, "bnMoveFirstItem")
-        Assert.Equal("Lembur", grid.Rows.Cast(Of DataGridViewRow).Single.Cells("component_name").Value)
-        screen.Close()
-    End Sub
-
-    <Fact>
-    Public Sub ComponentNewIsSavedEditedOnMoveAndDeleted()
-        Dim screen As Form = OpenList("ADM03MSTTRAINING", "uiMstComponent")
-        Click(screen, "tbtnNew")
-        Enter(screen, "obj_Component_name", Sub(c) c.Text = "Tunjangan Pulsa")
-        Enter(screen, "obj_Component_istax", Sub(c) CType(c, CheckBox).Checked = True)
-        Answer()
-        Click(screen, "tbtnSave")
-        Assert.Equal("Data Saved", Messages.Single)
-        Dim id As String = Text(screen, "obj_Component_id")
-        Assert.True(CBool(Query("SELECT component_istax FROM master_component WHERE component_id = ?", id).Rows(0)(0)))
-        ' Edited, then moved with Yes: saved through gcMstComponent_Update.
-        Enter(screen, "obj_Component_name", Sub(c) c.Text = "Tunjangan Internet")
-        Answer(DialogResult.Yes)
-        Click(screen, "tbtnFirst")
-        Assert.Equal(1, Count("master_component WHERE component_id = ? AND component_name = 'Tunjangan Internet'", id))
-        Assert.NotEqual(id, Text(screen, "obj_Component_id"))
-        Click(screen, "tbtnLast")
-        Assert.Equal(id, Text(screen, "obj_Component_id"))
-        Answer(DialogResult.No)
-        Click(screen, "tbtnDel")
-        Assert.Equal(1, Count("master_component WHERE component_id = ?", id))
-        Answer(DialogResult.Yes)
-        Click(screen, "tbtnDel")
-        Assert.Equal(0, Count("master_component WHERE component_id = ?", id))
-        screen.Close()
-    End Sub
-
-    <Fact>
-    Public Sub GroupSchemaAndTrainingTypeListsSearch()
+    Public Sub GroupSchemaListSearches()
         Dim screen As Form = OpenList("ADM03MSTTRAINING", "uiMstGroupSchema")
         Assert.Equal({"2"}, Search(screen, "ID", "2", "tbl_MstGroupSchema", "groupschema_id"))
-        screen.Close()
-        screen = OpenList("ADM03MSTTRAINING", "uiMstTraining")
-        Assert.Equal({"T03"}, Search(screen, "DESCRIPTION", "manajerial", "tbl_MstTrainingtype", "trainingtype_id"))
         screen.Close()
     End Sub
 
@@ -135,26 +88,4 @@ Public Class ADM03MSTTRAINING
         screen.Close()
     End Sub
 
-    <Fact>
-    Public Sub TrainingTypeIsSavedEditedOnMoveAndDeleted()
-        Dim screen As Form = OpenList("ADM03MSTTRAINING", "uiMstTraining")
-        Click(screen, "tbtnNew")
-        Enter(screen, "obj_Trainingtype_id", Sub(c) c.Text = "T09")
-        Enter(screen, "obj_Trainingtype_name", Sub(c) c.Text = "Bahasa")
-        Answer()
-        Click(screen, "tbtnSave")
-        Assert.Equal("Data Saved", Messages.Single)
-        Assert.Equal("admin", Query("SELECT trainingtype_createby FROM master_trainingtype WHERE trainingtype_id = 'T09'").Rows(0)(0))
-        Enter(screen, "obj_Trainingtype_category", Sub(c) c.Text = "Umum")
-        Answer(DialogResult.Yes)
-        Click(screen, "tbtnFirst")
-        Assert.Equal(1, Count("master_trainingtype WHERE trainingtype_id = 'T09' AND trainingtype_category = 'Umum'"))
-        Assert.Equal("T01", Text(screen, "obj_Trainingtype_id"))
-        Dim grid As DataGridView = CType(Member(screen, "DgvMstTraining"), DataGridView)
-        OpenRecord(screen, "DgvMstTraining", "DgvMstPkp_CellDoubleClick", grid.Rows.Count - 1)
-        Answer(DialogResult.Yes)
-        Click(screen, "tbtnDel")
-        Assert.Equal(0, Count("master_trainingtype WHERE trainingtype_id = 'T09'"))
-        screen.Close()
-    End Sub
 End Class

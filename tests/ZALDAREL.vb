@@ -27,9 +27,18 @@ Public Class ZALDAREL
     End Sub
 
     <Fact>
-    Public Sub ComponentListSearchesByName()
+    Public Sub ComponentListPagesAndSearchesByName()
+        Dim total As Integer = CInt(Query("SELECT count(*) FROM master_component").Rows(0)(0))
         Dim screen As Form = OpenList("ZALDAREL", "uiMstComponent")
-        Assert.Equal({"Insentif"}, Search(screen, "NAME", "Insentif", "tbl_MstComponent", "component_name"))
+        Dim grid As DataGridView = CType(Member(screen, "DgvMstComponent"), DataGridView)
+        Assert.Equal(Math.Min(total, 10), grid.Rows.Count)
+        Click(screen, "bnMoveNextItem")
+        Assert.Equal(total - 10, grid.Rows.Count)
+        CType(Member(screen, "chkCategories"), CheckBox).Checked = True
+        CType(Member(screen, "cboCategories"), ComboBox).SelectedItem = "DESCRIPTION"
+        CType(Member(screen, "txtSearchID"), TextBox).Text = "Lembur"
+        Click(screen, "bnMoveFirstItem")
+        Assert.Equal("Lembur", grid.Rows.Cast(Of DataGridViewRow).Single.Cells("component_name").Value)
         screen.Close()
     End Sub
 
