@@ -109,8 +109,7 @@ WHERE NOT EXISTS (SELECT 1 FROM transaksi_payrollhistory);
 
 INSERT INTO master_program (program_title, program_ns, program_dll, program_instance, program_parameter)
 SELECT t, 'HRDSLIPRPTWS', 'HRDSLIPRPTWS.dll', i, 'Company=C01;CHANNEL=HO'
-FROM (VALUES ('Slip Gaji', 'uiRptSlipGajiJt'), ('Rekap Gaji Department', 'uiRptRekapGaji'),
-             ('Rekap Gaji Department / Unit', 'uiRptRekapGajiAll'), ('Rekap Gaji per Department', 'uiRptRekapDeptHO'),
+FROM (VALUES ('Rekap Gaji Department', 'uiRptRekapGaji'), ('Rekap Gaji per Department', 'uiRptRekapDeptHO'),
              ('Rekap Gaji per Office', 'uiRptRekapOffice'), ('Rekap Gaji per Outlet', 'uiRptRekapOutlet'),
              ('Rekap Gaji Complete', 'uiRptRekapComplete'), ('Summary Head Office', 'uiRptRekapHOComplete'),
              ('Summary Office', 'uiRptRekapOfficeComplete'), ('Summary Outlet', 'uiRptRekapOutletComplete')) AS p (t, i);

@@ -58,7 +58,7 @@ SELECT e, 2024, m, r, g, 250000 * m, 440000, 220000, t, 100000, 50000, g * 0.02,
 FROM (VALUES ('E0001', '1230001001', 6000000, 500000, 50000), ('E0002', '1230001002', 9000000, 1500000, 225000))
      AS seed (e, r, g, t, p), generate_series(1, 2) AS m
 ON CONFLICT DO NOTHING;
--- January of this year too (020's recap screens open on it).
+-- January of this year too.
 INSERT INTO payroll_recap (employee_id, payroll_year, payroll_month, gaji_pokok, take_home_pay)
 SELECT e, extract(year FROM now())::int, 1, g, g FROM (VALUES ('E0001', 5000000), ('E0002', 9000000)) AS seed (e, g)
 ON CONFLICT DO NOTHING;

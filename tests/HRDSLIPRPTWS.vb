@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports Xunit
 
-''' <summary>020_HRDSLIPRPTWS (+ 022's proxy): pay slips and salary recaps of the posted January.</summary>
+''' <summary>020_HRDSLIPRPTWS (+ 022's proxy): salary recaps of the posted January.</summary>
 Public Class HRDSLIPRPTWS
     Private Shared Sub Pick(ByVal screen As Form, ByVal name As String, ByVal value As Object)
         Dim c As ComboBox = CType(Member(screen, name), ComboBox)
@@ -47,20 +47,6 @@ Public Class HRDSLIPRPTWS
     End Function
 
     <Fact>
-    Public Sub PaySlipShowsTheDivisionsLinesOrTheNiksAlone()
-        Dim screen As Form = Nothing
-        Dim rows As IList = Report("uiRptSlipGajiJt", screen, "obj_division_id", "DIV1")
-        Assert.Equal({"2015.001"}, Values(rows, "employee_personalid").Distinct)
-        Assert.Contains("5000000", Values(rows, "component_amount").Select(Function(v) CDec(v).ToString("0")))
-        Pick(screen, "obj_division_id", "0")
-        CType(Member(screen, "txt_NIK"), TextBox).Text = "2018.002"
-        Click(screen, "tbtnLoad")
-        rows = CType(Member(Member(Member(screen, "ReportViewer1"), "LocalReport"), "DataSources"), IList)(0).Value
-        Assert.Equal({"2018.002"}, Values(rows, "employee_personalid").Distinct)
-        screen.Close()
-    End Sub
-
-    <Fact>
     Public Sub RekapGajiListsTheDepartmentsEmployeesAndExportsThem()
         Dim screen As Form = Open("uiRptRekapGaji")
         Assert.Empty(Export(screen))
@@ -71,19 +57,6 @@ Public Class HRDSLIPRPTWS
         Dim lines As String() = Export(screen)
         Assert.Equal(2, lines.Length)
         Assert.Contains("2015.001", lines(1))
-        screen.Close()
-    End Sub
-
-    <Fact>
-    Public Sub RekapGajiAllListsTheUnitsEmployeesAndExportsThem()
-        Dim screen As Form = Nothing
-        Dim rows As IList = Report("uiRptRekapGajiAll", screen, "obj_department", "DEP2")
-        Invoke(screen, "obj_unit_id_DropDown", Nothing, EventArgs.Empty)
-        Pick(screen, "obj_unit_id", "UNT2")
-        Click(screen, "tbtnLoad")
-        rows = CType(Member(Member(Member(screen, "ReportViewer1"), "LocalReport"), "DataSources"), IList)(0).Value
-        Assert.Equal({"2018.002"}, Values(rows, "employee_personalid"))
-        Assert.Equal(2, Export(screen).Length)
         screen.Close()
     End Sub
 

@@ -1,5 +1,5 @@
 ' Stand-in server side of part 020_HRDSLIPRPTWS (its screens call it through 022's wsSalsummary
-' proxy): the pay slip and salary recap reports, read from the posted salary lines
+' proxy): the salary recap reports, read from the posted salary lines
 ' (db/020_HRDSLIPRPTWS.sql: hrdPayrollhistory_Select per line, hrdPayrollRekap_Employee per employee).
 Imports System.Web.Services
 Imports Npgsql
@@ -25,9 +25,6 @@ Partial Public Class ws
         Return result
     End Function
 
-    ''' <summary>One line per employee and component; criteria (a condition on the line's columns) may be empty.</summary>
-    ' RetrieveReportSlipGaji is 025's (one answer for both parts' payslip screens, on 025's hrdSlipGaji_Select).
-
     ''' <summary>
     ''' The lines with jumlah_employee (the employees of the line's department paid that component);
     ''' criteria may name the employee as b. and the position as i.
@@ -51,9 +48,6 @@ Partial Public Class ws
                               tahun, bulan, department_id)
         Return True
     End Function
-
-    ''' <summary>Per employee of a department and unit ("0" or empty: all).</summary>
-    ' RetrieveReportRekapAll is 033's (one answer for both parts' recap screens).
 
     <WebMethod()>
     Public Function RetrieveReportRekapDept(ByRef dataset As DataSet, ByVal tahun As Integer, ByVal bulan As Integer, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String) As Boolean
