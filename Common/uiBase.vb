@@ -86,6 +86,7 @@ Partial Public Class uiBase
         End While
         If active IsNot Nothing Then WriteChangedValues(active)
         WriteCodeSetValues(Me)
+        WarningMessage = ""
         Select Case CType(sender, ToolStripItem).Name
             Case "tbtnNew" : btnNew_Click()
             Case "tbtnSave" : btnSave_Click()
@@ -106,11 +107,14 @@ Partial Public Class uiBase
             Case "tbtnNext" : btnNext_Click()
             Case "tbtnLast" : btnLast_Click()
         End Select
+        ' A screen that stops an action says why in WarningMessage (a print with no row selected, say).
+        If WarningMessage <> "" Then MsgBox(WarningMessage, MsgBoxStyle.Exclamation)
     End Sub
 
     ''' <summary>
-    ''' Mono's BindingNavigator resets its position and count items on every move click when it
-    ''' has no BindingSource; the screens page with their own handlers, so those roles are cleared.
+    ''' Mono's BindingNavigator resets its position and count items and disables its move items on
+    ''' every click when it has no BindingSource; the screens page with their own handlers, so those
+    ''' roles are cleared. A row header click makes its row the current one, as on .NET.
     ''' Mono's DataGridView also generates the bound table's columns again when a screen clears them
     ''' to lay out its own, so grids stop generating while Load runs; a grid left with no columns
     ''' generates them again afterwards. A screen whose Load removes the selected tab page leaves, under
@@ -138,11 +142,20 @@ Partial Public Class uiBase
         For Each c As Control In parent.Controls
             Dim nav As BindingNavigator = TryCast(c, BindingNavigator)
             If nav IsNot Nothing AndAlso nav.BindingSource Is Nothing Then
+                nav.BeginInit()
                 nav.PositionItem = Nothing
                 nav.CountItem = Nothing
+                nav.MoveFirstItem = Nothing
+                nav.MovePreviousItem = Nothing
+                nav.MoveNextItem = Nothing
+                nav.MoveLastItem = Nothing
+                nav.AddNewItem = Nothing
+                nav.DeleteItem = Nothing
+                nav.EndInit()
             End If
             AddHandler c.DataBindings.CollectionChanged, AddressOf DataBindings_CollectionChanged
             Dim grid As DataGridView = TryCast(c, DataGridView)
+            If grid IsNot Nothing Then AddHandler grid.MouseDown, AddressOf Grid_MouseDown
             If grid IsNot Nothing AndAlso grid.AutoGenerateColumns Then
                 grid.AutoGenerateColumns = False
                 grids.Add(grid)
@@ -151,40 +164,57 @@ Partial Public Class uiBase
         Next
     End Sub
 
+    Private Sub Grid_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Dim grid As DataGridView = CType(sender, DataGridView)
+        Dim hit As DataGridView.HitTestInfo = grid.HitTest(e.X, e.Y)
+        If hit.Type <> DataGridViewHitTestType.RowHeader OrElse hit.RowIndex < 0 OrElse (grid.CurrentCell IsNot Nothing AndAlso grid.CurrentCell.RowIndex = hit.RowIndex) Then Exit Sub
+        Dim row As DataGridViewRow = grid.Rows(hit.RowIndex)
+        grid.CurrentCell = If(grid.CurrentCell Is Nothing, row.Cells.Cast(Of DataGridViewCell).FirstOrDefault(Function(cell) cell.Visible), row.Cells(grid.CurrentCell.ColumnIndex))
+    End Sub
+
     ''' <summary>
-    ''' A disabled text box, or a read-only one on a new record, shows what the code set into it (an
-    ''' employee picked in a dialog, say); .NET's EndCurrentEdit pulls that into the record, Mono's
-    ''' does not, so it is written here.
+    ''' A bound control shows what the code set into it (an employee picked in a dialog, a default
+    ''' region, a password); .NET's EndCurrentEdit pulls every binding into the record, Mono's does
+    ''' not, so each changed value is written here. A box that shows nothing of an empty date or flag
+    ''' (a picker's today, an unticked box), a combo with no item chosen and a control not shown yet
+    ''' change nothing.
     ''' </summary>
     Private Sub WriteCodeSetValues(ByVal parent As Control)
         For Each c As Control In parent.Controls
-            If TypeOf c Is TextBox AndAlso c.DataBindings.Count > 0 AndAlso (Not c.Enabled OrElse (CType(c, TextBox).ReadOnly AndAlso OnNewRecord(c))) Then WriteChangedValues(c)
+            If c.DataBindings.Count > 0 Then WriteChangedValues(c, True)
             WriteCodeSetValues(c)
         Next
     End Sub
 
-    Private Shared Function OnNewRecord(ByVal c As Control) As Boolean
-        Dim m As BindingManagerBase = c.DataBindings(0).BindingManagerBase
-        Dim view As DataRowView = If(m Is Nothing OrElse m.Position < 0 OrElse m.Count = 0, Nothing, TryCast(m.Current, DataRowView))
-        Return view IsNot Nothing AndAlso (view.IsNew OrElse view.Row.RowState = DataRowState.Added)
-    End Function
-
-    Private Sub WriteChangedValues(ByVal c As Control)
+    Private Sub WriteChangedValues(ByVal c As Control, Optional ByVal bySetting As Boolean = False)
         For Each b As Binding In c.DataBindings
-            If b.BindingManagerBase Is Nothing OrElse b.BindingManagerBase.Position < 0 OrElse b.BindingManagerBase.Count = 0 Then Continue For
+            If Not b.IsBinding OrElse b.BindingManagerBase Is Nothing OrElse b.BindingManagerBase.Position < 0 OrElse b.BindingManagerBase.Count = 0 Then Continue For
             Dim view As DataRowView = TryCast(b.BindingManagerBase.Current, DataRowView)
             If view Is Nothing Then Continue For
             Dim data As Object = view(b.BindingMemberInfo.BindingField)
-            Dim shown As String = Convert.ToString(CallByName(c, b.PropertyName, CallType.Get))
-            Dim stored As String = If(b.FormattingEnabled AndAlso b.FormatString <> "" AndAlso TypeOf data Is IFormattable, _
-                                      CType(data, IFormattable).ToString(b.FormatString, Nothing), Convert.ToString(data))
+            Dim value As Object = CallByName(c, b.PropertyName, CallType.Get)
+            If bySetting AndAlso (value Is Nothing OrElse (TypeOf data Is DBNull AndAlso (TypeOf value Is Boolean OrElse TypeOf value Is Date OrElse TypeOf c Is DateTimePicker))) Then Continue For
+            Dim shown As String = Convert.ToString(value)
+            Dim format As String = PickerFormat(b)
+            If format Is Nothing AndAlso b.FormattingEnabled Then format = b.FormatString
+            Dim pushed As Object = If(TypeOf data Is DBNull AndAlso b.NullValue IsNot Nothing, b.NullValue, data)
+            Dim stored As String = If(format <> "" AndAlso TypeOf pushed Is IFormattable, CType(pushed, IFormattable).ToString(format, Nothing), Convert.ToString(pushed))
             ' A value that does not parse stays out of the record, as .NET's binding does.
             Try
-                If shown <> stored Then b.WriteValue()
+                If shown <> stored AndAlso Not Shows(value, data) Then b.WriteValue()
             Catch ex As Exception
             End Try
         Next
     End Sub
+
+    ''' <summary>The control's value stands for the stored one ("1/1/2020" for a date at midnight, "5000" for 5000.00).</summary>
+    Private Shared Function Shows(ByVal value As Object, ByVal data As Object) As Boolean
+        Try
+            Return data IsNot Nothing AndAlso Not TypeOf data Is DBNull AndAlso Convert.ChangeType(value, data.GetType()).Equals(data)
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
 
     ''' <summary>
     ''' Mono's DataGridView drops a bound row from the grid but not from its table, so after Row
@@ -203,6 +233,9 @@ Partial Public Class uiBase
                         ' A row added and not yet committed is dropped from the table, as .NET's grid cancels it.
                         If kv.Value.IsNew Then kv.Value.CancelEdit() Else kv.Value.Delete()
                     Next
+                    ' Mono's grid drops one more row for each table row deleted here; the position is brought within
+                    ' the rows it still shows, so the refresh that lays them out again can move there.
+                    If cm.Position >= grid.Rows.Count Then cm.Position = grid.Rows.Count - 1
                     cm.Refresh()
                 End If
             End If
@@ -356,10 +389,10 @@ Partial Public Class uiBase
     End Function
 
     ''' <summary>
-    ''' Loads the first table the service returns into datatable, keeping its columns and rows
-    ''' (a combo's "-- PILIH --" row stays first).
+    ''' Replaces datatable's rows with the first table the service returns, keeping its columns.
     ''' </summary>
     Private Shared Sub LoadResult(ByVal datatable As DataTable, ByVal ds As DataSet)
+        datatable.Clear()
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             datatable.Load(ds.Tables(0).CreateDataReader())
         End If
@@ -424,9 +457,11 @@ Partial Public Class uiBase
         Return True
     End Function
 
+    ''' <summary>The " -- PILIH -- " row first in a combo's table, once (its columns text where the table has none yet).</summary>
     Private Shared Sub AddPlaceholder(ByVal datatable As DataTable, ByVal valuemember As String, ByVal displaymember As String)
         If Not datatable.Columns.Contains(valuemember) Then datatable.Columns.Add(valuemember, GetType(String))
         If Not datatable.Columns.Contains(displaymember) Then datatable.Columns.Add(displaymember, GetType(String))
+        If datatable.Rows.Count > 0 AndAlso datatable.Rows(0).RowState <> DataRowState.Deleted AndAlso Convert.ToString(datatable.Rows(0)(displaymember)) = " -- PILIH -- " Then Exit Sub
         Dim dr As DataRow = datatable.NewRow
         dr(valuemember) = "0"
         dr(displaymember) = " -- PILIH -- "
@@ -439,6 +474,7 @@ Partial Public Class uiBase
         datatable.Clear()
         AddPlaceholder(datatable, valuemember, displaymember)
         If procedure <> "" Then DataFill(datatable, procedure, criteria, channel_id, message)
+        AddPlaceholder(datatable, valuemember, displaymember)
         Return True
     End Function
 
@@ -455,7 +491,7 @@ Partial Public Class uiBase
         datatable.Clear()
         AddPlaceholder(datatable, valuemember, displaymember)
         If procedure <> "" Then DataFillUserParam(datatable, procedure, user, criteria, message)
-        Return ComboLink(combobox, valuemember, displaymember, datatable, False)
+        Return ComboLink(combobox, valuemember, displaymember, datatable, True)
     End Function
 
     Public Function ComboLink(ByRef combobox As ComboBox, ByVal valuemember As String, ByVal displaymember As String, _
@@ -480,10 +516,54 @@ Partial Public Class uiBase
     Public Function CreateDataGridViewComboBinding(ByVal dgv As DataGridView, ByVal columnName As String, ByVal valuemember As String, _
                                                    ByVal displaymember As String, ByVal datatable As DataTable) As Boolean
         Dim column As DataGridViewComboBoxColumn = CType(dgv.Columns(columnName), DataGridViewComboBoxColumn)
+        column.CellTemplate = New ComboValueCell
         column.DataSource = datatable
         column.ValueMember = valuemember
         column.DisplayMember = displaymember
         Return True
     End Function
+
+    ''' <summary>
+    ''' A grid combo cell that shows its item's DisplayMember and keeps its ValueMember, and whose editor
+    ''' starts on the cell's item, as .NET's does (Mono's shows and stores the displayed text, and its
+    ''' editor starts on the first item).
+    ''' </summary>
+    Private Class ComboValueCell
+        Inherits DataGridViewComboBoxCell
+
+        ''' <summary>The toMember of the item whose fromMember is value, or Nothing.</summary>
+        Private Function Lookup(ByVal value As Object, ByVal fromMember As String, ByVal toMember As String) As Object
+            Dim items As IList = If(TypeOf DataSource Is System.ComponentModel.IListSource, CType(DataSource, System.ComponentModel.IListSource).GetList(), TryCast(DataSource, IList))
+            If items Is Nothing OrElse value Is Nothing OrElse TypeOf value Is DBNull Then Return Nothing
+            For Each item As Object In items
+                Dim members As System.ComponentModel.PropertyDescriptorCollection = System.ComponentModel.TypeDescriptor.GetProperties(item)
+                If members(fromMember) IsNot Nothing AndAlso members(toMember) IsNot Nothing AndAlso _
+                    Convert.ToString(members(fromMember).GetValue(item)) = Convert.ToString(value) Then Return members(toMember).GetValue(item)
+            Next
+            Return Nothing
+        End Function
+
+        Protected Overrides Function GetFormattedValue(ByVal value As Object, ByVal rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle, _
+                                                       ByVal valueTypeConverter As System.ComponentModel.TypeConverter, _
+                                                       ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, _
+                                                       ByVal context As DataGridViewDataErrorContexts) As Object
+            Dim shown As Object = Lookup(value, ValueMember, DisplayMember)
+            If shown IsNot Nothing Then Return Convert.ToString(shown)
+            Return MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueTypeConverter, formattedValueTypeConverter, context)
+        End Function
+
+        Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, _
+                                                      ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, _
+                                                      ByVal valueTypeConverter As System.ComponentModel.TypeConverter) As Object
+            Dim value As Object = Lookup(formattedValue, DisplayMember, ValueMember)
+            If value IsNot Nothing Then Return value
+            Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+        End Function
+
+        Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
+            MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            CType(DataGridView.EditingControl, ComboBox).Text = Convert.ToString(initialFormattedValue)
+        End Sub
+    End Class
 #End Region
 End Class

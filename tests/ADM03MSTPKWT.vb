@@ -358,4 +358,18 @@ Public Class ADM03MSTPKWT
         Assert.Equal(1, Query("DELETE FROM master_unit WHERE department_id = 'DEP1' AND unit_name = 'New unit' RETURNING 1").Rows.Count)
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub PagerMovesBackAfterMovingOn()
+        Dim screen As Form = Open("uiMstArea")
+        CType(Member(screen, "bnrow"), ToolStripItem).Text = "1"
+        Answer()
+        Click(screen, "tbtnLoad")
+        Click(screen, "bnMoveNextItem")
+        Assert.Equal("2", CType(Member(screen, "bnpage"), ToolStripItem).Text)
+        Assert.True(CType(Member(screen, "bnMovePreviousItem"), ToolStripItem).Enabled)
+        Click(screen, "bnMovePreviousItem")
+        Assert.Equal("1", CType(Member(screen, "bnpage"), ToolStripItem).Text)
+        screen.Close()
+    End Sub
 End Class

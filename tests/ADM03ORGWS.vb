@@ -209,4 +209,19 @@ Public Class ADM03ORGWS
         Assert.NotEqual("110", CType(Member(screen, "obj_Strukturunit_id"), TextBox).Text.Trim)
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub ApprovalUserCellShowsTheNameAndKeepsTheUser()
+        Dim screen As Form = OpenList("uiMstStrukturunit")
+        OpenRecord(screen, "DgvMstStrukturunit", "strukturunit_id", "110")
+        DetailTab(screen, "ftabDataDetil_Approval")
+        Dim g As DataGridView = CType(Member(screen, "DgvMstStrukturunitApproval"), DataGridView)
+        g.CurrentCell = g.Rows(0).Cells("username")
+        g.BeginEdit(True)
+        CType(g.EditingControl, ComboBox).SelectedValue = "staff"
+        g.EndEdit()
+        Assert.Equal("staff", CType(Member(screen, "tbl_MstStrukturunitApproval"), DataTable).Rows(0)("username"))
+        Assert.Equal("Staff HR", g.Rows(0).Cells("username").FormattedValue)
+        screen.Close()
+    End Sub
 End Class

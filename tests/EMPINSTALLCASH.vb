@@ -102,4 +102,25 @@ Public Class EMPINSTALLCASH
         Assert.Equal("Installment Can't be Empty!!!", Messages.Single)
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub RowDeleteDropsTheChosenUnsavedLine()
+        Dim screen As Form = PostLoan1()
+        Dim dgv As DataGridView = EMP01HR.Grid(screen, "DgvMstAssetdetail")
+        Dim lines As DataTable = CType(Member(screen, "tbl_Installmentdetil"), DataTable)
+        Dim first As Object = lines.Rows(0)("payment_installmentline")
+        dgv.CurrentCell = dgv.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Click(screen, "tbtnRowDel")
+        Assert.Equal(2, lines.Select("", "", DataViewRowState.CurrentRows).Length)
+        Assert.DoesNotContain(first, lines.Select("", "", DataViewRowState.CurrentRows).Select(Function(r) r("payment_installmentline")))
+        ' A line chosen by its row header goes too.
+        Dim header As Rectangle = dgv.GetCellDisplayRectangle(-1, 1, False)
+        Invoke(dgv, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, header.X + 5, header.Y + 5, 0))
+        Invoke(dgv, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, header.X + 5, header.Y + 5, 0))
+        Dim second As Object = CType(dgv.Rows(1).DataBoundItem, DataRowView)("payment_installmentline")
+        Click(screen, "tbtnRowDel")
+        Assert.Equal(1, lines.Select("", "", DataViewRowState.CurrentRows).Length)
+        Assert.DoesNotContain(second, lines.Select("", "", DataViewRowState.CurrentRows).Select(Function(r) r("payment_installmentline")))
+        screen.Close()
+    End Sub
 End Class

@@ -166,4 +166,15 @@ Public Class PAY01HR
         Assert.Equal({"DEP1", "E0001"}, From r As DataRow In Query("SELECT coalesce(department_id, employee_id) FROM trn_payroll WHERE payroll_year = '2022' AND payroll_month = '12' ORDER BY 1").Rows Select CStr(r(0)).Trim)
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub EachLoadShowsEveryPeriodOnce()
+        Dim screen As Form = Open("uiTrnPayrollPosting")
+        Answer()
+        Click(screen, "tbtnLoad")
+        Dim nodes As Integer = Tree(screen).Rows.Count
+        Click(screen, "tbtnLoad")
+        Assert.Equal(nodes, Tree(screen).Rows.Count)
+        screen.Close()
+    End Sub
 End Class

@@ -154,7 +154,6 @@ Public Class SELTETOR
         Type(screen, "txtFullname", "Budi")
         Type(screen, "TextBox1", "rahasia")
         Enter(screen, "Button1", Sub(c) CType(c, Button).PerformClick())
-        Enter(screen, "txtPassword", Sub(c) c.Select())
         Dim hash As String = CType(Member(screen, "txtPassword"), TextBox).Text
         Assert.True(New IXRORA.DataHash.MD5().Verify("rahasia", hash))
         CType(Member(screen, "tblUserGroup"), DataTable).Select("group_id = 1")(0)("selected") = True

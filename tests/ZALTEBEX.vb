@@ -145,8 +145,9 @@ Public Class ZALTEBEX
         Dim screen As Form = OpenList()
         Dim dgv As DataGridView = Grid(screen, "DgvTrnpkwt")
         dgv.ClearSelection()
+        Answer()
         Click(screen, "tbtnPrintPreview")
-        Assert.Equal("Belum ada data yang dipilih", CStr(Member(screen, "WarningMessage")))
+        Assert.Equal("Belum ada data yang dipilih", Messages.Single)
         dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("pkwt_id").Value) = "PKWT00002").Selected = True
         Dim shown As DataGridView = Nothing
         OnForm(Function(f) f.Controls.Cast(Of Control).Any(Function(c) c.GetType.Name = "ReportViewer"),
