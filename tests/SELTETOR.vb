@@ -119,12 +119,14 @@ Public Class SELTETOR
         screen.Close()
     End Sub
 
+    ''' <summary>The new group keeps the id typed over "#MANUAL": a second save updates it, not group 1.</summary>
     <Fact>
     Public Sub NewGroupIsSavedWithTickedUserAndProgramThenDeleted()
         Dim screen As Form = Open("uiMstGroup")
         Tab(screen, 1)
         Click(screen, "tbtnNew")
-        Type(screen, "txtName", "Auditor")
+        Type(screen, "txtID", "7")
+        Type(screen, "txtName", "Audit")
         Dim users As DataTable = CType(Member(screen, "tblGroupUser"), DataTable)
         users.Select("username = 'staff'")(0)("user_isselected") = True
         Dim programs As DataTable = CType(Member(screen, "tblGroupProgram"), DataTable)
@@ -132,7 +134,12 @@ Public Class SELTETOR
         program("program_isselected") = True
         Answer()
         Click(screen, "tbtnSave")
+        Type(screen, "txtName", "Auditor")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal(1, Rows("master_group", "group_id = 1 AND group_name = 'Administrator'"))
         Dim id As Object = Query("SELECT group_id FROM master_group WHERE group_name = 'Auditor'").Rows(0)(0)
+        Assert.Equal(7L, CLng(id))
         Assert.Equal(1, Rows("master_groupuser", "group_id = ? AND username = 'staff'", id))
         Assert.Equal(1, Rows("master_groupprogram", "group_id = ? AND program_id = ?", id, program("program_id")))
         Tab(screen, 0)

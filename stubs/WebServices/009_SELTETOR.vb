@@ -127,7 +127,8 @@ Partial Public Class ws
     End Function
 
     ''' <summary>
-    ''' An added "tblGroupTemp" row is a new group, a modified one updates it; ticked users and
+    ''' An added "tblGroupTemp" row is a new group under the id the user typed over the screen's
+    ''' "#MANUAL" (a taken id is refused), a modified one updates it; ticked users and
     ''' programs join the group, unticked ones leave it; their edited fields are saved to the user
     ''' and program rows.
     ''' </summary>
@@ -137,8 +138,8 @@ Partial Public Class ws
         Dim header = SeltetorChanged(objdst, "tblGroupTemp").FirstOrDefault()
         Using connection As NpgsqlConnection = Connect()
             If header IsNot Nothing AndAlso header.RowState = DataRowState.Added Then
-                id = CLng(SeltetorExec(connection, "INSERT INTO master_group (group_name, group_description, group_isdisabled) VALUES (@p0, @p1, coalesce(@p2, false)) RETURNING group_id",
-                                       header("group_name"), header("group_description"), If(IsDBNull(header("group_isdisabled")), Nothing, CObj(CBool(header("group_isdisabled"))))))
+                id = CLng(SeltetorExec(connection, "INSERT INTO master_group (group_id, group_name, group_description, group_isdisabled) VALUES (@p0, @p1, @p2, coalesce(@p3, false)) RETURNING group_id",
+                                       CLng(header("group_id")), header("group_name"), header("group_description"), If(IsDBNull(header("group_isdisabled")), Nothing, CObj(CBool(header("group_isdisabled"))))))
             Else
                 id = CLng(If(header IsNot Nothing, header("group_id"), group_id))
                 If header IsNot Nothing Then SeltetorExec(connection, "UPDATE master_group SET group_name = @p1, group_description = @p2, group_isdisabled = @p3 WHERE group_id = @p0",
