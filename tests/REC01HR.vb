@@ -129,6 +129,17 @@ Public Class REC01HR
     End Sub
 
     <Fact>
+    Public Sub EditedHeaderIsSaved()
+        Dim screen As Form = OpenApplicant("R00002")
+        Enter(screen, "obj_Recruitment_name", Sub(c) c.Text = "Budi S.")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal(1, Count("SELECT count(*) FROM master_recruitment WHERE recruitment_id = 'R00002' AND recruitment_name = ?", "Budi S."))
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub NavigatorMovesBetweenApplicants()
         Dim screen As Form = OpenApplicant("R00001")
         Dim names = Grid(screen).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Recruitment_name").Value)).ToList

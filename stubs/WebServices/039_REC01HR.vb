@@ -118,7 +118,10 @@ Partial Public Class ws
         Return RecruitmentTable(dataset, "master_recruitmentrelation", "tbl_MstRecruitmentRelation", Recruitment_id)
     End Function
 
-    ''' <summary>The applicant's rows of a table, in a new DataSet under the name the screen reads.</summary>
+    ''' <summary>
+    ''' The applicant's rows of a table, in a new DataSet under the name the screen reads, the
+    ''' columns spelt as its tables spell them ("Recruitment..."; PostgreSQL gives them in lower case).
+    ''' </summary>
     Private Shared Function RecruitmentTable(ByRef dataset As DataSet, ByVal table As String, ByVal name As String, ByVal id As String) As Boolean
         dataset = New DataSet
         Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand("SELECT * FROM " & table & " WHERE recruitment_id = @id ORDER BY 2", connection)
@@ -127,6 +130,9 @@ Partial Public Class ws
                 adapter.Fill(dataset, name)
             End Using
         End Using
+        For Each column As DataColumn In dataset.Tables(name).Columns
+            If column.ColumnName.StartsWith("recruitment") Then column.ColumnName = "R" & column.ColumnName.Substring(1)
+        Next
         Return True
     End Function
 End Class
