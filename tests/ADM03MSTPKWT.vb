@@ -184,6 +184,20 @@ Public Class ADM03MSTPKWT
         screen.Close()
     End Sub
 
+    ' An opened shift, edited and saved, is updated (its audit columns keep the screen's spelling).
+    <Fact>
+    Public Sub OpenedShiftIsEditedAndSaved()
+        Copy("master_shift", "shift_id", "9008")
+        Dim screen As Form = OpenRecord("uiMstShift", "shift_id", "9008")
+        CType(Member(screen, "objNewThread"), Threading.Thread).Join()
+        Enter(screen, "obj_Shift_Name", Sub(c) c.Text = "Malam")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal(1, Query("DELETE FROM master_shift WHERE shift_id = '9008' AND shift_name = 'Malam' AND shift_modifyby = 'admin' RETURNING 1").Rows.Count)
+        screen.Close()
+    End Sub
+
     ' Generate saves the new month first, then makes a day row for each of its dates.
     <Fact>
     Public Sub WorkSchemaGenerateSavesTheMonthAndMakesItsDays()

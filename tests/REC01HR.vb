@@ -130,12 +130,12 @@ Public Class REC01HR
 
     <Fact>
     Public Sub EditedHeaderIsSaved()
-        Dim screen As Form = OpenApplicant("R00002")
-        Enter(screen, "obj_Recruitment_name", Sub(c) c.Text = "Budi S.")
+        Dim screen As Form = OpenApplicant("R00004")
+        Enter(screen, "obj_Recruitment_name", Sub(c) c.Text = "Dewi A.")
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Single)
-        Assert.Equal(1, Count("SELECT count(*) FROM master_recruitment WHERE recruitment_id = 'R00002' AND recruitment_name = ?", "Budi S."))
+        Assert.Equal(1, Count("SELECT count(*) FROM master_recruitment WHERE recruitment_id = 'R00004' AND recruitment_name = ?", "Dewi A."))
         screen.Close()
     End Sub
 

@@ -251,7 +251,10 @@ Partial Public Class ws
 
     <WebMethod()>
     Public Function uiMstShift_OpenRowHeader(ByRef dataset As System.Data.DataSet, ByVal Shift_id As String, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String) As Boolean
-        Return OpenRows(dataset, "tbl_Shift_Temp", "master_shift", "shift_id", Shift_id)
+        OpenRows(dataset, "tbl_Shift_Temp", "master_shift", "shift_id", Shift_id)
+        ' The screen's table spells the audit columns Shift_createby ... (ClsDataset.CreateTblMstShift).
+        Spell(dataset.Tables(0), "Shift_create", "Shift_modify")
+        Return True
     End Function
 
     <WebMethod()>

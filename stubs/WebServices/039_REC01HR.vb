@@ -130,9 +130,7 @@ Partial Public Class ws
                 adapter.Fill(dataset, name)
             End Using
         End Using
-        For Each column As DataColumn In dataset.Tables(name).Columns
-            If column.ColumnName.StartsWith("recruitment") Then column.ColumnName = "R" & column.ColumnName.Substring(1)
-        Next
+        Spell(dataset.Tables(name), "Recruitment")
         Return True
     End Function
 End Class

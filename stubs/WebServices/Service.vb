@@ -1,8 +1,9 @@
 ' Stand-in for the suite's ASMX web service, the server behind the parts' SoapHttpClientProtocol
 ' proxies. One class, ws, split in partial files (NNN_NAME.vb holds a part's own methods). This base
 ' file holds the generic methods every proxy declares, each taking the superset of the proxies'
-' parameters, and two helpers for the method files: FillTable (a database view or function into a
-' DataTable) and SaveTable (a DataTable's changes into a table). The database is PostgreSQL.
+' parameters, and helpers for the method files: FillTable (a database view or function into a
+' DataTable), SaveTable (a DataTable's changes into a table) and Spell (column names spelt as
+' the screens' tables spell them). The database is PostgreSQL.
 Imports System.Globalization
 Imports System.IO
 Imports System.Web.Services
@@ -100,6 +101,19 @@ Partial Public Class ws
         End Using
         Return table
     End Function
+
+    ''' <summary>
+    ''' Spells each column of table that begins with one of prefixes (in any case) as the prefix is
+    ''' spelt: SQL Server gave the names as its tables spell them, PostgreSQL gives them in lower case,
+    ''' and a screen's Merge keeps columns apart that differ in case only.
+    ''' </summary>
+    Friend Shared Sub Spell(ByVal table As DataTable, ByVal ParamArray prefixes() As String)
+        For Each column As DataColumn In table.Columns
+            For Each prefix As String In prefixes
+                If column.ColumnName.StartsWith(prefix, StringComparison.OrdinalIgnoreCase) Then column.ColumnName = prefix & column.ColumnName.Substring(prefix.Length)
+            Next
+        Next
+    End Sub
 
     ''' <summary>Sets prefix_createby/_createdate on added rows and prefix_modifyby/_modifydate on modified ones.</summary>
     Friend Shared Sub StampAudit(ByVal table As DataTable, ByVal prefix As String, ByVal username As String)
