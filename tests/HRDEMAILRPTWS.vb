@@ -1,6 +1,8 @@
 Imports System.IO
 Imports System.Net.Sockets
 Imports PdfSharp.Pdf
+Imports PdfSharp.Pdf.Content
+Imports PdfSharp.Pdf.Content.Objects
 Imports PdfSharp.Pdf.IO
 Imports Xunit
 
@@ -75,6 +77,13 @@ Public Class HRDEMAILRPTWS
         For Each nik As String In Niks
             Using pdf As PdfDocument = PdfReader.Open(PdfPath(nik), PdfDocumentOpenMode.Import)
                 Assert.Equal(2, pdf.Pages(0).Contents.Elements.Count)
+                ' The payslip's lines, wrapped at the page width, hold each component's name and amount.
+                Dim text As String = String.Join("", From page As PdfPage In pdf.Pages, op In ContentReader.ReadContent(page).OfType(Of COperator)()
+                                                     Where op.OpCode.Name = "Tj" Select CType(op.Operands(0), CString).Value)
+                For Each r As DataRow In Query("SELECT component_name, payrollhistory_amount FROM hrdSlipGaji_Select WHERE payroll_year = 2025 AND payroll_month = 1 AND employee_personalid = ?", nik).Rows
+                    Assert.Contains(CStr(r(0)), text)
+                    Assert.Contains(CDec(r(1)).ToString, text)
+                Next
             End Using
             File.Delete(PdfPath(nik))
         Next

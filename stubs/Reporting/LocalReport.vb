@@ -189,7 +189,7 @@ Namespace Microsoft.Reporting.WinForms
         End Sub
 
         ' The content as monospaced lines: "name: value" per parameter, then each table under its
-        ' name, columns cut to 30 characters, lines to the page width, 52 lines a page.
+        ' name, columns cut to 30 characters, lines wrapped at the page width, 52 lines a page.
         Private Function TextPages() As List(Of List(Of String))
             Dim lines As New List(Of String)
             For Each p As ReportParameter In Parameters
@@ -211,9 +211,11 @@ Namespace Microsoft.Reporting.WinForms
                     If i = 0 Then lines.Add(New String("-"c, Math.Min(CharsPerLine, widths.Sum() + 2 * Math.Max(0, widths.Length - 1))))
                 Next
             Next
+            lines = lines.SelectMany(Function(l) Enumerable.Range(0, Math.Max(1, (l.Length + CharsPerLine - 1) \ CharsPerLine)).Select(
+                Function(k) Mid(l, k * CharsPerLine + 1, CharsPerLine))).ToList()
             Dim pages As New List(Of List(Of String))
             For i As Integer = 0 To Math.Max(0, lines.Count - 1) Step LinesPerPage
-                pages.Add(lines.Skip(i).Take(LinesPerPage).Select(Function(l) Left(l, CharsPerLine)).ToList())
+                pages.Add(lines.Skip(i).Take(LinesPerPage).ToList())
             Next
             Return pages
         End Function
