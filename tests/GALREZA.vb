@@ -258,6 +258,20 @@ Public Class GALREZA
             BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {row, col}, Nothing))
     End Sub
 
+    ''' <summary>Whether the cell (a data row) shows dark text pixels where the grid draws it.</summary>
+    Private Shared Function ShowsText(ByVal grid As C1FlexGrid, ByVal col As Integer, ByVal row As Integer) As Boolean
+        Dim r As Rectangle = grid.GetCellDisplayRectangle(col, row - 1, False)
+        Using b As New Bitmap(grid.Width, grid.Height)
+            grid.DrawToBitmap(b, New Rectangle(0, 0, b.Width, b.Height))
+            For x As Integer = r.Left + 3 To r.Right - 4
+                For y As Integer = r.Top + 3 To r.Bottom - 4
+                    If b.GetPixel(x, y).GetBrightness < 0.3 Then Return True
+                Next
+            Next
+        End Using
+        Return False
+    End Function
+
     <Fact>
     Public Sub RequirementPickerSetsTheRequirementAndStart()
         Dim screen As Form = OpenProject("uiTrnMaster_Project", "PJ00000000011")
@@ -265,6 +279,7 @@ Public Class GALREZA
         WithDialog(Function(f) f.GetType.Name = "dlgRequirement",
                    Sub(f)
                        Dim tree As C1FlexGrid = CType(Member(f, "DgvMstProject"), C1FlexGrid)
+                       Assert.True(ShowsText(tree, 2, 2), "name not shown")
                        For i As Integer = 1 To tree.Rows.Count - 1
                            If CStr(tree(i, 0)).Trim = "PJ00000000012" Then tree(i, 18) = True
                        Next
@@ -276,10 +291,18 @@ Public Class GALREZA
         screen.Close()
     End Sub
 
+    ''' <summary>The scroll bar's end shows the Progress(%) column whole; a click on its button lists the row's progress.</summary>
     <Fact>
     Public Sub ProgressPickerListsTheRowsProgress()
         Dim screen As Form = OpenProject("uiTrnMaster_Project")
         Dim shown As New List(Of String)
+        Dim g As C1FlexGrid = Grid(screen)
+        Dim bar As HScrollBar = g.Controls.OfType(Of HScrollBar).Single
+        bar.Value = bar.Maximum - bar.LargeChange + 1
+        Invoke(bar, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, bar.Value))
+        Dim row As Integer = RowOf(screen, "PJ00000000002")
+        Dim cell As Rectangle = g.GetCellDisplayRectangle(39, row - 1, False)
+        Assert.True(cell.Width = g.Columns(39).Width AndAlso cell.Right <= g.ClientSize.Width, cell.ToString)
         WithDialog(Function(f) f.GetType.Name = "dlgSelect_ProjectProgress",
                    Sub(f)
                        For Each r As DataGridViewRow In CType(Member(f, "DgvMstProjectProgress"), DataGridView).Rows
@@ -287,7 +310,8 @@ Public Class GALREZA
                        Next
                        f.Close()
                    End Sub,
-                   Sub() ClickCellButton(screen, RowOf(screen, "PJ00000000002"), 39))
+                   Sub() Invoke(g, "OnCellMouseClick", New DataGridViewCellMouseEventArgs(39, row - 1, cell.Width - 5, 5,
+                                New MouseEventArgs(MouseButtons.Left, 1, cell.Right - 5, cell.Top + 5, 0))))
         Assert.Equal({"Galian selesai"}, shown)
         screen.Close()
     End Sub

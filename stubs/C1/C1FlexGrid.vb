@@ -5,8 +5,10 @@
 ' children, and Tree.Show(level) folds every node at that level or deeper. Cols(i).DataType
 ' converts what is stored (a Boolean column shows a check box that a click toggles), Width 0
 ' hides a column, a ComboList ending in "..." puts a button in the cell that raises
-' CellButtonClick. Only the members that the parts call are here.
+' CellButtonClick. Cells draw their own text, and the grid scrolls to its last columns past
+' hidden ones (see HorizontalScrolled). Only the members that the parts call are here.
 Imports System.Drawing.Drawing2D
+Imports System.Reflection
 Imports Microsoft.VisualBasic.CompilerServices
 
 Namespace C1.Win.C1FlexGrid
@@ -86,6 +88,30 @@ Namespace C1.Win.C1FlexGrid
             RowHeadersVisible = False
             MultiSelect = False
             EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
+            For Each bar As HScrollBar In Controls.OfType(Of HScrollBar)()
+                AddHandler bar.Scroll, AddressOf HorizontalScrolled
+            Next
+        End Sub
+
+        ' Mono's DataGridView scrolls by whole columns and counts the widths of hidden columns
+        ' while it finds the first one to show, so a grid with hidden columns never reaches its
+        ' last ones. After it, the first column shown is the first visible one that starts at or
+        ' past the scroll offset, so the scroll bar's end shows the last column whole. .NET has no
+        ' such field and scrolls by itself.
+        Private Shared ReadOnly FirstColumnField As FieldInfo =
+            GetType(DataGridView).GetField("first_col_index", BindingFlags.Instance Or BindingFlags.NonPublic)
+
+        Private Sub HorizontalScrolled(sender As Object, e As ScrollEventArgs)
+            If FirstColumnField Is Nothing Then Return
+            Dim left As Integer = 0
+            For Each c As DataGridViewColumn In Columns.Cast(Of DataGridViewColumn)().Where(Function(x) x.Visible).OrderBy(Function(x) x.DisplayIndex)
+                If left >= e.NewValue Then
+                    FirstColumnField.SetValue(Me, c.DisplayIndex)
+                    Invalidate()
+                    Return
+                End If
+                left += c.Width
+            Next
         End Sub
 
         Public Shadows ReadOnly Property Rows As RowCollection
@@ -350,13 +376,13 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         ' Draws the outline (indent and +/- box) in the tree column, check boxes in Boolean
-        ' columns and the "..." button; other cells draw as the DataGridView draws them.
+        ' columns, the "..." button and every cell's text on one line (Mono's own cell painting
+        ' draws no text in a row as low as the 17 pixels that the grids' designers give).
         Protected Overrides Sub OnCellPainting(e As DataGridViewCellPaintingEventArgs)
             MyBase.OnCellPainting(e)
             If e.Handled OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             Dim c As Integer = e.ColumnIndex
             Dim isTree As Boolean = (c = mTree.Column AndAlso Node(BaseRows(e.RowIndex)) IsNot Nothing)
-            If Not (isTree OrElse IsBoolean(c) OrElse HasButton(c)) Then Return
 
             Dim selected As Boolean = (e.State And DataGridViewElementStates.Selected) <> 0
             Dim g As Graphics = e.Graphics
