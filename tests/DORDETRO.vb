@@ -164,6 +164,21 @@ Public Class DORDETRO
     End Sub
 
     <Fact>
+    Public Sub SearchOvertimeGridIsLaidOutWithoutABlankRow()
+        Dim screen As Form = Open("uiTrnAbsenceSearch")
+        Dim first As New Date(Now.Year, Now.Month, 1)
+        CType(Member(screen, "obj_Start_Date"), DateTimePicker).Value = first
+        CType(Member(screen, "obj_end_date"), DateTimePicker).Value = first.AddMonths(1).AddDays(-1)
+        Click(screen, "tbtnLoad")
+        OpenEmployee(screen, "E0001", "DgvMstAbsence")
+        Click(screen, "tbtnRowAdd")
+        Dim dgv As DataGridView = Grid(screen, "DgvAbsenceovertime")
+        Assert.DoesNotContain(dgv.Rows.Cast(Of DataGridViewRow), Function(r) r.IsNewRow)
+        Assert.False(dgv.Columns("absenceovertime_id").Visible)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub UploadStoresEachAttendanceLineOfTheFile()
         For Each program As String In {"uiTrnAbsenceUpload", "uiTrnAbsenceUploadV2"}
             Dim finger As String = If(program = "uiTrnAbsenceUpload", "3001", "3002")

@@ -316,6 +316,7 @@ Partial Class uiTrnAbsenceSearch
         ' The columns are built here, before any data is loaded, so that later loads bind to the
         ' fixed column set.
         FormatDgvAbsence(DgvMstAbsence)
+        FormatDgvAbsenceovertime(DgvAbsenceovertime)
 
 
         ' Save, Delete and the row buttons stay off until a record is loaded.
