@@ -221,6 +221,36 @@ Public Class ADM03ITEMCLASSWS
     End Sub
 
     <Fact>
+    Public Sub DeleteAfterSavingANewGroupOrSubgroupDeletesTheNewOne()
+        Dim group As Form = Open("uiMstIteminventorygroup")
+        Click(group, "tbtnLoad")
+        OnDialog(PickNew("DgvMstIteminventorysubtype", "iteminventorysubtype_id", "ASTGAHRD", "obj_Iteminventorytype_id", "AST"))
+        Answer()
+        Click(group, "tbtnNew")
+        Enter(group, "obj_Iteminventorygroup_id", Sub(c) c.Text = "CAM")
+        Enter(group, "obj_Iteminventorygroup_name", Sub(c) c.Text = "Camera")
+        Enter(group, "obj_Region_id", Sub(c) CType(c, ComboBox).SelectedValue = "R01")
+        Click(group, "tbtnSave")
+        Answer(DialogResult.Yes)
+        Click(group, "tbtnDel")
+        Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventorygroup WHERE iteminventorygroup_id = ?", "CAM"))
+        Assert.Equal(1, Count("SELECT count(*) FROM master_iteminventorygroup WHERE iteminventorygroup_id = ?", "PC"))
+        group.Close()
+        Dim subgroup As Form = Open("uiMstIteminventorysubgroup")
+        OnDialog(PickNew("DgvMstIteminventorygroup", "iteminventorygroup_id", "PRN"))
+        Answer()
+        Click(subgroup, "tbtnNew")
+        Enter(subgroup, "obj_Iteminventorysubgroup_id", Sub(c) c.Text = "PRNDOT")
+        Enter(subgroup, "obj_Iteminventorysubgroup_name", Sub(c) c.Text = "Dot matrix")
+        Click(subgroup, "tbtnSave")
+        Answer(DialogResult.Yes)
+        Click(subgroup, "tbtnDel")
+        Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventorysubgroup WHERE iteminventorysubgroup_id = ?", "PRNDOT"))
+        Assert.Equal(1, Count("SELECT count(*) FROM master_iteminventorysubgroup WHERE iteminventorysubgroup_id = ?", "PRNLASER"))
+        subgroup.Close()
+    End Sub
+
+    <Fact>
     Public Sub NewItemTakesTheDialogsGroupThenIsDeleted()
         Dim screen As Form = Open("uiMstIteminventory")
         CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False

@@ -859,6 +859,10 @@ Public Class uiMstIteminventorygroup
                     tbl_MstIteminventorygroup_Temp.Merge(dataSet.Tables("tbl_MstIteminventorygroup_Temp"))
                     tbl_MstIteminventorygroup_Temp.AcceptChanges()
                 End If
+                If rowstate = DataRowState.Added Then
+                    tbl_MstIteminventorygroup.Merge(tbl_MstIteminventorygroup_Temp)
+                    Me.BindingContext.Item(tbl_MstIteminventorygroup).Position = Me.BindingContext.Item(tbl_MstIteminventorygroup).Count
+                End If
 
                 If Not dtSubGroupChanges Is Nothing Then
                     tbl_MstIteminventorysubgroup.Clear()

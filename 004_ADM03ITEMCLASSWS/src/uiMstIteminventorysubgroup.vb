@@ -463,6 +463,10 @@ Public Class uiMstIteminventorysubgroup
                     tbl_MstIteminventorysubgroup_Temp.Merge(dsChanges.Tables("tbl_MstIteminventorysubgroup_Temp"))
                     tbl_MstIteminventorysubgroup_Temp.AcceptChanges()
                 End If
+                If RowState = DataRowState.Added Then
+                    tbl_MstIteminventorysubgroup.Merge(tbl_MstIteminventorysubgroup_Temp)
+                    BindingContext(tbl_MstIteminventorysubgroup).Position = BindingContext(tbl_MstIteminventorysubgroup).Count
+                End If
                 FormSaveResult = FormSaveResult.SaveSuccess
                 MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
