@@ -345,6 +345,42 @@ Public Class ADM03MSTPKWT
         screen.Close()
     End Sub
 
+    ' The department screen's layout comes from its resources: the tabs fill the screen below the toolbar.
+    <Fact>
+    Public Sub DepartmentTabsLieBelowTheToolbar()
+        Dim screen As Form = Open("uiMstDepartment")
+        Dim tabs As Control = CType(Member(screen, "ftabMain"), Control)
+        Assert.True(tabs.Top >= CType(Member(screen, "tbtnNew"), ToolStripItem).Owner.Bottom)
+        Assert.True(tabs.Height > 400)
+        screen.Close()
+    End Sub
+
+    ' The unit dialog's Delete Row deletes the unit picked, and Save removes it from the database.
+    <Fact>
+    Public Sub UnitDialogDeleteRowDeletesThePickedUnit()
+        Query("INSERT INTO master_unit (unit_id, company_id, division_id, department_id, unit_name) VALUES ('UNT8', 'C01', 'DIV1', 'DEP1', 'Gone'), ('UNT9', 'C01', 'DIV1', 'DEP1', 'Kept') RETURNING 1")
+        Dim screen As Form = OpenRecord("uiMstDivision", "division_id", "DIV1")
+        Dim departments As DataGridView = CType(Member(screen, "DgvMstDepartment"), DataGridView)
+        Dim row As Integer = (From r As DataGridViewRow In departments.Rows Where Not r.IsNewRow AndAlso r.Cells("department_id").Value.ToString.Trim = "DEP1").Single.Index
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Name = "dlgTrnuom" AndAlso f.Visible)
+                                   If dlg Is Nothing Then Return
+                                   timer.Stop()
+                                   Dim units As DataGridView = CType(Member(dlg, "DgvMstUnit"), DataGridView)
+                                   units.CurrentCell = units.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("unit_name").Value) = "Gone").Cells("unit_name")
+                                   Click(dlg, "tbtnRowDel")
+                                   Answer()
+                                   Click(dlg, "tbtnSave")
+                                   dlg.Close()
+                               End Sub
+        timer.Start()
+        Invoke(screen, "DgvMstDepartment_CellClick", departments, New DataGridViewCellEventArgs(departments.Columns("btnUnit").Index, row))
+        Assert.Equal("Kept", Query("SELECT unit_name FROM master_unit WHERE unit_id IN ('UNT8', 'UNT9')").Rows.Cast(Of DataRow).Single()(0).ToString)
+        Query("DELETE FROM master_unit WHERE unit_id = 'UNT9' RETURNING 1")
+        screen.Close()
+    End Sub
+
     ' A department's Unit button opens dlgTrnuom with that department's units; an added unit is saved under it.
     <Fact>
     Public Sub DivisionUnitButtonOpensAndSavesUnits()

@@ -257,9 +257,9 @@ Public Class dlgTrnuom
         If Not DgvMstUnit.CurrentRow Is Nothing Then
             ' The grid's placeholder row has no DataRow behind it and cannot be removed.
             If Not DgvMstUnit.CurrentRow.IsNewRow Then
-                ' Removing a bound row deletes its DataRow: a loaded row becomes Deleted and is
-                ' sent on save, while an unsaved added row simply disappears.
-                DgvMstUnit.Rows.Remove(DgvMstUnit.CurrentRow)
+                ' Deleting the row's record: a loaded row becomes Deleted and is sent on save, while
+                ' an unsaved added row simply disappears (Mono's Rows.Remove only drops a grid row).
+                CType(DgvMstUnit.CurrentRow.DataBoundItem, DataRowView).Delete()
             End If
         End If
     End Sub
