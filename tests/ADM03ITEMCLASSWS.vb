@@ -373,4 +373,24 @@ Public Class ADM03ITEMCLASSWS
         Assert.Equal("PC0001 UNIT", part("iteminventory_assid").ToString.Trim & " " & part("iteminventoryunit_id").ToString.Trim)
         screen.Close()
     End Sub
+
+    ' A picked component ends the pick dialog, and the item screen is usable again.
+    <Fact>
+    Public Sub ComponentPickLeavesTheScreenEnabled()
+        Dim screen As Form = Open("uiMstIteminventory")
+        CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False
+        Click(screen, "tbtnLoad")
+        OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", "PC0006")
+        Enter(screen, "obj_Iteminventory_isassembly", Sub(c) CType(c, CheckBox).Checked = True)
+        CType(Member(screen, "ftabDataDetil"), TabControl).SelectedTab = CType(Member(screen, "ftabDataDetil_Component"), TabPage)
+        OnDialog(Sub(dlg)
+                     For Each pick In {({"obj_iteminventorysubtype_id", "ASTGAHRD"}), ({"obj_iteminventorygroup_id", "PC"}), ({"obj_iteminventorysubgroup_id", "PCDESK"}), ({"obj_iteminventory_id", "PC0001"})}
+                         CType(Member(dlg, pick(0)), ComboBox).SelectedValue = pick(1)
+                     Next
+                     Invoke(dlg, "btnOk_Click", Nothing, EventArgs.Empty)
+                 End Sub)
+        Click(screen, "tbtnRowAdd")
+        Assert.True(screen.Enabled)
+        screen.Close()
+    End Sub
 End Class

@@ -47,9 +47,9 @@ Public Class dlgTrnInventorymoving_SelectItem
         ' The caller gets a copy holding exactly one row, stored under the key "tblD".
         mycollection.Add(tbl.Copy, "tblD")
         myRetObj = mycollection
-        ' Hiding rather than closing ends a modal show without disposing the form, so myRetObj can
-        ' still be read.
-        Me.Hide()
+        ' Setting the result rather than closing ends the modal show without disposing the form, so
+        ' myRetObj can still be read (Hide ends it too, but leaves the owner disabled under Mono).
+        Me.DialogResult = DialogResult.OK
     End Function
     ''' <summary>
     ''' The checks run in order and stop at the first unset field, so error marks on later fields
