@@ -224,4 +224,19 @@ Public Class ADM03ORGWS
         Assert.Equal("Staff HR", g.Rows(0).Cells("username").FormattedValue)
         screen.Close()
     End Sub
+
+    ' The approval Date cell opens its date picker, and the date picked is the row's.
+    <Fact>
+    Public Sub ApprovalDateIsEditedWithThePicker()
+        Dim screen As Form = OpenList("uiMstStrukturunit")
+        OpenRecord(screen, "DgvMstStrukturunit", "strukturunit_id", "110")
+        DetailTab(screen, "ftabDataDetil_Approval")
+        Dim g As DataGridView = CType(Member(screen, "DgvMstStrukturunitApproval"), DataGridView)
+        g.CurrentCell = g.Rows(0).Cells("strukturunitapprovalauth_date")
+        Assert.True(g.BeginEdit(True))
+        CType(g.EditingControl, DateTimePicker).Value = #4/2/2024#
+        g.EndEdit()
+        Assert.Equal(#4/2/2024#, CType(Member(screen, "tbl_MstStrukturunitApproval"), DataTable).Rows(0)("strukturunitapprovalauth_date"))
+        screen.Close()
+    End Sub
 End Class

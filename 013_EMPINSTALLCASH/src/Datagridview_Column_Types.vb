@@ -43,11 +43,16 @@ Public Class CalendarCell
     Public Overrides Sub InitializeEditingControl( _
         ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, _
         ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-        MyBase.InitializeEditingControl( _
-            rowIndex, initialFormattedValue, dataGridViewCellStyle)
         ' The grid builds the editing control from EditType, so this cast holds only while
-        ' EditType returns CalendarEditingControl.
+        ' EditType returns CalendarEditingControl. The text box cell's base places a control not placed
+        ' yet; Mono's grid has placed it already, and there the base would put a text box in its stead.
+        If DataGridView.EditingControl.Parent Is Nothing Then
+            MyBase.InitializeEditingControl( _
+                rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        End If
         Dim ctl As CalendarEditingControl = CType(DataGridView.EditingControl, CalendarEditingControl)
+        ' The date set below reports to the grid, which Mono's grid hands to the control only after this.
+        ctl.EditingControlDataGridView = DataGridView
         'Use the default row value when Value is not valid.
         If Me.Value Is Nothing OrElse Microsoft.VisualBasic.IsDBNull(Me.Value) Then
             ' An empty or DBNull cell opens at DefaultNewRowValue, because a DateTimePicker cannot
