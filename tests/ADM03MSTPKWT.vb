@@ -422,4 +422,29 @@ Public Class ADM03MSTPKWT
         Assert.Equal("1", CType(Member(screen, "bnpage"), ToolStripItem).Text)
         screen.Close()
     End Sub
+
+    ' A field caption of the designers' small fixed size (125x13) draws its text.
+    <Fact>
+    Public Sub FieldCaptionIsDrawn()
+        Dim screen As Form = Open("uiMstArea")
+        Dim caption As Label = CType(Member(screen, "lbl_Area_name"), Label)
+        Using image As New Bitmap(caption.Width, caption.Height)
+            caption.DrawToBitmap(image, New Rectangle(Point.Empty, caption.Size))
+            Assert.True(Enumerable.Range(0, image.Width).Any(Function(x) Enumerable.Range(0, image.Height).Any(Function(y) image.GetPixel(x, y).GetBrightness < 0.5)))
+        End Using
+        screen.Close()
+    End Sub
+
+    ' A letter typed into Amount (bound on each change) is refused, and the record keeps its amount.
+    <Fact>
+    Public Sub LetterTypedIntoAmountIsRefused()
+        Dim screen As Form = Open("uiMstUmr")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Umr_amount", Sub(c) c.Text = "4800000")
+        Enter(screen, "obj_Umr_amount", Sub(c) c.Text = "4800000x")
+        Dim amount As Binding = CType(Member(screen, "obj_Umr_amount"), Control).DataBindings(0)
+        Assert.Equal(4800000D, CDec(CType(amount.BindingManagerBase.Current, DataRowView)("umr_amount")))
+        Assert.Equal("4800000", amount.Control.Text)
+        screen.Close()
+    End Sub
 End Class
