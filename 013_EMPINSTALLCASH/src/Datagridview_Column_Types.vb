@@ -61,6 +61,9 @@ Public Class CalendarCell
         Else
             ctl.Value = CDate(Me.Value)
         End If
+        ' The date set here is no edit of the cell (.NET ignores the changes made while it initialises the control).
+        ctl.EditingControlValueChanged = False
+        DataGridView.NotifyCurrentCellDirty(False)
     End Sub
 
     'Return the type of the editing contol that CalendarCell uses.
