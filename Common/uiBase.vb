@@ -118,7 +118,9 @@ Partial Public Class uiBase
     ''' Mono's DataGridView also generates the bound table's columns again when a screen clears them
     ''' to lay out its own, so grids stop generating while Load runs; a grid left with no columns
     ''' generates them again afterwards. A screen whose Load removes the selected tab page leaves, under
-    ''' Mono, the page selected in its place hidden; it is shown, as on .NET.
+    ''' Mono, the page selected in its place hidden; it is shown, as on .NET. Mono draws a label's text
+    ''' only in whole lines, and the 8.25pt font's substitute needs a taller line than the designers'
+    ''' 13-pixel captions: such a label grows to one line, about its middle, so its caption shows.
     ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Dim grids As New List(Of DataGridView)
@@ -154,6 +156,9 @@ Partial Public Class uiBase
                 nav.EndInit()
             End If
             AddHandler c.DataBindings.CollectionChanged, AddressOf DataBindings_CollectionChanged
+            Dim caption As Label = TryCast(c, Label)
+            Dim line As Integer = If(caption Is Nothing OrElse caption.AutoSize, 0, TextRenderer.MeasureText("Ag", caption.Font).Height)
+            If caption IsNot Nothing AndAlso caption.Height < line Then caption.SetBounds(caption.Left, caption.Top - (line - caption.Height) \ 2, caption.Width, line)
             Dim grid As DataGridView = TryCast(c, DataGridView)
             If grid IsNot Nothing Then AddHandler grid.MouseDown, AddressOf Grid_MouseDown
             If grid IsNot Nothing AndAlso grid.AutoGenerateColumns Then
@@ -257,7 +262,9 @@ Partial Public Class uiBase
 
     ''' <summary>
     ''' A formatted number such as "1,500.00" goes back into a numeric column as on .NET (Mono's
-    ''' converters do not take the thousands separator).
+    ''' converters do not take the thousands separator). Mono's Binding constructors drop their
+    ''' formattingEnabled argument; a binding given a format string was made with it, and .NET's binding
+    ''' then refuses a number that does not parse: the record keeps its value and the box shows it again.
     ''' </summary>
     Private Sub DataBindings_CollectionChanged(ByVal sender As Object, ByVal e As System.ComponentModel.CollectionChangeEventArgs)
         If e.Action = System.ComponentModel.CollectionChangeAction.Add Then
@@ -302,11 +309,15 @@ Partial Public Class uiBase
             Exit Sub
         End If
         Dim text As String = TryCast(e.Value, String)
-        If text Is Nothing OrElse text.Trim = "" Then Exit Sub
+        If text Is Nothing Then Exit Sub
         Dim number As Decimal
-        If (e.DesiredType Is GetType(Decimal) OrElse e.DesiredType Is GetType(Double) OrElse e.DesiredType Is GetType(Single)) _
-            AndAlso Decimal.TryParse(text, Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture, number) Then
+        Dim b As Binding = CType(sender, Binding)
+        If Not (e.DesiredType Is GetType(Decimal) OrElse e.DesiredType Is GetType(Double) OrElse e.DesiredType Is GetType(Single)) Then Exit Sub
+        If text.Trim <> "" AndAlso Decimal.TryParse(text, Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture, number) Then
             e.Value = Convert.ChangeType(number, e.DesiredType)
+        ElseIf b.FormatString <> "" AndAlso TypeOf b.BindingManagerBase.Current Is DataRowView Then
+            e.Value = CType(b.BindingManagerBase.Current, DataRowView)(b.BindingMemberInfo.BindingField)
+            b.ReadValue()
         End If
     End Sub
 #End Region

@@ -21,7 +21,7 @@ Public Class ADM03ITEMCLASSWS
     ''' <summary>The next new-item dialog of this part shown gets this action.</summary>
     Private Shared Sub OnDialog(ByVal action As Action(Of Form))
         DialogActions.Enqueue(action)
-        If DialogTimer Is Nothing Then DialogTimer = New Timer With {.Interval = 50} : DialogTimer.Start()
+        DialogTimer = OnThisThread(DialogTimer)
     End Sub
 
     Private Shared Sub DialogTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles DialogTimer.Tick

@@ -14,7 +14,7 @@ Public Class DALROLOR
         PendingDialog = dialog
         Ready = If(isReady, Function(f) True)
         Pending = action
-        If DialogTimer Is Nothing Then DialogTimer = New Timer With {.Interval = 50} : DialogTimer.Start()
+        DialogTimer = OnThisThread(DialogTimer)
     End Sub
 
     Private Shared Sub DialogTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles DialogTimer.Tick

@@ -7,7 +7,7 @@ Public Class EMP01HR
 
     Friend Shared Sub OnDialogs(ParamArray actions() As Func(Of Form, Boolean))
         For Each a In actions : DialogActions.Enqueue(a) : Next
-        If DialogTimer Is Nothing Then DialogTimer = New Timer With {.Interval = 50} : DialogTimer.Start()
+        DialogTimer = OnThisThread(DialogTimer)
     End Sub
 
     Private Shared Busy As Boolean

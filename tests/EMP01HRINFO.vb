@@ -8,7 +8,7 @@ Public Class EMP01HRINFO
     ''' <summary>The next dialogs shown (pickers or the print preview) are driven by these actions.</summary>
     Private Shared Sub OnDialogs(ParamArray actions() As Action(Of Form))
         For Each a In actions : DialogActions.Enqueue(a) : Next
-        If DialogTimer Is Nothing Then DialogTimer = New Timer With {.Interval = 50} : DialogTimer.Start()
+        DialogTimer = OnThisThread(DialogTimer)
     End Sub
 
     Private Shared Sub DialogTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles DialogTimer.Tick

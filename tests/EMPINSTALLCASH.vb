@@ -8,7 +8,7 @@ Public Class EMPINSTALLCASH
     ''' <summary>The running test's action on its dlgSelect_installment once Load laid out the grid; taken before it runs (the list load pumps the timer).</summary>
     Private Shared Sub OnPicker(ByVal action As Action(Of Form))
         Pending = action
-        If Picker Is Nothing Then Picker = New Timer With {.Interval = 50} : Picker.Start()
+        Picker = OnThisThread(Picker)
     End Sub
 
     Private Shared Sub Picker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Picker.Tick

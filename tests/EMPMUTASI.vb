@@ -9,7 +9,7 @@ Public Class EMPMUTASI
 
     Private Shared Sub OnDialog(ByVal action As Action(Of Form))
         DialogActions.Enqueue(action)
-        If DialogTimer Is Nothing Then DialogTimer = New Timer With {.Interval = 50} : DialogTimer.Start()
+        DialogTimer = OnThisThread(DialogTimer)
     End Sub
 
     ''' <summary>Acts on the dialog once its Load filled its last combo; keeps and closes a preview.</summary>

@@ -10,7 +10,7 @@ Public Class RALNETRO
     Private Shared Sub OnDialog(ByVal fits As Func(Of Form, Boolean), ByVal action As Action(Of Form))
         Failure = Nothing
         Pending = Tuple.Create(fits, action)
-        If DialogTimer Is Nothing Then DialogTimer = New Timer With {.Interval = 50} : DialogTimer.Start()
+        DialogTimer = OnThisThread(DialogTimer)
     End Sub
 
     Private Shared Sub DialogTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles DialogTimer.Tick

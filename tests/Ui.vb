@@ -11,7 +11,6 @@ Public Module Ui
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly Answers As New Queue(Of DialogResult)
     Private WithEvents AnswerTimer As Timer
-    Private AnswerThread As Threading.Thread
 
     Public Function Browser() As TransBrowser.frmBrowser
         If mBrowser Is Nothing Then
@@ -85,17 +84,30 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Mono runs a timer's ticks only in the message loop of the thread that started it, and xunit may run a
-    ''' test on another thread than the one before (seen on a loaded machine: a message box left open), so the
-    ''' timer is started again on the test's thread.
+    ''' xunit may run a test on another thread than the one before (seen on a loaded machine: a message box left
+    ''' open), so the answer timer is started again on the test's thread.
     ''' </summary>
     Private Sub AnswerOnThisThread()
-        If AnswerTimer IsNot Nothing AndAlso AnswerThread Is Threading.Thread.CurrentThread Then Exit Sub
-        If AnswerTimer IsNot Nothing Then AnswerTimer.Dispose()
-        AnswerThread = Threading.Thread.CurrentThread
-        AnswerTimer = New Timer With {.Interval = 50}
-        AnswerTimer.Start()
+        AnswerTimer = OnThisThread(AnswerTimer)
     End Sub
+
+    Private ReadOnly TimerThreads As New Dictionary(Of Timer, Threading.Thread)
+
+    ''' <summary>
+    ''' A dialog timer (50 ms) ticking on the calling test's thread: the given one if it was started there, else a new
+    ''' one in its place (Mono ticks a timer only in the message loop of the thread that started it).
+    ''' </summary>
+    Public Function OnThisThread(ByVal timer As Timer) As Timer
+        If timer IsNot Nothing AndAlso TimerThreads.ContainsKey(timer) AndAlso TimerThreads(timer) Is Threading.Thread.CurrentThread Then Return timer
+        If timer IsNot Nothing Then
+            TimerThreads.Remove(timer)
+            timer.Dispose()
+        End If
+        timer = New Timer With {.Interval = 50}
+        TimerThreads(timer) = Threading.Thread.CurrentThread
+        timer.Start()
+        Return timer
+    End Function
 
     Private Sub AnswerTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles AnswerTimer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
