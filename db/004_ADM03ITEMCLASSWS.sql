@@ -73,11 +73,23 @@ ALTER TABLE master_branch ADD COLUMN IF NOT EXISTS region_id bpchar;
 CREATE OR REPLACE VIEW adm03_MstIteminventorytype_Select AS SELECT * FROM master_iteminventorytype;
 CREATE OR REPLACE VIEW adm03_MstIteminventorysubtype_Select AS SELECT * FROM master_iteminventorysubtype;
 CREATE OR REPLACE VIEW adm03_MstIteminventorygroup_Select AS SELECT * FROM master_iteminventorygroup;
-CREATE OR REPLACE VIEW adm03_MstIteminventorysubgroup_Select AS SELECT * FROM master_iteminventorysubgroup;
+-- The new-item dialog compares the flags with 0 (a string column there): they go out as 0/1.
+CREATE OR REPLACE VIEW adm03_MstIteminventorysubgroup_Select AS
+    SELECT iteminventorysubgroup_id, iteminventorysubgroup_name, iteminventorygroup_id, iteminventorysubgroup_line, iteminventorytype_id,
+           iteminventorysubtype_id, region_id, iteminventorysubgroup_nameshort, iteminventorysubgroup_descr,
+           iteminventorysubgroup_isdisabled::int AS iteminventorysubgroup_isdisabled, iteminventorysubgroup_isgroup::int AS iteminventorysubgroup_isgroup,
+           budgetacc_id, acc_id_buy, acc_id_sale, acc_id_saledisc, iteminventorysubgroup_createby, iteminventorysubgroup_createdate,
+           iteminventorysubgroup_modifyby, iteminventorysubgroup_modifydate, rowid, iteminventorysubgroup_parent, iteminventorysubgroup_path
+    FROM master_iteminventorysubgroup;
 -- The item list, paged by the screen.
 CREATE OR REPLACE VIEW adm03_MstIteminventory_Select AS SELECT * FROM master_iteminventory ORDER BY iteminventory_id;
-CREATE OR REPLACE VIEW adm03_MstRegion_SelectByUserFilter AS
-    SELECT r.region_id, r.region_name, r.region_nameshort, r.strukturunit_id, u.username FROM master_region r CROSS JOIN master_user u;
+-- The regions listed for the user named (ComboFillUserParam passes the user before the criteria).
+CREATE OR REPLACE FUNCTION adm03_MstRegion_SelectByUserFilter(p_username text, criteria text)
+    RETURNS TABLE (region_id bpchar, region_name varchar, region_nameshort varchar, strukturunit_id bpchar, username bpchar) LANGUAGE plpgsql AS $$
+BEGIN
+    RETURN QUERY EXECUTE 'SELECT * FROM (SELECT r.region_id, r.region_name, r.region_nameshort, r.strukturunit_id, u.username '
+        || 'FROM master_region r JOIN master_user u ON u.username = $1) s WHERE ' || coalesce(nullif(criteria, ''), 'true') USING p_username;
+END $$;
 CREATE OR REPLACE VIEW adm03_MstRegion_SelectComboDefault AS SELECT region_id, region_name, strukturunit_id FROM master_region;
 CREATE OR REPLACE VIEW adm03_MstBranch_SelectComboDefault AS SELECT branch_id, branch_name FROM master_branch;
 CREATE OR REPLACE VIEW adm03_MstBranch_SelectComboByRegion AS SELECT branch_id, branch_name, region_id, branch_isdisabled FROM master_branch;

@@ -228,9 +228,13 @@ EXCEPTION WHEN duplicate_function THEN NULL;
 END $$;
 CREATE OR REPLACE VIEW gcMstSalaryperiod_SelectWS AS SELECT * FROM master_salaryperiod ORDER BY salaryperiod_id;
 CREATE OR REPLACE VIEW gcMstShift_SelectWS AS SELECT * FROM master_shift ORDER BY shift_id;
-CREATE OR REPLACE VIEW gcMstThr_SelectWS AS SELECT * FROM master_thr ORDER BY thr_id;
+-- THR and UMR are searched by NAME and DESCRIPTION too: the religion or city names the row, with its date or year it describes it.
+CREATE OR REPLACE VIEW gcMstThr_SelectWS AS
+    SELECT *, thr_religion AS thr_name, concat_ws(' ', thr_religion, to_char(thr_date, 'YYYY-MM-DD')) AS thr_description
+    FROM master_thr ORDER BY thr_id;
 CREATE OR REPLACE VIEW gcMstTraining_SelectWS AS SELECT * FROM master_trainingtype ORDER BY trainingtype_id;
-CREATE OR REPLACE VIEW gcMstUmr_SelectWS AS SELECT * FROM master_umr ORDER BY umr_id;
+CREATE OR REPLACE VIEW gcMstUmr_SelectWS AS
+    SELECT *, umr_city AS umr_name, concat_ws(' ', umr_city, umr_year) AS umr_description FROM master_umr ORDER BY umr_id;
 CREATE OR REPLACE VIEW gcMstWorkschemamonth_SelectWS AS SELECT * FROM master_workschemamonth ORDER BY workschemamonth_id;
 -- PKWT: the contract periods with the employee's name and organisation.
 CREATE OR REPLACE VIEW empMstEmployeepkwt_Select AS
@@ -241,12 +245,13 @@ CREATE OR REPLACE VIEW empMstEmployeepkwt_Select AS
     LEFT JOIN master_division v ON v.division_id = e.division_id LEFT JOIN master_department d ON d.department_id = e.department_id
     LEFT JOIN master_unit u ON u.unit_id = e.unit_id LEFT JOIN master_office o ON o.office_id = e.office_id
     LEFT JOIN master_company c ON c.company_id = e.company_id;
--- The screen's criteria name the employee table as a.
+-- The screen's criteria name the employee table as a, or its columns alone.
 CREATE OR REPLACE FUNCTION empMstEmployee_Selectpkwt(criteria text) RETURNS SETOF empMstEmployeepkwt_Select
     LANGUAGE plpgsql STABLE AS $$
 BEGIN
-    RETURN QUERY EXECUTE 'SELECT s.* FROM empMstEmployeepkwt_Select s JOIN master_employee a ON a.employee_id = s.employee_id'
-        || CASE WHEN coalesce(trim(criteria), '') = '' THEN '' ELSE ' WHERE ' || criteria END || ' ORDER BY s.employee_id';
+    RETURN QUERY EXECUTE 'SELECT s.* FROM empMstEmployeepkwt_Select s'
+        || CASE WHEN coalesce(trim(criteria), '') = '' THEN '' ELSE ' WHERE s.employee_id IN (SELECT a.employee_id FROM master_employee a WHERE '
+            || criteria || ')' END || ' ORDER BY s.employee_id';
 END $$;
 
 INSERT INTO master_absenceperiod (absenceperiod_id, absenceperiod_year, absenceperiod_start, absenceperiod_end, company_id) VALUES

@@ -170,11 +170,12 @@ $$;
 
 INSERT INTO master_currency (currency_id, currency_name) VALUES ('IDR', 'Rupiah'), ('USD', 'US Dollar')
 ON CONFLICT DO NOTHING;
-INSERT INTO master_project (project_id, project_name, project_date, project_datestart, project_duration, project_path,
+-- project_idext is a node's place among its siblings (Up/Down swap it).
+INSERT INTO master_project (project_id, project_idext, project_name, project_date, project_datestart, project_duration, project_path,
         project_parent, project_isgroup, project_idr, currency_id, strukturunit_id, channel_id, project_requirement, project_type)
-VALUES ('PJ00000000001', 'Gedung Kantor', now(), now(), 30, 'PJ00000000001', '0', true, 150000000, 'IDR', 'SU01', 'HO', '', ''),
-       ('PJ00000000002', 'Pondasi', now(), now(), 10, 'PJ00000000001PJ00000000002', 'PJ00000000001', false, 100000000, 'IDR', 'SU01', 'HO', '', ''),
-       ('PJ00000000003', 'Atap', now(), now(), 5, 'PJ00000000001PJ00000000003', 'PJ00000000001', false, 50000000, 'IDR', 'SU01', 'HO', '', '')
+VALUES ('PJ00000000001', '1', 'Gedung Kantor', now(), now(), 30, 'PJ00000000001', '0', true, 150000000, 'IDR', 'SU01', 'HO', '', ''),
+       ('PJ00000000002', '1', 'Pondasi', now(), now(), 10, 'PJ00000000001PJ00000000002', 'PJ00000000001', false, 100000000, 'IDR', 'SU01', 'HO', '', ''),
+       ('PJ00000000003', '2', 'Atap', now(), now(), 5, 'PJ00000000001PJ00000000003', 'PJ00000000001', false, 50000000, 'IDR', 'SU01', 'HO', '', '')
 ON CONFLICT DO NOTHING;
 -- More projects: one to reorder, template and print, two in revision 1 (stage 1 closed).
 INSERT INTO master_project (project_id, project_idext, project_name, project_date, project_datestart, project_duration, project_path,
@@ -197,7 +198,7 @@ INSERT INTO master_projectprogress (project_id, projectprogress_percentage, proj
 VALUES ('PJ00000000002', 40, now(), 'Galian selesai', 'admin', now());
 
 INSERT INTO master_program (program_title, program_ns, program_dll, program_instance, program_parameter)
-SELECT t, 'GALREZA', 'GALREZA.dll', i, 'CHANNEL=HO;ITEMINVENTORYTYPE=;ITEMINVENTORYSUBTYPE='
+SELECT t, 'GALREZA', 'GALREZA.dll', i, 'CHANNEL=HO;ITEMINVENTORYTYPE=AST;ITEMINVENTORYSUBTYPE='
 FROM (VALUES ('Master Project', 'uiTrnMaster_Project'), ('Project Budget', 'uiTrnMaster_Project_budget'),
              ('Project Budget Close', 'uiTrnMaster_Project_budget_Close'), ('Project Revision 1', 'uiTrnMaster_project_revisi1'),
              ('Project Revision 1 Close', 'uiTrnMaster_project_revisi1_Close'), ('Project Revision 2', 'uiTrnMaster_project_revisi2'),

@@ -66,8 +66,16 @@ CREATE TABLE IF NOT EXISTS master_assetdetail (
 );
 
 -- Lists (DataFillPage needs their own order) and pickers.
-CREATE OR REPLACE VIEW empMstEmployeeShift_SelectWS AS
-    SELECT * FROM master_employeeshift ORDER BY employeeshift_year, employeeshift_month;
+-- The roster months; the list's criteria name the employee and organisation columns: a month is
+-- listed when its roster holds an employee they match.
+CREATE OR REPLACE FUNCTION empMstEmployeeShift_SelectWS(criteria text) RETURNS SETOF master_employeeshift LANGUAGE plpgsql AS $$
+BEGIN
+    RETURN QUERY EXECUTE 'SELECT * FROM master_employeeshift s'
+        || CASE WHEN coalesce(trim(criteria), '') = '' THEN '' ELSE ' WHERE EXISTS (SELECT 1 FROM (SELECT d.employeeshift_year, '
+            || 'd.employeeshift_month, e.* FROM master_employeeshiftdetil d JOIN master_employee e ON e.employee_id = d.employee_id) x '
+            || 'WHERE x.employeeshift_year = s.employeeshift_year AND x.employeeshift_month = s.employeeshift_month AND (' || criteria || '))' END
+        || ' ORDER BY employeeshift_year, employeeshift_month';
+END $$;
 CREATE OR REPLACE VIEW empMstEmployeeShiftDetil_Select AS
     SELECT d.*, e.employee_name FROM master_employeeshiftdetil d
     LEFT JOIN master_employee e ON e.employee_id = d.employee_id ORDER BY d.employeeshift_id;

@@ -70,15 +70,18 @@ CREATE TABLE IF NOT EXISTS master_employeesalary (
     employeesalary_createby varchar,
     employeesalary_createdate datetime
 );
--- A department's employees in a period with an amount per component, in component-name order
--- (the posted amounts once posted, else the employee's salary).
-CREATE OR REPLACE VIEW payemployeesalary_load AS
-    SELECT e.employee_id, e.employee_name, e.department_id,
-           sum(a.amount) FILTER (WHERE a.component_id = 1) AS "Gaji Pokok",
-           sum(a.amount) FILTER (WHERE a.component_id = 2) AS "Tunjangan Jabatan",
-           sum(a.amount) FILTER (WHERE a.component_id = 3) AS "Tunjangan Transport",
-           sum(a.amount) FILTER (WHERE a.component_id = 4) AS "Uang Makan",
-           p.payroll_month, p.payroll_year
+-- A department's employees in a period: employee_id, employee_name, department_id, then one amount
+-- column per component (named by its id) in component-name order, as the posting screens number
+-- them from the fourth field on (the posted amounts once posted, else the employee's salary), then
+-- payroll_month, payroll_year. Built again whenever the components change.
+CREATE OR REPLACE FUNCTION payemployeesalary_load_build() RETURNS trigger LANGUAGE plpgsql AS $$
+BEGIN
+    DROP VIEW IF EXISTS payemployeesalary_load;
+    EXECUTE 'CREATE VIEW payemployeesalary_load AS SELECT e.employee_id, e.employee_name, e.department_id'
+        || coalesce((SELECT string_agg(format(', sum(a.amount) FILTER (WHERE a.component_id = %s) AS %I', component_id, component_id), ''
+                                       ORDER BY component_name, component_id)
+                     FROM master_component WHERE component_name <> ''), '')
+        || ', p.payroll_month, p.payroll_year
     FROM trn_payroll p
     JOIN master_employee e ON e.department_id = p.department_id AND NOT coalesce(e.employee_deleted, false)
     LEFT JOIN LATERAL (
@@ -88,7 +91,13 @@ CREATE OR REPLACE VIEW payemployeesalary_load AS
         SELECT s.component_id, s.employeesalary_amount FROM master_employeesalary s
         WHERE NOT p.isposted AND s.employee_id = e.employee_id) a ON true
     GROUP BY e.employee_id, e.employee_name, e.department_id, p.payroll_month, p.payroll_year
-    ORDER BY e.employee_id;
+    ORDER BY e.employee_id';
+    RETURN NULL;
+END $$;
+CREATE OR REPLACE TRIGGER payemployeesalary_load_build AFTER INSERT OR UPDATE OR DELETE OR TRUNCATE ON master_component
+    FOR EACH STATEMENT EXECUTE FUNCTION payemployeesalary_load_build();
+-- A statement trigger fires on no rows too: this builds the view for the components seeded so far.
+UPDATE master_component SET component_name = component_name WHERE false;
 CREATE OR REPLACE VIEW gcMstDepartment_payrollSelect AS
     SELECT department_id, department_name FROM master_department WHERE NOT coalesce(department_isdisabled, false)
     ORDER BY department_id;

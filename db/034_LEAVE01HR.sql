@@ -63,8 +63,14 @@ CREATE OR REPLACE VIEW MstEmployeeleaveyear_Select AS
 CREATE OR REPLACE VIEW gcMstleave_SelectWS AS
     SELECT leave_id::varchar AS leave_id, leave_year, isclosed, leave_createby, leave_createdate, leave_modifyby, leave_modifydate
     FROM master_employeeleave ORDER BY master_employeeleave.leave_id;
-CREATE OR REPLACE VIEW gc_Mstleave_SelectComboDefault AS
-    SELECT leave_id::varchar AS leave_id, leave_year, isclosed::int AS isclosed FROM master_employeeleave;
+-- The criteria compare leave_id with the employee's leave years (integer): they run on the table,
+-- and the ids go out as text like the other leave lists.
+CREATE OR REPLACE FUNCTION gc_Mstleave_SelectComboDefault(criteria text)
+    RETURNS TABLE (leave_id varchar, leave_year varchar, isclosed int) LANGUAGE plpgsql AS $$
+BEGIN
+    RETURN QUERY EXECUTE 'SELECT leave_id::varchar, leave_year, isclosed::int FROM master_employeeleave WHERE '
+        || coalesce(nullif(criteria, ''), 'true');
+END $$;
 CREATE OR REPLACE VIEW gc_Mstcuti_SelectComboDefault AS SELECT cuti_id, cuti_name FROM master_cuti;
 CREATE OR REPLACE VIEW gc_Mstcutiemp_SelectComboDefault AS SELECT cuti_id, cuti_name FROM master_cuti;
 CREATE OR REPLACE VIEW leave_SelectWS AS

@@ -109,7 +109,6 @@ $$;
 CREATE OR REPLACE VIEW adm03_MstIteminventorytype_Select AS SELECT * FROM master_iteminventorytype;
 CREATE OR REPLACE VIEW adm03_MstIteminventorysubtype_Select AS SELECT * FROM master_iteminventorysubtype;
 CREATE OR REPLACE VIEW adm03_MstIteminventorygroup_Select AS SELECT * FROM master_iteminventorygroup;
-CREATE OR REPLACE VIEW adm03_MstIteminventorysubgroup_Select AS SELECT * FROM master_iteminventorysubgroup;
 -- cPilih: the picker grid's tick column is bound to it.
 CREATE OR REPLACE VIEW adm03_MstIteminventory_SelectBYWS AS SELECT *, false AS cpilih FROM master_iteminventory ORDER BY iteminventory_id;
 

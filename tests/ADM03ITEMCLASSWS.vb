@@ -66,6 +66,29 @@ Public Class ADM03ITEMCLASSWS
     End Sub
 
     <Fact>
+    Public Sub GroupRegionComboListsEachRegionOnce()
+        Dim screen As Form = Open("uiMstIteminventorygroup")
+        Dim regions As DataTable = CType(CType(Member(screen, "obj_Region_id"), ComboBox).DataSource, DataTable)
+        Assert.Equal(Count("SELECT count(*) FROM master_region") + 1, regions.Rows.Count)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GroupKeepsItsSubgroupsAfterOneIsEdited()
+        Dim screen As Form = Open("uiMstIteminventorygroup")
+        Click(screen, "tbtnLoad")
+        OpenRecord(screen, "DgvMstIteminventorygroup", "DgvMstIteminventorygroup_CellDoubleClick", "iteminventorygroup_id", "PC")
+        Dim subgroups As DataGridView = Grid(screen, "DgvMstIteminventorysubgroup")
+        subgroups.CurrentCell = subgroups.Rows(0).Cells("iteminventorysubgroup_descr")
+        subgroups.CurrentCell.Value = "Edited"
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal(Count("SELECT count(*) FROM master_iteminventorysubgroup WHERE iteminventorygroup_id = 'PC'"), subgroups.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub EditedSubgroupIsSaved()
         Dim screen As Form = Open("uiMstIteminventorysubgroup")
         Click(screen, "tbtnLoad")
@@ -267,6 +290,28 @@ Public Class ADM03ITEMCLASSWS
         Assert.Equal("PRN PRNLASER ASTGAHRD", row("iteminventorygroup_id").ToString.Trim & " " & row("iteminventorysubgroup_id").ToString.Trim & " " & row("iteminventorysubtype_id").ToString.Trim)
         DeleteListed(screen, "DgvMstIteminventory", "iteminventory_id", "PRN0001")
         Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventory WHERE iteminventory_id = ?", "PRN0001"))
+        screen.Close()
+    End Sub
+
+    ''' <summary>The new-item dialog's subgroup list is drawn (each row formatted) after Load.</summary>
+    <Fact>
+    Public Sub NewItemDialogShowsTheGroupsSubgroupsAsLeaves()
+        Dim screen As Form = Open("uiMstIteminventory")
+        Dim colours As New List(Of Color)
+        OnDialog(Sub(dlg)
+                     CType(Member(dlg, "obj_Iteminventorygroup_id"), ComboBox).Focus()
+                     CType(Member(dlg, "obj_Iteminventorygroup_id"), ComboBox).SelectedValue = "PC"
+                     Invoke(dlg, "btnLoad_Click", Nothing, EventArgs.Empty)
+                     For Each r As DataGridViewRow In CType(Member(dlg, "DgvMstIteminventorysubgroup"), DataGridView).Rows
+                         Dim shown As Object = r.Cells("iteminventorysubgroup_id").FormattedValue
+                         colours.Add(r.DefaultCellStyle.BackColor)
+                     Next
+                     dlg.Close()
+                 End Sub)
+        Answer()
+        Click(screen, "tbtnNew")
+        Assert.Equal(Count("SELECT count(*) FROM master_iteminventorysubgroup WHERE iteminventorygroup_id = 'PC'"), colours.Count)
+        Assert.All(colours, Sub(c) Assert.Equal(Color.LightGoldenrodYellow, c))
         screen.Close()
     End Sub
 

@@ -274,6 +274,8 @@ Public Class ADM03MSTPKWT
     <InlineData("uiMstAllowance", "DESCRIPTION", "master_allowance", "allowance_id", "allowance_description", "makan")>
     <InlineData("uiMstLocation", "ID", "master_location", "location_id", "location_id", "1")>
     <InlineData("uiMstSalaryperiod", "TAHUN", "master_salaryperiod", "salaryperiod_id", "salaryperiod_tahun", "2025")>
+    <InlineData("uiMstThr", "NAME", "master_thr", "thr_id", "thr_religion", "Islam")>
+    <InlineData("uiMstUmr", "DESCRIPTION", "master_umr", "umr_id", "umr_city", "Band")>
     Public Sub CategorySearchFilters(ByVal program As String, ByVal category As String, ByVal table As String, ByVal key As String, ByVal column As String, ByVal text As String)
         Query("INSERT INTO " & table & " (" & key & If(column = key, ") VALUES ('9008')", ", " & column & ") VALUES ('9008', '1999')") & " ON CONFLICT DO NOTHING RETURNING " & key)
         Dim screen As Form = Open(program)
@@ -326,6 +328,23 @@ Public Class ADM03MSTPKWT
         Assert.InRange(expected, 1, CInt(Query("SELECT count(*) FROM master_employeepkwt").Rows(0)(0)) - 1)
         Assert.Equal(expected, CType(Member(screen, "DgvMstPkwt"), DataGridView).Rows.Count)
         screen.Close()
+    End Sub
+
+    ' The ID and NAME searches of the PKWT list name the employee's columns alone.
+    <Fact>
+    Public Sub PkwtListSearchesByIdAndName()
+        Dim name As String = Query("SELECT employee_name FROM master_employee WHERE employee_id = 'E0002'").Rows(0)(0).ToString
+        For Each search In {({"ID", "E0002"}), ({"NAME", name})}
+            Dim screen As Form = Open("uiMstPkwt")
+            CType(Member(screen, "chkCategories"), CheckBox).Checked = True
+            CType(Member(screen, "cboCategories"), ComboBox).SelectedItem = search(0)
+            CType(Member(screen, "txtSearch"), TextBox).Text = search(1)
+            Answer()
+            Click(screen, "tbtnLoad")
+            Assert.Empty(Messages)
+            Assert.Equal({"E0002"}, From r As DataGridViewRow In CType(Member(screen, "DgvMstPkwt"), DataGridView).Rows Select CStr(r.Cells("employee_id").Value).Trim)
+            screen.Close()
+        Next
     End Sub
 
     ' New PKWT: the typed employee's contract is saved with today as its start and the end chosen.

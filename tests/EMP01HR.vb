@@ -76,6 +76,25 @@ Public Class EMP01HR
     End Sub
 
     <Fact>
+    Public Sub ShiftListQueriedByIdShowsTheEmployeesMonths()
+        Query("INSERT INTO master_employeeshift (employeeshift_year, employeeshift_month) VALUES ('2012', '8'), ('2012', '9') RETURNING 1")
+        Query("INSERT INTO master_employeeshiftdetil (employee_id, employeeshift_year, employeeshift_month) VALUES ('E0002', '2012', '8'), ('E0001', '2012', '9') RETURNING 1")
+        Dim screen As Form = Open("uiMstEmployeeShift")
+        CType(Member(screen, "chkCategories"), CheckBox).Checked = True
+        CType(Member(screen, "cboCategories"), ComboBox).SelectedItem = "ID"
+        CType(Member(screen, "txtSearch"), TextBox).Text = "E0002"
+        Answer()
+        Click(screen, "tbtnLoad")
+        Assert.Empty(Messages)
+        Dim shown = From r As DataGridViewRow In Grid(screen, "DgvMstEmployeeShift").Rows Select CStr(r.Cells("employeeshift_year").Value).Trim & "/" & CStr(r.Cells("employeeshift_month").Value).Trim
+        Assert.Contains("2012/8", shown)
+        Assert.DoesNotContain("2012/9", shown)
+        Query("DELETE FROM master_employeeshiftdetil WHERE employeeshift_year = '2012' RETURNING 1")
+        Query("DELETE FROM master_employeeshift WHERE employeeshift_year = '2012' RETURNING 1")
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub ReminderListsContractsEndingSoonAndOpensOne()
         Dim screen As Form = Open("uiMstEmployeeReminder")
         Click(screen, "tbtnLoad")

@@ -43,7 +43,7 @@ Public Class EVVONEX
     End Sub
 
     <Fact>
-    Public Sub NewTypeIsSavedAndUnchangedSaveSaysSo()
+    Public Sub NewTypeIsSavedUnchangedSaveSaysSoAndAnEditKeepsItsCreateDate()
         Dim id As String = "N" & Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim screen As Form = OpenList("uiMstMedicalType")
         Click(screen, "tbtnNew")
@@ -56,6 +56,13 @@ Public Class EVVONEX
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("All changes has been saved", Messages.Single)
+        Enter(screen, "obj_Medicaltype_name", Sub(c) c.Text = "Fisioterapi anak")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim saved As DataRow = Row("master_medicaltype", "medicaltype_id", id)
+        Assert.Equal("Fisioterapi anak", saved("medicaltype_name").ToString)
+        Assert.False(IsDBNull(saved("medicaltype_createdate")))
         screen.Close()
     End Sub
 

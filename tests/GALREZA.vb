@@ -127,17 +127,15 @@ Public Class GALREZA
 
     <Fact>
     Public Sub UpAndDownReorderSiblingsThatStaySaved()
-        Dim screen As Form = OpenProject("uiTrnMaster_Project", "PJ00000000011")
-        Grid(screen).Row = RowOf(screen, "PJ00000000013")
-        Invoke(screen, "btnUp_Click", Nothing, EventArgs.Empty)
-        Assert.True(RowOf(screen, "PJ00000000013") < RowOf(screen, "PJ00000000012"))
-        Answer()
-        Click(screen, "tbtnSave")
-        Click(screen, "tbtnLoad")
-        Assert.True(RowOf(screen, "PJ00000000013") < RowOf(screen, "PJ00000000012"))
-        Grid(screen).Row = RowOf(screen, "PJ00000000013")
-        Invoke(screen, "btnDown_Click", Nothing, EventArgs.Empty)
-        Assert.True(RowOf(screen, "PJ00000000012") < RowOf(screen, "PJ00000000013"))
+        Dim screen As Form = OpenProject("uiTrnMaster_Project")
+        For Each move In {"btnUp_Click", "btnDown_Click"}
+            Grid(screen).Row = RowOf(screen, "PJ00000000003")
+            Invoke(screen, move, Nothing, EventArgs.Empty)
+            Answer()
+            Click(screen, "tbtnSave")
+            Click(screen, "tbtnLoad")
+            Assert.Equal(move = "btnUp_Click", RowOf(screen, "PJ00000000003") < RowOf(screen, "PJ00000000002"))
+        Next
         screen.Close()
     End Sub
 
@@ -334,6 +332,30 @@ Public Class GALREZA
         Dim screen As Form = Open("uiTrnMaster_Project")
         PickInDlg(column, id, Sub() Invoke(screen, handler, Nothing, EventArgs.Empty))
         Assert.Equal(id, CType(Member(screen, box), TextBox).Text.Trim)
+        screen.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The Name column's item picker lists the program's item type; the picked item names the row. The
+    ''' picker is used once its Load has ticked the type filter (its list loads pump messages).
+    ''' </summary>
+    <Fact>
+    Public Sub ItemPickedForARowNamesIt()
+        Dim screen As Form = OpenProject("uiTrnMaster_Project", "PJ00000000011")
+        Dim row As Integer = RowOf(screen, "PJ00000000012")
+        Dim types() As String = Nothing
+        WithDialog(Function(f) f.GetType.Name = "dlgSelect_ItemInventory" AndAlso CType(Member(f, "chkItemType"), CheckBox).Checked,
+                   Sub(f)
+                       Invoke(f, "btnLoadFilter_Click", Nothing, EventArgs.Empty)
+                       Dim dgv As DataGridView = CType(Member(f, "DgvMstItemInventory"), DataGridView)
+                       types = (From r As DataGridViewRow In dgv.Rows Where Not r.IsNewRow Select CType(r.DataBoundItem, DataRowView)("iteminventorytype_id").ToString.Trim).Distinct.ToArray
+                       Dim i As Integer = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("iteminventory_id").Value).Trim = "PC0002").Index
+                       Invoke(f, "DgvMstItemInventory_CellClick", dgv, New DataGridViewCellEventArgs(0, i))
+                       Invoke(f, "btnOK_Click", Member(f, "btnOK"), EventArgs.Empty)
+                   End Sub,
+                   Sub() ClickCellButton(screen, row, 0))
+        Assert.Equal({"AST"}, types)
+        Assert.Equal(Query("SELECT iteminventory_name FROM master_iteminventory WHERE iteminventory_id = 'PC0002'").Rows(0)(0).ToString, CStr(Grid(screen)(row, 0)))
         screen.Close()
     End Sub
 

@@ -129,6 +129,11 @@ Public Class LEAVE01HR
         PickEmployee("2015.001")
         Click(screen, "tbtnNew")
         If Failure IsNot Nothing Then Throw Failure
+        ' The year list offers the employee's open leave years.
+        Invoke(screen, "obj_Leave_id_DropDown", Nothing, EventArgs.Empty)
+        Dim years As DataTable = CType(CType(Member(screen, "obj_Leave_id"), ComboBox).DataSource, DataTable)
+        Dim open = From r As DataRow In Query("SELECT leave_id::text FROM master_employeeleaveyear WHERE employee_id = 'E0001' AND isclosed = 0").Rows Select CStr(r(0))
+        Assert.Equal(open.Concat({"0"}).OrderBy(Function(x) x), (From r As DataRow In years.Rows Select CStr(r("leave_id"))).OrderBy(Function(x) x))
         Enter(screen, "obj_Leave_id", Sub(c) CType(c, ComboBox).SelectedValue = "2")
         Enter(screen, "obj_Cuti_id", Sub(c) CType(c, ComboBox).SelectedValue = "10001")
         Enter(screen, "obj_Leave_total", Sub(c) c.Text = "1")

@@ -56,8 +56,14 @@ Public Class PAY01HR
         Assert.Equal("Payroll has been POSTING", Messages.Single)
         Assert.True(Posted("2024", "12", "DEP1"))
         Assert.Equal(5000000D, CDec(Query("SELECT payrollposting_amount FROM trn_payrollposting WHERE payroll_year = '2024' AND payroll_month = '12' AND employee_id = 'E0001' AND component_id = 1").Rows(0)(0)))
+        Answer()
         ClickNode(screen, 0, 3, "DEP1", 7, "2024", 8, "12")
-        Assert.Equal("E0001", Tree(screen).Item(ClickRow(screen, "E0001"), 10).ToString.Trim)
+        Assert.Empty(Messages)
+        Dim row As Integer = ClickRow(screen, "E0001")
+        Assert.Equal("E0001", Tree(screen).Item(row, 10).ToString.Trim)
+        ' Each component's amount stands in the column captioned with its name.
+        Dim col As Integer = Enumerable.Range(12, Tree(screen).Cols.Count - 12).Single(Function(c) Tree(screen).Cols(c).Caption = "Gaji Pokok")
+        Assert.Equal(5000000D, CDec(Tree(screen).Item(row, col)))
         screen.Close()
     End Sub
 

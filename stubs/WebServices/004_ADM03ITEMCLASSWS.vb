@@ -165,7 +165,11 @@ Partial Public Class ws
         Return True
     End Function
 
-    ''' <summary>Saves the group, its subgroups and its ticked regions and transactions; returns the 4 tables by name.</summary>
+    ''' <summary>
+    ''' Saves the group, its subgroups and its ticked regions and transactions; returns the saved group
+    ''' and, for each detail table sent, all the group's rows as the open methods load them (the screen
+    ''' empties its tables and merges these).
+    ''' </summary>
     <WebMethod()>
     Public Function uiMstIteminventorygroup_Save(ByRef iteminventorygroup_id As Object, ByRef objdst As DataSet, ByVal channel_id As String, ByVal UserName As String) As Boolean
         Dim result As New DataSet
@@ -179,7 +183,10 @@ Partial Public Class ws
         If subgroups IsNot Nothing Then
             SetDetailKeys(subgroups, "master_iteminventorysubgroup", "iteminventorygroup_id", id, Nothing)
             StampAudit(subgroups, "iteminventorysubgroup", UserName)
-            result.Tables.Add(SaveTable(subgroups, "master_iteminventorysubgroup", "iteminventorysubgroup_id"))
+            SaveTable(subgroups, "master_iteminventorysubgroup", "iteminventorysubgroup_id")
+            Dim rows As DataSet = Nothing
+            uiMstIteminventorygroup_OpenRowDetil(rows, channel_id, id)
+            result.Merge(rows)
         End If
         For Each link In {({"tbl_MstIteminventorygroup_RegionUser", "master_iteminventorygroupregion", "region_id", "iteminventorygroupregion_selected"}),
                           ({"tbl_MstIteminventorygroup_Transaksi", "master_iteminventorygrouptransaksi", "transaksi_id", "selected"})}
@@ -191,11 +198,14 @@ Partial Public Class ws
                 If Not IsDBNull(row(link(3))) AndAlso CBool(row(link(3))) Then
                     ExecuteItemSql("INSERT INTO " & link(1) & " (iteminventorygroup_id, " & link(2) & ") VALUES (@p0, @p1)", id, CStr(row(link(2))))
                 End If
-                If table.Columns.Contains("iteminventorygroup_id") Then row("iteminventorygroup_id") = id
             Next
-            table.AcceptChanges()
-            objdst.Tables.Remove(table)
-            result.Tables.Add(table)
+            Dim rows As DataSet = Nothing
+            If link(0) = "tbl_MstIteminventorygroup_RegionUser" Then
+                uiMstIteminventorygroup_OpenRowRegionUser(rows, channel_id, id, "", UserName)
+            Else
+                uiMstIteminventorygroup_OpenRowTransaksi(rows, channel_id, id, "")
+            End If
+            result.Merge(rows)
         Next
         objdst = result
         Return True

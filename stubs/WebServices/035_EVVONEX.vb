@@ -5,7 +5,10 @@ Imports System.Web.Services
 Imports Npgsql
 
 Partial Public Class ws
-    ''' <summary>Stamps the create (Added) or modify (Modified) date of the rows about to be saved.</summary>
+    ''' <summary>
+    ''' Stamps the create (Added) or modify (Modified) date of the rows about to be saved. An update
+    ''' leaves the stored create columns: the screen does not hold them after its own insert.
+    ''' </summary>
     Private Shared Sub MdcStamp(ByVal table As DataTable, ByVal prefix As String)
         For Each row As DataRow In table.Rows
             If row.RowState = DataRowState.Added Then
@@ -14,6 +17,11 @@ Partial Public Class ws
                 row(prefix & "_modifydate") = Now
             End If
         Next
+        If table.Select("", "", DataViewRowState.Added).Length = 0 Then
+            For Each column As String In {prefix & "_createby", prefix & "_createdate"}
+                If table.Columns.Contains(column) Then table.Columns.Remove(column)
+            Next
+        End If
     End Sub
 
     ''' <summary>Fills dataset with the rows of view whose key column equals id.</summary>
