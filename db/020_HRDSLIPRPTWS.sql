@@ -97,7 +97,7 @@ CREATE OR REPLACE VIEW hrdPayrollRekap_Employee AS
 -- A posted month (January of this year) for the employees seeded so far.
 INSERT INTO transaksi_payrollhistory (payroll_id, payroll_year, payroll_month, employee_id, component_id,
                                       payrollhistory_amount, keterangan, payrollhistory_createby, payrollhistory_createdate)
-SELECT to_char(now(), 'YYYY') || '011000', extract(year FROM now())::int, 1, e.employee_id, c.component_id, a.amount * CASE WHEN e.grade_id = 'G2' THEN 2 ELSE 1 END,
+SELECT to_char(now(), 'YYYY') || '011000', extract(year FROM now())::int, 1, e.employee_id, c.component_id, a.amount * CASE WHEN e.grade_id = '2' THEN 2 ELSE 1 END,
        c.component_name, 'admin', now()
 FROM master_employee e
 CROSS JOIN (VALUES ('Gaji Pokok', 5000000), ('Tunjangan Jabatan', 1000000), ('Uang Transport', 400000), ('Uang Makan', 300000),

@@ -249,7 +249,7 @@ SELECT * FROM (VALUES ('E0001', 'Istri', 'Ani Santoso', 'Female')) AS seed (e, t
 WHERE NOT EXISTS (SELECT 1 FROM master_employeefamily);
 INSERT INTO master_employeemutation (employee_id, office_id, division_id, department_id, unit_id, grade_id,
         position_id, employeemutation_date, employeemutation_description)
-SELECT * FROM (VALUES ('E0001', 'HO', 'DIV1', 'DEP1', 'UNT1', 'G1', 'POS1', '2015-03-02'::timestamp, 'Penempatan awal'))
+SELECT * FROM (VALUES ('E0001', 'HO', 'DIV1', 'DEP1', 'UNT1', '1', 'POS1', '2015-03-02'::timestamp, 'Penempatan awal'))
     AS seed (e, o, v, d, u, g, p, t, s)
 WHERE NOT EXISTS (SELECT 1 FROM master_employeemutation);
 UPDATE master_employee SET employee_placeofbirthid = 'JKT' WHERE employee_id = 'E0001' AND employee_placeofbirthid IS NULL;

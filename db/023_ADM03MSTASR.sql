@@ -24,9 +24,9 @@ CREATE OR REPLACE VIEW adm03MstAsuransi_Select AS
 INSERT INTO master_asuransi (grade_id, employee_gender, ptkp_id, asuransi_pokok, asuransi_bln, pa_pokok, pa_bln,
                              tl_pokok, tl_bln, asuransi_createby, asuransi_createdate)
 SELECT g, s, p, 1200000 * n, 100000 * n, 600000, 50000, 240000, 20000, 'admin', now()
-FROM (VALUES (1, 'G1', 'Male', 'TK0'), (2, 'G1', 'Female', 'TK0'), (3, 'G1', 'Male', 'K1'), (4, 'G1', 'Female', 'K1'),
-             (5, 'G2', 'Male', 'TK0'), (6, 'G2', 'Female', 'TK0'), (7, 'G2', 'Male', 'K1'), (8, 'G2', 'Female', 'K1'),
-             (9, 'G1', 'Male', 'TK0'), (10, 'G2', 'Female', 'K1'), (11, 'G1', 'Female', 'K1'), (12, 'G2', 'Male', 'TK0'))
+FROM (VALUES (1, '1', 'Male', 'TK0'), (2, '1', 'Female', 'TK0'), (3, '1', 'Male', 'K1'), (4, '1', 'Female', 'K1'),
+             (5, '2', 'Male', 'TK0'), (6, '2', 'Female', 'TK0'), (7, '2', 'Male', 'K1'), (8, '2', 'Female', 'K1'),
+             (9, '1', 'Male', 'TK0'), (10, '2', 'Female', 'K1'), (11, '1', 'Female', 'K1'), (12, '2', 'Male', 'TK0'))
      AS seed (n, g, s, p);
 
 INSERT INTO master_program (program_title, program_ns, program_dll, program_instance, program_parameter)

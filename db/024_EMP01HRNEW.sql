@@ -69,7 +69,7 @@ INSERT INTO master_employee (employee_id, employee_name, employee_personalid, em
         company_id, office_id, division_id, department_id, unit_id, grade_id, position_id, employeetype_id, ptkp_id,
         employee_createby, employee_createdate)
 SELECT 'E00' || n, nm, '2020.0' || n, date '2020-01-06' + n * 30, g, 'C01', o, 'DIV' || d, 'DEP' || d, 'UNT' || d,
-       'G' || d, 'POS' || d, 'TETAP', 'TK0', 'admin', now()
+       d::text, 'POS' || d, '1', 'TK0', 'admin', now()
 FROM (VALUES (10, 'Agus Wijaya', 'Male', 'HO', 1), (11, 'Dewi Lestari', 'Female', 'JKT', 2),
              (12, 'Eko Prasetyo', 'Male', 'HO', 2), (13, 'Fitri Handayani', 'Female', 'JKT', 1),
              (14, 'Gunawan Saputra', 'Male', 'HO', 1), (15, 'Hana Permata', 'Female', 'HO', 2),

@@ -100,20 +100,20 @@ CREATE OR REPLACE FUNCTION rptMstEmployeemutasi_Select(criteria text)
 $$;
 
 INSERT INTO master_employeetypedetail (employeetypedetail_id, employeetype_id, employeetypedetail_name) VALUES
-    ('TD1', 'TETAP', 'Tetap Penuh'), ('TD2', 'KONTRAK', 'Kontrak 1 Tahun')
+    ('TD1', '1', 'Tetap Penuh'), ('TD2', '2', 'Kontrak 1 Tahun')
 ON CONFLICT DO NOTHING;
 INSERT INTO master_employee (employee_id, employee_name, employee_personalid, employee_entrydate, employee_gender,
         company_id, office_id, division_id, department_id, unit_id, grade_id, position_id, employeetype_id, ptkp_id,
         employee_skno, employee_mutationdate, employee_createby, employee_createdate) VALUES
-    ('M0001', 'Rudi Hartono', '2019.101', '2019-02-04', 'Male', 'C01', 'HO', 'DIV1', 'DEP1', 'UNT1', 'G1', 'POS1',
-        'KONTRAK', 'TK0', 'SK/001/2021', '2021-01-04', 'admin', now()),
-    ('M0002', 'Sri Wahyuni', '2019.102', '2019-05-06', 'Female', 'C01', 'HO', 'DIV2', 'DEP2', 'UNT2', 'G1', 'POS2',
-        'KONTRAK', 'TK0', '', NULL, 'admin', now())
+    ('M0001', 'Rudi Hartono', '2019.101', '2019-02-04', 'Male', 'C01', 'HO', 'DIV1', 'DEP1', 'UNT1', '1', 'POS1',
+        '2', 'TK0', 'SK/001/2021', '2021-01-04', 'admin', now()),
+    ('M0002', 'Sri Wahyuni', '2019.102', '2019-05-06', 'Female', 'C01', 'HO', 'DIV2', 'DEP2', 'UNT2', '1', 'POS2',
+        '2', 'TK0', '', NULL, 'admin', now())
 ON CONFLICT DO NOTHING;
 INSERT INTO master_employeemutation (employee_id, office_id, division_id, department_id, unit_id, grade_id, position_id,
         employeemutation_effectivedate, employeemutation_description, employeemutation_sk, employeemutation_type,
         employeemutation_createby, employeemutation_createdate)
-SELECT 'M0001', 'HO', 'DIV2', 'DEP2', 'UNT2', 'G2', 'POS2', '2021-01-04', 'Promosi ke Pajak', 'SK/001/2021', 'Promosi', 'admin', now()
+SELECT 'M0001', 'HO', 'DIV2', 'DEP2', 'UNT2', '2', 'POS2', '2021-01-04', 'Promosi ke Pajak', 'SK/001/2021', 'Promosi', 'admin', now()
 WHERE NOT EXISTS (SELECT 1 FROM master_employeemutation WHERE employee_id = 'M0001');
 
 INSERT INTO master_program (program_title, program_ns, program_dll, program_instance, program_parameter)

@@ -50,19 +50,19 @@ INSERT INTO master_employee (employee_id, employee_name, employee_personalid, em
         department_id, unit_id, grade_id, position_id, employeetype_id, employeetypedetail_id, ptkp_id, race_id,
         employee_jamsostekflag, employee_deleted, employee_deletedby, employee_createby, employee_createdate) VALUES
     ('P0001', 'Rina Wulandari', '2024.031', '2024-03-04', NULL, '1998-04-12', 'Female', 'Jl. Melati 3', 'Baru',
-        'C01', 'HO', 'DIV1', 'DEP1', 'UNT1', 'G1', 'POS1', 'KONTRAK', 'TD2', 'TK0', '1', 0, false, NULL, 'admin', now()),
+        'C01', 'HO', 'DIV1', 'DEP1', 'UNT1', '1', 'POS1', '2', 'TD2', 'TK0', '1', 0, false, NULL, 'admin', now()),
     ('P0002', 'Yusuf Hamdani', '2020.032', '2020-06-01', '2024-03-28', '1993-11-30', 'Male', 'Jl. Kenanga 7', 'Aktif',
-        'C01', 'HO', 'DIV2', 'DEP2', 'UNT2', 'G1', 'POS2', 'KONTRAK', 'TD2', 'TK0', '1', 1, false, NULL, 'admin', now()),
+        'C01', 'HO', 'DIV2', 'DEP2', 'UNT2', '1', 'POS2', '2', 'TD2', 'TK0', '1', 1, false, NULL, 'admin', now()),
     ('P0003', 'Bambang Prakoso', '2016.033', '2016-01-11', NULL, '1980-02-02', 'Male', 'Jl. Mawar 1', 'Aktif',
-        'C01', 'HO', 'DIV2', 'DEP2', 'UNT2', 'G2', 'POS2', 'TETAP', 'TD1', 'K1', '2', 0, true, 'admin', 'admin', now())
+        'C01', 'HO', 'DIV2', 'DEP2', 'UNT2', '2', 'POS2', '1', 'TD1', 'K1', '2', 0, true, 'admin', 'admin', now())
 ON CONFLICT DO NOTHING;
 INSERT INTO master_employeecontract (employee_id, employeetype_id, employeetypedetail_id, employeecontract_no,
         employeecontract_description, employeecontract_startdate, employeecontract_enddate)
-SELECT 'P0002', 'KONTRAK', 'TD2', 'PKWT/032/2023', 'Kontrak kedua', '2023-06-01', '2024-05-31'
+SELECT 'P0002', '2', 'TD2', 'PKWT/032/2023', 'Kontrak kedua', '2023-06-01', '2024-05-31'
 WHERE NOT EXISTS (SELECT 1 FROM master_employeecontract WHERE employee_id = 'P0002');
 INSERT INTO master_employeemutation (employee_id, office_id, division_id, department_id, unit_id, grade_id, position_id,
         employeemutation_date, employeemutation_effectivedate, employeemutation_description, employeemutation_type)
-SELECT 'P0002', 'HO', 'DIV2', 'DEP2', 'UNT2', 'G1', 'POS2', '2024-03-01', '2024-03-11', 'Mutasi ke Akuntansi', 'Mutasi'
+SELECT 'P0002', 'HO', 'DIV2', 'DEP2', 'UNT2', '1', 'POS2', '2024-03-01', '2024-03-11', 'Mutasi ke Akuntansi', 'Mutasi'
 WHERE NOT EXISTS (SELECT 1 FROM master_employeemutation WHERE employee_id = 'P0002');
 INSERT INTO master_employeeexit (employee_id, employeeexit_status, employeeexit_outdate, employeeexit_reason, employeeexit_createby, employeeexit_createdate)
 SELECT 'P0002', 'Resign', '2024-03-28', 'Mengundurkan diri', 'admin', now()

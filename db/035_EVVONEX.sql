@@ -100,9 +100,9 @@ INSERT INTO master_medicaltype VALUES
 ON CONFLICT DO NOTHING;
 INSERT INTO master_medicalplafon (medicaltype_id, medicalplafon_year, medicalplafon_amount, medicalplafon_description,
         grade_id, position_id, employeetype_id, medicalplafon_createby, medicalplafon_createdate)
-SELECT * FROM (VALUES ('RJ', 2024, 3000000, 'Staff outpatient', 'G1', 'POS1', 'TETAP', 'admin', '2024-01-02'::timestamp),
-                      ('RJ', 2024, 6000000, 'Manager outpatient', 'G2', 'POS2', 'KONTRAK', 'admin', '2024-01-02'::timestamp),
-                      ('RI', 2024, 20000000, 'Staff inpatient', 'G1', 'POS1', 'TETAP', 'admin', '2024-01-02'::timestamp)) AS seed
+SELECT * FROM (VALUES ('RJ', 2024, 3000000, 'Staff outpatient', '1', 'POS1', '1', 'admin', '2024-01-02'::timestamp),
+                      ('RJ', 2024, 6000000, 'Manager outpatient', '2', 'POS2', '2', 'admin', '2024-01-02'::timestamp),
+                      ('RI', 2024, 20000000, 'Staff inpatient', '1', 'POS1', '1', 'admin', '2024-01-02'::timestamp)) AS seed
 WHERE NOT EXISTS (SELECT 1 FROM master_medicalplafon);
 INSERT INTO master_employeemedical VALUES
     ('E0001', 'RJ', '2024', 3000000), ('E0001', 'RI', '2024', 20000000), ('E0002', 'RJ', '2024', 6000000), ('E0002', 'RJ', '2023', 5000000)

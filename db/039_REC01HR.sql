@@ -92,7 +92,7 @@ INSERT INTO master_recruitment (recruitment_name, recruitment_personalid, recrui
                                 recruitment_createdate)
 SELECT name, 'P' || lpad(n::text, 4, '0'), date '2024-01-01' + n, pob, date '1995-01-01' + n * 30,
        CASE WHEN n % 2 = 0 THEN 'Female' ELSE 'Male' END, CASE WHEN n % 3 = 0 THEN '2' ELSE '1' END, 'C01', 'HO',
-       div, dep, unt, 'G1', 'POS1', 'Passed', 'admin', now()
+       div, dep, unt, '1', 'POS1', 'Passed', 'admin', now()
 FROM (VALUES (1, 'Andi Wijaya', 'JKT', 'DIV1', 'DEP1', 'UNT1'), (2, 'Budi Santoso', 'BDG', 'DIV1', 'DEP1', 'UNT1'),
              (3, 'Citra Lestari', 'SBY', 'DIV2', 'DEP2', 'UNT2'), (4, 'Dewi Anggraini', 'JKT', 'DIV1', 'DEP1', 'UNT1'),
              (5, 'Eko Prasetyo', 'BDG', 'DIV2', 'DEP2', 'UNT2'), (6, 'Fajar Nugroho', 'SBY', 'DIV1', 'DEP1', 'UNT1'),

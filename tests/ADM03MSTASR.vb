@@ -50,7 +50,7 @@ Public Class ADM03MSTASR
     Public Sub NewRateIsSavedWithItsMonthlyAmount()
         Dim screen As Form = OpenList()
         Click(screen, "tbtnNew")
-        Enter(screen, "obj_Grade_id", Sub(c) CType(c, ComboBox).SelectedValue = "G2")
+        Enter(screen, "obj_Grade_id", Sub(c) CType(c, ComboBox).SelectedValue = "2")
         Enter(screen, "obj_Ptkp_id", Sub(c) CType(c, ComboBox).SelectedValue = "K1")
         Enter(screen, "obj_Employee_gender", Sub(c) c.Text = "Male")
         Enter(screen, "obj_Asuransi_pokok", Sub(c) c.Text = "1200000")
@@ -64,7 +64,7 @@ Public Class ADM03MSTASR
         Dim saved As DataRow = Rate(id)
         Assert.Equal(1200000D, CDec(saved("asuransi_pokok")))
         Assert.Equal(100000D, CDec(saved("asuransi_bln")))
-        Assert.Equal("G2", saved("grade_id").ToString)
+        Assert.Equal("2", saved("grade_id").ToString)
         Assert.Equal("admin", saved("asuransi_createby").ToString)
         screen.Close()
     End Sub

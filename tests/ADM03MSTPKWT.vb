@@ -155,6 +155,19 @@ Public Class ADM03MSTPKWT
         screen.Close()
     End Sub
 
+    ' A seeded grade or employee type opens with its detail rows (the screens pass the id through CInt).
+    <Theory>
+    <InlineData("uiMstGrade", "grade_id", "DgvMstPosition", "master_position")>
+    <InlineData("uiMstEmployeetype", "employeetype_id", "DgvMstEmployeetypedetail", "master_employeetypedetail")>
+    Public Sub SeededRecordOpensWithItsDetails(ByVal program As String, ByVal key As String, ByVal grid As String, ByVal detail As String)
+        Dim id As String = Query("SELECT min(" & key & ") FROM " & detail).Rows(0)(0).ToString.Trim
+        Answer()
+        Dim screen As Form = OpenRecord(program, key, id)
+        Assert.Empty(Messages)
+        Assert.Equal(Query("SELECT * FROM " & detail & " WHERE " & key & " = ?", id).Rows.Count, CType(Member(screen, grid), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        screen.Close()
+    End Sub
+
     ' A stored detail row is shown with its record; Row Delete, Row Add and Save replace it in the database,
     ' and deleting the record deletes its detail rows.
     <Theory>

@@ -105,13 +105,13 @@ Public Class EMPMUTASI
     Public Sub PermanentAddsAContractThatIsSavedAlone()
         Dim screen As Form = OpenEmployee("employee_id = 'M0002'")
         CType(Member(screen, "ftabDataDetil"), TabControl).SelectedIndex = 1
-        OnDialog(Fill("PKWT/027", #2/1/2026#, #1/31/2028#, "obj_mutation", "Permanent", "obj_status_id", "TETAP", "obj_statusdetail_id", "TD1"))
+        OnDialog(Fill("PKWT/027", #2/1/2026#, #1/31/2028#, "obj_mutation", "Permanent", "obj_status_id", "1", "obj_statusdetail_id", "TD1"))
         Click(screen, "tbtnRowAdd")
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Single)
         Dim saved As DataRow = Query("SELECT * FROM master_employeecontract WHERE employeecontract_no = 'PKWT/027'").Rows(0)
-        Assert.Equal("M0002|TETAP", String.Join("|", saved("employee_id"), saved("employeetype_id")))
+        Assert.Equal("M0002|1", String.Join("|", saved("employee_id"), saved("employeetype_id")))
         Assert.Equal(#1/31/2028#, CDate(saved("employeecontract_enddate")))
         screen.Close()
     End Sub
