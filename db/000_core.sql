@@ -285,16 +285,16 @@ ON CONFLICT DO NOTHING;
 INSERT INTO master_unit (unit_id, company_id, division_id, department_id, unit_name) VALUES
     ('UNT1', 'C01', 'DIV1', 'DEP1', 'Payroll'), ('UNT2', 'C01', 'DIV2', 'DEP2', 'Pajak')
 ON CONFLICT DO NOTHING;
-INSERT INTO master_grade (grade_id, grade_name, grade_level) VALUES ('G1', 'Staff', 1), ('G2', 'Manager', 2)
+INSERT INTO master_grade (grade_id, grade_name, grade_level) VALUES ('1', 'Staff', 1), ('2', 'Manager', 2)
 ON CONFLICT DO NOTHING;
 INSERT INTO master_position (position_id, office_id, grade_id, unit_id, position_name, position_level) VALUES
-    ('POS1', 'HO', 'G1', 'UNT1', 'Staff Payroll', 1), ('POS2', 'HO', 'G2', 'UNT2', 'Manager Pajak', 2)
+    ('POS1', 'HO', '1', 'UNT1', 'Staff Payroll', 1), ('POS2', 'HO', '2', 'UNT2', 'Manager Pajak', 2)
 ON CONFLICT DO NOTHING;
 INSERT INTO master_ptkp (ptkp_id, company_id, ptkp_name, ptkp_amount) VALUES
     ('TK0', 'C01', 'TK/0', 54000000), ('K1', 'C01', 'K/1', 63000000)
 ON CONFLICT DO NOTHING;
 INSERT INTO master_employeetype (employeetype_id, company_id, employeetype_name) VALUES
-    ('TETAP', 'C01', 'Tetap'), ('KONTRAK', 'C01', 'Kontrak')
+    ('1', 'C01', 'Tetap'), ('2', 'C01', 'Kontrak')
 ON CONFLICT DO NOTHING;
 INSERT INTO master_race (race_id, company_id, race_name) VALUES ('1', 'C01', 'Islam'), ('2', 'C01', 'Kristen')
 ON CONFLICT DO NOTHING;
@@ -430,9 +430,9 @@ INSERT INTO master_employee (employee_id, employee_name, employee_personalid, em
         company_id, office_id, division_id, department_id, unit_id, grade_id, position_id,
         employeetype_id, ptkp_id, race_id, employee_createby, employee_createdate) VALUES
     ('E0001', 'Budi Santoso', '2015.001', '2015-03-02', '1985-06-17', 'Male', 'K1', '1001',
-        'C01', 'HO', 'DIV1', 'DEP1', 'UNT1', 'G1', 'POS1', 'TETAP', 'K1', '1', 'admin', '2015-03-02'),
+        'C01', 'HO', 'DIV1', 'DEP1', 'UNT1', '1', 'POS1', '1', 'K1', '1', 'admin', '2015-03-02'),
     ('E0002', 'Siti Rahayu', '2018.002', '2018-07-16', '1990-01-09', 'Female', 'TK0', '1002',
-        'C01', 'HO', 'DIV2', 'DEP2', 'UNT2', 'G2', 'POS2', 'KONTRAK', 'TK0', '1', 'admin', '2018-07-16')
+        'C01', 'HO', 'DIV2', 'DEP2', 'UNT2', '2', 'POS2', '2', 'TK0', '1', 'admin', '2018-07-16')
 ON CONFLICT DO NOTHING;
 
 -- Security (009_SELTETOR's users, groups and program rights; TransBrowser's program list) -----

@@ -102,9 +102,9 @@ CREATE OR REPLACE FUNCTION emp_MstTrainingtype_Update(p_id varchar, p_name varch
     WHERE trainingtype_id = p_id RETURNING *
 $$;
 INSERT INTO master_trainingtype VALUES
-    ('T01', 'Orientasi', 'Pengenalan perusahaan', 'Internal', 'admin', now()),
-    ('T02', 'Teknis', 'Pelatihan keahlian kerja', 'Eksternal', 'admin', now()),
-    ('T03', 'Kepemimpinan', 'Pelatihan manajerial', 'Eksternal', 'admin', now())
+    ('101', 'Orientasi', 'Pengenalan perusahaan', 'Internal', 'admin', now()),
+    ('102', 'Teknis', 'Pelatihan keahlian kerja', 'Eksternal', 'admin', now()),
+    ('103', 'Kepemimpinan', 'Pelatihan manajerial', 'Eksternal', 'admin', now())
 ON CONFLICT DO NOTHING;
 
 INSERT INTO master_program (program_title, program_ns, program_dll, program_instance, program_parameter) VALUES

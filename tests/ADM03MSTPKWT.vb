@@ -168,6 +168,16 @@ Public Class ADM03MSTPKWT
         screen.Close()
     End Sub
 
+    ' A seeded training type opens (its proxy passes the id as an Integer).
+    <Fact>
+    Public Sub SeededTrainingTypeOpens()
+        Answer()
+        Dim screen As Form = OpenRecord("uiMstTraining", "trainingtype_id", "101")
+        Assert.Empty(Messages)
+        Assert.Equal("Orientasi", CType(Member(screen, "obj_Trainingtype_name"), Control).Text)
+        screen.Close()
+    End Sub
+
     ' A stored detail row is shown with its record; Row Delete, Row Add and Save replace it in the database,
     ' and deleting the record deletes its detail rows.
     <Theory>
