@@ -198,6 +198,11 @@ Public Class SELTETOR
         Answer()
         Click(screen, "tbtnSave")
         Assert.Contains("uiMstSub2", Browser().LoadPrograms().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("program_instance"))))
+        ' Another user opened next shows his own groups and none of the previous user's ticks.
+        Tab(screen, 0)
+        OpenRow(screen, "DgvMain", Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("username").Value).Trim = "staff").Index)
+        Assert.Equal(-1, combo.FindStringExact("Administrator"))
+        Assert.Equal(0, CType(Member(screen, "tblUserProgram"), DataTable).Rows.Count)
         screen.Close()
     End Sub
 End Class

@@ -794,7 +794,9 @@ Public Class uiMstUserProgram
     End Function
 
     Private Sub uiMstUser_FormAfterOpenRow(ByRef id As Object) Handles Me.FormAfterOpenRow
-
+        ' The opened user's groups, and the programs of the group chosen (none yet), replace the previous user's.
+        cboGroup_DropDown(cboGroup, EventArgs.Empty)
+        cboGroup_DropDownClosed(cboGroup, EventArgs.Empty)
     End Sub
 
     Private Sub uiMstUser_FormBeforeOpenRow(ByRef id As Object) Handles Me.FormBeforeOpenRow
