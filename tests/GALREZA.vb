@@ -82,8 +82,10 @@ Public Class GALREZA
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Last)
-        Dim saved As DataTable = Query("SELECT project_name, project_parent FROM master_project WHERE project_id = ?", id)
+        Dim saved As DataTable = Query("SELECT project_name, project_parent, currency_id FROM master_project WHERE project_id = ?", id)
         Assert.Equal("PJ00000000001", saved.Rows(0)("project_parent").ToString.Trim)
+        ' A new node takes the domestic currency (setting currency_id).
+        Assert.Equal("IDR", saved.Rows(0)("currency_id").ToString.Trim)
         screen.Close()
     End Sub
 
@@ -195,20 +197,6 @@ Public Class GALREZA
                    End Sub,
                    Sub() Click(screen, "tbtnPrintPreview"))
         Assert.Equal({"PJ00000000012"}, (From r As Object In rows Select CStr(r.project_id).Trim).ToArray)
-        screen.Close()
-    End Sub
-
-    ''' <summary>A new node takes the domestic currency (setting currency_id) and is saved with it.</summary>
-    <Fact>
-    Public Sub RowAddedTakesTheDomesticCurrency()
-        Dim screen As Form = OpenProject("uiTrnMaster_Project")
-        Grid(screen).Row = 1
-        Click(screen, "tbtnRowAdd")
-        Dim id As String = Grid(screen)(2, 1).ToString
-        Grid(screen)(2, 0) = "Listrik"
-        Answer()
-        Click(screen, "tbtnSave")
-        Assert.Equal("IDR", Query("SELECT currency_id FROM master_project WHERE project_id = ?", id).Rows(0)(0).ToString.Trim)
         screen.Close()
     End Sub
 
