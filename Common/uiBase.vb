@@ -453,7 +453,6 @@ Partial Public Class uiBase
                                       Optional ByVal message As String = "") As Boolean
         ' A caller may hand in a table it has not created yet (006's uiMstWorkSchemaMonth); it gets a new one.
         If datatable Is Nothing Then datatable = New DataTable
-        datatable.Clear()
         Return DataFill(datatable, procedure, criteria, "", message)
     End Function
 

@@ -516,7 +516,6 @@ Public Class uiMstEmployeeReminder
     End Function
 
     Private Function uiMstEmployeereminder_OpenRowMaster(ByVal Employeereminder_id As String, ByVal dbConn As OleDbConnection) As Boolean
-        tbl_MstEmployeereminder_Temp.Clear()
         DataFill(tbl_MstEmployeereminder_Temp, "emp_MstEmployeeContract_SelectReminder", "employee_id = '" & Replace(Employeereminder_id, "'", "''") & "'", "")
         tbl_MstEmployeereminder_Temp.AcceptChanges()
         tbl_MstEmployeereminder_Temp_Size = clsUtil.GetDataTableSize(tbl_MstEmployeereminder_Temp)
