@@ -45,8 +45,9 @@ CREATE OR REPLACE FUNCTION dbo.f_absenceperiod(month integer, year integer, kind
 -- Employees (the list of uiTrnAbsence and uiTrnOvertime).
 CREATE OR REPLACE VIEW absTrnAbsenceSearch_SelectWS AS
     SELECT * FROM master_employee ORDER BY employee_id;
--- The lists' criteria cast employee_fingerid to bigint, which SQL Server does with an empty id too (as 0, matching
--- no attendance); PostgreSQL refuses '', so an employee saved without a finger id keeps NULL, which matches none.
+-- The lists' criteria cast employee_fingerid of employees and of their attendance to bigint, which SQL Server does with
+-- an empty id too (as 0); PostgreSQL refuses '', so an employee or an attendance row saved without a finger id keeps
+-- NULL, which matches none.
 CREATE OR REPLACE FUNCTION master_employee_fingerid() RETURNS trigger LANGUAGE plpgsql AS $$
 BEGIN
     NEW.employee_fingerid := nullif(trim(NEW.employee_fingerid), '');
@@ -54,6 +55,8 @@ BEGIN
 END
 $$;
 CREATE OR REPLACE TRIGGER master_employee_fingerid BEFORE INSERT OR UPDATE ON master_employee
+    FOR EACH ROW EXECUTE FUNCTION master_employee_fingerid();
+CREATE OR REPLACE TRIGGER transaction_absence_fingerid BEFORE INSERT OR UPDATE ON transaction_absence
     FOR EACH ROW EXECUTE FUNCTION master_employee_fingerid();
 -- Attendance rows with their employee (uiTrnAbsenceSearch).
 CREATE OR REPLACE VIEW absTrnAbsenceSearch2_SelectWS AS

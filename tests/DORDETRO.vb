@@ -43,6 +43,21 @@ Public Class DORDETRO
         Dim ids = Grid(screen, "DgvMstEmployee").Rows.Cast(Of DataGridViewRow).Select(Function(r) Trim(CStr(r.Cells("employee_id").Value))).ToList()
         Assert.Contains("E0001", ids)
         Assert.Contains("E0002", ids)
+        Assert.False(CType(Member(screen, "bnRefresh"), ToolStripItem).Enabled)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AMonthHoldingAnAttendanceRowWithoutEmployeeLoads()
+        Dim screen As Form = Open("uiTrnAbsence")
+        CType(Member(screen, "obj_Month"), ComboBox).SelectedValue = "6"
+        CType(Member(screen, "obj_Year"), ComboBox).SelectedItem = "2015"
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 1
+        AddRowAndSave(screen, "tbl_Absence", New Dictionary(Of String, Object) From {{"absence_date", New Date(2015, 6, 3)}, {"absence_code", "HK"}})
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
+        Answer()
+        Click(screen, "tbtnLoad")
+        Assert.Empty(Messages)
         screen.Close()
     End Sub
 
@@ -192,6 +207,28 @@ Public Class DORDETRO
             Assert.Equal(2L, Count("transaction_absence WHERE employee_fingerid = ?", finger))
             screen.Close()
         Next
+    End Sub
+
+    <Fact>
+    Public Sub UploadingTheSameDaysAgainReplacesThem()
+        Dim file As String = IO.Path.GetTempFileName()
+        For Each tout As String In {"17:00", "18:30"}
+            IO.File.WriteAllLines(file, {"3003,Upload Again,2024-02-01,08:00," & tout})
+            Dim upload As Form = Open("uiTrnAbsenceUpload")
+            CType(Member(upload, "txtexcelPath"), TextBox).Text = file
+            Answer()
+            Invoke(upload, "btnUpload_Click", Nothing, EventArgs.Empty)
+            upload.Close()
+            Dim outlet As Form = Open("uiTrnAbsenceOutlet")
+            CType(Member(outlet, "obj_Start_Date"), DateTimePicker).Value = New Date(2024, 4, 1)
+            CType(Member(outlet, "obj_end_date"), DateTimePicker).Value = New Date(2024, 4, 30)
+            Answer()
+            CType(Member(outlet, "btnUpload"), Button).PerformClick()
+            Application.DoEvents()
+            outlet.Close()
+        Next
+        Assert.Equal("18:30", Query("SELECT absence_tout FROM transaction_absence WHERE employee_fingerid = '3003'").Rows.Cast(Of DataRow).Single()("absence_tout"))
+        Assert.Equal(1L, Count("transaction_absence WHERE employee_fingerid = '2001' AND absence_date = '2024-04-01'"))
     End Sub
 
     <Fact>

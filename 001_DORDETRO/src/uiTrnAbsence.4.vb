@@ -232,7 +232,6 @@ Partial Public Class uiTrnAbsence
         bnList.Visible = True
         bnpage.Enabled = True
         bntotalPages.Enabled = True
-        bnRefresh.Enabled = True
         If bnList.Items("bnpage").Text = 0 Then
             bnList.Items("bnpage").Text = 1
         End If

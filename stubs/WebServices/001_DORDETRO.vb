@@ -79,8 +79,9 @@ Partial Public Class ws
         Return DorAddAbsence(str, strname, strdate, strin, strout)
     End Function
 
+    ''' <summary>Stores one uploaded attendance day of a finger id in place of the day stored for it before.</summary>
     Private Shared Function DorAddAbsence(ByVal fingerid As String, ByVal name As String, ByVal day As Date, ByVal tin As String, ByVal tout As String) As Boolean
-        Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand("INSERT INTO transaction_absence (employee_fingerid, employee_name, absence_date, absence_tin, absence_tout, absence_code) VALUES (@f, @n, @d, @i, @o, 'HK')", connection)
+        Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand("DELETE FROM transaction_absence WHERE trim(employee_fingerid) = trim(@f) AND absence_date::date = @d::date; INSERT INTO transaction_absence (employee_fingerid, employee_name, absence_date, absence_tin, absence_tout, absence_code) VALUES (@f, @n, @d, @i, @o, 'HK')", connection)
             command.Parameters.AddWithValue("@f", fingerid)
             command.Parameters.AddWithValue("@n", name)
             command.Parameters.AddWithValue("@d", day)
