@@ -274,6 +274,27 @@ Public Class ADM03ITEMCLASSWS
     End Sub
 
     <Fact>
+    Public Sub GroupSaveKeepsTheDefaultRegion()
+        Dim screen As Form = Open("uiMstIteminventorygroup")
+        Click(screen, "tbtnLoad")
+        OnDialog(PickNew("DgvMstIteminventorysubtype", "iteminventorysubtype_id", "ASTGAHRD", "obj_Iteminventorytype_id", "AST"))
+        Answer()
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Iteminventorygroup_id", Sub(c) c.Text = "MON")
+        Enter(screen, "obj_Iteminventorygroup_name", Sub(c) c.Text = "Monitor")
+        Enter(screen, "obj_Region_id", Sub(c) CType(c, ComboBox).SelectedValue = "R01")
+        CType(Member(screen, "ftabDataDetil"), TabControl).SelectedIndex = 1
+        Invoke(screen, "lnkSelectAll_LinkClicked", Nothing, Nothing)
+        Invoke(screen, "lnkCheckSelected_LinkClicked", Nothing, Nothing)
+        Click(screen, "tbtnSave")
+        Dim defaults As DataTable = Query("SELECT region_id FROM master_iteminventorygroupregion WHERE iteminventorygroup_id = ? AND iteminventorygroupregion_default", "MON")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal("R01", defaults.Rows.Cast(Of DataRow).Single()(0).ToString.Trim)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub NewItemTakesTheDialogsGroupThenIsDeleted()
         Dim screen As Form = Open("uiMstIteminventory")
         CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False
@@ -336,6 +357,50 @@ Public Class ADM03ITEMCLASSWS
         CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
         OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", "PC0003")
         Assert.Equal(New Size(37, 23), CType(Member(screen, "obj_Picture"), PictureBox).Image.Size)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewItemTakesTheNextIdOfItsGroupAndItsPictureGoesThere()
+        Dim screen As Form = Open("uiMstIteminventory")
+        Dim server As String = CStr(Member(screen, "_IMGSERVER"))
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "new-item-picture.jpg")
+        Using picture As New Bitmap(29, 17)
+            picture.Save(file, Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim last As Integer = Query("SELECT iteminventory_id FROM master_iteminventory WHERE iteminventorygroup_id = 'PC'").Rows.Cast(Of DataRow).Max(Function(r) CInt(r(0).ToString.Trim.Substring(2)))
+        Dim expected As String = "PC" & (last + 1).ToString("0000")
+        OnDialog(PickNew("DgvMstIteminventorysubgroup", "iteminventorysubgroup_id", "PCDESK", "obj_Iteminventorygroup_id", "PC"))
+        Answer()
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Iteminventory_name", Sub(c) c.Text = "Desktop new")
+        Enter(screen, "obj_Season_id", Sub(c) c.Text = "S25")
+        CType(Member(screen, "txtImageAddress"), TextBox).Text = file
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Last)
+        Assert.Equal(expected, CType(Member(screen, "obj_Iteminventory_id"), TextBox).Text.Trim)
+        Assert.Equal(IO.File.ReadAllBytes(file), New Net.WebClient().DownloadData(server & "/" & expected & ".jpg"))
+        Assert.Equal("HO", Query("DELETE FROM master_iteminventory WHERE iteminventory_id = ? RETURNING channel_id", expected).Rows(0)(0).ToString.Trim)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAfterSavingANewItemDeletesTheNewOne()
+        Dim screen As Form = Open("uiMstIteminventory")
+        CType(Member(screen, "cboSearchRegion"), ComboBox).SelectedValue = "R01"
+        Click(screen, "tbtnLoad")
+        Dim current As String = ListedIds(screen)(0)
+        OnDialog(PickNew("DgvMstIteminventorysubgroup", "iteminventorysubgroup_id", "PRNLASER", "obj_Iteminventorygroup_id", "PRN"))
+        Answer()
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Iteminventory_name", Sub(c) c.Text = "Laser new")
+        Enter(screen, "obj_Season_id", Sub(c) c.Text = "S25")
+        Click(screen, "tbtnSave")
+        Dim saved As String = CType(Member(screen, "obj_Iteminventory_id"), TextBox).Text.Trim
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventory WHERE iteminventory_id = ?", saved))
+        Assert.Equal(1, Count("SELECT count(*) FROM master_iteminventory WHERE iteminventory_id = ?", current))
         screen.Close()
     End Sub
 

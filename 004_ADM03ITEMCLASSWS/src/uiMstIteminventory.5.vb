@@ -260,6 +260,7 @@ Partial Public Class uiMstIteminventory
                 Next
                 If rowstate = DataRowState.Added Then
                     Me.tbl_MstIteminventory.Merge(tbl_MstIteminventory_Temp)
+                    Me.BindingContext(tbl_MstIteminventory).Position = Me.BindingContext(tbl_MstIteminventory).Count
                 ElseIf rowstate = DataRowState.Modified Then
                     clsUtil.UpdateDataRow(tbl_MstIteminventory, Me.BindingContext(tbl_MstIteminventory).Position, tbl_MstIteminventory_Temp.Rows(0))
                 End If

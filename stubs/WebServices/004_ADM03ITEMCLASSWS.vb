@@ -96,13 +96,27 @@ Partial Public Class ws
         Return True
     End Function
 
-    ''' <summary>Saves the item and the detail tables sent, each under its screen name, and returns them as saved.</summary>
+    ''' <summary>
+    ''' Saves the item and the detail tables sent, each under its screen name, and returns them as saved.
+    ''' A new item takes the next id of its group (the group id and four digits) and the channel passed;
+    ''' the id goes back in iteminventory_id.
+    ''' </summary>
     <WebMethod()>
     Public Function uiMstIteminventory_Save(ByRef iteminventory_id As Object, ByRef objdst As DataSet, ByVal channel_id As String, ByVal username As String) As Boolean
         Dim result As New DataSet
         Dim id As Object = iteminventory_id
         Dim master As DataTable = objdst.Tables("tbl_MstIteminventory_Temp")
         If master IsNot Nothing Then
+            For Each row As DataRow In master.Rows
+                If row.RowState <> DataRowState.Added Then Continue For
+                Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand("SELECT @g || lpad((coalesce(max(substr(iteminventory_id, length(@g) + 1)::int), 0) + 1)::text, 4, '0') " &
+                        "FROM master_iteminventory WHERE left(iteminventory_id, length(@g)) = @g AND substr(iteminventory_id, length(@g) + 1) ~ '^[0-9]+$'", connection)
+                    command.Parameters.AddWithValue("@g", CStr(row("iteminventorygroup_id")).Trim)
+                    id = CStr(command.ExecuteScalar())
+                End Using
+                row("iteminventory_id") = id
+                row("channel_id") = channel_id
+            Next
             StampAudit(master, "iteminventory", username)
             result.Tables.Add(SaveTable(master, "master_iteminventory", "iteminventory_id"))
         End If
@@ -122,6 +136,7 @@ Partial Public Class ws
             result.Tables.Add(SaveTable(balance, "master_iteminventorybeginbalance", "iteminventory_id", "region_id", "branch_id", "strukturunit_id"))
         End If
         objdst = result
+        iteminventory_id = id
         Return True
     End Function
 
@@ -166,7 +181,7 @@ Partial Public Class ws
     End Function
 
     ''' <summary>
-    ''' Saves the group, its subgroups and its ticked regions and transactions; returns the saved group
+    ''' Saves the group, its subgroups and its ticked regions (with their default flag) and transactions; returns the saved group
     ''' and, for each detail table sent, all the group's rows as the open methods load them (the screen
     ''' empties its tables and merges these).
     ''' </summary>
@@ -197,6 +212,9 @@ Partial Public Class ws
                 ExecuteItemSql("DELETE FROM " & link(1) & " WHERE iteminventorygroup_id = @p0 AND " & link(2) & " = @p1", id, CStr(row(link(2))))
                 If Not IsDBNull(row(link(3))) AndAlso CBool(row(link(3))) Then
                     ExecuteItemSql("INSERT INTO " & link(1) & " (iteminventorygroup_id, " & link(2) & ") VALUES (@p0, @p1)", id, CStr(row(link(2))))
+                    If table.Columns.Contains("iteminventorygroupregion_default") AndAlso Not IsDBNull(row("iteminventorygroupregion_default")) Then
+                        ExecuteItemSql("UPDATE master_iteminventorygroupregion SET iteminventorygroupregion_default = @p2 WHERE iteminventorygroup_id = @p0 AND region_id = @p1", id, CStr(row(link(2))), CBool(row("iteminventorygroupregion_default")))
+                    End If
                 End If
             Next
             Dim rows As DataSet = Nothing
