@@ -50,6 +50,12 @@ CREATE TABLE IF NOT EXISTS master_rekanan (
     rekanan_modified_by varchar, rekanan_modified_date datetime, rekanan_isdisabled boolean DEFAULT false,
     rekanantype_id bpchar, taxsign_id varchar
 );
+-- A new partner comes without an id (uiMstRekanan's id box is read-only): it takes the next RKnn.
+CREATE OR REPLACE FUNCTION master_rekanan_nextid() RETURNS bpchar LANGUAGE sql AS $$
+    SELECT 'RK' || lpad(n::text, greatest(length(n::text), 2), '0')
+    FROM (SELECT coalesce(max(substr(rekanan_id, 3)::int), 0) + 1 AS n FROM master_rekanan WHERE rekanan_id ~ '^RK[0-9]+$') m;
+$$;
+ALTER TABLE master_rekanan ALTER rekanan_id SET DEFAULT master_rekanan_nextid();
 CREATE TABLE IF NOT EXISTS master_rekanancontact (
     rekanan_id bpchar, rekanancontact_line bigint, rekanancontact_name varchar, rekanancontact_hp varchar,
     rekanancontact_telp varchar, rekanancontact_email varchar, PRIMARY KEY (rekanan_id, rekanancontact_line)

@@ -239,4 +239,18 @@ Public Class ADM03ORGWS
         Assert.Equal(#4/2/2024#, CType(Member(screen, "tbl_MstStrukturunitApproval"), DataTable).Rows(0)("strukturunitapprovalauth_date"))
         screen.Close()
     End Sub
+
+    ''' <summary>After one branch is opened, the next one opens too (Next) and its boxes show it.</summary>
+    <Fact>
+    Public Sub BranchAfterAnotherOpensOnNext()
+        Dim screen As Form = OpenList("uiMstBranch")
+        OpenRecord(screen, "DgvMstBranch", "branch_id", "B01")
+        Dim g As DataGridView = CType(Member(screen, "DgvMstBranch"), DataGridView)
+        Dim id As String = CStr(g.Rows(g.CurrentRow.Index + 1).Cells("branch_id").Value).Trim
+        Answer(DialogResult.No)
+        Click(screen, "tbtnNext")
+        Assert.Equal(id, CType(Member(screen, "obj_Branch_id"), TextBox).Text.Trim)
+        Assert.Equal(Query("SELECT branch_name FROM master_branch WHERE branch_id = ?", id).Rows(0)(0), CType(Member(screen, "obj_Branch_name"), TextBox).Text)
+        screen.Close()
+    End Sub
 End Class

@@ -103,19 +103,23 @@ Public Class SELTETOR
         Click(screen, "tbtnLoad")
         OpenRow(screen, "DgvMstRekanan", 0)
         Click(screen, "tbtnNew")
-        Type(screen, "obj_Rekanan_id", "RK9")
         Type(screen, "obj_Rekanan_name", "PT Baru")
         CType(Member(screen, "tbl_MstRekanancontact"), DataTable).Rows.Add(Nothing, Nothing, "Ani", "0812")
+        CType(Member(screen, "tbl_MstRekananbank"), DataTable).Rows.Add(Nothing, Nothing, "Bank Dua", "987")
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Single)
-        Assert.Equal(1, Rows("master_rekanan", "rekanan_id = 'RK9' AND rekanan_name = ?", "PT Baru"))
-        Assert.Equal(1, Rows("master_rekanancontact", "rekanan_id = 'RK9' AND rekanancontact_name = ?", "Ani"))
+        ' The id box is read-only: the service names the new partner.
+        Dim id As String = CType(Member(screen, "obj_Rekanan_id"), TextBox).Text.Trim
+        Assert.Matches("^RK[0-9]+$", id)
+        Assert.Equal(1, Rows("master_rekanan", "rekanan_id = ? AND rekanan_name = ?", id, "PT Baru"))
+        Assert.Equal(1, Rows("master_rekanancontact", "rekanan_id = ? AND rekanancontact_name = ?", id, "Ani"))
+        Assert.Equal(1, Rows("master_rekananbank", "rekanan_id = ? AND rekananbank_name = ?", id, "Bank Dua"))
         Click(screen, "tbtnLoad")
-        OpenRow(screen, "DgvMstRekanan", Grid(screen, "DgvMstRekanan").Rows.Count - 1)
+        OpenRow(screen, "DgvMstRekanan", Grid(screen, "DgvMstRekanan").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("rekanan_id").Value).Trim = id).Index)
         Answer(DialogResult.Yes)
         Click(screen, "tbtnDel")
-        Assert.Equal(0, Rows("master_rekanan", "rekanan_id = ?", "RK9"))
+        Assert.Equal(0, Rows("master_rekanan", "rekanan_id = ?", id))
         screen.Close()
     End Sub
 
@@ -203,6 +207,41 @@ Public Class SELTETOR
         OpenRow(screen, "DgvMain", Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("username").Value).Trim = "staff").Index)
         Assert.Equal(-1, combo.FindStringExact("Administrator"))
         Assert.Equal(0, CType(Member(screen, "tblUserProgram"), DataTable).Rows.Count)
+        screen.Close()
+    End Sub
+
+    ''' <summary>The first user opened after Load shows his group and its ticked programs at once.</summary>
+    <Fact>
+    Public Sub UserProgramOpensWithTheUsersGroupAndItsTicks()
+        Dim screen As Form = Open("uiMstUserProgram")
+        Click(screen, "tbtnLoad")
+        OpenRow(screen, "DgvMain", Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("username").Value).Trim = "admin").Index)
+        Assert.Equal("Administrator", CType(Member(screen, "cboGroup"), ComboBox).Text)
+        Dim programs As DataTable = CType(Member(screen, "tblUserProgram"), DataTable)
+        Assert.Equal(Rows("master_userprogram", "username = 'admin' AND group_id = 1"), programs.Select("selected").Length)
+        screen.Close()
+    End Sub
+
+    ''' <summary>New after another user starts with no region, branch or unit ticked; only the new tick is saved.</summary>
+    <Fact>
+    Public Sub NewUserAfterAnotherStartsWithNoRegionTicked()
+        Dim screen As Form = Open("uiMstUser")
+        Click(screen, "tbtnLoad")
+        OpenRow(screen, "DgvMain", Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("username").Value).Trim = "admin").Index)
+        Click(screen, "tbtnNew")
+        For Each t In {"tblUserRegion", "tblUserBranch", "tblUserStrukturunit"}
+            Assert.Empty(CType(Member(screen, t), DataTable).Select("selected"))
+        Next
+        Type(screen, "txtUsername", "rina")
+        Dim g As DataGridView = Grid(screen, "DgvUserRegion")
+        Dim i As Integer = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("region_id").Value).Trim = "R02").Index
+        g.Rows(i).Cells("selected").Value = True
+        Invoke(screen, "DgvUserRegion_CellClick", g, New DataGridViewCellEventArgs(0, i))
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal({"R02"}, Query("SELECT region_id FROM master_userregion WHERE username = 'rina'").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)).Trim))
+        Query("DELETE FROM master_userregion WHERE username = 'rina' RETURNING 1")
+        Query("DELETE FROM master_user WHERE username = 'rina' RETURNING 1")
         screen.Close()
     End Sub
 End Class

@@ -638,9 +638,9 @@ New_Exit:
             ' replaced and rebuilt on the table returned by the call; otherwise the boxes would
             ' keep showing the old row.
             BindingStop()
-            ' The table goes into dsInfo under the name datatable, which is the name read back
-            ' after the call.
-            dsInfo.Tables.Add(tbl_MstBranch_Temp)
+            ' A copy of the table goes into dsInfo under the name datatable, which is the name read
+            ' back after the call (the table itself belongs to the DataSet of the previous open).
+            dsInfo.Tables.Add(tbl_MstBranch_Temp.Copy)
             dsInfo.Tables(0).TableName = "datatable"
             wsDataset.uiMstBranch_OpenRowMaster(dsInfo, _CHANNEL, branch_id)
             tbl_MstBranch_Temp = dsInfo.Tables("datatable")

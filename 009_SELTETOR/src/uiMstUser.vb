@@ -532,6 +532,9 @@ Public Class uiMstUser
         Try
             BindingContext(tblUserTemp).AddNew()
             User_OpenRowGroup(username)
+            User_OpenRowRegion(username)
+            User_OpenRowBranch(username)
+            User_OpenRowStrukturunit(username)
         Catch ex As Exception
             MessageBox.Show(ex.Source)
         Finally

@@ -794,8 +794,9 @@ Public Class uiMstUserProgram
     End Function
 
     Private Sub uiMstUser_FormAfterOpenRow(ByRef id As Object) Handles Me.FormAfterOpenRow
-        ' The opened user's groups, and the programs of the group chosen (none yet), replace the previous user's.
+        ' The opened user's groups, and the programs of his first group (none when he has no group), replace the previous user's.
         cboGroup_DropDown(cboGroup, EventArgs.Empty)
+        cboGroup.SelectedIndex = Math.Min(1, cboGroup.Items.Count - 1)
         cboGroup_DropDownClosed(cboGroup, EventArgs.Empty)
     End Sub
 

@@ -59,7 +59,7 @@ Partial Public Class ws
     ''' <summary>
     ''' Saves the partner ("tbl_MstRekanan_Temp", when sent) and its contact and bank lines: each
     ''' added line takes the partner's id, and a line number past the highest when it has none.
-    ''' Sends back the saved partner.
+    ''' A new partner sent without an id takes the database's next one. Sends back the saved partner and its id.
     ''' </summary>
     <WebMethod()>
     Public Function uiMstRekanan_Save(ByRef rekanan_id As Object, ByRef objdst As DataSet) As Boolean

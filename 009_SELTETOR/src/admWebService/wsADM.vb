@@ -41,7 +41,8 @@ Namespace admWebService
 
         <SoapDocumentMethodAttribute("http://tempuri.org/uiMstRekanan_Save", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)> _
         Public Function uiMstRekanan_Save(ByRef rekanan_id As Object, ByRef objdst As System.Data.DataSet) As Boolean
-            Dim results() As Object = Me.Invoke("uiMstRekanan_Save", New Object() {rekanan_id, objdst})
+            ' A new partner's id is DBNull, which the XML serializer refuses: it goes as none.
+            Dim results() As Object = Me.Invoke("uiMstRekanan_Save", New Object() {If(IsDBNull(rekanan_id), Nothing, rekanan_id), objdst})
             rekanan_id = results(1)
             objdst = CType(results(2), System.Data.DataSet)
             Return CType(results(0), Boolean)
