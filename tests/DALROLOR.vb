@@ -303,4 +303,20 @@ Public Class DALROLOR
         Assert.Equal(0, CInt(Query("SELECT bidderapproval_iscommited FROM transaksi_bidderapproval WHERE bidder_id = ? AND bidderapproval_username = 'admin'", "BD-SEED-2").Rows(0)(0)))
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub SavingAnEditedLineKeepsEveryLineShown()
+        Query("INSERT INTO transaksi_bidder (bidder_id, bidder_date, bidder_descr, project_id, rekanan_id, tender_id, strukturunit_id) VALUES ('BD-TEST-LN', now(), 'Dua baris', 'PJ00000000001', 'RK001', 'TD001', 'SU01') RETURNING bidder_id")
+        Query("INSERT INTO transaksi_bidderdetil (bidder_id, bidderdetil_line, bidderdetil_descr, bidderdetil_qty) VALUES ('BD-TEST-LN', 10, 'Rangka', 1), ('BD-TEST-LN', 20, 'Genteng', 2) RETURNING bidder_id")
+        Dim screen As Form = OpenProposal("uiTrnBidder", "BD-TEST-LN")
+        Dim lines As DataGridView = CType(Member(screen, "DgvTrnBidderdetil"), DataGridView)
+        lines.CurrentCell = lines.Rows(RowOf(lines, "bidderdetil_descr", "Genteng")).Cells("bidderdetil_qty")
+        lines.CurrentCell.Value = 5D
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Last)
+        Assert.Equal({"Rangka 1", "Genteng 5"}, From r As DataGridViewRow In lines.Rows Select CStr(r.Cells("bidderdetil_descr").Value) & " " & CInt(r.Cells("bidderdetil_qty").Value))
+        screen.Close()
+        Query("DELETE FROM transaksi_bidderdetil WHERE bidder_id = 'BD-TEST-LN'; DELETE FROM transaksi_bidder WHERE bidder_id = 'BD-TEST-LN' RETURNING bidder_id")
+    End Sub
 End Class

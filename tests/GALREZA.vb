@@ -355,4 +355,18 @@ Public Class GALREZA
         Assert.Equal("USD", CStr(Grid(screen)(row, 29)).Trim)
         screen.Close()
     End Sub
+
+    ''' <summary>Approval Propose and Close with no project loaded (an empty id) change no project.</summary>
+    <Fact>
+    Public Sub ProposeAndCloseWithNoProjectLoadedChangeNothing()
+        Dim projects As Func(Of String) = Function() String.Join(";", From r As DataRow In Query("SELECT project_id, project_isapproved, project_isclosed FROM master_project ORDER BY project_id").Rows Select String.Join(",", r.ItemArray))
+        Dim before As String = projects()
+        For Each [step] As String() In {New String() {"uiTrnMaster_Project_budget", "btnApprovalPropose"}, New String() {"uiTrnMaster_Project_budget_Close", "btnClosed"}}
+            Dim screen As Form = Open([step](0))
+            Answer()
+            Click(screen, [step](1))
+            screen.Close()
+        Next
+        Assert.Equal(before, projects())
+    End Sub
 End Class

@@ -183,4 +183,35 @@ Public Class PAY01HR
         Assert.Equal(nodes, Tree(screen).Rows.Count)
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub DeleteRightAfterSavingANewPeriodDeletesIt()
+        Dim others As Integer = Query("SELECT * FROM trn_payroll WHERE NOT (payroll_year = '2026' AND payroll_month = '3')").Rows.Count
+        Dim screen As Form = Open("uiTrnPayroll")
+        Click(screen, "tbtnLoad")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Year", Sub(c) c.Text = "2026")
+        Enter(screen, "obj_Month", Sub(c) CType(c, ComboBox).SelectedValue = "3")
+        Enter(screen, "obj_generate", Sub(c) CType(c, Button).PerformClick())
+        Answer(DialogResult.OK, DialogResult.Yes)
+        Click(screen, "tbtnSave")
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Query("SELECT * FROM trn_payroll WHERE payroll_year = '2026' AND payroll_month = '3'").Rows.Count)
+        Assert.Equal(others, Query("SELECT * FROM trn_payroll WHERE NOT (payroll_year = '2026' AND payroll_month = '3')").Rows.Count)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LoadWithAMonthRowCurrentListsThePeriodsAgain()
+        Dim screen As Form = Open("uiTrnPayrollClosing")
+        Answer()
+        Click(screen, "tbtnLoad")
+        Dim nodes As Integer = Tree(screen).Rows.Count
+        Tree(screen).Row = nodes - 1
+        Answer()
+        Click(screen, "tbtnLoad")
+        Assert.Empty(Messages)
+        Assert.Equal(nodes, Tree(screen).Rows.Count)
+        screen.Close()
+    End Sub
 End Class

@@ -176,6 +176,11 @@ Partial Public Class uiTrnPayroll
 
                 If ErrSaving = FormSaveResult.SaveSuccess Then
                     tbl_TrnPayrollDetil.AcceptChanges()
+                    If MasterDataState = DataRowState.Added Then
+                        tbl_TrnPayroll_Temp.AcceptChanges()
+                        tbl_TrnPayroll.Merge(tbl_TrnPayroll_Temp)
+                        BindingContext(tbl_TrnPayroll).Position = BindingContext(tbl_TrnPayroll).Count
+                    End If
                     MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 

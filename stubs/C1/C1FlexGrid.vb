@@ -483,11 +483,12 @@ Namespace C1.Win.C1FlexGrid
             Set(value As Integer)
                 Dim wanted As Integer = Math.Max(0, value - 1)
                 Dim rows As DataGridViewRowCollection = mGrid.BaseRows
+                ' Left with the header alone, the grid has no cursor: dropped before the rows go,
+                ' since Mono's grid reads the current cell's row while that row is being removed.
+                If wanted = 0 Then mGrid.Row = -1
                 Do While rows.Count > wanted
                     rows.RemoveAt(rows.Count - 1)
                 Loop
-                ' Left with the header alone, the grid has no cursor.
-                If wanted = 0 Then mGrid.Row = -1
                 If mGrid.ColumnCount = 0 Then
                     mGrid.RowsWanted = wanted
                 ElseIf rows.Count < wanted Then

@@ -29,13 +29,13 @@ Partial Public Class ws
     ''' <summary>Marks the project root and its nodes as proposed for approval.</summary>
     <WebMethod()>
     Public Function Propose_Approved(ByVal project_id As String, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String) As Boolean
-        Return ProjectExecute("UPDATE master_project SET project_isapproved = true WHERE project_path LIKE @id || '%'", project_id) > 0
+        Return ProjectExecute("UPDATE master_project SET project_isapproved = true WHERE @id <> '' AND project_path LIKE @id || '%'", project_id) > 0
     End Function
 
     ''' <summary>Sets the project's budget stage (0 open ... 3 revision 2 closed) on the root and its nodes.</summary>
     <WebMethod()>
     Public Function uiTrnMaster_Closed(ByVal project_id As String, ByVal closed_id As Integer, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String) As Boolean
-        Return ProjectExecute("UPDATE master_project SET project_isclosed = @value WHERE project_path LIKE @id || '%'", project_id, closed_id) > 0
+        Return ProjectExecute("UPDATE master_project SET project_isclosed = @value WHERE @id <> '' AND project_path LIKE @id || '%'", project_id, closed_id) > 0
     End Function
 
     ''' <summary>Runs sql with @id (and @value) as parameters; the count of rows it changed.</summary>

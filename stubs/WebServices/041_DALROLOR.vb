@@ -6,7 +6,9 @@ Imports Npgsql
 Partial Public Class ws
     ''' <summary>
     ''' Saves the proposal header (tbl_TrnBidder_Temp) and its lines (tbl_TrnBidderdetil) by row
-    ''' state; a new header gets its id, which goes to the lines too, and both come back as saved.
+    ''' state; a new header gets its id, which goes to the lines too. The header comes back as saved
+    ''' and, when lines were sent, all the proposal's lines as uiTrnBidder_OpenRowDetil loads them
+    ''' (the screen empties its line table and merges these).
     ''' </summary>
     <WebMethod()>
     Public Function uiTrnBidder_Save(ByVal bidder_id As String, ByRef dataset As DataSet, ByVal username As String) As Boolean
@@ -31,7 +33,10 @@ Partial Public Class ws
             For Each row As DataRow In lines.Rows
                 If row.RowState = DataRowState.Added Then row("bidder_id") = bidder_id
             Next
-            result.Tables.Add(SaveTable(lines, "transaksi_bidderdetil", "bidder_id", "bidderdetil_line"))
+            SaveTable(lines, "transaksi_bidderdetil", "bidder_id", "bidderdetil_line")
+            Dim rows As DataSet = Nothing
+            uiTrnBidder_OpenRowDetil(rows, bidder_id)
+            result.Merge(rows)
         End If
         dataset = result
         Return True
