@@ -75,6 +75,24 @@ Public Class EMP01HR
         screen.Close()
     End Sub
 
+    ''' <summary>A click on a roster line's name or on its row header picks no shift and fails nowhere.</summary>
+    <Fact>
+    Public Sub RosterLineClickedOnItsNameOrHeaderDoesNothing()
+        Dim screen As Form = Open("uiMstEmployeeShift")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Month", Sub(c) CType(c, ComboBox).SelectedValue = "3")
+        Enter(screen, "obj_Year", Sub(c) c.Text = "2010")
+        Enter(screen, "DgvMstEmployeeShiftDetil", Sub(c) c.Select())
+        Dim detil As DataGridView = Grid(screen, "DgvMstEmployeeShiftDetil")
+        OnDialogs(Pick("DgvEmployee", "employee_id", "E0001"))
+        Click(screen, "tbtnRowAdd")
+        For Each column As Integer In {detil.Columns("employee_name").Index, -1}
+            Invoke(screen, "DgvMstEmployeeShiftDetil_CellClick", detil, New DataGridViewCellEventArgs(column, 0))
+        Next
+        Assert.Equal("Budi Santoso", CStr(detil.Rows(0).Cells("employee_name").Value))
+        screen.Close()
+    End Sub
+
     <Fact>
     Public Sub ShiftListQueriedByIdShowsTheEmployeesMonths()
         Query("INSERT INTO master_employeeshift (employeeshift_year, employeeshift_month) VALUES ('2012', '8'), ('2012', '9') RETURNING 1")

@@ -179,18 +179,28 @@ Public Class EMP01HRINFO
         screen.Close()
     End Sub
 
+    ''' <summary>A photo uploaded after the save is the one the host serves to the print (its imageURL).</summary>
     <Fact>
-    Public Sub PhotoIsUploadedToTheServiceHostAfterTheSave()
+    Public Sub PhotoUploadedAfterTheSaveIsServedToThePrint()
         Dim photo As String = IO.Path.Combine(IO.Path.GetTempPath(), "emp021.png")
         Using bmp As New Drawing.Bitmap(4, 4) : bmp.Save(photo, Drawing.Imaging.ImageFormat.Png) : End Using
-        Dim stored As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "WebServices", "bin", "Image", "E0014.png")
-        IO.File.Delete(stored)
-        Dim screen As Form = OpenEmployee("E0014")
+        Dim screen As Form = OpenEmployee("E0002")
         Enter(screen, "obj_Employee_photo", Sub(c) c.Text = photo)
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Single)
-        Assert.Equal(IO.File.ReadAllBytes(photo), IO.File.ReadAllBytes(stored))
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
+        Grid(screen).ClearSelection()
+        Grid(screen).Rows(RowOf(screen, "E0002")).Selected = True
+        Dim url As String = Nothing
+        OnDialogs(Sub(f)
+                      Dim report As Object = f.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer).Single.LocalReport
+                      url = CStr(Member(CType(Member(report, "Parameters"), IList).Cast(Of Object).Single(Function(p) CStr(Member(p, "Name")) = "imageURL"), "Value"))
+                      f.Close()
+                  End Sub)
+        Click(screen, "tbtnPrint")
+        Assert.Equal(IO.File.ReadAllBytes(photo), New Net.WebClient().DownloadData(url))
+        Query("UPDATE master_employee SET employee_photo = NULL WHERE employee_id = 'E0002' RETURNING 1")
         screen.Close()
     End Sub
 
@@ -237,10 +247,28 @@ Public Class EMP01HRINFO
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Single)
         Dim saved As DataRow = Query("SELECT employee_id, employee_placeofbirthid, race_id FROM master_employee WHERE employee_name = ? ORDER BY employee_id DESC", "Nanda Pratama").Rows(0)
-        Dim stored As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "WebServices", "bin", "Image", saved(0).ToString.Trim & ".png")
+        Dim stored As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "WebServices", "bin", "TransientStorage", saved(0).ToString.Trim & ".png")
         Assert.Equal(IO.File.ReadAllBytes(photo), IO.File.ReadAllBytes(stored))
         Assert.Equal("BDG 2", saved(1).ToString.Trim & " " & saved(2).ToString.Trim)
         Assert.Equal("Bandung", Text(screen, "obj_Employee_placeofbirthname"))
+        screen.Close()
+    End Sub
+
+    ''' <summary>A saved photo stays: the next record opens without a question and the record keeps its photo.</summary>
+    <Fact>
+    Public Sub SavedPhotoStaysWhenMovingOn()
+        Dim photo As String = IO.Path.Combine(IO.Path.GetTempPath(), "emp021-kept.png")
+        Using bmp As New Drawing.Bitmap(4, 4) : bmp.Save(photo, Drawing.Imaging.ImageFormat.Png) : End Using
+        Dim screen As Form = OpenEmployee("E0015")
+        Enter(screen, "obj_Employee_photo", Sub(c) c.Text = photo)
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim stored As Object = Query("SELECT employee_photo FROM master_employee WHERE employee_id = ?", "E0015").Rows(0)(0)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnNext")
+        Assert.Empty(Messages)
+        Assert.Equal("Indra Kusuma", Text(screen, "obj_Employee_name"))
+        Assert.Equal(stored, Query("SELECT employee_photo FROM master_employee WHERE employee_id = ?", "E0015").Rows(0)(0))
         screen.Close()
     End Sub
 End Class

@@ -82,6 +82,27 @@ Public Class EMPINSTALLCASH
         screen.Close()
     End Sub
 
+    ''' <summary>A new payment is stored with the date its picker shows; an opened one shows its stored date and its record (create by/date).</summary>
+    <Fact>
+    Public Sub PaymentDateAndRecordAreSavedAndShown()
+        Dim screen As Form = PostLoan1()
+        Assert.Equal(Today, CType(Member(screen, "obj_Transaction_installmentdate"), DateTimePicker).Value.Date)
+        Dim id As String = SavePayment(screen)
+        Assert.Equal(Today, CDate(Query("SELECT transaction_installmentdate FROM empcashinstallment_SelectWS WHERE payment_id = ?", id).Rows(0)(0)))
+        Query("UPDATE transaction_cashinstallment SET transaction_installmentdate = '2024-03-15' WHERE payment_id::text = ? RETURNING 1", id)
+        screen.Close()
+        screen = Open("uiEmpInstallment")
+        CType(Member(screen, "chkID"), CheckBox).Checked = True
+        CType(Member(screen, "txtFilter"), TextBox).Text = id
+        Click(screen, "tbtnLoad")
+        Invoke(screen, "DgvMstInstallment_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(1, 0))
+        Assert.Equal("15/03/2024", CType(Member(screen, "obj_Transaction_installmentdate"), DateTimePicker).Text)
+        Assert.Equal("admin", CType(Member(screen, "obj_Employeeexit_createby"), TextBox).Text)
+        Assert.Equal(CDate(Query("SELECT transaction_installmentcreatedate FROM transaction_cashinstallment WHERE payment_id::text = ?", id).Rows(0)(0)).ToString, CType(Member(screen, "obj_Employeeexit_createdate"), TextBox).Text)
+        Delete(screen)
+        screen.Close()
+    End Sub
+
     <Fact>
     Public Sub DeleteRemovesThePaymentAndFreesItsLines()
         Dim screen As Form = PostLoan1()

@@ -125,7 +125,7 @@ Partial Public Class uiMstEmployeeShift
             ' Clicks on the id and name columns match here and do nothing. With no Case Else, any
             ' other column is ignored as well.
             Case DgvMstEmployeeShiftDetil.Columns("employee_id").Index
-            Case DgvMstEmployeeShiftDetil.Columns("employeeshift_id").Index
+            Case DgvMstEmployeeShiftDetil.Columns("employeeShift_id").Index
             Case DgvMstEmployeeShiftDetil.Columns("employee_name").Index
 
 

@@ -32,6 +32,7 @@ Partial Public Class uiEmpInstallment
         objFormError = New ErrorProvider
         tbl_Cashinstallment = clsDataset.CreateTblCashinstallment()
         tbl_Cashinstallment_Temp = clsDataset.CreateTblCashinstallment()
+        tbl_Cashinstallment_Temp.Columns.Add("transaction_installmentdate", GetType(DateTime))
         tbl_Installmentdetil = clsDataset.CreateTblCashinstallmentdetil()
         Try
             If Browser IsNot Nothing Then
@@ -74,6 +75,11 @@ Partial Public Class uiEmpInstallment
         obj_Installment_amount.DataBindings.Add("Text", tbl_Cashinstallment_Temp, "installment_amount")
         obj_Installment_bank.DataBindings.Add("Text", tbl_Cashinstallment_Temp, "installment_bank")
         obj_loan_amount.DataBindings.Add("Text", tbl_Cashinstallment_Temp, "loan_amount")
+        obj_Transaction_installmentdate.DataBindings.Add("Text", tbl_Cashinstallment_Temp, "transaction_installmentdate")
+        obj_Employeeexit_createby.DataBindings.Add("Text", tbl_Cashinstallment_Temp, "transaction_installmentcreateby")
+        obj_Employeeexit_createdate.DataBindings.Add("Text", tbl_Cashinstallment_Temp, "transaction_installmentcreatedate")
+        obj_Employeeexit_modifyby.DataBindings.Add("Text", tbl_Cashinstallment_Temp, "transaction_installmentmodifyby")
+        obj_Employeeexit_modifydate.DataBindings.Add("Text", tbl_Cashinstallment_Temp, "transaction_installmentmodifydate")
         Return True
     End Function
 
@@ -191,6 +197,7 @@ Partial Public Class uiEmpInstallment
         For Each key As String In {"transaction_installmentid", "employee_id", "employee_name", "employee_personalid", "department_id", "position_id", "installment_id", "installment_amount", "installment_bank", "loan_amount"}
             row(key) = Response.Item(key)
         Next
+        row("transaction_installmentdate") = Today
         tbl_Cashinstallment_Temp.Rows.Add(row)
         Return True
     End Function
@@ -230,7 +237,8 @@ Partial Public Class uiEmpInstallment
         Try
             If wsDataset.uiMstcashinstallment_Save(ds, CStr(id), UserName) Then
                 id = ds.Tables(0).Rows(0)("payment_id")
-                tbl_Cashinstallment_Temp.Rows(0)("payment_id") = id
+                tbl_Cashinstallment_Temp.Clear()
+                tbl_Cashinstallment_Temp.Load(ds.Tables(0).CreateDataReader())
                 tbl_Cashinstallment_Temp.AcceptChanges()
                 tbl_Cashinstallment_Temp_Size = clsUtil.GetDataTableSize(tbl_Cashinstallment_Temp)
                 uiMstEmployeeExit_OpenRowDetil(CStr(id), Nothing)

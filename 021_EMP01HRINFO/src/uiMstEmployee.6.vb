@@ -105,11 +105,6 @@ Partial Public Class uiMstEmployee
         End Try
         Me.Cursor = Cursors.Arrow
     End Sub
-    Private Sub uiMstEmployee_FormAfterOpenRow(ByRef id As Object) Handles Me.FormAfterOpenRow
-        ' Opening a row clears the stored path, so the next save uploads a photo only if a new
-        ' file was picked while editing this record.
-        obj_Employee_photo.Text = ""
-    End Sub
 
     Sub ImageForm(ByVal pictureBox As PictureBox, ByVal fileToDisplay As String)
         Dim imageFile As New System.Drawing.Bitmap(fileToDisplay)

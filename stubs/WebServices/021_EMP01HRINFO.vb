@@ -117,7 +117,9 @@ End Class
 
 ''' <summary>
 ''' The photo upload of uiMstEmployee (imagesupload.ashx?id=employee_id, a multipart form with
-''' one file): stores the file as Image/&lt;id&gt;&lt;extension&gt; under the host's folder.
+''' one file): the employee's photo is stored and named on his record as 027's UploadFile does,
+''' where the screens and the print load it (TransientStorage/). The image server's page
+''' (imagesupload.php, web.config) stores the file as Image/&lt;id&gt;&lt;extension&gt; under the host's folder.
 ''' </summary>
 Public Class ImageUpload
     Implements System.Web.IHttpHandler
@@ -135,6 +137,10 @@ Public Class ImageUpload
             Return
         End If
         Dim file As System.Web.HttpPostedFile = context.Request.Files(0)
+        If context.Request.FilePath.EndsWith("imagesupload.ashx", StringComparison.OrdinalIgnoreCase) Then
+            Call New ws().UploadFile(New System.IO.BinaryReader(file.InputStream).ReadBytes(file.ContentLength), file.FileName, id)
+            Return
+        End If
         Dim folder As String = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Image")
         System.IO.Directory.CreateDirectory(folder)
         file.SaveAs(System.IO.Path.Combine(folder, id & System.IO.Path.GetExtension(file.FileName)))
