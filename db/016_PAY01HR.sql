@@ -38,9 +38,12 @@ CREATE OR REPLACE VIEW TrnPayrollPostingTahun_SelectWS AS
 CREATE OR REPLACE VIEW TrnPayrollPostingBulan_SelectWS AS
     SELECT DISTINCT payroll_year, payroll_month, payroll_month::int AS payroll_monthno FROM trn_payroll
     ORDER BY payroll_year, payroll_monthno;
+-- A month's departments in the posting trees: a period's line for one employee (uiTrnPayroll's picker) has no
+-- department and is no node (the screens compare the department id as text).
 CREATE OR REPLACE VIEW TrnPayrollPosting_SelectWS AS
     SELECT p.payroll_id, p.payroll_year, p.payroll_month, p.department_id, d.department_name, p.isposted
     FROM trn_payroll p LEFT JOIN master_department d ON d.department_id = p.department_id
+    WHERE p.department_id IS NOT NULL
     ORDER BY p.payroll_year, p.payroll_month::int, p.department_id;
 CREATE OR REPLACE VIEW TrnPayrollClosingTahun_SelectWS AS
     SELECT DISTINCT payroll_year, payroll_year AS payrollclosing_year FROM trn_payroll ORDER BY payroll_year;

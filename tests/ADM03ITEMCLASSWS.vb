@@ -18,6 +18,10 @@ Public Class ADM03ITEMCLASSWS
     Private Shared WithEvents DialogTimer As Timer
     Private Shared ReadOnly DialogActions As New Queue(Of Action(Of Form))
 
+    Shared Sub New()
+        DropAfterEachTest(Sub() DialogActions.Clear())
+    End Sub
+
     ''' <summary>The next new-item dialog of this part shown gets this action.</summary>
     Private Shared Sub OnDialog(ByVal action As Action(Of Form))
         DialogActions.Enqueue(action)

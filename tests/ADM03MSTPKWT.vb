@@ -406,8 +406,9 @@ Public Class ADM03MSTPKWT
         Dim row As Integer = (From r As DataGridViewRow In departments.Rows Where Not r.IsNewRow AndAlso r.Cells("department_id").Value.ToString.Trim = "DEP1").Single.Index
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Name = "dlgTrnuom" AndAlso f.Visible)
-                                   If dlg Is Nothing Then Return
+                                   Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Name = "dlgTrnuom" AndAlso f.Visible AndAlso f.Modal)
+                                   ' Acted on once its Load is done: the Load binds the units last.
+                                   If dlg Is Nothing OrElse CType(Member(dlg, "DgvMstUnit"), DataGridView).DataSource Is Nothing Then Return
                                    timer.Stop()
                                    Dim units As DataGridView = CType(Member(dlg, "DgvMstUnit"), DataGridView)
                                    units.CurrentCell = units.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("unit_name").Value) = "Gone").Cells("unit_name")
@@ -432,8 +433,9 @@ Public Class ADM03MSTPKWT
         Dim shown As Integer = -1
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Name = "dlgTrnuom" AndAlso f.Visible)
-                                   If dlg Is Nothing Then Return
+                                   Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Name = "dlgTrnuom" AndAlso f.Visible AndAlso f.Modal)
+                                   ' Acted on once its Load is done: the Load binds the units last.
+                                   If dlg Is Nothing OrElse CType(Member(dlg, "DgvMstUnit"), DataGridView).DataSource Is Nothing Then Return
                                    timer.Stop()
                                    Dim units As DataGridView = CType(Member(dlg, "DgvMstUnit"), DataGridView)
                                    shown = units.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)

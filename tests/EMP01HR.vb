@@ -5,6 +5,10 @@ Public Class EMP01HR
     Private Shared WithEvents DialogTimer As Timer
     Private Shared DialogActions As New Queue(Of Func(Of Form, Boolean))
 
+    Shared Sub New()
+        DropAfterEachTest(Sub() DialogActions.Clear())
+    End Sub
+
     Friend Shared Sub OnDialogs(ParamArray actions() As Func(Of Form, Boolean))
         For Each a In actions : DialogActions.Enqueue(a) : Next
         DialogTimer = OnThisThread(DialogTimer)

@@ -5,6 +5,10 @@ Public Class EMP01HRINFO
     Private Shared WithEvents DialogTimer As Timer
     Private Shared DialogActions As New Queue(Of Action(Of Form))
 
+    Shared Sub New()
+        DropAfterEachTest(Sub() DialogActions.Clear())
+    End Sub
+
     ''' <summary>The next dialogs shown (pickers or the print preview) are driven by these actions.</summary>
     Private Shared Sub OnDialogs(ParamArray actions() As Action(Of Form))
         For Each a In actions : DialogActions.Enqueue(a) : Next

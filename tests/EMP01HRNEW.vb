@@ -5,6 +5,10 @@ Public Class EMP01HRNEW
     Private Shared WithEvents DialogTimer As Timer
     Private Shared DialogActions As New Queue(Of Action(Of Form))
 
+    Shared Sub New()
+        DropAfterEachTest(Sub() DialogActions.Clear())
+    End Sub
+
     ''' <summary>The next picker dialogs shown are driven, in turn, by these actions.</summary>
     Private Shared Sub OnDialogs(ParamArray actions() As Action(Of Form))
         For Each a In actions : DialogActions.Enqueue(a) : Next

@@ -5,6 +5,10 @@ Public Class EMPINSTALLCASH
     Private Shared WithEvents Picker As Timer
     Private Shared Pending As Action(Of Form)
 
+    Shared Sub New()
+        DropAfterEachTest(Sub() Pending = Nothing)
+    End Sub
+
     ''' <summary>The running test's action on its dlgSelect_installment once Load laid out the grid; taken before it runs (the list load pumps the timer).</summary>
     Private Shared Sub OnPicker(ByVal action As Action(Of Form))
         Pending = action

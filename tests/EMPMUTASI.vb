@@ -3,6 +3,10 @@ Imports Xunit
 ''' <summary>027_EMPMUTASI: uiMstEmpUpdate (employee transfers and contracts) with dlgSelect_Mutation.</summary>
 Public Class EMPMUTASI
     Private Shared ReadOnly DialogActions As New Queue(Of Action(Of Form))
+
+    Shared Sub New()
+        DropAfterEachTest(Sub() DialogActions.Clear())
+    End Sub
     Private Shared WithEvents DialogTimer As Timer
     Private Shared Preview As DataTable
     Private Shared WantPreview As Boolean

@@ -53,6 +53,13 @@ Public Class GALREZA
         If failure IsNot Nothing Then Throw failure
     End Sub
 
+    ''' <summary>Stores this test's own nodes: (id, sibling index, name, path, parent, is group) rows.</summary>
+    Private Shared Sub AddProjects(ByVal rows As String)
+        Query("INSERT INTO master_project (project_id, project_idext, project_name, project_path, project_parent, project_isgroup, project_date, project_datestart, " &
+              "project_duration, project_idr, currency_id, strukturunit_id, channel_id, project_requirement, project_type) SELECT v.*, now(), now(), 5, 0, 'IDR', 'SU01', 'HO', '', '' " &
+              "FROM (VALUES " & rows & ") v RETURNING project_id")
+    End Sub
+
     Private Shared Function Stage(ByVal id As String) As Integer
         Return CInt(Query("SELECT project_isclosed FROM master_project WHERE project_id = ?", id).Rows(0)(0))
     End Function
@@ -91,13 +98,13 @@ Public Class GALREZA
 
     <Fact>
     Public Sub RowDeletedIsRemovedOnSave()
+        AddProjects("('PJ00000000009', '9', 'Pagar sementara', 'PJ00000000001PJ00000000009', 'PJ00000000001', false)")
         Dim screen As Form = OpenProject("uiTrnMaster_Project")
-        Grid(screen).Row = 3
-        Assert.Equal("PJ00000000003", Grid(screen)(3, 1).ToString)
+        Grid(screen).Row = RowOf(screen, "PJ00000000009")
         Click(screen, "tbtnRowDel")
         Answer()
         Click(screen, "tbtnSave")
-        Assert.Equal(0, Query("SELECT * FROM master_project WHERE project_id = ?", "PJ00000000003").Rows.Count)
+        Assert.Equal(0, Query("SELECT * FROM master_project WHERE project_id = ?", "PJ00000000009").Rows.Count)
         screen.Close()
     End Sub
 
@@ -129,14 +136,16 @@ Public Class GALREZA
 
     <Fact>
     Public Sub UpAndDownReorderSiblingsThatStaySaved()
-        Dim screen As Form = OpenProject("uiTrnMaster_Project")
+        AddProjects("('PJ00000000004', '1', 'Pos jaga', 'PJ00000000004', '0', true), ('PJ00000000005', '1', 'Lantai', 'PJ00000000004PJ00000000005', 'PJ00000000004', false), " &
+                    "('PJ00000000006', '2', 'Atap', 'PJ00000000004PJ00000000006', 'PJ00000000004', false)")
+        Dim screen As Form = OpenProject("uiTrnMaster_Project", "PJ00000000004")
         For Each move In {"btnUp_Click", "btnDown_Click"}
-            Grid(screen).Row = RowOf(screen, "PJ00000000003")
+            Grid(screen).Row = RowOf(screen, "PJ00000000006")
             Invoke(screen, move, Nothing, EventArgs.Empty)
             Answer()
             Click(screen, "tbtnSave")
             Click(screen, "tbtnLoad")
-            Assert.Equal(move = "btnUp_Click", RowOf(screen, "PJ00000000003") < RowOf(screen, "PJ00000000002"))
+            Assert.Equal(move = "btnUp_Click", RowOf(screen, "PJ00000000006") < RowOf(screen, "PJ00000000005"))
         Next
         screen.Close()
     End Sub

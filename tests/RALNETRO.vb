@@ -4,6 +4,10 @@ Imports Xunit
 Public Class RALNETRO
     Private Shared Failure As Exception
     Private Shared Pending As Tuple(Of Func(Of Form, Boolean), Action(Of Form))
+
+    Shared Sub New()
+        DropAfterEachTest(Sub() Pending = Nothing)
+    End Sub
     Private Shared WithEvents DialogTimer As Timer
 
     ''' <summary>Runs action on the next visible form that fits (taken before it runs: a list load pumps the timer).</summary>

@@ -1,5 +1,6 @@
 Imports System.Data.OleDb
 Imports System.Reflection
+<Assembly: Ui.DropsLeftDialogActions>
 
 ''' <summary>
 ''' Test helpers: open a screen as TransBrowser opens it, reach its controls and handlers, answer
@@ -118,6 +119,27 @@ Public Module Ui
             End If
         Next
     End Sub
+
+    Private ReadOnly Drops As New List(Of Action)
+
+    ''' <summary>A test class's way to drop the dialog actions a test queued that no dialog took; run after every test.</summary>
+    Public Sub DropAfterEachTest(ByVal drop As Action)
+        Drops.Add(drop)
+    End Sub
+
+    ''' <summary>
+    ''' After every test the dialog actions it left are dropped (each test class's dialog timer acts on the next fitting
+    ''' dialog shown, which may be a later test's, of another class).
+    ''' </summary>
+    <AttributeUsage(AttributeTargets.Assembly)>
+    Public Class DropsLeftDialogActions
+        Inherits Xunit.Sdk.BeforeAfterTestAttribute
+        Public Overrides Sub After(ByVal methodUnderTest As MethodInfo)
+            For Each drop As Action In Drops
+                drop()
+            Next
+        End Sub
+    End Class
 
     ''' <summary>Runs a query on the database (OleDb "?" parameters).</summary>
     Public Function Query(ByVal sql As String, ParamArray args() As Object) As DataTable
