@@ -161,6 +161,8 @@ Partial Public Class uiBase
             If caption IsNot Nothing AndAlso caption.Height < line Then caption.SetBounds(caption.Left, caption.Top - (line - caption.Height) \ 2, caption.Width, line)
             Dim grid As DataGridView = TryCast(c, DataGridView)
             If grid IsNot Nothing Then AddHandler grid.MouseDown, AddressOf Grid_MouseDown
+            If grid IsNot Nothing Then AddHandler grid.DataSourceChanged, AddressOf Grid_DataSourceChanged
+            If grid IsNot Nothing Then AddHandler grid.CurrentCellChanged, AddressOf Grid_CurrentCellChanged
             If grid IsNot Nothing AndAlso grid.AutoGenerateColumns Then
                 grid.AutoGenerateColumns = False
                 grids.Add(grid)
@@ -178,11 +180,50 @@ Partial Public Class uiBase
     End Sub
 
     ''' <summary>
+    ''' Mono's DataView reports a row added through AddNew as added once more when it is committed, and Mono's
+    ''' grid then shows one row more than its list: a blank row that takes the next Row Delete or click. That
+    ''' second row goes, so the grid shows its list's rows, as on .NET. A cell entered in a grid's new row (a
+    ''' click, F2, Tab) makes Mono's grid remove that row for the record it adds, which cancels its new-row state:
+    ''' the added record, left last, is taken for the new row again and another one is added, the first committed
+    ''' and the cell typed into lost. The grid gets its new row back under the added record, which is committed (a
+    ''' later cancel of that state would drop it with what was typed) and edited in the cell entered, as on .NET.
+    ''' </summary>
+    Private Sub Grid_DataSourceChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Dim grid As DataGridView = CType(sender, DataGridView)
+        If grid.DataSource Is Nothing OrElse grid.BindingContext Is Nothing Then Exit Sub
+        Dim cm As CurrencyManager = TryCast(grid.BindingContext(grid.DataSource, grid.DataMember), CurrencyManager)
+        Dim list As System.ComponentModel.IBindingList = If(cm Is Nothing, Nothing, TryCast(cm.List, System.ComponentModel.IBindingList))
+        If list Is Nothing OrElse Not WatchedLists.Add(New KeyValuePair(Of DataGridView, System.ComponentModel.IBindingList)(grid, list)) Then Exit Sub
+        ' The grid's currency manager took the list's events first, so the grid has added its row when this runs.
+        AddHandler list.ListChanged, Sub(s, args)
+                                         If args.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse grid.DataSource Is Nothing OrElse _
+                                             grid.BindingContext(grid.DataSource, grid.DataMember) IsNot cm OrElse cm.List IsNot list Then Exit Sub
+                                         If grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow) > cm.Count Then grid.Rows.RemoveAt(cm.Count)
+                                         Dim added As DataGridViewRow = If(grid.Rows.Count = 0, Nothing, grid.Rows(grid.Rows.Count - 1))
+                                         Dim view As DataRowView = If(added Is Nothing, Nothing, TryCast(added.DataBoundItem, DataRowView))
+                                         If Not grid.AllowUserToAddRows OrElse view Is Nothing OrElse Not view.IsNew Then Exit Sub
+                                         grid.AllowUserToAddRows = False
+                                         grid.AllowUserToAddRows = True
+                                         view.EndEdit()
+                                         If NewRowCells.ContainsKey(grid) AndAlso added.Cells(NewRowCells(grid)).Visible Then grid.CurrentCell = added.Cells(NewRowCells(grid))
+                                     End Sub
+    End Sub
+
+    Private ReadOnly WatchedLists As New HashSet(Of KeyValuePair(Of DataGridView, System.ComponentModel.IBindingList))
+    ''' <summary>The column of the cell last entered in each grid's new row.</summary>
+    Private ReadOnly NewRowCells As New Dictionary(Of DataGridView, Integer)
+
+    Private Sub Grid_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Dim grid As DataGridView = CType(sender, DataGridView)
+        If grid.CurrentCell IsNot Nothing AndAlso grid.CurrentRow.IsNewRow AndAlso grid.CurrentRow.DataBoundItem Is Nothing Then NewRowCells(grid) = grid.CurrentCell.ColumnIndex
+    End Sub
+
+    ''' <summary>
     ''' A bound control shows what the code set into it (an employee picked in a dialog, a default
     ''' region, a password); .NET's EndCurrentEdit pulls every binding into the record, Mono's does
     ''' not, so each changed value is written here. A box that shows nothing of an empty date or flag
-    ''' (a picker's today, an unticked box), a combo with no item chosen and a control not shown yet
-    ''' change nothing.
+    ''' (an opened record's picker showing today, an unticked box), a combo with no item chosen and a
+    ''' control not shown yet change nothing; a new record takes the date its picker shows.
     ''' </summary>
     Private Sub WriteCodeSetValues(ByVal parent As Control)
         For Each c As Control In parent.Controls
@@ -198,7 +239,8 @@ Partial Public Class uiBase
             If view Is Nothing Then Continue For
             Dim data As Object = view(b.BindingMemberInfo.BindingField)
             Dim value As Object = CallByName(c, b.PropertyName, CallType.Get)
-            If bySetting AndAlso (value Is Nothing OrElse (TypeOf data Is DBNull AndAlso (TypeOf value Is Boolean OrElse TypeOf value Is Date OrElse TypeOf c Is DateTimePicker))) Then Continue For
+            Dim opened As Boolean = Not view.IsNew AndAlso view.Row.RowState <> DataRowState.Added
+            If bySetting AndAlso (value Is Nothing OrElse (TypeOf data Is DBNull AndAlso (TypeOf value Is Boolean OrElse (opened AndAlso (TypeOf value Is Date OrElse TypeOf c Is DateTimePicker))))) Then Continue For
             Dim shown As String = Convert.ToString(value)
             Dim format As String = PickerFormat(b)
             If format Is Nothing AndAlso b.FormattingEnabled Then format = b.FormatString
@@ -400,13 +442,32 @@ Partial Public Class uiBase
     End Function
 
     ''' <summary>
-    ''' Replaces datatable's rows with the first table the service returns, keeping its columns.
+    ''' Replaces datatable's rows with the first table the service returns, keeping its columns. A column the
+    ''' load adds is shown by the grid columns of this screen laid out for it, as .NET's grid binds a column its
+    ''' source gains (Mono's binds a grid column only as it is added or its grid bound).
     ''' </summary>
-    Private Shared Sub LoadResult(ByVal datatable As DataTable, ByVal ds As DataSet)
+    Private Sub LoadResult(ByVal datatable As DataTable, ByVal ds As DataSet)
+        Dim known As Integer = datatable.Columns.Count
         datatable.Clear()
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             datatable.Load(ds.Tables(0).CreateDataReader())
         End If
+        If datatable.Columns.Count > known Then BindAddedColumns(Me, datatable, known)
+    End Sub
+
+    Private Sub BindAddedColumns(ByVal parent As Control, ByVal datatable As DataTable, ByVal first As Integer)
+        For Each c As Control In parent.Controls
+            Dim grid As DataGridView = TryCast(c, DataGridView)
+            Dim cm As CurrencyManager = If(grid Is Nothing OrElse grid.DataSource Is Nothing, Nothing, TryCast(grid.BindingContext(grid.DataSource, grid.DataMember), CurrencyManager))
+            If cm IsNot Nothing AndAlso TypeOf cm.List Is DataView AndAlso CType(cm.List, DataView).Table Is datatable Then
+                For Each column As DataGridViewColumn In grid.Columns.Cast(Of DataGridViewColumn).Where(Function(col) datatable.Columns.IndexOf(col.DataPropertyName) >= first).ToList
+                    Dim index As Integer = column.Index
+                    grid.Columns.Remove(column)
+                    grid.Columns.Insert(index, column)
+                Next
+            End If
+            BindAddedColumns(c, datatable, first)
+        Next
     End Sub
 
     Private Function RunWithLoading(ByVal message As String, ByVal work As Func(Of DataSet)) As DataSet
@@ -415,7 +476,11 @@ Partial Public Class uiBase
             fLoading.Show()
             fLoading.SetMessage(message)
             fLoading.Refresh()
-            Application.DoEvents()
+            ' While the mouse press that started this fill is held (a combo list refilled in its DropDown handler), its
+            ' release stays queued: handled here, before Mono's combo has marked its list open, it would leave the mouse
+            ' with the combo, and the list would read the next click one combo height too low. The window then shows
+            ' unpainted.
+            If Control.MouseButtons = MouseButtons.None Then Application.DoEvents()
             Return work()
         Finally
             fLoading.Hide()

@@ -12,6 +12,8 @@ Public Class frmBrowser
     Public StartProgram As String = ""
     Friend WithEvents dgvPrograms As New DataGridView
     Friend WithEvents tabScreens As New TabControl
+    Friend WithEvents mnuClose As New ToolStripMenuItem("Close")
+    Private ReadOnly tabMenu As New ContextMenuStrip
     Friend tblPrograms As New DataTable
     Private ReadOnly SessionId As String = Guid.NewGuid.ToString
 
@@ -42,6 +44,8 @@ Public Class frmBrowser
         tabScreens.Dock = DockStyle.Fill
         tabScreens.TabPages.Add("Programs")
         tabScreens.TabPages(0).Controls.Add(dgvPrograms)
+        tabMenu.Items.Add(mnuClose)
+        AddHandler Me.Disposed, Sub() tabMenu.Dispose()
         Me.Controls.Add(tabScreens)
         ' An exception that leaves a screen's handler shows its message and the program goes on, as .NET's
         ' default does (under Mono it would end the program).
@@ -181,6 +185,22 @@ Public Class frmBrowser
         If screen IsNot Nothing AndAlso Not screen.IsDisposed Then
             GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(screen, {EventArgs.Empty})
         End If
+    End Sub
+
+    ''' <summary>A right click on a screen's tab offers Close, which closes the screen (and so its tab); the Programs tab has none.</summary>
+    Private Sub tabScreens_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles tabScreens.MouseUp
+        If e.Button <> MouseButtons.Right Then Exit Sub
+        For i As Integer = 1 To tabScreens.TabPages.Count - 1
+            If tabScreens.GetTabRect(i).Contains(e.Location) Then
+                mnuClose.Tag = tabScreens.TabPages(i)
+                tabMenu.Show(tabScreens, e.Location)
+            End If
+        Next
+    End Sub
+
+    Private Sub mnuClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuClose.Click
+        Dim screen As Form = CType(mnuClose.Tag, TabPage).Controls.OfType(Of Form).FirstOrDefault
+        If screen IsNot Nothing Then screen.Close()
     End Sub
 
     Private Sub dgvPrograms_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvPrograms.CellDoubleClick

@@ -207,4 +207,22 @@ Public Class LEAVE01HR
         Assert.True(CBool(Query("SELECT leave_isapproval FROM transaction_leave WHERE employee_leaveid = 1").Rows(0)(0)))
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub NewRequestStoresTheDateItsPickerShows()
+        Dim screen As Form = OpenList("uiTrnleave")
+        PickEmployee("2015.001")
+        Click(screen, "tbtnNew")
+        If Failure IsNot Nothing Then Throw Failure
+        Enter(screen, "obj_Leave_id", Sub(c) CType(c, ComboBox).SelectedValue = "2")
+        Enter(screen, "obj_Cuti_id", Sub(c) CType(c, ComboBox).SelectedValue = "10001")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim id As String = CType(Member(screen, "obj_Employee_leaveid"), TextBox).Text
+        Dim saved As Object = Query("SELECT leave_date FROM transaction_leave WHERE employee_leaveid = ?::int", id).Rows(0)(0)
+        Query("DELETE FROM transaction_leave WHERE employee_leaveid = ?::int", id)
+        Assert.Equal(CType(Member(screen, "obj_leave_date"), DateTimePicker).Value.Date, CDate(saved).Date)
+        screen.Close()
+    End Sub
 End Class

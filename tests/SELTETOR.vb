@@ -244,4 +244,27 @@ Public Class SELTETOR
         Query("DELETE FROM master_user WHERE username = 'rina' RETURNING 1")
         screen.Close()
     End Sub
+
+    ''' <summary>A contact typed into the grid's new row is one line, shown and saved as typed.</summary>
+    <Fact>
+    Public Sub ContactTypedIntoTheNewRowIsOneLineAndSaved()
+        Dim screen As Form = Open("uiMstRekanan")
+        Click(screen, "tbtnNew")
+        Type(screen, "obj_Rekanan_id", "RK8")
+        Type(screen, "obj_Rekanan_name", "PT Kontak")
+        Dim contacts As DataGridView = Grid(screen, "DgvMstRekanancontact")
+        contacts.Focus()
+        contacts.CurrentCell = contacts.Rows(contacts.NewRowIndex).Cells("rekanancontact_name")
+        contacts.BeginEdit(True)
+        contacts.EditingControl.Text = "Ani"
+        contacts.EndEdit()
+        Assert.Equal({"Ani"}, contacts.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("rekanancontact_name").Value)))
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim saved = From r As DataRow In Query("SELECT rekanancontact_name FROM master_rekanancontact WHERE rekanan_id = 'RK8'").Rows Select CStr(r(0))
+        Query("DELETE FROM master_rekanancontact WHERE rekanan_id = 'RK8'")
+        Query("DELETE FROM master_rekanan WHERE rekanan_id = 'RK8'")
+        Assert.Equal({"Ani"}, saved.ToList)
+        screen.Close()
+    End Sub
 End Class

@@ -110,4 +110,18 @@ Public Class TransBrowserShell
             Query("UPDATE master_program SET program_isdisabled = false WHERE program_instance = ?", "uiMstAsuransi")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub HostedScreenIsClosedFromItsTab()
+        Dim shell As TransBrowser.frmBrowser = StartShell("uiMstAsuransi")
+        Dim screen As Form = Hosted(shell)
+        ' The user right-clicks the screen's tab and chooses Close.
+        Dim tab As Rectangle = Tabs(shell).GetTabRect(1)
+        Invoke(shell, "tabScreens_MouseUp", Tabs(shell), New MouseEventArgs(MouseButtons.Right, 1, tab.X + 5, tab.Y + 5, 0))
+        CType(Member(shell, "mnuClose"), ToolStripItem).PerformClick()
+        Application.DoEvents()
+        Assert.True(screen.IsDisposed)
+        Assert.Equal({"Programs"}, Tabs(shell).TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
+        shell.Close()
+    End Sub
 End Class
