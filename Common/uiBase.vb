@@ -80,10 +80,7 @@ Partial Public Class uiBase
             tbtnRowDel.Click, tbtnFirst.Click, tbtnPrev.Click, tbtnNext.Click, tbtnLast.Click
         ' A toolbar click takes no focus: the control being edited writes a changed value to its
         ' binding first, as on .NET (Mono's EndCurrentEdit does not pull it, nor does its Validate).
-        Dim active As Control = Me.ActiveControl
-        While TypeOf active Is ContainerControl AndAlso CType(active, ContainerControl).ActiveControl IsNot Nothing
-            active = CType(active, ContainerControl).ActiveControl
-        End While
+        Dim active As Control = FocusedControl()
         If active IsNot Nothing Then WriteChangedValues(active)
         WriteCodeSetValues(Me)
         WarningMessage = ""
@@ -110,6 +107,26 @@ Partial Public Class uiBase
         ' A screen that stops an action says why in WarningMessage (a print with no row selected, say).
         If WarningMessage <> "" Then MsgBox(WarningMessage, MsgBoxStyle.Exclamation)
     End Sub
+
+    Private Function FocusedControl() As Control
+        Dim active As Control = Me.ActiveControl
+        While TypeOf active Is ContainerControl AndAlso CType(active, ContainerControl).ActiveControl IsNot Nothing
+            active = CType(active, ContainerControl).ActiveControl
+        End While
+        Return active
+    End Function
+
+    ''' <summary>
+    ''' A closing form validates the control with the focus, as .NET's does; Mono's validates every control, and a box
+    ''' never entered (an empty number bound to a numeric field) kept the screen from closing.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        Dim active As Control = FocusedControl()
+        If active Is Nothing OrElse Not active.CausesValidation Then Return True
+        Dim e As New System.ComponentModel.CancelEventArgs
+        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(active, New Object() {e})
+        Return Not e.Cancel
+    End Function
 
     ''' <summary>
     ''' Mono's BindingNavigator resets its position and count items and disables its move items on

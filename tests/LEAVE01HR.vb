@@ -225,4 +225,15 @@ Public Class LEAVE01HR
         Assert.Equal(CType(Member(screen, "obj_leave_date"), DateTimePicker).Value.Date, CDate(saved).Date)
         screen.Close()
     End Sub
+
+    ''' <summary>A new request's screen closes, though boxes never entered (Cuti Pakai) are empty.</summary>
+    <Fact>
+    Public Sub ScreenWithANewRequestCloses()
+        Dim screen As Form = OpenList("uiTrnleave")
+        PickEmployee("2015.001")
+        Click(screen, "tbtnNew")
+        If Failure IsNot Nothing Then Throw Failure
+        screen.Close()
+        Assert.True(screen.IsDisposed)
+    End Sub
 End Class
