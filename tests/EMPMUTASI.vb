@@ -5,7 +5,10 @@ Public Class EMPMUTASI
     Private Shared ReadOnly DialogActions As New Queue(Of Action(Of Form))
 
     Shared Sub New()
-        DropAfterEachTest(Sub() DialogActions.Clear())
+        DropAfterEachTest(Sub()
+                              DialogActions.Clear()
+                              WantPreview = False
+                          End Sub)
     End Sub
     Private Shared WithEvents DialogTimer As Timer
     Private Shared Preview As DataTable
@@ -175,6 +178,7 @@ Public Class EMPMUTASI
         Assert.Equal("Belum ada data yang dipilih", CStr(Member(screen, "WarningMessage")))
         Grid(screen, "DgvMstEmployee").Rows(0).Selected = True
         WantPreview = True
+        DialogTimer = OnThisThread(DialogTimer)
         Click(screen, "tbtnPrintPreview")
         Assert.Equal("M0001|Payroll|Pajak", String.Join("|", Preview.Rows(0)("employee_id"), Preview.Rows(0)("Unit_Name"), Preview.Rows(0)("Unit_Namemutasi")))
         screen.Close()
