@@ -79,6 +79,9 @@ Public Class EMPINSTALLCASH
         CType(Member(screen, "cmbFilter"), ComboBox).Text = "ID"
         CType(Member(screen, "txtFilter"), TextBox).Text = id
         Click(screen, "tbtnLoad")
+        ' The list shows the installment date, a column its table gains from the fill.
+        Assert.Equal(CDate(Query("SELECT transaction_installmentdate FROM empcashinstallment_SelectWS WHERE payment_id = ?", id).Rows(0)(0)),
+                     CDate(EMP01HR.Grid(screen, "DgvMstInstallment").Rows(0).Cells("transaction_installmentdate").Value))
         Invoke(screen, "DgvMstInstallment_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(1, 0))
         Assert.Equal({id, "E0001"}, {CType(Member(screen, "obj_payment_id"), TextBox).Text, CType(Member(screen, "obj_Employee_id"), TextBox).Text.Trim})
         Assert.Equal(3, EMP01HR.Grid(screen, "DgvMstAssetdetail").Rows.Count)
@@ -146,24 +149,6 @@ Public Class EMPINSTALLCASH
         Click(screen, "tbtnRowDel")
         Assert.Equal(1, lines.Select("", "", DataViewRowState.CurrentRows).Length)
         Assert.DoesNotContain(second, lines.Select("", "", DataViewRowState.CurrentRows).Select(Function(r) r("payment_installmentline")))
-        screen.Close()
-    End Sub
-
-    <Fact>
-    Public Sub ListShowsThePaymentsInstallmentDate()
-        Dim screen As Form = PostLoan1()
-        Dim id As String = SavePayment(screen)
-        screen.Close()
-        screen = Open("uiEmpInstallment")
-        CType(Member(screen, "chkID"), CheckBox).Checked = True
-        CType(Member(screen, "cmbFilter"), ComboBox).Text = "ID"
-        CType(Member(screen, "txtFilter"), TextBox).Text = id
-        Click(screen, "tbtnLoad")
-        Dim shown As Object = EMP01HR.Grid(screen, "DgvMstInstallment").Rows(0).Cells("transaction_installmentdate").Value
-        Dim stored As Object = Query("SELECT transaction_installmentdate FROM empcashinstallment_SelectWS WHERE payment_id = ?", id).Rows(0)(0)
-        Invoke(screen, "DgvMstInstallment_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(1, 0))
-        Delete(screen)
-        Assert.Equal(CDate(stored), CDate(shown))
         screen.Close()
     End Sub
 End Class
