@@ -203,6 +203,8 @@ Public Class ADM03ITEMCLASSWS
         Assert.Equal("AST ASTGAHRD R01", row("iteminventorytype_id").ToString.Trim & " " & row("iteminventorysubtype_id").ToString.Trim & " " & row("region_id").ToString.Trim)
         Assert.Equal("NET0", Query("SELECT iteminventorysubgroup_id FROM master_iteminventorysubgroup WHERE iteminventorygroup_id = ?", "NET").Rows.Cast(Of DataRow).Single()(0).ToString.Trim)
         Assert.Equal(Count("SELECT count(*) FROM master_region"), Count("SELECT count(*) FROM master_iteminventorygroupregion WHERE iteminventorygroup_id = ?", "NET"))
+        ' The group's region (Def) is stored as the default one.
+        Assert.Equal("R01", Query("SELECT region_id FROM master_iteminventorygroupregion WHERE iteminventorygroup_id = ? AND iteminventorygroupregion_default", "NET").Rows.Cast(Of DataRow).Single()(0).ToString.Trim)
         Assert.Equal(Count("SELECT count(*) FROM master_transaksi"), Count("SELECT count(*) FROM master_iteminventorygrouptransaksi WHERE iteminventorygroup_id = ?", "NET"))
         CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
         Click(screen, "tbtnLoad")
@@ -275,27 +277,6 @@ Public Class ADM03ITEMCLASSWS
         Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventorysubgroup WHERE iteminventorysubgroup_id = ?", "PRNDOT"))
         Assert.Equal(1, Count("SELECT count(*) FROM master_iteminventorysubgroup WHERE iteminventorysubgroup_id = ?", "PRNLASER"))
         subgroup.Close()
-    End Sub
-
-    <Fact>
-    Public Sub GroupSaveKeepsTheDefaultRegion()
-        Dim screen As Form = Open("uiMstIteminventorygroup")
-        Click(screen, "tbtnLoad")
-        OnDialog(PickNew("DgvMstIteminventorysubtype", "iteminventorysubtype_id", "ASTGAHRD", "obj_Iteminventorytype_id", "AST"))
-        Answer()
-        Click(screen, "tbtnNew")
-        Enter(screen, "obj_Iteminventorygroup_id", Sub(c) c.Text = "MON")
-        Enter(screen, "obj_Iteminventorygroup_name", Sub(c) c.Text = "Monitor")
-        Enter(screen, "obj_Region_id", Sub(c) CType(c, ComboBox).SelectedValue = "R01")
-        CType(Member(screen, "ftabDataDetil"), TabControl).SelectedIndex = 1
-        Invoke(screen, "lnkSelectAll_LinkClicked", Nothing, Nothing)
-        Invoke(screen, "lnkCheckSelected_LinkClicked", Nothing, Nothing)
-        Click(screen, "tbtnSave")
-        Dim defaults As DataTable = Query("SELECT region_id FROM master_iteminventorygroupregion WHERE iteminventorygroup_id = ? AND iteminventorygroupregion_default", "MON")
-        Answer(DialogResult.Yes)
-        Click(screen, "tbtnDel")
-        Assert.Equal("R01", defaults.Rows.Cast(Of DataRow).Single()(0).ToString.Trim)
-        screen.Close()
     End Sub
 
     <Fact>

@@ -87,6 +87,8 @@ Public Class ADM03ORGWS
     Public Sub BranchOpensWithItsRegionsAndIsSavedOnMove()
         Dim screen As Form = OpenList("uiMstBranch")
         OpenRecord(screen, "DgvMstBranch", "branch_id", "B03")
+        Dim g As DataGridView = CType(Member(screen, "DgvMstBranch"), DataGridView)
+        Dim nextId As String = CStr(g.Rows(g.CurrentRow.Index + 1).Cells("branch_id").Value).Trim
         Dim regions As DataTable = CType(Member(screen, "tbl_MstBranchregion"), DataTable)
         Assert.Equal({"R03"}, regions.Select("selected").Select(Function(r) CStr(r("region_id")).Trim))
         Type(screen, "obj_Branch_telp", "0251-123")
@@ -94,6 +96,9 @@ Public Class ADM03ORGWS
         Click(screen, "tbtnNext")
         Assert.Equal("Data Saved", Messages(1))
         Assert.Equal(1, Count("SELECT * FROM master_branch WHERE branch_id = 'B03' AND branch_telp = '0251-123' AND branch_modifyby = 'admin'"))
+        ' The next branch opens too (a second open).
+        Assert.Equal(nextId, CType(Member(screen, "obj_Branch_id"), TextBox).Text.Trim)
+        Assert.Equal(Query("SELECT branch_name FROM master_branch WHERE branch_id = ?", nextId).Rows(0)(0), CType(Member(screen, "obj_Branch_name"), TextBox).Text)
         screen.Close()
     End Sub
 
@@ -237,20 +242,6 @@ Public Class ADM03ORGWS
         CType(g.EditingControl, DateTimePicker).Value = #4/2/2024#
         g.EndEdit()
         Assert.Equal(#4/2/2024#, CType(Member(screen, "tbl_MstStrukturunitApproval"), DataTable).Rows(0)("strukturunitapprovalauth_date"))
-        screen.Close()
-    End Sub
-
-    ''' <summary>After one branch is opened, the next one opens too (Next) and its boxes show it.</summary>
-    <Fact>
-    Public Sub BranchAfterAnotherOpensOnNext()
-        Dim screen As Form = OpenList("uiMstBranch")
-        OpenRecord(screen, "DgvMstBranch", "branch_id", "B01")
-        Dim g As DataGridView = CType(Member(screen, "DgvMstBranch"), DataGridView)
-        Dim id As String = CStr(g.Rows(g.CurrentRow.Index + 1).Cells("branch_id").Value).Trim
-        Answer(DialogResult.No)
-        Click(screen, "tbtnNext")
-        Assert.Equal(id, CType(Member(screen, "obj_Branch_id"), TextBox).Text.Trim)
-        Assert.Equal(Query("SELECT branch_name FROM master_branch WHERE branch_id = ?", id).Rows(0)(0), CType(Member(screen, "obj_Branch_name"), TextBox).Text)
         screen.Close()
     End Sub
 End Class

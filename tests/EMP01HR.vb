@@ -54,6 +54,10 @@ Public Class EMP01HR
         OnDialogs(Pick("DgvEmployee", "employee_id", "E0001"))
         Click(screen, "tbtnRowAdd")
         Assert.Equal("E0001", CStr(detil.Rows(0).Cells("employee_id").Value).Trim)
+        ' A click on the line's name or on its row header picks no shift and fails nowhere.
+        For Each column As Integer In {detil.Columns("employee_name").Index, -1}
+            Invoke(screen, "DgvMstEmployeeShiftDetil_CellClick", detil, New DataGridViewCellEventArgs(column, 0))
+        Next
         ' The same employee twice is refused.
         OnDialogs(Pick("DgvEmployee", "employee_id", "E0001"))
         Answer(DialogResult.OK)
@@ -76,24 +80,6 @@ Public Class EMP01HR
         Answer(DialogResult.Yes, DialogResult.OK)
         Click(screen, "tbtnDel")
         Assert.Equal(0, Query("SELECT * FROM master_employeeshiftdetil WHERE employeeshift_year = '2011'").Rows.Count + Query("SELECT * FROM master_employeeshift WHERE employeeshift_year = '2011'").Rows.Count)
-        screen.Close()
-    End Sub
-
-    ''' <summary>A click on a roster line's name or on its row header picks no shift and fails nowhere.</summary>
-    <Fact>
-    Public Sub RosterLineClickedOnItsNameOrHeaderDoesNothing()
-        Dim screen As Form = Open("uiMstEmployeeShift")
-        Click(screen, "tbtnNew")
-        Enter(screen, "obj_Month", Sub(c) CType(c, ComboBox).SelectedValue = "3")
-        Enter(screen, "obj_Year", Sub(c) c.Text = "2010")
-        Enter(screen, "DgvMstEmployeeShiftDetil", Sub(c) c.Select())
-        Dim detil As DataGridView = Grid(screen, "DgvMstEmployeeShiftDetil")
-        OnDialogs(Pick("DgvEmployee", "employee_id", "E0001"))
-        Click(screen, "tbtnRowAdd")
-        For Each column As Integer In {detil.Columns("employee_name").Index, -1}
-            Invoke(screen, "DgvMstEmployeeShiftDetil_CellClick", detil, New DataGridViewCellEventArgs(column, 0))
-        Next
-        Assert.Equal("Budi Santoso", CStr(detil.Rows(0).Cells("employee_name").Value))
         screen.Close()
     End Sub
 

@@ -18,6 +18,11 @@ Public Class SELTETOR
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Opens the user of that name from the list on the data tab, as a double-click does.</summary>
+    Private Shared Sub OpenUser(ByVal screen As Form, ByVal username As String)
+        OpenRow(screen, "DgvMain", Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("username").Value).Trim = username).Index)
+    End Sub
+
     ''' <summary>Shows tab i of the screen's main tab control, as a click on it does.</summary>
     Private Shared Sub Tab(ByVal screen As Form, ByVal i As Integer)
         CType(Member(screen, "fTabMain"), TabControl).SelectedIndex = i
@@ -174,8 +179,7 @@ Public Class SELTETOR
         Assert.Equal(1, Rows("master_groupuser", "group_id = 1 AND username = 'budi'"))
         Tab(screen, 0)
         Click(screen, "tbtnLoad")
-        Dim i As Integer = Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("username").Value).Trim = "budi").Index
-        OpenRow(screen, "DgvMain", i)
+        OpenUser(screen, "budi")
         Answer(DialogResult.Yes)
         Click(screen, "tbtnDel")
         Assert.Equal(0, Rows("master_user", "username = 'budi'"))
@@ -186,8 +190,10 @@ Public Class SELTETOR
     Public Sub UserProgramTickGrantsAndUntickRevokesTheProgram()
         Dim screen As Form = Open("uiMstUserProgram")
         Click(screen, "tbtnLoad")
-        Dim i As Integer = Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("username").Value).Trim = "admin").Index
-        OpenRow(screen, "DgvMain", i)
+        OpenUser(screen, "admin")
+        ' The first user opened after Load shows his group and its ticked programs at once.
+        Assert.Equal("Administrator", CType(Member(screen, "cboGroup"), ComboBox).Text)
+        Assert.Equal(Rows("master_userprogram", "username = 'admin' AND group_id = 1"), CType(Member(screen, "tblUserProgram"), DataTable).Select("selected").Length)
         Dim combo As ComboBox = CType(Member(screen, "cboGroup"), ComboBox)
         Invoke(screen, "cboGroup_DropDown", combo, EventArgs.Empty)
         combo.SelectedIndex = combo.FindStringExact("Administrator")
@@ -204,21 +210,9 @@ Public Class SELTETOR
         Assert.Contains("uiMstSub2", Browser().LoadPrograms().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("program_instance"))))
         ' Another user opened next shows his own groups and none of the previous user's ticks.
         Tab(screen, 0)
-        OpenRow(screen, "DgvMain", Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("username").Value).Trim = "staff").Index)
+        OpenUser(screen, "staff")
         Assert.Equal(-1, combo.FindStringExact("Administrator"))
         Assert.Equal(0, CType(Member(screen, "tblUserProgram"), DataTable).Rows.Count)
-        screen.Close()
-    End Sub
-
-    ''' <summary>The first user opened after Load shows his group and its ticked programs at once.</summary>
-    <Fact>
-    Public Sub UserProgramOpensWithTheUsersGroupAndItsTicks()
-        Dim screen As Form = Open("uiMstUserProgram")
-        Click(screen, "tbtnLoad")
-        OpenRow(screen, "DgvMain", Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("username").Value).Trim = "admin").Index)
-        Assert.Equal("Administrator", CType(Member(screen, "cboGroup"), ComboBox).Text)
-        Dim programs As DataTable = CType(Member(screen, "tblUserProgram"), DataTable)
-        Assert.Equal(Rows("master_userprogram", "username = 'admin' AND group_id = 1"), programs.Select("selected").Length)
         screen.Close()
     End Sub
 
@@ -227,7 +221,7 @@ Public Class SELTETOR
     Public Sub NewUserAfterAnotherStartsWithNoRegionTicked()
         Dim screen As Form = Open("uiMstUser")
         Click(screen, "tbtnLoad")
-        OpenRow(screen, "DgvMain", Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("username").Value).Trim = "admin").Index)
+        OpenUser(screen, "admin")
         Click(screen, "tbtnNew")
         For Each t In {"tblUserRegion", "tblUserBranch", "tblUserStrukturunit"}
             Assert.Empty(CType(Member(screen, t), DataTable).Select("selected"))
