@@ -83,6 +83,7 @@ Partial Public Class uiBase
         Dim active As Control = FocusedControl()
         If active IsNot Nothing Then WriteChangedValues(active)
         WriteCodeSetValues(Me)
+        WatchCurrentRecords(Me)
         WarningMessage = ""
         Select Case CType(sender, ToolStripItem).Name
             Case "tbtnNew" : btnNew_Click()
@@ -147,6 +148,7 @@ Partial Public Class uiBase
             If grid.Columns.Count = 0 Then grid.AutoGenerateColumns = True
         Next
         ShowSelectedTabs(Me)
+        WatchCurrentRecords(Me)
     End Sub
 
     Private Sub ShowSelectedTabs(ByVal parent As Control)
@@ -248,6 +250,33 @@ Partial Public Class uiBase
             WriteCodeSetValues(c)
         Next
     End Sub
+
+    ''' <summary>
+    ''' A value the code writes into the current record shows in the controls bound to that field, as .NET's currency
+    ''' manager pushes a changed current item to them (Mono's does not for a record added through AddNew).
+    ''' </summary>
+    Private Sub WatchCurrentRecords(ByVal parent As Control)
+        For Each c As Control In parent.Controls
+            For Each b As Binding In c.DataBindings
+                Dim cm As CurrencyManager = TryCast(b.BindingManagerBase, CurrencyManager)
+                Dim view As DataView = If(cm Is Nothing, Nothing, TryCast(cm.List, DataView))
+                If view Is Nothing OrElse view.Table Is Nothing OrElse Not WatchedRecords.Add(cm) Then Continue For
+                AddHandler view.Table.ColumnChanged, Sub(s, args)
+                                                         If cm.Position < 0 OrElse cm.Position >= cm.Count OrElse CType(cm.Current, DataRowView).Row IsNot args.Row Then Exit Sub
+                                                         For Each bound As Binding In cm.Bindings
+                                                             If Not String.Equals(bound.BindingMemberInfo.BindingField, args.Column.ColumnName, StringComparison.OrdinalIgnoreCase) Then Continue For
+                                                             Try
+                                                                 If Not Shows(CallByName(bound.Control, bound.PropertyName, CallType.Get), args.ProposedValue) Then bound.ReadValue()
+                                                             Catch ex As Exception
+                                                             End Try
+                                                         Next
+                                                     End Sub
+            Next
+            WatchCurrentRecords(c)
+        Next
+    End Sub
+
+    Private ReadOnly WatchedRecords As New HashSet(Of CurrencyManager)
 
     Private Sub WriteChangedValues(ByVal c As Control, Optional ByVal bySetting As Boolean = False)
         For Each b As Binding In c.DataBindings

@@ -198,8 +198,11 @@ Public Class frmBrowser
         Next
     End Sub
 
+    ''' <summary>The screen shown is left first, as choosing another tab leaves it (it asks to save there), then closed.</summary>
     Private Sub mnuClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuClose.Click
-        Dim screen As Form = CType(mnuClose.Tag, TabPage).Controls.OfType(Of Form).FirstOrDefault
+        Dim page As TabPage = CType(mnuClose.Tag, TabPage)
+        Dim screen As Form = page.Controls.OfType(Of Form).FirstOrDefault
+        If page Is tabScreens.SelectedTab Then tabScreens_Deselected(tabScreens, New TabControlEventArgs(page, tabScreens.SelectedIndex, TabControlAction.Deselected))
         If screen IsNot Nothing Then screen.Close()
     End Sub
 

@@ -286,6 +286,8 @@ Public Class ADM03ITEMCLASSWS
         OnDialog(PickNew("DgvMstIteminventorysubgroup", "iteminventorysubgroup_id", "PRNLASER", "obj_Iteminventorygroup_id", "PRN"))
         Answer()
         Click(screen, "tbtnNew")
+        ' The dialog row's region and channel, written into the new record, show in their boxes and are saved.
+        Assert.Equal("R01 HO", CStr(CType(Member(screen, "obj_Region_id"), ComboBox).SelectedValue) & " " & CType(Member(screen, "obj_Channel_id"), Control).Text)
         Enter(screen, "obj_Iteminventory_id", Sub(c) c.Text = "PRN0001")
         Enter(screen, "obj_Iteminventory_name", Sub(c) c.Text = "Laser 1")
         Enter(screen, "obj_Season_id", Sub(c) c.Text = "S25")
@@ -293,7 +295,7 @@ Public Class ADM03ITEMCLASSWS
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Last)
         Dim row As DataRow = Query("SELECT * FROM master_iteminventory WHERE iteminventory_id = ?", "PRN0001").Rows(0)
-        Assert.Equal("PRN PRNLASER ASTGAHRD", row("iteminventorygroup_id").ToString.Trim & " " & row("iteminventorysubgroup_id").ToString.Trim & " " & row("iteminventorysubtype_id").ToString.Trim)
+        Assert.Equal("PRN PRNLASER ASTGAHRD R01", row("iteminventorygroup_id").ToString.Trim & " " & row("iteminventorysubgroup_id").ToString.Trim & " " & row("iteminventorysubtype_id").ToString.Trim & " " & row("region_id").ToString.Trim)
         DeleteListed(screen, "DgvMstIteminventory", "iteminventory_id", "PRN0001")
         Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventory WHERE iteminventory_id = ?", "PRN0001"))
         screen.Close()

@@ -45,7 +45,7 @@ Public Class TransBrowserShell
     End Sub
 
     <Fact>
-    Public Sub LeavingAHostedScreenWithChangesAsksToSaveThem()
+    Public Sub LeavingOrClosingAHostedScreenWithChangesAsksToSaveThem()
         Dim shell As TransBrowser.frmBrowser = StartShell("uiTrnAbsenceSearch")
         Dim screen As Form = Hosted(shell)
         Dim first As New Date(Now.Year, Now.Month, 1)
@@ -62,6 +62,16 @@ Public Class TransBrowserShell
         Tabs(shell).SelectedIndex = 0
         Application.DoEvents()
         Assert.Contains(Messages, Function(m) m.Contains("Save data changes ?"))
+        ' Back on the screen, the user right-clicks its tab and chooses Close: he is asked again, then it closes.
+        Tabs(shell).SelectedIndex = 1
+        Answer(DialogResult.No)
+        Dim tab As Rectangle = Tabs(shell).GetTabRect(1)
+        Invoke(shell, "tabScreens_MouseUp", Tabs(shell), New MouseEventArgs(MouseButtons.Right, 1, tab.X + 5, tab.Y + 5, 0))
+        CType(Member(shell, "mnuClose"), ToolStripItem).PerformClick()
+        Application.DoEvents()
+        Assert.Contains(Messages, Function(m) m.Contains("Save data changes ?"))
+        Assert.True(screen.IsDisposed)
+        Assert.Equal({"Programs"}, Tabs(shell).TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
         shell.Close()
     End Sub
 
@@ -109,19 +119,5 @@ Public Class TransBrowserShell
         Finally
             Query("UPDATE master_program SET program_isdisabled = false WHERE program_instance = ?", "uiMstAsuransi")
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub HostedScreenIsClosedFromItsTab()
-        Dim shell As TransBrowser.frmBrowser = StartShell("uiMstAsuransi")
-        Dim screen As Form = Hosted(shell)
-        ' The user right-clicks the screen's tab and chooses Close.
-        Dim tab As Rectangle = Tabs(shell).GetTabRect(1)
-        Invoke(shell, "tabScreens_MouseUp", Tabs(shell), New MouseEventArgs(MouseButtons.Right, 1, tab.X + 5, tab.Y + 5, 0))
-        CType(Member(shell, "mnuClose"), ToolStripItem).PerformClick()
-        Application.DoEvents()
-        Assert.True(screen.IsDisposed)
-        Assert.Equal({"Programs"}, Tabs(shell).TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
-        shell.Close()
     End Sub
 End Class
