@@ -148,6 +148,9 @@ Public Class RALNETRO
         Dim saved As DataTable = Query("SELECT sakit, absen_createby FROM master_absen WHERE employee_personalid = ? AND tahun = '2024' AND bulan = '2'", "E0001")
         Assert.Equal(2D, CDec(saved.Rows(0)("sakit")))
         Assert.Equal("admin", saved.Rows(0)("absen_createby").ToString)
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("All changes has been saved", Messages.Single)
         screen.Close()
     End Sub
 

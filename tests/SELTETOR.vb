@@ -120,6 +120,12 @@ Public Class SELTETOR
         Assert.Equal(1, Rows("master_rekanan", "rekanan_id = ? AND rekanan_name = ?", id, "PT Baru"))
         Assert.Equal(1, Rows("master_rekanancontact", "rekanan_id = ? AND rekanancontact_name = ?", id, "Ani"))
         Assert.Equal(1, Rows("master_rekananbank", "rekanan_id = ? AND rekananbank_name = ?", id, "Bank Dua"))
+        ' A second Save (after an edit) does not send the saved contact again.
+        Type(screen, "obj_Rekanan_name", "PT Baru Dua")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal(1, Rows("master_rekanancontact", "rekanan_id = ? AND rekanancontact_name = ?", id, "Ani"))
         Click(screen, "tbtnLoad")
         OpenRow(screen, "DgvMstRekanan", Grid(screen, "DgvMstRekanan").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("rekanan_id").Value).Trim = id).Index)
         Answer(DialogResult.Yes)

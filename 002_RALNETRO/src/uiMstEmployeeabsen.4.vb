@@ -292,6 +292,7 @@ Partial Public Class uiMstEmployeeabsen
 
                 Dim ws As Boolean = wsDataset.uiMstAbsen_Save(ds, KeyValue, UserName)
                 If ws = False Then Throw New Exception("Cannot Save Data")
+                tbl_MstAbsen.AcceptChanges()
                 SaveResult = FormSaveResult.SaveSuccess
                 MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
 

@@ -768,6 +768,7 @@ Public Class uiMstRekanan
                     Next
                     tmp_DsMstRekanan.Tables.Add(ChangesTblMstRekanancontact)
                     tmp_DsMstRekanan.Tables(tmp_DsMstRekanan.Tables.Count - 1).TableName = "tbl_MstRekanancontact"
+                    tbl_MstRekanancontact.AcceptChanges()
 
                 End If
 
