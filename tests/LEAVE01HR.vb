@@ -154,7 +154,7 @@ Public Class LEAVE01HR
     End Sub
 
     <Fact>
-    Public Sub RemovedDayRowLeavesTheRequest()
+    Public Sub RemovedDayRowLeavesTheRequestAndAddedOneFollowsTheLast()
         Dim id As Integer = NewRequest()
         Query("INSERT INTO transaction_leavedetil (employee_leaveid, leavedetil_line, leavedetil_date) VALUES (?::int, 10, '2024-06-03'), (?::int, 20, '2024-06-04') RETURNING 1", id, id)
         Dim screen As Form = OpenList("uiTrnleave")
@@ -162,10 +162,12 @@ Public Class LEAVE01HR
         Dim dgv As DataGridView = Grid(screen, "DgvTrnleavedetail")
         dgv.CurrentCell = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("leavedetil_line").Value) = 20).Cells("leavedetil_line")
         Click(screen, "tbtnRowDel")
+        Click(screen, "tbtnRowAdd")
+        CType(screen.BindingContext(Member(screen, "tbl_Leavedetil")).Current, DataRowView)("leavedetil_date") = #2024-06-05#
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Single)
-        Assert.Equal(10, CInt(Query("SELECT leavedetil_line FROM transaction_leavedetil WHERE employee_leaveid = ?::int", id).Rows.Cast(Of DataRow).Single()(0)))
+        Assert.Equal({10, 30}, From r As DataRow In Query("SELECT leavedetil_line FROM transaction_leavedetil WHERE employee_leaveid = ?::int ORDER BY 1", id).Rows Select CInt(r(0)))
         screen.Close()
     End Sub
 

@@ -627,6 +627,10 @@ Partial Public Class uiTrnleave
             'fill detil by header id
             wsDataset.uiTrnLeavedetail_OpenRowdetail(tempDs, "", employee_leaveid)
             tbl_Leavedetil = tempDs.Tables("tbl_Leavedetil")
+            ' A day added to the opened leave takes the next line after its last one, as uiTrnleave_NewData numbers them.
+            tbl_Leavedetil.Columns("leavedetil_line").AutoIncrement = True
+            tbl_Leavedetil.Columns("leavedetil_line").AutoIncrementSeed = clsUtil.IsDbNull(tbl_Leavedetil.Compute("max(leavedetil_line)", ""), 0) + 10
+            tbl_Leavedetil.Columns("leavedetil_line").AutoIncrementStep = 10
             DgvTrnleavedetail.DataSource = tbl_Leavedetil
 
         Catch ex As Exception
