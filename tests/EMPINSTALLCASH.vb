@@ -84,7 +84,7 @@ Public Class EMPINSTALLCASH
                      CDate(EMP01HR.Grid(screen, "DgvMstInstallment").Rows(0).Cells("transaction_installmentdate").Value))
         Invoke(screen, "DgvMstInstallment_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(1, 0))
         Assert.Equal({id, "E0001"}, {CType(Member(screen, "obj_payment_id"), TextBox).Text, CType(Member(screen, "obj_Employee_id"), TextBox).Text.Trim})
-        Assert.Equal(3, EMP01HR.Grid(screen, "DgvMstAssetdetail").Rows.Count)
+        Assert.Equal("1|2|3", String.Join("|", EMP01HR.Grid(screen, "DgvMstAssetdetail").Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("transaction_installmentline").FormattedValue)))
         Delete(screen)
         screen.Close()
     End Sub

@@ -96,7 +96,12 @@ Public Class EMPMUTASI
 
     <Fact>
     Public Sub AddedTransferIsSavedWithTheDialogDates()
-        Dim screen As Form = OpenEmployee("employee_id = 'M0002'")
+        Dim photo As String = IO.Path.Combine(IO.Path.GetTempPath(), "m0001-unsaved.png")
+        Using picture As New Bitmap(4, 4) : picture.Save(photo, Imaging.ImageFormat.Png) : End Using
+        Dim screen As Form = OpenEmployee("employee_id LIKE 'M%'")
+        ' A photo picked for M0001 (what btnPhoto_Click keeps of it) and left unsaved is not uploaded with M0002's save.
+        screen.GetType.GetField("nmfl", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(screen, photo)
+        Click(screen, "tbtnNext")
         OnDialog(Fill("SK/027/T", #3/25/2026#, #12/31/2026#, "obj_mutation", "Mutasi", "obj_Office_id", "JKT", "obj_Unit_id", "UNT1", "obj_Grade_id", "G2"))
         Click(screen, "tbtnRowAdd")
         Answer()
@@ -153,13 +158,14 @@ Public Class EMPMUTASI
         screen.Close()
     End Sub
 
+    ''' <summary>A picked photo is uploaded on Save; the record reopened after it keeps its photo, so moving on asks nothing.</summary>
     <Fact>
     Public Sub PickedPhotoIsUploadedOnSave()
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "m0001.png")
         Using picture As New Bitmap(4, 4)
             picture.Save(file, Imaging.ImageFormat.Png)
         End Using
-        Dim screen As Form = OpenEmployee("employee_id = 'M0001'")
+        Dim screen As Form = OpenEmployee("employee_id LIKE 'M%'")
         ' What btnPhoto_Click keeps of the picked file.
         screen.GetType.GetField("nmfl", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(screen, file)
         Enter(screen, "obj_Employee_photo", Sub(c) c.Text = file)
@@ -167,6 +173,9 @@ Public Class EMPMUTASI
         Click(screen, "tbtnSave")
         Assert.StartsWith("File upload status: OK", Messages(1))
         Assert.Equal("M0001.png", Query("SELECT * FROM master_employee WHERE employee_id = 'M0001'").Rows(0)("employee_photo"))
+        Answer()
+        Click(screen, "tbtnNext")
+        Assert.Empty(Messages)
         screen.Close()
     End Sub
 

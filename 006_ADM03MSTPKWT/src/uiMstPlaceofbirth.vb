@@ -549,7 +549,7 @@ Public Class uiMstPlaceofbirth
             MessageBox.Show(exp.Message, "Master PlaceOfBirth: uiMstPlaceofbirth_OpenRow()", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         Finally
-            fLoadingIndicator.Show()
+            fLoadingIndicator.Hide()
         End Try
         RaiseEvent FormAfterOpenRow(placeofbirth_id)
 

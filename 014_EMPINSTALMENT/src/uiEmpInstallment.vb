@@ -261,7 +261,7 @@ Partial Public Class uiEmpInstallment
                 CreateDataGridViewColumn(New DataGridViewTextBoxColumn, _
                     "transaction_installmentid", "transaction_installmentid", "transaction_installmentid", 100), _
                 CreateDataGridViewColumn(New DataGridViewTextBoxColumn, _
-                    "transaction_installmentline", "Line", "transaction_installmentline", 100), _
+                    "transaction_installmentline", "Line", "payment_installmentline", 100), _
                 CreateDataGridViewColumn(New DataGridViewCalendarColumn, _
                     "loan_date", "Date", "loan_date", 100), _
                 CreateDataGridViewColumn(New DataGridViewTextBoxColumn, _

@@ -293,9 +293,9 @@ Partial Public Class uiMstEmpUpdate
     End Sub
 
     Private Sub uiMstEmployee_FormAfterOpenRow(ByRef id As Object) Handles Me.FormAfterOpenRow
-        ' The path and image are cleared first so that a record without a photo never shows the
-        ' previous record's picture.
-        obj_Employee_photo.Text = ""
+        ' The picked file and the image are cleared first, so that a save uploads no photo picked on
+        ' the previous record and a record without a photo never shows the previous record's picture.
+        nmfl = ""
         Try
             Me.PictureBox1.Image = Nothing
             ' Names shorter than two characters are treated as having no photo. The photo URL is
