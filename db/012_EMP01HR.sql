@@ -98,10 +98,10 @@ CREATE OR REPLACE VIEW empMstEmployeeExit_SelectWS AS
 CREATE OR REPLACE VIEW empMstAssetdetail_Select AS SELECT * FROM master_assetdetail ORDER BY assetdetail_id;
 
 INSERT INTO master_shift (shift_id, shift_name, shift_description, shift_starttime, shift_endtime, shift_createby, shift_createdate)
-VALUES ('P', 'Pagi', 'Morning shift', '07:00', '15:00', 'admin', now()),
-       ('S', 'Siang', 'Afternoon shift', '15:00', '23:00', 'admin', now()),
-       ('M', 'Malam', 'Night shift', '23:00', '07:00', 'admin', now()),
-       ('L', 'Libur', 'Day off', '', '', 'admin', now())
+VALUES ('P', 'Pagi', 'Morning shift', '07:00:00', '15:00:00', 'admin', now()),
+       ('S', 'Siang', 'Afternoon shift', '15:00:00', '23:00:00', 'admin', now()),
+       ('M', 'Malam', 'Night shift', '23:00:00', '07:00:00', 'admin', now()),
+       ('L', 'Libur', 'Day off', '00:00:00', '00:00:00', 'admin', now())
 ON CONFLICT DO NOTHING;
 INSERT INTO master_employeecontract (employee_id, employeecontract_startdate, employeecontract_enddate)
 SELECT employee_id, current_date - 355, current_date + 10 FROM master_employee WHERE employee_id = 'E0001'

@@ -166,6 +166,10 @@ Public Class ADM03ITEMCLASSWS
         CType(Member(screen, "cboSearchRegion"), ComboBox).SelectedValue = "R01"
         Click(screen, "tbtnLoad")
         Assert.Equal(Count("SELECT count(*) FROM master_iteminventory WHERE region_id = 'R01'"), Grid(screen, "DgvMstIteminventory").Rows.Count)
+        CType(Member(screen, "chkSearchID"), CheckBox).Checked = True
+        CType(Member(screen, "txtSearchID"), TextBox).Text = "PC0002;PC0012"
+        Click(screen, "tbtnLoad")
+        Assert.Equal({"PC0002", "PC0012"}, Grid(screen, "DgvMstIteminventory").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("iteminventory_id").Value).Trim).OrderBy(Function(id) id))
         screen.Close()
     End Sub
 

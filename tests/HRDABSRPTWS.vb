@@ -31,7 +31,7 @@ Public Class HRDABSRPTWS
         Dim late = rows.Cast(Of Object).Single(Function(r) r.terlambat > 0)
         Assert.Equal(New Date(2024, 3, 5), CDate(late.tgl_absen))
         Assert.Equal(25, CInt(late.terlambat))
-        Assert.Equal("07:00", CStr(late.shift_in))
+        Assert.Equal("07:00:00", CStr(late.shift_in))
         Assert.Equal("Periode : 04-03-2024 s/d 05-03-2024", Parameter(screen, "periode"))
         screen.Close()
     End Sub

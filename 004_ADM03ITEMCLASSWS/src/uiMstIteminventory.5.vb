@@ -145,7 +145,7 @@ Partial Public Class uiMstIteminventory
             For Each f In {Tuple.Create(chkSearchID, txtSearchID, "iteminventory_id"), Tuple.Create(chkSearchArticle, txtSearchArticle, "iteminventory_article"),
                            Tuple.Create(chkSearchSize, txtSearchSize, "iteminventory_size"), Tuple.Create(chkSearchColour, txtSearchColour, "iteminventory_color"),
                            Tuple.Create(chkSearchSeason, txtSearchSeason, "season_id")}
-                If f.Item1.Checked Then criteria.Add(String.Format("{0} LIKE '%{1}%'", f.Item3, Replace(f.Item2.Text, "'", "''")))
+                If f.Item1.Checked Then criteria.Add("(" & String.Join(" OR ", f.Item2.Text.Split(";"c).Select(Function(v) String.Format("{0} LIKE '%{1}%'", f.Item3, Replace(v.Trim, "'", "''")))) & ")")
             Next
             If chkSearchAdv.Checked AndAlso txtSearchAdv.Text <> "" Then criteria.Add("(" & txtSearchAdv.Text & ")")
         End If
