@@ -181,7 +181,11 @@ Public Class frmBrowser
     ''' raises no Leave for a form hosted in another, so the shell raises it (the screens ask to save there).
     ''' </summary>
     Private Sub tabScreens_Deselected(ByVal sender As Object, ByVal e As TabControlEventArgs) Handles tabScreens.Deselected
-        Dim screen As Form = If(e.TabPage Is Nothing, Nothing, e.TabPage.Controls.OfType(Of Form).FirstOrDefault)
+        LeaveScreen(e.TabPage)
+    End Sub
+
+    Private Sub LeaveScreen(ByVal page As TabPage)
+        Dim screen As Form = If(page Is Nothing, Nothing, page.Controls.OfType(Of Form).FirstOrDefault)
         If screen IsNot Nothing AndAlso Not screen.IsDisposed Then
             GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(screen, {EventArgs.Empty})
         End If
@@ -202,7 +206,7 @@ Public Class frmBrowser
     Private Sub mnuClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuClose.Click
         Dim page As TabPage = CType(mnuClose.Tag, TabPage)
         Dim screen As Form = page.Controls.OfType(Of Form).FirstOrDefault
-        If page Is tabScreens.SelectedTab Then tabScreens_Deselected(tabScreens, New TabControlEventArgs(page, tabScreens.SelectedIndex, TabControlAction.Deselected))
+        If page Is tabScreens.SelectedTab Then LeaveScreen(page)
         If screen IsNot Nothing Then screen.Close()
     End Sub
 
