@@ -280,25 +280,40 @@ Partial Public Class uiBase
 
     Private Sub WriteChangedValues(ByVal c As Control, Optional ByVal bySetting As Boolean = False)
         For Each b As Binding In c.DataBindings
-            If Not b.IsBinding OrElse b.BindingManagerBase Is Nothing OrElse b.BindingManagerBase.Position < 0 OrElse b.BindingManagerBase.Count = 0 Then Continue For
-            Dim view As DataRowView = TryCast(b.BindingManagerBase.Current, DataRowView)
-            If view Is Nothing Then Continue For
-            Dim data As Object = view(b.BindingMemberInfo.BindingField)
-            Dim value As Object = CallByName(c, b.PropertyName, CallType.Get)
-            Dim opened As Boolean = Not view.IsNew AndAlso view.Row.RowState <> DataRowState.Added
-            If bySetting AndAlso (value Is Nothing OrElse (TypeOf data Is DBNull AndAlso (TypeOf value Is Boolean OrElse (opened AndAlso (TypeOf value Is Date OrElse TypeOf c Is DateTimePicker))))) Then Continue For
-            Dim shown As String = Convert.ToString(value)
-            Dim format As String = PickerFormat(b)
-            If format Is Nothing AndAlso b.FormattingEnabled Then format = b.FormatString
-            Dim pushed As Object = If(TypeOf data Is DBNull AndAlso b.NullValue IsNot Nothing, b.NullValue, data)
-            Dim stored As String = If(format <> "" AndAlso TypeOf pushed Is IFormattable, CType(pushed, IFormattable).ToString(format, Nothing), Convert.ToString(pushed))
-            ' A value that does not parse stays out of the record, as .NET's binding does.
-            Try
-                If shown <> stored AndAlso Not Shows(value, data) Then b.WriteValue()
-            Catch ex As Exception
-            End Try
+            WriteChangedValue(b, bySetting)
         Next
     End Sub
+
+    ''' <summary>
+    ''' Writes the binding's control value to the record when it differs from the record's. The write is made within an
+    ''' edit of the record, as .NET's binding begins one: outside an edit, Mono's currency manager reads every bound
+    ''' control back from the record, and a value the code set and not yet written was lost. False when the value does
+    ''' not parse.
+    ''' </summary>
+    Private Function WriteChangedValue(ByVal b As Binding, ByVal bySetting As Boolean) As Boolean
+        If Not b.IsBinding OrElse b.BindingManagerBase Is Nothing OrElse b.BindingManagerBase.Position < 0 OrElse b.BindingManagerBase.Count = 0 Then Return True
+        Dim view As DataRowView = TryCast(b.BindingManagerBase.Current, DataRowView)
+        If view Is Nothing Then Return True
+        Dim data As Object = view(b.BindingMemberInfo.BindingField)
+        Dim value As Object = CallByName(b.Control, b.PropertyName, CallType.Get)
+        Dim opened As Boolean = Not view.IsNew AndAlso view.Row.RowState <> DataRowState.Added
+        If bySetting AndAlso (value Is Nothing OrElse (TypeOf data Is DBNull AndAlso (TypeOf value Is Boolean OrElse (opened AndAlso (TypeOf value Is Date OrElse TypeOf b.Control Is DateTimePicker))))) Then Return True
+        Dim shown As String = Convert.ToString(value)
+        Dim format As String = PickerFormat(b)
+        If format Is Nothing AndAlso b.FormattingEnabled Then format = b.FormatString
+        Dim pushed As Object = If(TypeOf data Is DBNull AndAlso b.NullValue IsNot Nothing, b.NullValue, data)
+        Dim stored As String = If(format <> "" AndAlso TypeOf pushed Is IFormattable, CType(pushed, IFormattable).ToString(format, Nothing), Convert.ToString(pushed))
+        ' A value that does not parse stays out of the record, as .NET's binding does.
+        Try
+            If shown <> stored AndAlso Not Shows(value, data) Then
+                view.BeginEdit()
+                b.WriteValue()
+            End If
+        Catch ex As Exception
+            Return False
+        End Try
+        Return True
+    End Function
 
     ''' <summary>The control's value stands for the stored one ("1/1/2020" for a date at midnight, "5000" for 5000.00).</summary>
     Private Shared Function Shows(ByVal value As Object, ByVal data As Object) As Boolean
@@ -353,11 +368,22 @@ Partial Public Class uiBase
     ''' converters do not take the thousands separator). Mono's Binding constructors drop their
     ''' formattingEnabled argument; a binding given a format string was made with it, and .NET's binding
     ''' then refuses a number that does not parse: the record keeps its value and the box shows it again.
+    ''' Mono's binding writes a box's value when the box is left even if the user changed nothing (an empty box
+    ''' stored "" over NULL and marked the record changed); .NET's writes only a modified value, so the box's
+    ''' binding writes on leaving only a value that differs from the record's, and keeps the box on one that
+    ''' does not parse, as Mono's did.
     ''' </summary>
     Private Sub DataBindings_CollectionChanged(ByVal sender As Object, ByVal e As System.ComponentModel.CollectionChangeEventArgs)
         If e.Action = System.ComponentModel.CollectionChangeAction.Add Then
-            AddHandler CType(e.Element, Binding).Parse, AddressOf Binding_Parse
-            AddHandler CType(e.Element, Binding).Format, AddressOf Binding_Format
+            Dim b As Binding = CType(e.Element, Binding)
+            AddHandler b.Parse, AddressOf Binding_Parse
+            AddHandler b.Format, AddressOf Binding_Format
+            If b.DataSourceUpdateMode = DataSourceUpdateMode.OnValidation AndAlso b.Control IsNot Nothing Then
+                b.DataSourceUpdateMode = DataSourceUpdateMode.Never
+                AddHandler b.Control.Validating, Sub(s, args)
+                                                     If Not WriteChangedValue(b, False) Then args.Cancel = True
+                                                 End Sub
+            End If
         End If
     End Sub
 

@@ -181,11 +181,7 @@ Public Class frmBrowser
     ''' raises no Leave for a form hosted in another, so the shell raises it (the screens ask to save there).
     ''' </summary>
     Private Sub tabScreens_Deselected(ByVal sender As Object, ByVal e As TabControlEventArgs) Handles tabScreens.Deselected
-        LeaveScreen(e.TabPage)
-    End Sub
-
-    Private Sub LeaveScreen(ByVal page As TabPage)
-        Dim screen As Form = If(page Is Nothing, Nothing, page.Controls.OfType(Of Form).FirstOrDefault)
+        Dim screen As Form = If(e.TabPage Is Nothing, Nothing, e.TabPage.Controls.OfType(Of Form).FirstOrDefault)
         If screen IsNot Nothing AndAlso Not screen.IsDisposed Then
             GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(screen, {EventArgs.Empty})
         End If
@@ -202,11 +198,9 @@ Public Class frmBrowser
         Next
     End Sub
 
-    ''' <summary>The screen shown is left first, as choosing another tab leaves it (it asks to save there), then closed.</summary>
+    ''' <summary>Closes the screen; one with changes asks to save them there and may stay open (its FormClosing).</summary>
     Private Sub mnuClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuClose.Click
-        Dim page As TabPage = CType(mnuClose.Tag, TabPage)
-        Dim screen As Form = page.Controls.OfType(Of Form).FirstOrDefault
-        If page Is tabScreens.SelectedTab Then LeaveScreen(page)
+        Dim screen As Form = CType(mnuClose.Tag, TabPage).Controls.OfType(Of Form).FirstOrDefault
         If screen IsNot Nothing Then screen.Close()
     End Sub
 

@@ -92,6 +92,9 @@ Public Class EMP01HRINFO
     <Fact>
     Public Sub EditedRecordIsSavedAndAMoveAsksFirst()
         Dim screen As Form = OpenEmployee("E0012")
+        ' A place of birth picked, then an address typed into the box that keeps the focus: Save stores both.
+        OnDialogs(Pick("DgvPlaceofBirth", "placeofbirth_id", "BDG"))
+        Invoke(screen, "btn_placeofbirth_Click", Nothing, EventArgs.Empty)
         CType(Member(screen, "ftabDataDetil"), TabControl).SelectedTab = CType(Member(screen, "ftabDataDetil_Address"), TabPage)
         Enter(screen, "obj_Employee_address1", Sub(c) c.Text = "Jl. Merdeka 21")
         Answer()
@@ -99,6 +102,7 @@ Public Class EMP01HRINFO
         Assert.Equal("Data Saved", Messages.Single)
         Dim saved As DataRow = Query("SELECT * FROM master_employee WHERE employee_id = ?", "E0012").Rows(0)
         Assert.Equal("Jl. Merdeka 21", saved("employee_address1").ToString)
+        Assert.Equal("BDG", saved("employee_placeofbirthid").ToString.Trim)
         Assert.Equal("admin", saved("employee_modifyby").ToString)
         Enter(screen, "obj_Employee_address1", Sub(c) c.Text = "Jl. Sudirman 5")
         Answer(DialogResult.Cancel)

@@ -151,6 +151,14 @@ Public Class RALNETRO
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("All changes has been saved", Messages.Single)
+        ' An edit of the saved line stores the changed value and leaves the rest as stored.
+        Dim rows As DataTable = CType(Member(screen, "tbl_MstAbsen"), DataTable)
+        CType(screen.BindingContext(rows).Current, DataRowView)("sakit") = 3D
+        screen.BindingContext(rows).EndCurrentEdit()
+        Answer()
+        Click(screen, "tbtnSave")
+        saved = Query("SELECT sakit, izin, absen_createby FROM master_absen WHERE employee_personalid = ? AND tahun = '2024' AND bulan = '2'", "E0001")
+        Assert.Equal({"3.00", "0.00", "admin"}, saved.Rows(0).ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))
         screen.Close()
     End Sub
 

@@ -245,6 +245,21 @@ Public Class SELTETOR
         screen.Close()
     End Sub
 
+    ''' <summary>Boxes entered and left with nothing typed change nothing: a move asks nothing, Save stores nothing.</summary>
+    <Fact>
+    Public Sub RekananBoxesEnteredAndLeftUnchangedLeaveTheRecordUnchanged()
+        Dim screen As Form = Open("uiMstRekanan")
+        Click(screen, "tbtnLoad")
+        OpenRow(screen, "DgvMstRekanan", Grid(screen, "DgvMstRekanan").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("rekanan_id").Value).Trim = "RK01").Index)
+        Enter(screen, "obj_Rekanan_fax", Sub(c) c.Focus())
+        Enter(screen, "obj_Rekanan_telp", Sub(c) c.Focus())
+        Answer()
+        Click(screen, "tbtnNext")
+        Assert.Empty(Messages)
+        Assert.Equal("RK02", CType(Member(screen, "obj_Rekanan_id"), TextBox).Text.Trim)
+        screen.Close()
+    End Sub
+
     ''' <summary>A contact typed into the grid's new row is one line, shown and saved as typed.</summary>
     <Fact>
     Public Sub ContactTypedIntoTheNewRowIsOneLineAndSaved()

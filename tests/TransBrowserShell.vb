@@ -62,15 +62,17 @@ Public Class TransBrowserShell
         Tabs(shell).SelectedIndex = 0
         Application.DoEvents()
         Assert.Contains(Messages, Function(m) m.Contains("Save data changes ?"))
-        ' Back on the screen, the user right-clicks its tab and chooses Close: he is asked again, then it closes.
-        Tabs(shell).SelectedIndex = 1
-        Answer(DialogResult.No)
+        ' The user right-clicks the screen's tab (not shown) and chooses Close: he is asked again; Cancel keeps the
+        ' screen and its change, No closes it.
         Dim tab As Rectangle = Tabs(shell).GetTabRect(1)
-        Invoke(shell, "tabScreens_MouseUp", Tabs(shell), New MouseEventArgs(MouseButtons.Right, 1, tab.X + 5, tab.Y + 5, 0))
-        CType(Member(shell, "mnuClose"), ToolStripItem).PerformClick()
-        Application.DoEvents()
-        Assert.Contains(Messages, Function(m) m.Contains("Save data changes ?"))
-        Assert.True(screen.IsDisposed)
+        For Each answered As DialogResult In {DialogResult.Cancel, DialogResult.No}
+            Answer(answered)
+            Invoke(shell, "tabScreens_MouseUp", Tabs(shell), New MouseEventArgs(MouseButtons.Right, 1, tab.X + 5, tab.Y + 5, 0))
+            CType(Member(shell, "mnuClose"), ToolStripItem).PerformClick()
+            Application.DoEvents()
+            Assert.Contains(Messages, Function(m) m.Contains("Save data changes ?"))
+            Assert.Equal(answered = DialogResult.No, screen.IsDisposed)
+        Next
         Assert.Equal({"Programs"}, Tabs(shell).TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
         shell.Close()
     End Sub

@@ -77,6 +77,11 @@ Partial Public Class uiTrnOvertime
         If ftabMain.SelectedIndex = 1 Then uiTrnOvertime_ConfirmSaveBeforeMove("Data has been changed. " & vbCrLf & "Save data changes ?")
     End Sub
 
+    ''' <summary>Closing the screen with changes offers to save them; Cancel, or a save that fails, keeps it open.</summary>
+    Private Sub uiTrnOvertime_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If ftabMain.SelectedIndex = 1 Then e.Cancel = Not uiTrnOvertime_ConfirmSaveBeforeMove("Data has been changed. " & vbCrLf & "Save data changes ?")
+    End Sub
+
     ''' <summary>Shows the names of the opened employee's organisation ids.</summary>
     Private Sub uiTrnOvertime_FormBeforeOpenRow(ByRef id As Object) Handles Me.FormBeforeOpenRow
         Dim row As DataGridViewRow = Me.DgvMstEmployee.CurrentRow

@@ -13,8 +13,11 @@ Partial Public Class ws
                 row("project_createby") = username
                 row("project_createdate") = Now
             ElseIf row.RowState = DataRowState.Modified Then
+                ' The screen marks its edited nodes modified with no earlier values: they stay so, and all their columns are written.
+                Dim marked As Boolean = table.Columns.Cast(Of DataColumn).All(Function(c) Equals(row(c, DataRowVersion.Original), row(c)))
                 row("project_modifyby") = username
                 row("project_modifydate") = Now
+                If marked Then row.AcceptChanges() : row.SetModified()
             End If
         Next
         SaveTable(table, "master_project", "project_id")

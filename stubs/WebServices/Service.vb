@@ -133,8 +133,9 @@ Partial Public Class ws
     ''' Applies the added, modified and deleted rows of table to the database table name, matched on
     ''' the key columns (original values), in one transaction. Columns the database table lacks are
     ''' skipped; on insert a column with a database default (serial, identity) is left to it when the
-    ''' row holds DBNull there, or, for a key, also "" or 0. Returns a table of the same name and
-    ''' columns holding the inserted and updated rows as the database saved them.
+    ''' row holds DBNull there, or, for a key, also "" or 0. An update sets the columns the row changed (all of
+    ''' them for a row only marked modified). Returns a table of the same name and columns holding the inserted
+    ''' and updated rows as the database saved them.
     ''' </summary>
     Friend Shared Function SaveTable(ByVal table As DataTable, ByVal name As String, ByVal ParamArray keys() As String) As DataTable
         Dim saved As DataTable = table.Clone()
@@ -164,8 +165,10 @@ Partial Public Class ws
                                 " (" & String.Join(", ", From c In insert Select c.ColumnName) & ") VALUES (" & _
                                 String.Join(", ", From c In insert Select AddValue(command, row(c))) & ")") & " RETURNING *"
                         Case DataRowState.Modified
+                            Dim changed = (From c In common Where Not isKey(c) AndAlso Not Equals(row(c, DataRowVersion.Original), row(c))).ToList()
+                            If changed.Count = 0 Then changed = (From c In common Where Not isKey(c)).ToList()
                             command.CommandText = "UPDATE " & name & " SET " & _
-                                String.Join(", ", From c In common Where Not isKey(c) Select c.ColumnName & " = " & AddValue(command, row(c))) & _
+                                String.Join(", ", From c In changed Select c.ColumnName & " = " & AddValue(command, row(c))) & _
                                 " WHERE " & KeyCondition(command, row, keys) & " RETURNING *"
                         Case Else
                             Continue For
