@@ -63,7 +63,7 @@ CREATE OR REPLACE VIEW absTrnAbsenceSearch2_SelectWS AS
     SELECT a.absence_id, a.employee_fingerid, coalesce(e.employee_name, a.employee_name) AS employee_name, a.absence_date,
            a.absence_tin, a.absence_tout, a.absence_code, a.overtime, a.absence_reason, a.absence_description,
            e.employee_id, e.employee_personalid, e.division_id, e.office_id, e.position_id, e.unit_id, e.department_id,
-           row_number() OVER (ORDER BY a.absence_date, a.absence_id) AS row
+           e.company_id, e.grade_id, row_number() OVER (ORDER BY a.absence_date, a.absence_id) AS row
     FROM transaction_absence a LEFT JOIN master_employee e ON trim(e.employee_fingerid) = trim(a.employee_fingerid)
     ORDER BY a.absence_date, a.absence_id;
 

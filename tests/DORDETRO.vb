@@ -48,7 +48,7 @@ Public Class DORDETRO
     End Sub
 
     <Fact>
-    Public Sub AMonthHoldingAnAttendanceRowWithoutEmployeeLoads()
+    Public Sub AMonthHoldingAnAttendanceRowWithoutEmployeeLoadsAndTheRowOpensInTheSearch()
         Dim screen As Form = Open("uiTrnAbsence")
         CType(Member(screen, "obj_Month"), ComboBox).SelectedValue = "6"
         CType(Member(screen, "obj_Year"), ComboBox).SelectedItem = "2015"
@@ -58,6 +58,16 @@ Public Class DORDETRO
         Answer()
         Click(screen, "tbtnLoad")
         Assert.Empty(Messages)
+        screen.Close()
+        screen = Open("uiTrnAbsenceSearch")
+        CType(Member(screen, "obj_Start_Date"), DateTimePicker).Value = New Date(2015, 6, 1)
+        CType(Member(screen, "obj_end_date"), DateTimePicker).Value = New Date(2015, 6, 30)
+        Click(screen, "tbtnLoad")
+        Grid(screen, "DgvMstAbsence").CurrentCell = Grid(screen, "DgvMstAbsence").Item(1, 0)
+        Answer()
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 1
+        Assert.Empty(Messages)
+        Assert.Equal("", Text(screen, "obj_Employee_id"))
         screen.Close()
     End Sub
 
@@ -167,6 +177,8 @@ Public Class DORDETRO
         Assert.All(list.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("1001", Trim(CStr(r.Cells("employee_fingerid").Value))))
         OpenEmployee(screen, "E0001", "DgvMstAbsence")
         Assert.Equal("Budi Santoso", Text(screen, "obj_Employee_name"))
+        Assert.Equal("PT SAMPLE", Text(screen, "obj_company_name"))
+        Assert.Equal("Staff", Text(screen, "obj_grade_name"))
         Click(screen, "tbtnLast")
         Assert.Equal("E0001", Text(screen, "obj_Employee_id"))
         Dim before As Long = Count("transaction_absenceovertime WHERE employee_fingerid = '1001'")

@@ -81,8 +81,9 @@ Partial Public Class uiTrnAbsenceSearch
 
     ''' <summary>The name of the row's id from the cached list; "" for a missing, empty or "0" id.</summary>
     Private Function ForName(ByVal row As DataGridViewRow, ByVal idColumn As String, ByVal nameColumn As String, ByVal procedure As String) As String
-        If Not row.DataGridView.Columns.Contains(idColumn) Then Return ""
-        Dim id As String = Trim(CStr(IIf(IsDBNull(row.Cells(idColumn).Value), "", row.Cells(idColumn).Value)))
+        Dim item As DataRowView = CType(row.DataBoundItem, DataRowView)
+        If Not item.Row.Table.Columns.Contains(idColumn) Then Return ""
+        Dim id As String = Trim(CStr(IIf(IsDBNull(item(idColumn)), "", item(idColumn))))
         If id = "" Or id = "0" Then Return ""
         Dim dt As New DataTable
         Me.DataFillFromCache(dt, procedure, idColumn & " = '" & Replace(id, "'", "''") & "'", "")
@@ -119,13 +120,13 @@ Partial Public Class uiTrnAbsenceSearch
         Me.Cursor = Cursors.WaitCursor
         RaiseEvent FormBeforeOpenRow(employee_id)
         Try
-            wsDataset.uiTrnOvertime_OpenRowHeader(ds, CStr(employee_id), UserName, UserNameweb, UserPassword)
+            wsDataset.uiTrnOvertime_OpenRowHeader(ds, CStr(IIf(IsDBNull(employee_id), "", employee_id)), UserName, UserNameweb, UserPassword)
             tbl_MstEmployee_Temp.Clear()
             For Each r As DataRow In ds.Tables("tbl_MstEmployee").Rows
                 tbl_MstEmployee_Temp.ImportRow(r)
             Next
             tbl_MstEmployee_Temp.AcceptChanges()
-            uiTrnOvertime_OpenRowDetil(CStr(DgvMstAbsence.Rows(rowIndex).Cells("employee_fingerid").Value))
+            uiTrnOvertime_OpenRowDetil(CStr(IIf(IsDBNull(DgvMstAbsence.Rows(rowIndex).Cells("employee_fingerid").Value), "", DgvMstAbsence.Rows(rowIndex).Cells("employee_fingerid").Value)))
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Overtime Transaction: uiTrnOvertime_OpenRow()", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
