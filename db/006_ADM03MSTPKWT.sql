@@ -295,7 +295,8 @@ FROM (VALUES ('Master Absence Period', 'uiMstAbsenceperiod'), ('Master Allowance
 -- The OleDb procedures of the save-before-move path (SaveMaster/SaveDetil): each takes its
 -- values by position, in the order the screen adds its parameters, and returns the written row
 -- (the adapter copies its columns back, the new id among them). Insert and Update both write
--- the row (a blank id takes the table's default); Delete removes the row of the first value.
+-- the row (a blank id takes the table's default; so does a new detail line's, which the screen
+-- numbers 10, 20 ... locally); Delete removes the row of the first value.
 CREATE OR REPLACE FUNCTION pkwt006_save(t regclass, k text, names text[], vals text[]) RETURNS jsonb
     LANGUAGE plpgsql AS $$
 DECLARE
@@ -344,7 +345,8 @@ BEGIN
         FOR op IN 1 .. 2 LOOP
             EXECUTE format('CREATE OR REPLACE FUNCTION %s(VARIADIC p text[]) RETURNS SETOF %s LANGUAGE sql AS %L',
                 p.proc || CASE op WHEN 1 THEN '_Insert' ELSE '_Update' END, p.tbl,
-                format('SELECT * FROM jsonb_populate_record(NULL::%s, pkwt006_save(%L, %L, %L, p))', p.tbl, p.tbl, split_part(p.cols, ',', 1), string_to_array(p.cols, ',')));
+                format('SELECT * FROM jsonb_populate_record(NULL::%s, pkwt006_save(%L, %L, %L, %s))', p.tbl, p.tbl, split_part(p.cols, ',', 1), string_to_array(p.cols, ','),
+                       CASE WHEN op = 1 AND p.proc IN ('gcMstEmployeetypedetail', 'gcMstPosition', 'gcMstOvertimedetail', 'gcMstWorkschemamonthdetail') THEN 'ARRAY[NULL::text] || p[2:]' ELSE 'p' END));
         END LOOP;
         EXECUTE format('CREATE OR REPLACE FUNCTION %s(VARIADIC p text[]) RETURNS void LANGUAGE sql AS %L',
             p.proc || '_Delete', format('DELETE FROM %s WHERE %I = p[1]', p.tbl, split_part(p.cols, ',', 1)));

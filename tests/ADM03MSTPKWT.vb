@@ -207,6 +207,37 @@ Public Class ADM03MSTPKWT
         screen.Close()
     End Sub
 
+    ' Two new grades, each with a position, are saved one after the other by Save or by leaving them (New, Yes):
+    ' each position takes its id from the database, not the screen's local 10, and each grade reopens with it.
+    <Theory>
+    <InlineData("tbtnSave")>
+    <InlineData("tbtnNew")>
+    Public Sub NewGradesWithAPositionAreSavedAndReopen(ByVal saveBy As String)
+        Dim screen As Form = Open("uiMstGrade")
+        Click(screen, "tbtnNew")
+        For Each name As String In {"Grade A", "Grade B"}
+            Click(screen, "tbtnNew")
+            Answer()
+            Click(screen, "tbtnSave") ' refused without a name, it turns Add Row on for the new grade
+            Enter(screen, "obj_Grade_name", Sub(c) c.Text = name)
+            Click(screen, "tbtnRowAdd")
+            CType(Member(screen, "DgvMstPosition"), DataGridView).CurrentRow.Cells("position_name").Value = "Staff " & name
+            Answer(DialogResult.Yes)
+            Click(screen, saveBy)
+            Assert.Equal("Data Saved", Messages.Last)
+        Next
+        screen.Close()
+        For Each name As String In {"Grade A", "Grade B"}
+            Dim id As String = Query("SELECT grade_id FROM master_grade WHERE grade_name = ?", name).Rows(0)(0).ToString.Trim
+            screen = OpenRecord("uiMstGrade", "grade_id", id)
+            CType(Member(screen, "objNewThread"), Threading.Thread).Join()
+            Assert.Equal("Staff " & name, CType(Member(screen, "DgvMstPosition"), DataGridView).Rows(0).Cells("position_name").Value)
+            screen.Close()
+            Query("DELETE FROM master_position WHERE grade_id = ? RETURNING 1", id)
+            Query("DELETE FROM master_grade WHERE grade_id = ? RETURNING 1", id)
+        Next
+    End Sub
+
     ' An opened shift, edited and saved, is updated (its audit columns keep the screen's spelling).
     <Fact>
     Public Sub OpenedShiftIsEditedAndSaved()

@@ -574,9 +574,10 @@ Partial Public Class uiMstGrade
                 If Not tbl_MstGrade_Temp_Changes Is Nothing Then
                     Me.tbl_MstGrade_Temp.Clear()
                     ' Reloads the temp record from the table sent as tbl_grade_Temp, then accepts
-                    ' it so it no longer counts as changed.
+                    ' it so it no longer counts as changed; a new grade's id is read back from it.
                     Me.tbl_MstGrade_Temp.Merge(dstb.Tables("tbl_grade_Temp"))
                     Me.tbl_MstGrade_Temp.AcceptChanges()
+                    grade_id = tbl_MstGrade_Temp.Rows(0)("grade_id")
                 End If
 
 

@@ -351,7 +351,8 @@ Partial Public Class ws
     ''' Saves the master table named by master ("sent name|database table|key") and then each detail
     ''' ("sent name|database table|key|parent key"), stamping the audit columns; Added detail rows get
     ''' the saved master's id (the client writes it into its rows only after it copied them), or id
-    ''' when no master was sent. objdst comes back with the saved rows under the names sent.
+    ''' when no master was sent, and their own id from the database (the client numbers them 10, 20 ...
+    ''' locally). objdst comes back with the saved rows under the names sent.
     ''' </summary>
     Private Shared Function SaveMaster(ByRef objdst As DataSet, ByVal id As String, ByVal username As String, ByVal master As String, ByVal ParamArray details() As String) As Boolean
         Dim result As New DataSet
@@ -368,6 +369,7 @@ Partial Public Class ws
             If Not objdst.Tables.Contains(d(0)) Then Continue For
             For Each row As DataRow In objdst.Tables(d(0)).Rows
                 If row.RowState = DataRowState.Added AndAlso parentId <> "" AndAlso parentId <> "0" Then row(d(3)) = parentId
+                If row.RowState = DataRowState.Added Then row(d(2)) = DBNull.Value
             Next
             Stamp(objdst.Tables(d(0)), username)
             result.Tables.Add(SaveTable(objdst.Tables(d(0)), d(1), d(2)))
