@@ -40,7 +40,7 @@ Public Class ADM03ITEMCLASSWS
         Next
     End Sub
 
-    ''' <summary>Sets the dialog's combos (name, value, ...), loads its list, picks the row holding id and presses OK.</summary>
+    ''' <summary>Sets the dialog's combos (name, value, ...), loads its list, picks the row holding id by its row header and presses OK.</summary>
     Private Shared Function PickNew(ByVal grid As String, ByVal column As String, ByVal id As String, ParamArray combos() As String) As Action(Of Form)
         Return Sub(dlg)
                    For i As Integer = 0 To combos.Length - 1 Step 2
@@ -50,7 +50,8 @@ Public Class ADM03ITEMCLASSWS
                    CType(Member(dlg, "btnLoad"), Control).Focus()
                    Invoke(dlg, "btnLoad_Click", Nothing, EventArgs.Empty)
                    Dim g As DataGridView = CType(Member(dlg, grid), DataGridView)
-                   g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(column).Value).Trim = id).Cells(column)
+                   Dim header As Rectangle = g.GetCellDisplayRectangle(-1, g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(column).Value).Trim = id).Index, False)
+                   Invoke(g, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, header.X + 5, header.Y + 5, 0))
                    Invoke(dlg, "btnOK_Click", Nothing, EventArgs.Empty)
                End Sub
     End Function
@@ -361,17 +362,17 @@ Public Class ADM03ITEMCLASSWS
         End Using
         Dim last As Integer = Query("SELECT iteminventory_id FROM master_iteminventory WHERE iteminventorygroup_id = 'PC'").Rows.Cast(Of DataRow).Max(Function(r) CInt(r(0).ToString.Trim.Substring(2)))
         Dim expected As String = "PC" & (last + 1).ToString("0000")
-        OnDialog(PickNew("DgvMstIteminventorysubgroup", "iteminventorysubgroup_id", "PCDESK", "obj_Iteminventorygroup_id", "PC"))
+        OnDialog(PickNew("DgvMstIteminventorysubgroup", "iteminventorysubgroup_id", "PCNOTE", "obj_Iteminventorygroup_id", "PC"))
         Answer()
         Click(screen, "tbtnNew")
-        Enter(screen, "obj_Iteminventory_name", Sub(c) c.Text = "Desktop new")
+        Enter(screen, "obj_Iteminventory_name", Sub(c) c.Text = "Notebook new")
         Enter(screen, "obj_Season_id", Sub(c) c.Text = "S25")
         CType(Member(screen, "txtImageAddress"), TextBox).Text = file
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Last)
         Assert.Equal(expected, CType(Member(screen, "obj_Iteminventory_id"), TextBox).Text.Trim)
         Assert.Equal(IO.File.ReadAllBytes(file), New Net.WebClient().DownloadData(server & "/" & expected & ".jpg"))
-        Assert.Equal("HO", Query("DELETE FROM master_iteminventory WHERE iteminventory_id = ? RETURNING channel_id", expected).Rows(0)(0).ToString.Trim)
+        Assert.Equal("HO PCNOTE", Query("DELETE FROM master_iteminventory WHERE iteminventory_id = ? RETURNING channel_id || ' ' || iteminventorysubgroup_id", expected).Rows(0)(0).ToString.Trim)
         screen.Close()
     End Sub
 
