@@ -190,7 +190,7 @@ Partial Public Class uiBase
         Next
     End Sub
 
-    Private Sub Grid_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Friend Shared Sub Grid_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
         Dim grid As DataGridView = CType(sender, DataGridView)
         Dim hit As DataGridView.HitTestInfo = grid.HitTest(e.X, e.Y)
         If hit.Type <> DataGridViewHitTestType.RowHeader OrElse hit.RowIndex < 0 OrElse (grid.CurrentCell IsNot Nothing AndAlso grid.CurrentCell.RowIndex = hit.RowIndex) Then Exit Sub

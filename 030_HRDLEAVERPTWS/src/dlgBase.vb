@@ -93,17 +93,9 @@ Public Class dlgBase
     Private Sub WatchBindings(ByVal parent As Control)
         For Each c As Control In parent.Controls
             AddHandler c.DataBindings.CollectionChanged, AddressOf DataBindings_CollectionChanged
-            If TypeOf c Is DataGridView Then AddHandler c.MouseDown, AddressOf Grid_MouseDown
+            If TypeOf c Is DataGridView Then AddHandler c.MouseDown, AddressOf uiBase.Grid_MouseDown
             WatchBindings(c)
         Next
-    End Sub
-
-    Private Sub Grid_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
-        Dim grid As DataGridView = CType(sender, DataGridView)
-        Dim hit As DataGridView.HitTestInfo = grid.HitTest(e.X, e.Y)
-        If hit.Type <> DataGridViewHitTestType.RowHeader OrElse hit.RowIndex < 0 OrElse (grid.CurrentCell IsNot Nothing AndAlso grid.CurrentCell.RowIndex = hit.RowIndex) Then Exit Sub
-        Dim row As DataGridViewRow = grid.Rows(hit.RowIndex)
-        grid.CurrentCell = If(grid.CurrentCell Is Nothing, row.Cells.Cast(Of DataGridViewCell).FirstOrDefault(Function(cell) cell.Visible), row.Cells(grid.CurrentCell.ColumnIndex))
     End Sub
 
     Private Sub DataBindings_CollectionChanged(ByVal sender As Object, ByVal e As System.ComponentModel.CollectionChangeEventArgs)
