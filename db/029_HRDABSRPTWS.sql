@@ -2,7 +2,8 @@
 -- transaction_absence, read by the web methods RetrieveReportAbsensi/RetrieveReportAbsensiByCriteria.
 
 -- One row per absence row with its employee, organisation names and the shift 012's roster gives
--- the employee on that day; telat = minutes clocked in after the shift start (0 without a shift).
+-- the employee on that day; telat = minutes clocked in after the shift start (0 without a shift or on a
+-- day off, a shift whose start equals its end).
 CREATE OR REPLACE VIEW hrdabs_absence_report AS
     SELECT x.*, CASE WHEN coalesce(x.absence_tin, '') = '' THEN 'Tidak Hadir'
                      WHEN x.telat > 0 THEN 'Terlambat' ELSE 'Hadir' END AS status_absen
@@ -11,6 +12,7 @@ CREATE OR REPLACE VIEW hrdabs_absence_report AS
                  e.division_id, e.department_id, e.unit_id, v.division_name, d.department_name, u.unit_name,
                  p.position_name, s.shift_starttime, s.shift_endtime,
                  CASE WHEN a.absence_tin ~ '^\d{1,2}:\d{2}' AND s.shift_starttime ~ '^\d{1,2}:\d{2}'
+                      AND s.shift_starttime IS DISTINCT FROM s.shift_endtime
                       THEN greatest(0, extract(epoch FROM a.absence_tin::time - s.shift_starttime::time) / 60)::integer
                       ELSE 0 END AS telat
           FROM transaction_absence a
@@ -25,9 +27,9 @@ CREATE OR REPLACE VIEW hrdabs_absence_report AS
           LEFT JOIN master_shift s ON trim(s.shift_id) = trim(to_jsonb(r) ->> ('employeeshift_' || extract(day FROM a.absence_date)::integer))
          ) x;
 
--- 4-6 March 2024: both seeded employees on the morning shift (07:00), Siti late on the 5th.
+-- 4-6 March 2024: both seeded employees on the morning shift (07:00) but Budi's day off (L) on the 4th, Siti late on the 5th.
 INSERT INTO master_employeeshiftdetil (employee_id, employeeshift_year, employeeshift_month, employeeshift_4, employeeshift_5, employeeshift_6)
-SELECT e, '2024', '3', 'P', 'P', 'P' FROM (VALUES ('E0001'), ('E0002')) AS seed (e)
+SELECT e, '2024', '3', CASE WHEN e = 'E0001' THEN 'L' ELSE 'P' END, 'P', 'P' FROM (VALUES ('E0001'), ('E0002')) AS seed (e)
 WHERE NOT EXISTS (SELECT 1 FROM master_employeeshiftdetil WHERE employee_id = e AND employeeshift_year = '2024' AND employeeshift_month = '3');
 INSERT INTO transaction_absence (employee_fingerid, employee_name, absence_date, absence_tin, absence_tout, absence_code, absence_reason)
 SELECT f, n, make_date(2024, 3, d), CASE WHEN f = '1002' AND d = 5 THEN '07:25' ELSE '06:55' END, '15:05', 'HK', NULL

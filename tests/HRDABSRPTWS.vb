@@ -28,6 +28,8 @@ Public Class HRDABSRPTWS
         Dim screen As Form = Open("uiRptAbsensi")
         Dim rows As ArrayList = Load(screen, 4, 5)
         Assert.Equal(4, rows.Count)
+        Dim day_off = rows.Cast(Of Object).Single(Function(r) CStr(r.shift_in) = CStr(r.shift_out))
+        Assert.Equal({"0", "Hadir"}, {CStr(day_off.terlambat), CStr(day_off.status_absen)})
         Dim late = rows.Cast(Of Object).Single(Function(r) r.terlambat > 0)
         Assert.Equal(New Date(2024, 3, 5), CDate(late.tgl_absen))
         Assert.Equal(25, CInt(late.terlambat))
