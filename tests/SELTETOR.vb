@@ -29,6 +29,19 @@ Public Class SELTETOR
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Clicks the cell of the grid's new row in that column, then types each text and Tab, as a user does: the keys go to the grid.</summary>
+    Private Shared Sub TypeIntoNewRow(ByVal grid As DataGridView, ByVal column As String, ParamArray texts() As String)
+        Dim cell As Rectangle = grid.GetCellDisplayRectangle(grid.Columns(column).Index, grid.NewRowIndex, False)
+        Invoke(grid, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0))
+        Assert.True(grid.ContainsFocus)
+        For Each text As String In texts
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = text
+            Invoke(grid, "ProcessTabKey", Keys.Tab)
+        Next
+        Application.DoEvents()
+    End Sub
+
     Private Shared Function Rows(ByVal table As String, ByVal where As String, ParamArray args() As Object) As Integer
         Return Query("SELECT * FROM " & table & " WHERE " & where, args).Rows.Count
     End Function
@@ -280,6 +293,30 @@ Public Class SELTETOR
         Query("DELETE FROM master_rekanancontact WHERE rekanan_id = 'RK8'")
         Query("DELETE FROM master_rekanan WHERE rekanan_id = 'RK8'")
         Assert.Equal({"Ani"}, saved.ToList)
+        screen.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A contact typed into the new row (a click, then text and Tab) is saved, on the partner opened with a row above its
+    ''' last one current and on the partner moved to with "<" (issue 50 item 3).
+    ''' </summary>
+    <Fact>
+    Public Sub ContactTypedIntoTheNewRowIsSavedAfterMovingToAnotherPartner()
+        Query("INSERT INTO master_rekanancontact VALUES ('RK02', 10, 'Sari', '0821', '', ''), ('RK02', 20, 'Joko', '0822', '', '') ON CONFLICT DO NOTHING RETURNING 1")
+        Dim screen As Form = Open("uiMstRekanan")
+        Click(screen, "tbtnLoad")
+        OpenRow(screen, "DgvMstRekanan", Grid(screen, "DgvMstRekanan").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("rekanan_id").Value).Trim = "RK02").Index)
+        Dim contacts As DataGridView = Grid(screen, "DgvMstRekanancontact")
+        TypeIntoNewRow(contacts, "rekanancontact_name", "Ani", "0812")
+        Answer()
+        Click(screen, "tbtnSave")
+        Click(screen, "tbtnPrev")
+        TypeIntoNewRow(contacts, "rekanancontact_name", "Tono", "0899")
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim saved = (From r As DataRow In Query("SELECT * FROM master_rekanancontact WHERE (rekanan_id, rekanancontact_line) NOT IN (('RK01', 10), ('RK02', 10), ('RK02', 20)) ORDER BY 1").Rows Select String.Join(" ", CStr(r(0)).Trim, r(2), r(3))).ToList
+        Query("DELETE FROM master_rekanancontact WHERE rekanan_id = 'RK02' OR rekanancontact_line <> 10 RETURNING 1")
+        Assert.Equal({"RK01 Tono 0899", "RK02 Ani 0812"}, saved)
         screen.Close()
     End Sub
 End Class
