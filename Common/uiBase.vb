@@ -190,9 +190,21 @@ Partial Public Class uiBase
         Next
     End Sub
 
+    ''' <summary>
+    ''' A left click in a grid gives it the keyboard focus, as on .NET; Mono's grid gets it only while the screen's window
+    ''' holds the focus, which a message box or the loading window takes away: what was typed next went nowhere.
+    ''' Mono's grid, entering its new row, sets its list's position to that row's index before it adds the record; the
+    ''' currency manager stops at its last record, and when that is a move the grid follows it off the new row: the
+    ''' record it adds is not edited in the cell clicked, and the grid is left adding a row, so that the next record's
+    ''' new row adds none and what is typed stays in its cell. A click in the new row makes the last record current
+    ''' first, so that the position stays put, as on .NET.
+    ''' </summary>
     Friend Shared Sub Grid_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
         Dim grid As DataGridView = CType(sender, DataGridView)
         Dim hit As DataGridView.HitTestInfo = grid.HitTest(e.X, e.Y)
+        If e.Button = MouseButtons.Left AndAlso Not grid.ContainsFocus Then grid.Focus()
+        If hit.Type = DataGridViewHitTestType.Cell AndAlso hit.RowIndex = grid.NewRowIndex AndAlso grid.DataSource IsNot Nothing AndAlso _
+            grid.CurrentCell IsNot Nothing AndAlso grid.CurrentCell.RowIndex < hit.RowIndex - 1 Then grid.CurrentCell = grid(grid.CurrentCell.ColumnIndex, hit.RowIndex - 1)
         If hit.Type <> DataGridViewHitTestType.RowHeader OrElse hit.RowIndex < 0 OrElse (grid.CurrentCell IsNot Nothing AndAlso grid.CurrentCell.RowIndex = hit.RowIndex) Then Exit Sub
         Dim row As DataGridViewRow = grid.Rows(hit.RowIndex)
         grid.CurrentCell = If(grid.CurrentCell Is Nothing, row.Cells.Cast(Of DataGridViewCell).FirstOrDefault(Function(cell) cell.Visible), row.Cells(grid.CurrentCell.ColumnIndex))
