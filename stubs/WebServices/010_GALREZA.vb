@@ -8,18 +8,7 @@ Partial Public Class ws
     <WebMethod()>
     Public Function uiTrnMaster_Project_SaveMaster(ByVal projectid As String, ByVal dataset As DataSet, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String) As Boolean
         Dim table As DataTable = dataset.Tables(0)
-        For Each row As DataRow In table.Rows
-            If row.RowState = DataRowState.Added Then
-                row("project_createby") = username
-                row("project_createdate") = Now
-            ElseIf row.RowState = DataRowState.Modified Then
-                ' The screen marks its edited nodes modified with no earlier values: they stay so, and all their columns are written.
-                Dim marked As Boolean = table.Columns.Cast(Of DataColumn).All(Function(c) Equals(row(c, DataRowVersion.Original), row(c)))
-                row("project_modifyby") = username
-                row("project_modifydate") = Now
-                If marked Then row.AcceptChanges() : row.SetModified()
-            End If
-        Next
+        StampAudit(table, "project", username)
         SaveTable(table, "master_project", "project_id")
         Return True
     End Function

@@ -115,7 +115,10 @@ Partial Public Class ws
         Next
     End Sub
 
-    ''' <summary>Sets prefix_createby/_createdate on added rows and prefix_modifyby/_modifydate on modified ones.</summary>
+    ''' <summary>
+    ''' Sets prefix_createby/_createdate on added rows and prefix_modifyby/_modifydate on modified ones; a row only
+    ''' marked modified (sent with no earlier values) stays so, and SaveTable writes all its columns.
+    ''' </summary>
     Friend Shared Sub StampAudit(ByVal table As DataTable, ByVal prefix As String, ByVal username As String)
         If table Is Nothing Then Return
         For Each row As DataRow In table.Rows
@@ -123,8 +126,10 @@ Partial Public Class ws
                 row(prefix & "_createby") = username
                 row(prefix & "_createdate") = Now
             ElseIf row.RowState = DataRowState.Modified Then
+                Dim marked As Boolean = table.Columns.Cast(Of DataColumn).All(Function(c) Equals(row(c, DataRowVersion.Original), row(c)))
                 row(prefix & "_modifyby") = username
                 row(prefix & "_modifydate") = Now
+                If marked Then row.AcceptChanges() : row.SetModified()
             End If
         Next
     End Sub
