@@ -83,7 +83,9 @@ Public Class dlgBase
     ''' <summary>
     ''' .NET's EndCurrentEdit pulls the values that code sets into a dialog's bound controls (channel, preset
     ''' type, picked row ...) into the result's row; Mono's does not, so each binding writes on change.
-    ''' A row header click makes its row the current one, as on .NET.
+    ''' A row header click makes its row the current one and raises CellClick with column -1, as on .NET, where the
+    ''' dialogs tick the row that OK takes; Mono's grid raises no CellClick there (its OnCellClick takes no column -1),
+    ''' so the grid's CellClick handlers are called here.
     ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         WatchBindings(Me)
@@ -94,8 +96,19 @@ Public Class dlgBase
         For Each c As Control In parent.Controls
             AddHandler c.DataBindings.CollectionChanged, AddressOf DataBindings_CollectionChanged
             If TypeOf c Is DataGridView Then AddHandler c.MouseDown, AddressOf uiBase.Grid_MouseDown
+            If TypeOf c Is DataGridView Then AddHandler c.MouseClick, AddressOf Grid_MouseClick
             WatchBindings(c)
         Next
+    End Sub
+
+    Private Sub Grid_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Dim grid As DataGridView = CType(sender, DataGridView)
+        Dim hit As DataGridView.HitTestInfo = grid.HitTest(e.X, e.Y)
+        Dim key As Reflection.FieldInfo = GetType(DataGridView).GetField("CellClickEvent", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+        If e.Button <> MouseButtons.Left OrElse hit.Type <> DataGridViewHitTestType.RowHeader OrElse hit.RowIndex < 0 OrElse key Is Nothing Then Exit Sub
+        Dim events As System.ComponentModel.EventHandlerList = CType(GetType(System.ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(grid, Nothing), System.ComponentModel.EventHandlerList)
+        Dim handler As DataGridViewCellEventHandler = CType(events(key.GetValue(Nothing)), DataGridViewCellEventHandler)
+        If handler IsNot Nothing Then handler(grid, New DataGridViewCellEventArgs(-1, hit.RowIndex))
     End Sub
 
     Private Sub DataBindings_CollectionChanged(ByVal sender As Object, ByVal e As System.ComponentModel.CollectionChangeEventArgs)

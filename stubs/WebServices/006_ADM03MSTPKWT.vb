@@ -311,7 +311,7 @@ Partial Public Class ws
 
     <WebMethod()>
     Public Function uiMstworkschemamonth_OpenRowDetil(ByRef dataset As System.Data.DataSet, ByVal workschemamonth_month As String, ByVal workschemamonth_year As String, ByVal workschemamonth_id As String) As Boolean
-        Return OpenRows(dataset, "tbl_MstWorkschemamonthdetail", "master_workschemamonthdetail", "workschemamonth_id", workschemamonth_id)
+        Return OpenRows(dataset, "tbl_MstWorkschemamonthdetail", "master_workschemamonthdetail", "workschemamonth_id", workschemamonth_id, "workschemamonthdetail_date")
     End Function
     <WebMethod()>
     Public Function uiMstEmployeepkwt_Save(ByRef objdst As System.Data.DataSet, ByVal id As String, ByVal username As String) As Boolean
@@ -344,7 +344,7 @@ Partial Public Class ws
             command.Parameters.AddWithValue("@month", CInt(workschemamonth_month))
             command.ExecuteNonQuery()
         End Using
-        Return OpenRows(dataset, "tbl_MstWorkschemamonthdetail", "master_workschemamonthdetail", "workschemamonth_id", workschemamonth_id)
+        Return OpenRows(dataset, "tbl_MstWorkschemamonthdetail", "master_workschemamonthdetail", "workschemamonth_id", workschemamonth_id, "workschemamonthdetail_date")
     End Function
 
     ''' <summary>
@@ -404,10 +404,10 @@ Partial Public Class ws
         End Using
     End Function
 
-    ''' <summary>Returns in dataset, as table name, the rows of source whose column equals id (texts default to blank).</summary>
-    Private Shared Function OpenRows(ByRef dataset As DataSet, ByVal name As String, ByVal source As String, ByVal column As String, ByVal id As String) As Boolean
+    ''' <summary>Returns in dataset, as table name, the rows of source whose column equals id, in order when one is given (texts default to blank).</summary>
+    Private Shared Function OpenRows(ByRef dataset As DataSet, ByVal name As String, ByVal source As String, ByVal column As String, ByVal id As String, Optional ByVal order As String = "") As Boolean
         dataset = New DataSet
-        Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand("SELECT * FROM " & source & " WHERE " & column & " = @id", connection)
+        Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand("SELECT * FROM " & source & " WHERE " & column & " = @id" & If(order = "", "", " ORDER BY " & order), connection)
             command.Parameters.AddWithValue("@id", If(id, ""))
             Using adapter As New NpgsqlDataAdapter(command)
                 adapter.Fill(dataset, name)

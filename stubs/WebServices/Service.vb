@@ -117,7 +117,7 @@ Partial Public Class ws
 
     ''' <summary>
     ''' Sets prefix_createby/_createdate on added rows and prefix_modifyby/_modifydate on modified ones; a row only
-    ''' marked modified (sent with no earlier values) stays so, and SaveTable writes all its columns.
+    ''' marked modified (sent with no earlier values) stays so, and SaveTable writes all its columns but the keys and creation stamps.
     ''' </summary>
     Friend Shared Sub StampAudit(ByVal table As DataTable, ByVal prefix As String, ByVal username As String)
         If table Is Nothing Then Return
@@ -138,8 +138,8 @@ Partial Public Class ws
     ''' Applies the added, modified and deleted rows of table to the database table name, matched on
     ''' the key columns (original values), in one transaction. Columns the database table lacks are
     ''' skipped; on insert a column with a database default (serial, identity) is left to it when the
-    ''' row holds DBNull there, or, for a key, also "" or 0. An update sets the columns the row changed (all of
-    ''' them for a row only marked modified). Returns a table of the same name and columns holding the inserted
+    ''' row holds DBNull there, or, for a key, also "" or 0. An update sets the columns the row changed, keys
+    ''' included (all but the keys for a row only marked modified), and never the creation stamps. Returns a table of the same name and columns holding the inserted
     ''' and updated rows as the database saved them.
     ''' </summary>
     Friend Shared Function SaveTable(ByVal table As DataTable, ByVal name As String, ByVal ParamArray keys() As String) As DataTable
@@ -157,6 +157,7 @@ Partial Public Class ws
             End Using
             Dim common As List(Of DataColumn) = (From c As DataColumn In table.Columns Where columns.ContainsKey(c.ColumnName)).ToList()
             Dim isKey = Function(c As DataColumn) keys.Contains(c.ColumnName, StringComparer.OrdinalIgnoreCase)
+            Dim isCreate = Function(c As DataColumn) c.ColumnName.EndsWith("createby", StringComparison.OrdinalIgnoreCase) OrElse c.ColumnName.EndsWith("createdate", StringComparison.OrdinalIgnoreCase)
             For Each row As DataRow In table.Rows
                 Using command As New NpgsqlCommand("", connection, transaction)
                     Select Case row.RowState
@@ -170,8 +171,8 @@ Partial Public Class ws
                                 " (" & String.Join(", ", From c In insert Select c.ColumnName) & ") VALUES (" & _
                                 String.Join(", ", From c In insert Select AddValue(command, row(c))) & ")") & " RETURNING *"
                         Case DataRowState.Modified
-                            Dim changed = (From c In common Where Not isKey(c) AndAlso Not Equals(row(c, DataRowVersion.Original), row(c))).ToList()
-                            If changed.Count = 0 Then changed = (From c In common Where Not isKey(c)).ToList()
+                            Dim changed = (From c In common Where Not isCreate(c) AndAlso Not Equals(row(c, DataRowVersion.Original), row(c))).ToList()
+                            If changed.Count = 0 Then changed = (From c In common Where Not isKey(c) AndAlso Not isCreate(c)).ToList()
                             command.CommandText = "UPDATE " & name & " SET " & _
                                 String.Join(", ", From c In changed Select c.ColumnName & " = " & AddValue(command, row(c))) & _
                                 " WHERE " & KeyCondition(command, row, keys) & " RETURNING *"
