@@ -102,6 +102,18 @@ Public Class ADM03ORGWS
         screen.Close()
     End Sub
 
+    ' B02 has no parent: its combo shows " -- PILIH -- " and nothing has changed.
+    <Fact>
+    Public Sub BranchWithNoParentMovesOnWithoutAQuestion()
+        Dim screen As Form = OpenList("uiMstBranch")
+        OpenRecord(screen, "DgvMstBranch", "branch_id", "B02")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnNext")
+        Assert.Empty(Messages)
+        Assert.Equal(1, Count("SELECT * FROM master_branch WHERE branch_id = 'B02' AND branch_parent IS NULL"))
+        screen.Close()
+    End Sub
+
     <Fact>
     Public Sub TypedBranchIdThatExistsIsRefused()
         Dim screen As Form = OpenList("uiMstBranch")
