@@ -42,7 +42,7 @@ Public Class CALBETIA
     End Sub
 
     <Fact>
-    Public Sub PremiLineIsSavedForAnOpenPayrollMonth()
+    Public Sub PremiLineIsSavedForAnOpenPayrollMonthAndItsItemChanged()
         Dim screen As Form = OpenRecord(0)
         AddLine(screen, "2024", "2", "Premi Shift", 50000)
         Answer()
@@ -51,6 +51,12 @@ Public Class CALBETIA
         Dim saved As DataTable = Query("SELECT amount, itempajak_createby FROM master_itempajak WHERE employee_id = ? AND tahun = '2024' AND bulan = '2' AND item = 'Premi Shift'", "E0001")
         Assert.Equal(50000D, CDec(saved.Rows(0)("amount")))
         Assert.Equal("admin", saved.Rows(0)("itempajak_createby").ToString)
+        Dim rows As DataTable = CType(Member(screen, "tbl_MstItempajak"), DataTable)
+        rows.Rows(rows.Rows.Count - 1)("item") = "Premi Malam"
+        Answer()
+        Click(screen, "tbtnSave")
+        saved = Query("SELECT item FROM master_itempajak WHERE employee_id = ? AND tahun = '2024' AND bulan = '2' AND item IN ('Premi Shift', 'Premi Malam')", "E0001")
+        Assert.Equal("Premi Malam", String.Join("|", saved.Rows.Cast(Of DataRow).Select(Function(r) r("item"))))
         screen.Close()
     End Sub
 
