@@ -23,7 +23,7 @@ Public Class LEAVE01HR
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Ticks the employee of that NIK in the next employee dialog and accepts it.</summary>
+    ''' <summary>Ticks the employee of that NIK in the next employee dialog by a click on its row header (as Mono's grid delivers it) and accepts it.</summary>
     Private Shared Sub PickEmployee(ByVal nik As String)
         Failure = Nothing
         Dim t As New Timer With {.Interval = 100}
@@ -35,7 +35,10 @@ Public Class LEAVE01HR
                                    Invoke(dlg, "btn_Load_Click", Nothing, EventArgs.Empty)
                                    Dim dgv As DataGridView = CType(Member(dlg, "DgvEmployee"), DataGridView)
                                    Dim i As Integer = (From r As DataGridViewRow In dgv.Rows Where CStr(r.Cells("employee_personalid").Value).Trim = nik).First.Index
-                                   Invoke(dlg, "DgvEmployee_CellClick", dgv, New DataGridViewCellEventArgs(1, i))
+                                   Dim header As Rectangle = dgv.GetCellDisplayRectangle(-1, i, False)
+                                   For Each m As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+                                       Invoke(dgv, m, New MouseEventArgs(MouseButtons.Left, 1, header.X + 5, header.Y + 5, 0))
+                                   Next
                                    Invoke(dlg, "OK_Button_Click", Nothing, EventArgs.Empty)
                                Catch ex As Exception
                                    Failure = ex
@@ -126,13 +129,13 @@ Public Class LEAVE01HR
     <Fact>
     Public Sub NewRequestIsSavedWithItsDays()
         Dim screen As Form = OpenList("uiTrnleave")
-        PickEmployee("2015.001")
+        PickEmployee("2018.002")
         Click(screen, "tbtnNew")
         If Failure IsNot Nothing Then Throw Failure
         ' The year list offers the employee's open leave years.
         Invoke(screen, "obj_Leave_id_DropDown", Nothing, EventArgs.Empty)
         Dim years As DataTable = CType(CType(Member(screen, "obj_Leave_id"), ComboBox).DataSource, DataTable)
-        Dim open = From r As DataRow In Query("SELECT leave_id::text FROM master_employeeleaveyear WHERE employee_id = 'E0001' AND isclosed = 0").Rows Select CStr(r(0))
+        Dim open = From r As DataRow In Query("SELECT leave_id::text FROM master_employeeleaveyear WHERE employee_id = 'E0002' AND isclosed = 0").Rows Select CStr(r(0))
         Assert.Equal(open.Concat({"0"}).OrderBy(Function(x) x), (From r As DataRow In years.Rows Select CStr(r("leave_id"))).OrderBy(Function(x) x))
         Enter(screen, "obj_Leave_id", Sub(c) CType(c, ComboBox).SelectedValue = "2")
         Enter(screen, "obj_Cuti_id", Sub(c) CType(c, ComboBox).SelectedValue = "10001")
@@ -147,7 +150,7 @@ Public Class LEAVE01HR
         Assert.Equal("Data Saved", Messages.Single)
         Dim id As String = CType(Member(screen, "obj_Employee_leaveid"), TextBox).Text
         Dim saved As DataRow = Query("SELECT * FROM transaction_leave WHERE employee_leaveid = ?::int", id).Rows(0)
-        Assert.Equal("E0001", CStr(saved("employee_id")).Trim)
+        Assert.Equal("E0002", CStr(saved("employee_id")).Trim)
         Assert.Equal("10001", CStr(saved("cuti_id")).Trim)
         Assert.Equal("Menikah", CStr(Query("SELECT leavedetil_desc FROM transaction_leavedetil WHERE employee_leaveid = ?::int", id).Rows.Cast(Of DataRow).Single()(0)))
         screen.Close()
