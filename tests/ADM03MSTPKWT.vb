@@ -267,6 +267,15 @@ Public Class ADM03MSTPKWT
         Dim days As Integer = Date.DaysInMonth(Now.Year + 2, 2)
         Assert.Equal(days, Query("SELECT d.* FROM master_workschemamonthdetail d JOIN master_workschemamonth m USING (workschemamonth_id) WHERE m.workschemamonth_month = 2 AND m.workschemamonth_year = " & (Now.Year + 2)).Rows.Count)
         Assert.Equal(days, CType(Member(screen, "DgvMstWorkschemamonthdetail"), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        ' A day edited and saved reopens in its place: the days in date order.
+        CType(Member(screen, "DgvMstWorkschemamonthdetail"), DataGridView).Rows(2).Cells("workschemamonthdetail_description").Value = "Rapat"
+        Click(screen, "tbtnSave")
+        Dim id As String = CType(Member(screen, "obj_Workschemamonth_id"), Control).Text
+        screen.Close()
+        screen = OpenRecord("uiMstWorkSchemaMonth", "workschemamonth_id", id)
+        Dim dates = (From r As DataGridViewRow In CType(Member(screen, "DgvMstWorkschemamonthdetail"), DataGridView).Rows Where Not r.IsNewRow Select CDate(r.Cells("workschemamonthdetail_date").Value)).ToList
+        Assert.Equal(dates.OrderBy(Function(d) d), dates)
+        Assert.Equal(days, dates.Count)
         screen.Close()
     End Sub
     ' Types each "control=value" of fields into the screen (a bound combo takes the value as its SelectedValue).

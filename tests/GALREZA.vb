@@ -93,6 +93,14 @@ Public Class GALREZA
         Assert.Equal("PJ00000000001", saved.Rows(0)("project_parent").ToString.Trim)
         ' A new node takes the domestic currency (setting currency_id).
         Assert.Equal("IDR", saved.Rows(0)("currency_id").ToString.Trim)
+        ' An edit leaves the creation stamps as stored: the new line's, and a seeded line's (none).
+        Dim stamps As Func(Of String, String) = Function(p) String.Join("|", Query("SELECT project_createby, project_createdate FROM master_project WHERE project_id = ?", p).Rows(0).ItemArray)
+        Dim created As String = stamps(id)
+        Edit(screen, id, 13, 7)
+        Edit(screen, "PJ00000000003", 13, 5)
+        Click(screen, "tbtnSave")
+        Assert.Equal({created, "|"}, {stamps(id), stamps("PJ00000000003")})
+        Assert.StartsWith("admin|", created)
         screen.Close()
     End Sub
 
