@@ -310,8 +310,8 @@ Partial Public Class uiBase
         Dim value As Object = CallByName(b.Control, b.PropertyName, CallType.Get)
         Dim opened As Boolean = Not view.IsNew AndAlso view.Row.RowState <> DataRowState.Added
         If bySetting AndAlso (value Is Nothing OrElse (TypeOf data Is DBNull AndAlso (TypeOf value Is Boolean OrElse (opened AndAlso (TypeOf value Is Date OrElse TypeOf b.Control Is DateTimePicker))))) Then Return True
-        ' Mono's combo shows its " -- PILIH -- " row for an empty value, where .NET's shows no item: no item is chosen.
-        If TypeOf data Is DBNull AndAlso TypeOf b.Control Is ComboBox AndAlso b.Control.Text = " -- PILIH -- " Then Return True
+        ' Mono's combo shows its " -- PILIH -- " row for an empty value (NULL or ''), where .NET's shows no item: no item is chosen.
+        If Convert.ToString(data) = "" AndAlso TypeOf b.Control Is ComboBox AndAlso b.Control.Text = " -- PILIH -- " Then Return True
         Dim shown As String = Convert.ToString(value)
         Dim format As String = PickerFormat(b)
         If format Is Nothing AndAlso b.FormattingEnabled Then format = b.FormatString

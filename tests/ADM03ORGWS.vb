@@ -102,7 +102,8 @@ Public Class ADM03ORGWS
         screen.Close()
     End Sub
 
-    ' B02 has no parent: its combo shows " -- PILIH -- " and nothing has changed.
+    ' B02 has no parent (NULL), a branch saved with its Parent untouched has '': the combo shows " -- PILIH -- " for
+    ' both and nothing has changed.
     <Fact>
     Public Sub BranchWithNoParentMovesOnWithoutAQuestion()
         Dim screen As Form = OpenList("uiMstBranch")
@@ -111,6 +112,18 @@ Public Class ADM03ORGWS
         Click(screen, "tbtnNext")
         Assert.Empty(Messages)
         Assert.Equal(1, Count("SELECT * FROM master_branch WHERE branch_id = 'B02' AND branch_parent IS NULL"))
+        Click(screen, "tbtnNew")
+        Type(screen, "obj_Branch_name", "Cabang Tanpa Induk")
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim id As String = CType(Member(screen, "obj_Branch_id"), TextBox).Text.Trim
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
+        Click(screen, "tbtnLoad")
+        OpenRecord(screen, "DgvMstBranch", "branch_id", id)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnNext")
+        Assert.Empty(Messages)
+        Assert.Equal(1, Count("SELECT * FROM master_branch WHERE branch_id = ? AND branch_parent = '' AND branch_modifyby = ''", id))
         screen.Close()
     End Sub
 
