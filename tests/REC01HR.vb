@@ -129,6 +129,20 @@ Public Class REC01HR
     End Sub
 
     <Fact>
+    Public Sub TwoLinesAddedToASavedApplicantAreBothSaved()
+        Dim screen As Form = OpenApplicant("R00005")
+        SelectDetail(screen, "ftabDataDetil_WorkExp")
+        For Each company In {"CV Satu", "CV Dua"}
+            Click(screen, "tbtnRowAdd")
+            Lines(screen, "DgvMstRecruitmentworkexp").Last.Cells("Recruitmentworkexp_company").Value = company
+        Next
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal(2, Count("SELECT count(*) FROM master_recruitmentworkexp WHERE recruitment_id = ? AND recruitmentworkexp_company IN ('CV Satu', 'CV Dua')", "R00005"))
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub EditedHeaderIsSaved()
         Dim screen As Form = OpenApplicant("R00004")
         Enter(screen, "obj_Recruitment_name", Sub(c) c.Text = "Dewi A.")

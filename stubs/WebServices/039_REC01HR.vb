@@ -43,7 +43,7 @@ Partial Public Class ws
                     ' The sent lines hold the id the header had before the save.
                     row("recruitment_id") = Recruitment_id
                     If Convert.ToString(row(line(2))).Trim() = "" Then
-                        row(line(2)) = NextLineId(connection, line(1), line(2), Recruitment_id)
+                        row(line(2)) = NextLineId(connection, line(1), line(2), Recruitment_id, table)
                     ElseIf LineExists(connection, line(1), line(2), Recruitment_id, row(line(2))) Then
                         ' A line sent again by a later save is updated, not inserted twice.
                         row.AcceptChanges()
@@ -57,10 +57,11 @@ Partial Public Class ws
         Return True
     End Function
 
-    Private Shared Function NextLineId(ByVal connection As NpgsqlConnection, ByVal table As String, ByVal idColumn As String, ByVal id As String) As String
+    Private Shared Function NextLineId(ByVal connection As NpgsqlConnection, ByVal table As String, ByVal idColumn As String, ByVal id As String, ByVal lines As DataTable) As String
         Using command As New NpgsqlCommand("SELECT coalesce(max(" & idColumn & "::integer), 0) + 10 FROM " & table & " WHERE recruitment_id = @id", connection)
             command.Parameters.AddWithValue("@id", id)
-            Return CStr(command.ExecuteScalar())
+            Return CStr((From r In lines.Rows.Cast(Of DataRow)() Where r.RowState <> DataRowState.Deleted AndAlso Convert.ToString(r(idColumn)).Trim() <> ""
+                         Select CInt(r(idColumn)) + 10).Concat({CInt(command.ExecuteScalar())}).Max())
         End Using
     End Function
 
