@@ -75,6 +75,22 @@ CREATE TABLE IF NOT EXISTS master_userstrukturunit (
     username bpchar, strukturunit_id bpchar, userstrukturunit_isdefault boolean DEFAULT false,
     PRIMARY KEY (username, strukturunit_id)
 );
+-- A renamed user, group or program carries the rows that name it, as references ON UPDATE CASCADE would
+-- (arguments: the key column, then those tables); deletes are left as they were.
+CREATE OR REPLACE FUNCTION master_key_rename() RETURNS trigger LANGUAGE plpgsql AS $$
+DECLARE t text;
+BEGIN
+    FOREACH t IN ARRAY TG_ARGV[1:] LOOP
+        EXECUTE format('UPDATE %1$I SET %2$I = ($2).%2$I WHERE %2$I = ($1).%2$I', t, TG_ARGV[0]) USING OLD, NEW;
+    END LOOP;
+    RETURN NULL;
+END $$;
+CREATE OR REPLACE TRIGGER master_user_rename AFTER UPDATE OF username ON master_user FOR EACH ROW
+    EXECUTE FUNCTION master_key_rename('username', 'master_groupuser', 'master_userprogram', 'master_userregion', 'master_userbranch', 'master_userstrukturunit');
+CREATE OR REPLACE TRIGGER master_group_rename AFTER UPDATE OF group_id ON master_group FOR EACH ROW
+    EXECUTE FUNCTION master_key_rename('group_id', 'master_groupuser', 'master_groupprogram', 'master_userprogram');
+CREATE OR REPLACE TRIGGER master_program_rename AFTER UPDATE OF program_id ON master_program FOR EACH ROW
+    EXECUTE FUNCTION master_key_rename('program_id', 'master_groupprogram', 'master_userprogram');
 
 -- ms_MstX_Select(criteria): the list (DataFill, criteria "") and one record (OleDb, "x_id='...'");
 -- ms_MstX_Insert/_Update return the saved row, ms_MstX_Delete takes the same list (only the id used).

@@ -319,4 +319,82 @@ Public Class SELTETOR
         Assert.Equal({"RK01 Tono 0899", "RK02 Ani 0812"}, saved)
         screen.Close()
     End Sub
+
+    ''' <summary>A user renamed and saved keeps his group, program, region, branch and unit rows under the new name (issue 56 item 2a).</summary>
+    <Fact>
+    Public Sub RenamedUserKeepsTheRowsThatNameHim()
+        Query("INSERT INTO master_user (username, user_fullname) VALUES ('dedi', 'Dedi') RETURNING 1")
+        Query("INSERT INTO master_groupuser VALUES (1, 'dedi') RETURNING 1")
+        Query("INSERT INTO master_userprogram SELECT 'dedi', 1, program_id FROM master_program WHERE program_instance = 'uiMstUser' RETURNING 1")
+        For Each kind In {"region", "branch", "strukturunit"}
+            Query(String.Format("INSERT INTO master_user{0} SELECT 'dedi', {0}_id, true FROM master_{0} LIMIT 1 RETURNING 1", kind))
+        Next
+        Dim screen As Form = Open("uiMstUser")
+        Click(screen, "tbtnLoad")
+        OpenUser(screen, "dedi")
+        Type(screen, "txtUsername", "dediy")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Dim tables = {"master_groupuser", "master_userprogram", "master_userregion", "master_userbranch", "master_userstrukturunit"}
+        Assert.Equal({1, 1, 1, 1, 1}, tables.Select(Function(t) Rows(t, "username = 'dediy'")))
+        Assert.Equal({0, 0, 0, 0, 0}, tables.Select(Function(t) Rows(t, "username = 'dedi'")))
+        Tab(screen, 0)
+        Click(screen, "tbtnLoad")
+        OpenUser(screen, "dediy")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Rows("master_user", "username = 'dediy'"))
+        screen.Close()
+    End Sub
+
+    ''' <summary>
+    ''' In a group's grids, a program's ID and a user's name edited and saved take the program's grants and the user's
+    ''' membership and programs with them (issue 56 item 2b).
+    ''' </summary>
+    <Fact>
+    Public Sub ProgramIdAndUserNameEditedInTheGroupGridsKeepTheirRows()
+        Query("INSERT INTO master_user (username, user_fullname) VALUES ('wawan', 'Wawan') RETURNING 1")
+        Query("INSERT INTO master_groupuser VALUES (1, 'wawan') RETURNING 1")
+        ' Group 1 grants a new program to itself and to its members, admin and wawan.
+        Dim id As Object = Query("INSERT INTO master_program (program_title, program_ns, program_dll, program_instance) VALUES ('Test Program', 'SELTETOR', 'SELTETOR.dll', 'uiTest') RETURNING program_id").Rows(0)(0)
+        Dim screen As Form = Open("uiMstGroup")
+        Click(screen, "tbtnLoad")
+        OpenRow(screen, "DgvMain", 0)
+        CType(Member(screen, "tblGroupProgram"), DataTable).Select("program_id = " & CStr(id))(0)("program_id") = 700
+        CType(Member(screen, "tblGroupUser"), DataTable).Select("username = 'wawan'")(0)("username") = "wawan2"
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim listed As Boolean = Browser().LoadPrograms().Rows.Cast(Of DataRow).Any(Function(r) CStr(r("program_instance")) = "uiTest")
+        Dim moved = {Rows("master_groupprogram", "group_id = 1 AND program_id = 700"), Rows("master_userprogram", "group_id = 1 AND program_id = 700 AND username IN ('admin', 'wawan2')"),
+                     Rows("master_groupuser", "group_id = 1 AND username = 'wawan2'"), Rows("master_userprogram", "username = 'wawan2'")}
+        Dim left = Rows("master_groupprogram", "program_id = ?", id) + Rows("master_userprogram", "program_id = ? OR username = 'wawan'", id) + Rows("master_groupuser", "username = 'wawan'")
+        Query("DELETE FROM master_userprogram WHERE program_id IN (?, 700) OR username IN ('wawan', 'wawan2') RETURNING 1", id)
+        Query("DELETE FROM master_groupprogram WHERE program_id IN (?, 700) RETURNING 1", id)
+        Query("DELETE FROM master_groupuser WHERE username IN ('wawan', 'wawan2') RETURNING 1")
+        Query("DELETE FROM master_program WHERE program_id IN (?, 700) RETURNING 1", id)
+        Query("DELETE FROM master_user WHERE username IN ('wawan', 'wawan2') RETURNING 1")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal({1, 2, 1, 1}, moved)
+        Assert.Equal(0, left)
+        Assert.True(listed)
+        screen.Close()
+    End Sub
+
+    ''' <summary>An opened group's ID edited to one already taken is refused as for a new group: neither group changes (issue 56 item 2c).</summary>
+    <Fact>
+    Public Sub GroupIdEditedToATakenOneIsRefused()
+        Dim screen As Form = Open("uiMstGroup")
+        Click(screen, "tbtnLoad")
+        Dim row As DataGridViewRow = Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("group_name").Value) = "Staff")
+        Dim id As Object = row.Cells("group_id").Value
+        OpenRow(screen, "DgvMain", row.Index)
+        Type(screen, "txtID", "1")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.StartsWith("Data Cannot Be Saved", Messages.Single)
+        Assert.Equal(1, Rows("master_group", "group_id = 1 AND group_name = 'Administrator'"))
+        Assert.Equal(1, Rows("master_group", "group_id = ? AND group_name = 'Staff'", id))
+        screen.Close()
+    End Sub
 End Class

@@ -128,9 +128,9 @@ Partial Public Class ws
 
     ''' <summary>
     ''' An added "tblGroupTemp" row is a new group under the id the user typed over the screen's
-    ''' "#MANUAL" (a taken id is refused), a modified one updates it; ticked users and
-    ''' programs join the group, unticked ones leave it; their edited fields are saved to the user
-    ''' and program rows.
+    ''' "#MANUAL", a modified one updates the group of its earlier id (a taken id is refused either way);
+    ''' the users' and programs' edited fields are saved to their rows, then ticked users and
+    ''' programs join the group, unticked ones leave it.
     ''' </summary>
     <WebMethod()>
     Public Function uiMstGroup_Program_Save(ByRef objdst As DataSet, ByVal group_id As String) As Boolean
@@ -142,9 +142,11 @@ Partial Public Class ws
                                        CLng(header("group_id")), header("group_name"), header("group_description"), If(IsDBNull(header("group_isdisabled")), Nothing, CObj(CBool(header("group_isdisabled"))))))
             Else
                 id = CLng(If(header IsNot Nothing, header("group_id"), group_id))
-                If header IsNot Nothing Then SeltetorExec(connection, "UPDATE master_group SET group_name = @p1, group_description = @p2, group_isdisabled = @p3 WHERE group_id = @p0",
-                                                          id, header("group_name"), header("group_description"), SeltetorTicked(header, "group_isdisabled"))
+                If header IsNot Nothing Then SeltetorExec(connection, "UPDATE master_group SET group_id = @p0, group_name = @p1, group_description = @p2, group_isdisabled = @p3 WHERE group_id = @p4",
+                                                          id, header("group_name"), header("group_description"), SeltetorTicked(header, "group_isdisabled"), CLng(header("group_id", DataRowVersion.Original)))
             End If
+            If objdst.Tables("tblGroupUser") IsNot Nothing Then SaveTable(objdst.Tables("tblGroupUser"), "master_user", "username")
+            If objdst.Tables("tblGroupProgram") IsNot Nothing Then SaveTable(objdst.Tables("tblGroupProgram"), "master_program", "program_id")
             For Each row As DataRow In SeltetorChanged(objdst, "tblGroupUser")
                 SeltetorExec(connection, If(SeltetorTicked(row, "user_isselected"), "INSERT INTO master_groupuser VALUES (@p0, @p1) ON CONFLICT DO NOTHING",
                                             "DELETE FROM master_groupuser WHERE group_id = @p0 AND username = @p1"), id, CStr(row("username")))
@@ -154,8 +156,6 @@ Partial Public Class ws
                                             "DELETE FROM master_groupprogram WHERE group_id = @p0 AND program_id = @p1"), id, CLng(row("program_id")))
             Next
         End Using
-        If objdst.Tables("tblGroupUser") IsNot Nothing Then SaveTable(objdst.Tables("tblGroupUser"), "master_user", "username")
-        If objdst.Tables("tblGroupProgram") IsNot Nothing Then SaveTable(objdst.Tables("tblGroupProgram"), "master_program", "program_id")
         Return True
     End Function
 
