@@ -367,7 +367,7 @@ ON CONFLICT DO NOTHING;
 INSERT INTO master_branch (branch_id, branch_name, branch_city, branch_type) VALUES ('B01', 'Cabang Jakarta', 'Jakarta', 'Cabang')
 ON CONFLICT DO NOTHING;
 INSERT INTO master_strukturunit (strukturunit_id, strukturunit_name, strukturunit_nameshort, strukturunit_namereport,
-        strukturunit_isgroup) VALUES ('SU01', 'Kantor Pusat', 'Kantor Pusat', 'KANTOR PUSAT', true)
+        strukturunit_isgroup) VALUES ('10', 'Kantor Pusat', 'Kantor Pusat', 'KANTOR PUSAT', true)
 ON CONFLICT DO NOTHING;
 
 -- Employee master (the fullest clsDataset.CreateTblMstEmployee) ------------------------------

@@ -226,7 +226,7 @@ INSERT INTO master_channel VALUES ('TV', 'Televisi', '02', 'PT SAMPLE TV', 'Jl. 
 ON CONFLICT DO NOTHING;
 INSERT INTO master_strukturunit (strukturunit_id, strukturunit_name, strukturunit_nameshort, strukturunit_namereport,
         strukturunit_parent, strukturlevel_id, costcenter_id)
-    VALUES ('SU02', 'Divisi Umum', 'Divisi Umum', 'DIVISI UMUM', 'SU01', 'L2', 'CC01')
+    VALUES ('20', 'Divisi Umum', 'Divisi Umum', 'DIVISI UMUM', '10', 'L2', 'CC01')
 ON CONFLICT DO NOTHING;
 INSERT INTO master_rekanan (rekanan_id, rekanan_name, rekanan_city, rekanantype_id, rekanan_create_by, rekanan_create_date)
     VALUES ('RK01', 'PT Pemasok Satu', 'Jakarta', 'SUP', 'admin', now()), ('RK02', 'CV Pelanggan Dua', 'Bandung', 'CUS', 'admin', now())

@@ -173,20 +173,20 @@ ON CONFLICT DO NOTHING;
 -- project_idext is a node's place among its siblings (Up/Down swap it).
 INSERT INTO master_project (project_id, project_idext, project_name, project_date, project_datestart, project_duration, project_path,
         project_parent, project_isgroup, project_idr, currency_id, strukturunit_id, channel_id, project_requirement, project_type)
-VALUES ('PJ00000000001', '1', 'Gedung Kantor', now(), now(), 30, 'PJ00000000001', '0', true, 150000000, 'IDR', 'SU01', 'HO', '', ''),
-       ('PJ00000000002', '1', 'Pondasi', now(), now(), 10, 'PJ00000000001PJ00000000002', 'PJ00000000001', false, 100000000, 'IDR', 'SU01', 'HO', '', ''),
-       ('PJ00000000003', '2', 'Atap', now(), now(), 5, 'PJ00000000001PJ00000000003', 'PJ00000000001', false, 50000000, 'IDR', 'SU01', 'HO', '', '')
+VALUES ('PJ00000000001', '1', 'Gedung Kantor', now(), now(), 30, 'PJ00000000001', '0', true, 150000000, 'IDR', '10', 'HO', '', ''),
+       ('PJ00000000002', '1', 'Pondasi', now(), now(), 10, 'PJ00000000001PJ00000000002', 'PJ00000000001', false, 100000000, 'IDR', '10', 'HO', '', ''),
+       ('PJ00000000003', '2', 'Atap', now(), now(), 5, 'PJ00000000001PJ00000000003', 'PJ00000000001', false, 50000000, 'IDR', '10', 'HO', '', '')
 ON CONFLICT DO NOTHING;
 -- More projects: one to reorder, template and print, two in revision 1 (stage 1 closed).
 INSERT INTO master_project (project_id, project_idext, project_name, project_date, project_datestart, project_duration, project_path,
         project_parent, project_isgroup, project_idr, currency_id, strukturunit_id, channel_id, project_requirement, project_type, project_isclosed)
-VALUES ('PJ00000000011', '1', 'Gudang', now(), now(), 20, 'PJ00000000011', '0', true, 30000000, 'IDR', 'SU01', 'HO', '', '', 0),
-       ('PJ00000000012', '1', 'Lantai', now(), now() + interval '10 days', 5, 'PJ00000000011PJ00000000012', 'PJ00000000011', false, 10000000, 'IDR', 'SU01', 'HO', '', '', 0),
-       ('PJ00000000013', '2', 'Dinding', now(), now(), 5, 'PJ00000000011PJ00000000013', 'PJ00000000011', false, 20000000, 'IDR', 'SU01', 'HO', '', '', 0),
-       ('PJ00000000021', '1', 'Jalan', now(), now(), 20, 'PJ00000000021', '0', true, 40000000, 'IDR', 'SU01', 'HO', '', '', 1),
-       ('PJ00000000022', '1', 'Aspal', now(), now(), 5, 'PJ00000000021PJ00000000022', 'PJ00000000021', false, 40000000, 'IDR', 'SU01', 'HO', '', '', 1),
-       ('PJ00000000031', '1', 'Pagar', now(), now(), 20, 'PJ00000000031', '0', true, 5000000, 'IDR', 'SU01', 'HO', '', '', 1),
-       ('PJ00000000032', '1', 'Gerbang', now(), now(), 5, 'PJ00000000031PJ00000000032', 'PJ00000000031', false, 5000000, 'IDR', 'SU01', 'HO', '', '', 1)
+VALUES ('PJ00000000011', '1', 'Gudang', now(), now(), 20, 'PJ00000000011', '0', true, 30000000, 'IDR', '10', 'HO', '', '', 0),
+       ('PJ00000000012', '1', 'Lantai', now(), now() + interval '10 days', 5, 'PJ00000000011PJ00000000012', 'PJ00000000011', false, 10000000, 'IDR', '10', 'HO', '', '', 0),
+       ('PJ00000000013', '2', 'Dinding', now(), now(), 5, 'PJ00000000011PJ00000000013', 'PJ00000000011', false, 20000000, 'IDR', '10', 'HO', '', '', 0),
+       ('PJ00000000021', '1', 'Jalan', now(), now(), 20, 'PJ00000000021', '0', true, 40000000, 'IDR', '10', 'HO', '', '', 1),
+       ('PJ00000000022', '1', 'Aspal', now(), now(), 5, 'PJ00000000021PJ00000000022', 'PJ00000000021', false, 40000000, 'IDR', '10', 'HO', '', '', 1),
+       ('PJ00000000031', '1', 'Pagar', now(), now(), 20, 'PJ00000000031', '0', true, 5000000, 'IDR', '10', 'HO', '', '', 1),
+       ('PJ00000000032', '1', 'Gerbang', now(), now(), 5, 'PJ00000000031PJ00000000032', 'PJ00000000031', false, 5000000, 'IDR', '10', 'HO', '', '', 1)
 ON CONFLICT DO NOTHING;
 INSERT INTO master_projecttemplate (projecttemplate_id, projecttemplate_name, projecttemplate_date, projecttemplate_datestart,
         projecttemplate_duration, projecttemplate_path, projecttemplate_parent, projecttemplate_isgroup, currency_id,

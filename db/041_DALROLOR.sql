@@ -115,8 +115,8 @@ CREATE OR REPLACE VIEW adm03_MstIteminventory_SelectBYWS AS SELECT *, false AS c
 INSERT INTO master_rekanan (rekanan_id, rekanan_name) VALUES ('RK001', 'PT Bangun Jaya'), ('RK002', 'CV Sinar Baja') ON CONFLICT DO NOTHING;
 -- Ratings on the 0 (Negative) to 5 (Very Good) scale that uiTrnBidder's lblRating shows.
 INSERT INTO master_rekananevaluation VALUES ('RK001', 4, now()), ('RK002', 2, now());
-INSERT INTO master_tender VALUES ('TD001', 'Tender Pondasi', now(), 100000000, 0, 0, 'Pekerjaan pondasi', 'PJ00000000001', 'SU01', 'IDR', false, true),
-                                 ('TD002', 'Tender Atap', now(), 50000000, 0, 0, 'Pekerjaan atap', 'PJ00000000001', 'SU01', 'IDR', false, true)
+INSERT INTO master_tender VALUES ('TD001', 'Tender Pondasi', now(), 100000000, 0, 0, 'Pekerjaan pondasi', 'PJ00000000001', '10', 'IDR', false, true),
+                                 ('TD002', 'Tender Atap', now(), 50000000, 0, 0, 'Pekerjaan atap', 'PJ00000000001', '10', 'IDR', false, true)
 ON CONFLICT DO NOTHING;
 INSERT INTO master_iteminventorytype VALUES ('T1', 'Material') ON CONFLICT DO NOTHING;
 INSERT INTO master_iteminventorysubtype VALUES ('ST1', 'Bangunan', 'T1') ON CONFLICT DO NOTHING;
@@ -126,9 +126,9 @@ INSERT INTO master_iteminventory VALUES ('IT001', 'Semen 50kg', 'F001', 'T1', 'S
                                         ('IT002', 'Besi 12mm', 'F002', 'T1', 'ST1', 'G1', 'SG1', 'BTG', false)
 ON CONFLICT DO NOTHING;
 INSERT INTO transaksi_bidder (bidder_id, bidder_date, bidder_descr, bidder_iswinner, project_id, rekanan_id, tender_id, strukturunit_id, bidder_createby, bidder_createdate)
-VALUES ('BD-SEED-1', now(), 'Penawaran pondasi', true, 'PJ00000000001', 'RK001', 'TD001', 'SU01', 'admin', now()),
-       ('BD-SEED-2', now(), 'Penawaran atap', false, 'PJ00000000001', 'RK002', 'TD002', 'SU01', 'admin', now()),
-       ('BD-SEED-3', now(), 'Penawaran batal', false, 'PJ00000000001', 'RK002', 'TD002', 'SU01', 'admin', now())
+VALUES ('BD-SEED-1', now(), 'Penawaran pondasi', true, 'PJ00000000001', 'RK001', 'TD001', '10', 'admin', now()),
+       ('BD-SEED-2', now(), 'Penawaran atap', false, 'PJ00000000001', 'RK002', 'TD002', '10', 'admin', now()),
+       ('BD-SEED-3', now(), 'Penawaran batal', false, 'PJ00000000001', 'RK002', 'TD002', '10', 'admin', now())
 ON CONFLICT DO NOTHING;
 INSERT INTO transaksi_bidderdetil VALUES ('BD-SEED-1', 10, 'Semen 50kg', 100, 6500000, 'SAK', 65000, 0, 0, '30 hari', '1 minggu', 'IDR'),
                                          ('BD-SEED-2', 10, 'Rangka atap', 1, 2000000, 'SET', 2000000, 0, 0, '30 hari', '2 minggu', 'IDR')

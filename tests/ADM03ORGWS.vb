@@ -222,6 +222,17 @@ Public Class ADM03ORGWS
     End Sub
 
     <Fact>
+    Public Sub SeededUnitIsDeleted()
+        Dim screen As Form = OpenList("uiMstStrukturunit")
+        OpenRecord(screen, "DgvMstStrukturunit", "strukturunit_id", "20")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(1, Messages.Count)
+        Assert.Equal(0, Count("SELECT * FROM master_strukturunit WHERE strukturunit_id = '20'"))
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub UnitOpensWithItsApprovalsAndIsSavedOnMoveAfterCancel()
         Dim screen As Form = OpenList("uiMstStrukturunit")
         OpenRecord(screen, "DgvMstStrukturunit", "strukturunit_id", "110")

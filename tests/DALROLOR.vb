@@ -306,7 +306,7 @@ Public Class DALROLOR
 
     <Fact>
     Public Sub SavingAnEditedLineKeepsEveryLineShown()
-        Query("INSERT INTO transaksi_bidder (bidder_id, bidder_date, bidder_descr, project_id, rekanan_id, tender_id, strukturunit_id) VALUES ('BD-TEST-LN', now(), 'Dua baris', 'PJ00000000001', 'RK001', 'TD001', 'SU01') RETURNING bidder_id")
+        Query("INSERT INTO transaksi_bidder (bidder_id, bidder_date, bidder_descr, project_id, rekanan_id, tender_id, strukturunit_id) VALUES ('BD-TEST-LN', now(), 'Dua baris', 'PJ00000000001', 'RK001', 'TD001', '10') RETURNING bidder_id")
         Query("INSERT INTO transaksi_bidderdetil (bidder_id, bidderdetil_line, bidderdetil_descr, bidderdetil_qty) VALUES ('BD-TEST-LN', 10, 'Rangka', 1), ('BD-TEST-LN', 20, 'Genteng', 2) RETURNING bidder_id")
         Dim screen As Form = OpenProposal("uiTrnBidder", "BD-TEST-LN")
         Dim lines As DataGridView = CType(Member(screen, "DgvTrnBidderdetil"), DataGridView)

@@ -56,7 +56,7 @@ Public Class GALREZA
     ''' <summary>Stores this test's own nodes: (id, sibling index, name, path, parent, is group) rows.</summary>
     Private Shared Sub AddProjects(ByVal rows As String)
         Query("INSERT INTO master_project (project_id, project_idext, project_name, project_path, project_parent, project_isgroup, project_date, project_datestart, " &
-              "project_duration, project_idr, currency_id, strukturunit_id, channel_id, project_requirement, project_type) SELECT v.*, now(), now(), 5, 0, 'IDR', 'SU01', 'HO', '', '' " &
+              "project_duration, project_idr, currency_id, strukturunit_id, channel_id, project_requirement, project_type) SELECT v.*, now(), now(), 5, 0, 'IDR', '10', 'HO', '', '' " &
               "FROM (VALUES " & rows & ") v RETURNING project_id")
     End Sub
 
@@ -332,7 +332,7 @@ Public Class GALREZA
 
     <Theory>
     <InlineData("obj_btn_project_Click", "project_id", "PJ00000000011", "obj_Project_id")>
-    <InlineData("obj_btn_strukturunittarget_Click", "strukturunit_id", "SU01", "obj_Strukturunit_id")>
+    <InlineData("obj_btn_strukturunittarget_Click", "strukturunit_id", "10", "obj_Strukturunit_id")>
     Public Sub LookupButtonShowsThePickedId(ByVal handler As String, ByVal column As String, ByVal id As String, ByVal box As String)
         Dim screen As Form = Open("uiTrnMaster_Project")
         PickInDlg(column, id, Sub() Invoke(screen, handler, Nothing, EventArgs.Empty))
