@@ -83,6 +83,34 @@ Public Class EMP01HR
         screen.Close()
     End Sub
 
+    ''' <summary>From the list tab, loads the list and opens the roster of year/month, as a double-click does.</summary>
+    Private Shared Sub OpenPeriod(ByVal screen As Form, ByVal year As String, ByVal month As String)
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
+        Click(screen, "tbtnLoad")
+        Dim list As DataGridView = Grid(screen, "DgvMstEmployeeShift")
+        Dim i As Integer = (From r As DataGridViewRow In list.Rows Where CStr(r.Cells("employeeshift_year").Value).Trim = year AndAlso CStr(r.Cells("employeeshift_month").Value).Trim = month).First.Index
+        list.CurrentCell = list.Item(1, i)
+        Invoke(screen, "DgvMstEmployee_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(1, i))
+    End Sub
+
+    <Fact>
+    Public Sub RosterMovedToAnotherMonthTakesItsLines()
+        Query("INSERT INTO master_employeeshift (employeeshift_year, employeeshift_month) VALUES ('2016', '4') RETURNING 1")
+        Query("INSERT INTO master_employeeshiftdetil (employee_id, employeeshift_year, employeeshift_month) VALUES ('E0002', '2016', '4'), ('E0010', '2016', '4') RETURNING 1")
+        Dim screen As Form = Open("uiMstEmployeeShift")
+        OpenPeriod(screen, "2016", "4")
+        Enter(screen, "obj_Month", Sub(c) CType(c, ComboBox).SelectedValue = "9")
+        Answer(DialogResult.OK)
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        OpenPeriod(screen, "2016", "9")
+        Assert.Equal({"E0002", "E0010"}, From r As DataGridViewRow In Grid(screen, "DgvMstEmployeeShiftDetil").Rows Select CStr(r.Cells("employee_id").Value).Trim)
+        Answer(DialogResult.Yes, DialogResult.OK)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Query("SELECT * FROM master_employeeshiftdetil WHERE employeeshift_year = '2016'").Rows.Count + Query("SELECT * FROM master_employeeshift WHERE employeeshift_year = '2016'").Rows.Count)
+        screen.Close()
+    End Sub
+
     <Fact>
     Public Sub ShiftListQueriedByIdShowsTheEmployeesMonths()
         Query("INSERT INTO master_employeeshift (employeeshift_year, employeeshift_month) VALUES ('2012', '8'), ('2012', '9') RETURNING 1")

@@ -18,10 +18,12 @@ Partial Public Class ws
         Return dataset
     End Function
 
-    Private Shared Sub Execute(ByVal sql As String, ByVal a As String, Optional ByVal b As String = Nothing)
+    Private Shared Sub Execute(ByVal sql As String, ByVal a As String, Optional ByVal b As String = Nothing, Optional ByVal c As String = Nothing, Optional ByVal d As String = Nothing)
         Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand(sql, connection)
             command.Parameters.AddWithValue("@a", If(a, ""))
             command.Parameters.AddWithValue("@b", If(b, ""))
+            command.Parameters.AddWithValue("@c", If(c, ""))
+            command.Parameters.AddWithValue("@d", If(d, ""))
             command.ExecuteNonQuery()
         End Using
     End Sub
@@ -46,7 +48,8 @@ Partial Public Class ws
 
     ''' <summary>
     ''' Applies the period header ("tbl_MstEmployeeshift_Temp") and its lines
-    ''' ("tbl_MstEmployeeshiftDetil_Temp"); added lines get the period and a database id.
+    ''' ("tbl_MstEmployeeshiftDetil_Temp"); added lines get the period and a database id, and a
+    ''' header moved to another period takes its lines along.
     ''' </summary>
     <WebMethod()>
     Public Function uiMstEmployeeShift_Save(ByRef objdst As DataSet, ByVal Employeeshift_Year As String, ByVal Employeeshift_Month As String, ByVal username As String) As Boolean
@@ -68,6 +71,11 @@ Partial Public Class ws
                 End If
             Next
             SaveTable(lines, "master_employeeshiftdetil", "employeeshift_id")
+        End If
+        If header IsNot Nothing Then
+            For Each row As DataRow In header.Rows
+                If row.RowState = DataRowState.Modified Then Execute("UPDATE master_employeeshiftdetil SET employeeshift_year = @c, employeeshift_month = @d WHERE employeeshift_year = @a AND employeeshift_month = @b", row("employeeshift_year", DataRowVersion.Original), row("employeeshift_month", DataRowVersion.Original), row("employeeshift_year"), row("employeeshift_month"))
+            Next
         End If
         Return True
     End Function
