@@ -22,7 +22,7 @@ Partial Public Class ws
     ''' <summary>
     ''' Saves the header in "tbl_RenroVex_Temp" (a new id when blank) and the lines in
     ''' "tbl_RenroVexdetil_Temp" under the header's id (the lines arrive without it; a line without a
-    ''' number gets the next one); sends the saved header back.
+    ''' number gets the next one, a renumbered one is found by its earlier number); sends the saved header back.
     ''' </summary>
     <WebMethod()>
     Public Function uiPasal_Save(ByRef objdst As DataSet, ByVal pasal_id As String, ByVal username As String) As Boolean
@@ -56,6 +56,10 @@ Partial Public Class ws
                             command.CommandText = "INSERT INTO master_pasaldetail (pasal_id, pasal_line, pasal_description, pasal_createby, pasal_createdate) " &
                                 "VALUES (@id, coalesce(@line, (SELECT coalesce(max(pasal_line), 0) + 10 FROM master_pasaldetail WHERE pasal_id = @id)), @descr, @user, now()) " &
                                 "ON CONFLICT (pasal_id, pasal_line) DO UPDATE SET pasal_description = @descr, pasal_modifyby = @user, pasal_modifydate = now()"
+                            If row.RowState = DataRowState.Modified Then
+                                command.CommandText = "UPDATE master_pasaldetail SET pasal_line = @line WHERE pasal_id = @id AND pasal_line = @old; " & command.CommandText
+                                command.Parameters.Add("@old", NpgsqlDbType.Integer).Value = row("pasal_line", DataRowVersion.Original)
+                            End If
                             command.Parameters.Add("@line", NpgsqlDbType.Integer).Value = row("pasal_line")
                             command.Parameters.Add("@descr", NpgsqlDbType.Varchar).Value = row("pasal_description")
                         End If
