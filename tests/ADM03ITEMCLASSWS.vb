@@ -221,6 +221,28 @@ Public Class ADM03ITEMCLASSWS
         screen.Close()
     End Sub
 
+    ''' <summary>A subgroup's ID edited in the group's SubGroup grid carries the item and the subgroup that name it.</summary>
+    <Fact>
+    Public Sub RenamedSubgroupCarriesTheRowsThatNameIt()
+        Query("INSERT INTO master_iteminventorysubgroup (iteminventorysubgroup_id, iteminventorysubgroup_name, iteminventorygroup_id, iteminventorysubgroup_line, " &
+              "iteminventorytype_id, iteminventorysubtype_id, region_id, iteminventorysubgroup_parent) VALUES ('PRNTANK', 'Ink tank', 'PRN', 20, 'AST', 'ASTGAHRD', 'R01', NULL), " &
+              "('PRNTANKC', 'Colour tank', 'PRN', 30, 'AST', 'ASTGAHRD', 'R01', 'PRNTANK') RETURNING 1")
+        Query("INSERT INTO master_iteminventory (iteminventory_id, iteminventory_name, iteminventorygroup_id, iteminventorysubgroup_id) VALUES ('PRN0900', 'Tank 1', 'PRN', 'PRNTANK') RETURNING 1")
+        Dim screen As Form = Open("uiMstIteminventorygroup")
+        Click(screen, "tbtnLoad")
+        OpenRecord(screen, "DgvMstIteminventorygroup", "DgvMstIteminventorygroup_CellDoubleClick", "iteminventorygroup_id", "PRN")
+        Dim subgroups As DataGridView = Grid(screen, "DgvMstIteminventorysubgroup")
+        subgroups.CurrentCell = subgroups.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("iteminventorysubgroup_id").Value).Trim = "PRNTANK").Cells("iteminventorysubgroup_id")
+        subgroups.CurrentCell.Value = "PRNINK2"
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal("PRNINK2", Query("DELETE FROM master_iteminventory WHERE iteminventory_id = 'PRN0900' RETURNING iteminventorysubgroup_id").Rows(0)(0).ToString.Trim)
+        Assert.Equal("PRNINK2", Query("DELETE FROM master_iteminventorysubgroup WHERE iteminventorysubgroup_id = 'PRNTANKC' RETURNING iteminventorysubgroup_parent").Rows(0)(0).ToString.Trim)
+        Assert.Equal(1, Query("DELETE FROM master_iteminventorysubgroup WHERE iteminventorysubgroup_id = 'PRNINK2' RETURNING 1").Rows.Count)
+        screen.Close()
+    End Sub
+
     <Fact>
     Public Sub MovingOnFromAnEditedSubgroupAsksAndSaves()
         EditAndMoveNext("uiMstIteminventorysubgroup", "DgvMstIteminventorysubgroup", "DgvMstIteminventorysubgroup_CellDoubleClick", "iteminventorysubgroup_id", "master_iteminventorysubgroup")

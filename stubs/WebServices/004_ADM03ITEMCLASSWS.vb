@@ -199,6 +199,12 @@ Partial Public Class ws
             SetDetailKeys(subgroups, "master_iteminventorysubgroup", "iteminventorygroup_id", id, Nothing)
             StampAudit(subgroups, "iteminventorysubgroup", UserName)
             SaveTable(subgroups, "master_iteminventorysubgroup", "iteminventorysubgroup_id")
+            ' A renamed subgroup carries the items and subgroups that name it.
+            For Each row As DataRow In subgroups.Rows
+                If row.RowState <> DataRowState.Modified Then Continue For
+                ExecuteItemSql("UPDATE master_iteminventory SET iteminventorysubgroup_id = @p1 WHERE iteminventorysubgroup_id = @p0", row("iteminventorysubgroup_id", DataRowVersion.Original), row("iteminventorysubgroup_id"))
+                ExecuteItemSql("UPDATE master_iteminventorysubgroup SET iteminventorysubgroup_parent = @p1 WHERE iteminventorysubgroup_parent = @p0", row("iteminventorysubgroup_id", DataRowVersion.Original), row("iteminventorysubgroup_id"))
+            Next
             Dim rows As DataSet = Nothing
             uiMstIteminventorygroup_OpenRowDetil(rows, channel_id, id)
             result.Merge(rows)
