@@ -37,6 +37,9 @@ CREATE TABLE IF NOT EXISTS master_employeerekening (
     employeerekening_cabangbank varchar,
     employeerekening_descr varchar
 );
+-- 020 makes the table first: its lines' create stamps, as master_employeesalary's.
+ALTER TABLE master_employeerekening ADD COLUMN IF NOT EXISTS employeerekening_createby varchar,
+    ADD COLUMN IF NOT EXISTS employeerekening_createdate datetime;
 
 -- The paged list (DataFillPage needs its own order).
 CREATE OR REPLACE VIEW empMstEmployee_Selectnew AS

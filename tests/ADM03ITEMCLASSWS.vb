@@ -495,6 +495,9 @@ Public Class ADM03ITEMCLASSWS
         Assert.Equal({"Data Saved", "Data Saved", "Data Saved"}, Messages)
         Dim part As DataRow = Query("SELECT * FROM master_iteminventoryassembly WHERE iteminventory_id = ?", "PC0006").Rows.Cast(Of DataRow).Single
         Assert.Equal("PC0001 UNIT", part("iteminventory_assid").ToString.Trim & " " & part("iteminventoryunit_id").ToString.Trim)
+        ' The new component line is stamped as created by the user.
+        Assert.Equal("admin", part("iteminventory_createby").ToString)
+        Assert.False(IsDBNull(part("iteminventory_createdate")))
         screen.Close()
     End Sub
 

@@ -93,7 +93,11 @@ Public Class EMP01HRNEW
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Single)
         Assert.Equal(3, Count("master_employeesalary", id))
-        Assert.Equal("BNI", Query("SELECT bank_id FROM master_employeerekening WHERE employee_id = ?", id).Rows(0)(0).ToString.Trim)
+        ' The new lines are stamped as created by the user.
+        Assert.Equal(3, CInt(Query("SELECT count(*) FROM master_employeesalary WHERE employee_id = ? AND employeesalary_createby = 'admin' AND employeesalary_createdate IS NOT NULL", id).Rows(0)(0)))
+        Dim account As DataRow = Query("SELECT * FROM master_employeerekening WHERE employee_id = ?", id).Rows(0)
+        Assert.Equal("BNI admin", account("bank_id").ToString.Trim & " " & account("employeerekening_createby").ToString)
+        Assert.False(IsDBNull(account("employeerekening_createdate")))
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("All changes has been saved", Messages.Single)

@@ -128,6 +128,7 @@ Partial Public Class ws
             Dim table As DataTable = objdst.Tables(detail(0))
             If table Is Nothing Then Continue For
             SetDetailKeys(table, detail(1), "iteminventory_id", id, detail(2))
+            If detail(1) = "master_iteminventoryassembly" Then StampAudit(table, "iteminventory", username)
             result.Tables.Add(SaveTable(table, detail(1), "iteminventory_id", detail(2)))
         Next
         Dim balance As DataTable = objdst.Tables("tbl_MstIteminventoryBeginBalance")

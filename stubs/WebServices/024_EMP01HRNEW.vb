@@ -46,6 +46,11 @@ Partial Public Class ws
             For Each row As DataRow In table.Rows
                 If row.RowState = DataRowState.Added Then row("employee_id") = Employee_id
             Next
+            ' The screen's tables hold no audit columns: StampAudit fills these, SaveTable stores those the table has.
+            Dim prefix As String = If(name = "tbl_MstEmployeeSalary_Temp", "employeesalary", "employeerekening")
+            table.Columns.Add(prefix & "_createby", GetType(String)) : table.Columns.Add(prefix & "_createdate", GetType(Date))
+            table.Columns.Add(prefix & "_modifyby", GetType(String)) : table.Columns.Add(prefix & "_modifydate", GetType(Date))
+            StampAudit(table, prefix, username)
             If name = "tbl_MstEmployeeSalary_Temp" Then
                 SaveTable(table, "master_employeesalary", "employeesalary_id")
             Else
