@@ -111,8 +111,9 @@ Public Class RENROVEX
         screen.Close()
     End Sub
 
+    ' Line 10 removed and line 20 renumbered 30 in one Save: 10 is gone, 20 is stored once, under 30.
     <Fact>
-    Public Sub RemovedLineIsDeletedOnSave()
+    Public Sub RemovedLineIsDeletedAndRenumberedLineMovedOnSave()
         Dim id As String = Query("INSERT INTO master_pasal (pasal_name) VALUES ('baris') RETURNING pasal_id").Rows(0)(0).ToString
         Query("INSERT INTO master_pasaldetail (pasal_id, pasal_line, pasal_description) VALUES (?, 10, 'a'), (?, 20, 'b') RETURNING pasal_id", id, id)
         Dim screen As Form = OpenList()
@@ -120,27 +121,13 @@ Public Class RENROVEX
         Dim dgv As DataGridView = Grid(screen, "Dgvpasaldetil")
         dgv.CurrentCell = dgv.Rows(0).Cells("pasal_description")
         Click(screen, "tbtnRowDel")
-        Answer()
-        Click(screen, "tbtnSave")
-        Assert.Equal("Data Saved", Messages.Single)
-        Assert.Equal({"20:b"}, Lines(id))
-        screen.Close()
-    End Sub
-
-    <Fact>
-    Public Sub RenumberedLineIsStoredOnceUnderItsNewNumber()
-        Dim id As String = Query("INSERT INTO master_pasal (pasal_name) VALUES ('nomor') RETURNING pasal_id").Rows(0)(0).ToString
-        Query("INSERT INTO master_pasaldetail (pasal_id, pasal_line, pasal_description) VALUES (?, 10, 'a'), (?, 20, 'b') RETURNING pasal_id", id, id)
-        Dim screen As Form = OpenList()
-        OpenPasal(screen, id)
-        Dim dgv As DataGridView = Grid(screen, "Dgvpasaldetil")
-        dgv.CurrentCell = dgv.Rows(1).Cells("pasal_line")
+        dgv.CurrentCell = dgv.Rows(0).Cells("pasal_line")
         dgv.CurrentCell.Value = 30
         dgv.EndEdit()
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Single)
-        Assert.Equal({"10:a", "30:b"}, Lines(id))
+        Assert.Equal({"30:b"}, Lines(id))
         screen.Close()
     End Sub
 
