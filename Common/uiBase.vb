@@ -299,8 +299,9 @@ Partial Public Class uiBase
     ''' <summary>
     ''' Writes the binding's control value to the record when it differs from the record's. The write is made within an
     ''' edit of the record, as .NET's binding begins one: outside an edit, Mono's currency manager reads every bound
-    ''' control back from the record, and a value the code set and not yet written was lost. False when the value does
-    ''' not parse.
+    ''' control back from the record, and a value the code set and not yet written was lost. A combo with no item chosen
+    ''' writes nothing, when set or left, as .NET's binding writes no value the user did not choose. False when the value
+    ''' does not parse.
     ''' </summary>
     Private Function WriteChangedValue(ByVal b As Binding, ByVal bySetting As Boolean) As Boolean
         If Not b.IsBinding OrElse b.BindingManagerBase Is Nothing OrElse b.BindingManagerBase.Position < 0 OrElse b.BindingManagerBase.Count = 0 Then Return True
@@ -309,7 +310,7 @@ Partial Public Class uiBase
         Dim data As Object = view(b.BindingMemberInfo.BindingField)
         Dim value As Object = CallByName(b.Control, b.PropertyName, CallType.Get)
         Dim opened As Boolean = Not view.IsNew AndAlso view.Row.RowState <> DataRowState.Added
-        If bySetting AndAlso (value Is Nothing OrElse (TypeOf data Is DBNull AndAlso (TypeOf value Is Boolean OrElse (opened AndAlso (TypeOf value Is Date OrElse TypeOf b.Control Is DateTimePicker))))) Then Return True
+        If value Is Nothing OrElse (bySetting AndAlso (TypeOf data Is DBNull AndAlso (TypeOf value Is Boolean OrElse (opened AndAlso (TypeOf value Is Date OrElse TypeOf b.Control Is DateTimePicker))))) Then Return True
         ' Mono's combo shows its " -- PILIH -- " row for an empty value (NULL or ''), where .NET's shows no item: no item is chosen.
         If Convert.ToString(data) = "" AndAlso TypeOf b.Control Is ComboBox AndAlso b.Control.Text = " -- PILIH -- " Then Return True
         Dim shown As String = Convert.ToString(value)

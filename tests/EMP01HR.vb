@@ -182,4 +182,22 @@ Public Class EMP01HR
         Assert.Equal(0, Query("SELECT employee_id FROM master_employeeexit WHERE employee_id = 'E0002' UNION ALL SELECT employee_id FROM master_assetdetail WHERE employee_id = 'E0002'").Rows.Count)
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub ReasonComboShowingNoItemKeepsTheStoredReasonWhenLeft()
+        Dim screen As Form = Open("uiMstEmployeeExit")
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
+        Click(screen, "tbtnLoad")
+        Dim list As DataGridView = Grid(screen, "DgvMstEmployeeexit")
+        Dim i As Integer = (From r As DataGridViewRow In list.Rows Where CStr(r.Cells("employee_id").Value).Trim = "P0002").First.Index
+        list.CurrentCell = list.Item(1, i)
+        Invoke(screen, "DgvMstEmployeeexit_CellDoubleClick", list, New DataGridViewCellEventArgs(1, i))
+        Enter(screen, "obj_Employeeexit_reason", Sub(c) c.Focus())
+        Enter(screen, "obj_Employeexit_description", Sub(c) c.Focus())
+        Answer(DialogResult.Yes)
+        CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
+        Assert.Empty(Messages)
+        Assert.Equal(1, Query("SELECT * FROM master_employeeexit WHERE employee_id = 'P0002' AND employeeexit_reason = 'Mengundurkan diri'").Rows.Count)
+        screen.Close()
+    End Sub
 End Class
