@@ -143,6 +143,22 @@ Public Class REC01HR
     End Sub
 
     <Fact>
+    Public Sub TypedLineIdsAreLeftOutOfTheNumbering()
+        For Each ids In {({"A1", ""}), ({""})}
+            Dim screen As Form = OpenApplicant("R00006")
+            SelectDetail(screen, "ftabDataDetil_WorkExp")
+            For Each id In ids
+                Click(screen, "tbtnRowAdd")
+                Lines(screen, "DgvMstRecruitmentworkexp").Last.Cells("Recruitmentworkexp_id").Value = id
+            Next
+            Answer()
+            Click(screen, "tbtnSave")
+            screen.Close()
+        Next
+        Assert.Equal("10 20 A1", String.Join(" ", Query("SELECT recruitmentworkexp_id FROM master_recruitmentworkexp WHERE recruitment_id = ? ORDER BY 1", "R00006").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+    End Sub
+
+    <Fact>
     Public Sub EditedHeaderIsSaved()
         Dim screen As Form = OpenApplicant("R00004")
         Enter(screen, "obj_Recruitment_name", Sub(c) c.Text = "Dewi A.")

@@ -58,9 +58,9 @@ Partial Public Class ws
     End Function
 
     Private Shared Function NextLineId(ByVal connection As NpgsqlConnection, ByVal table As String, ByVal idColumn As String, ByVal id As String, ByVal lines As DataTable) As String
-        Using command As New NpgsqlCommand("SELECT coalesce(max(" & idColumn & "::integer), 0) + 10 FROM " & table & " WHERE recruitment_id = @id", connection)
+        Using command As New NpgsqlCommand("SELECT coalesce(max(" & idColumn & "::integer), 0) + 10 FROM " & table & " WHERE recruitment_id = @id AND " & idColumn & " ~ '^[0-9]+$'", connection)
             command.Parameters.AddWithValue("@id", id)
-            Return CStr((From r In lines.Rows.Cast(Of DataRow)() Where r.RowState <> DataRowState.Deleted AndAlso Convert.ToString(r(idColumn)).Trim() <> ""
+            Return CStr((From r In lines.Rows.Cast(Of DataRow)() Where r.RowState <> DataRowState.Deleted AndAlso IsNumeric(r(idColumn))
                          Select CInt(r(idColumn)) + 10).Concat({CInt(command.ExecuteScalar())}).Max())
         End Using
     End Function
