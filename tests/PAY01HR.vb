@@ -174,6 +174,16 @@ Public Class PAY01HR
     End Sub
 
     <Fact>
+    Public Sub APeriodWhoseMonthAloneChangedIsSaved()
+        Dim screen As Form = OpenPeriod("2024", "1")
+        Enter(screen, "obj_Month", Sub(c) CType(c, ComboBox).SelectedValue = "3")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub EachLoadShowsEveryPeriodOnce()
         Dim screen As Form = Open("uiTrnPayrollPosting")
         Answer()

@@ -44,6 +44,7 @@ Partial Public Class ws
     <WebMethod()>
     Public Function uiTrnPayroll_Save(ByRef objdst As DataSet, ByVal payroll_Year As String, ByVal payroll_month As String, ByVal username As String) As Boolean
         Dim table As DataTable = objdst.Tables("tbl_TrnPayrolldetil_Temp")
+        If table Is Nothing Then Return True
         For Each row As DataRow In table.Rows
             If row.RowState = DataRowState.Added Then
                 row("payroll_year") = payroll_Year
