@@ -501,6 +501,26 @@ Public Class ADM03ITEMCLASSWS
         screen.Close()
     End Sub
 
+    ''' <summary>A line added to an item's properties and saved shows beside the lines saved before.</summary>
+    <Fact>
+    Public Sub SavedItemShowsItsEarlierLinesBesideTheNewOne()
+        Dim screen As Form = Open("uiMstIteminventory")
+        CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False
+        Click(screen, "tbtnLoad")
+        OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", "PC0001")
+        CType(Member(screen, "ftabDataDetil"), TabControl).SelectedTab = CType(Member(screen, "ftabDataDetil_Property"), TabPage)
+        Click(screen, "tbtnRowAdd")
+        Dim props As DataGridView = Grid(screen, "DgvMstIteminventoryprop")
+        props.Rows(1).Cells("iteminventoryprop_name").Value = "RAM"
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim shown As List(Of String) = props.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("iteminventoryprop_name").Value)).ToList
+        Query("DELETE FROM master_iteminventoryprop WHERE iteminventory_id = 'PC0001' AND iteminventoryprop_name = 'RAM' RETURNING 1")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal({"CPU", "RAM"}, shown)
+        screen.Close()
+    End Sub
+
     ' A picked component ends the pick dialog, and the item screen is usable again.
     <Fact>
     Public Sub ComponentPickLeavesTheScreenEnabled()

@@ -97,7 +97,7 @@ Partial Public Class ws
     End Function
 
     ''' <summary>
-    ''' Saves the item and the detail tables sent, each under its screen name, and returns them as saved.
+    ''' Saves the item and the detail tables sent, each under its screen name; returns the saved item and all its rows of each detail table sent.
     ''' A new item takes the next id of its group (the group id and four digits) and the channel passed;
     ''' the id goes back in iteminventory_id.
     ''' </summary>
@@ -129,12 +129,14 @@ Partial Public Class ws
             If table Is Nothing Then Continue For
             SetDetailKeys(table, detail(1), "iteminventory_id", id, detail(2))
             If detail(1) = "master_iteminventoryassembly" Then StampAudit(table, "iteminventory", username)
-            result.Tables.Add(SaveTable(table, detail(1), "iteminventory_id", detail(2)))
+            SaveTable(table, detail(1), "iteminventory_id", detail(2))
+            result.Merge(LoadItemTable(detail(0), "SELECT * FROM " & detail(1) & " WHERE iteminventory_id = @id ORDER BY " & detail(2), CStr(id)))
         Next
         Dim balance As DataTable = objdst.Tables("tbl_MstIteminventoryBeginBalance")
         If balance IsNot Nothing Then
             SetDetailKeys(balance, "master_iteminventorybeginbalance", "iteminventory_id", id, Nothing)
-            result.Tables.Add(SaveTable(balance, "master_iteminventorybeginbalance", "iteminventory_id", "region_id", "branch_id", "strukturunit_id"))
+            SaveTable(balance, "master_iteminventorybeginbalance", "iteminventory_id", "region_id", "branch_id", "strukturunit_id")
+            result.Merge(LoadItemTable("tbl_MstIteminventoryBeginBalance", "SELECT * FROM master_iteminventorybeginbalance WHERE iteminventory_id = @id", CStr(id)))
         End If
         objdst = result
         iteminventory_id = id
