@@ -243,6 +243,27 @@ Public Class ADM03ITEMCLASSWS
         screen.Close()
     End Sub
 
+    ''' <summary>A subgroup's ID edited on the subgroup screen after saving it carries the item that names it.</summary>
+    <Fact>
+    Public Sub SubgroupRenamedOnItsScreenCarriesItsItems()
+        Dim screen As Form = Open("uiMstIteminventorysubgroup")
+        OnDialog(PickNew("DgvMstIteminventorygroup", "iteminventorygroup_id", "PRN"))
+        Answer()
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Iteminventorysubgroup_id", Sub(c) c.Text = "PRNTAB")
+        Enter(screen, "obj_Iteminventorysubgroup_name", Sub(c) c.Text = "Tablet")
+        Click(screen, "tbtnSave")
+        Query("INSERT INTO master_iteminventory (iteminventory_id, iteminventory_name, iteminventorygroup_id, iteminventorysubgroup_id) VALUES ('PRN0901', 'Tab 1', 'PRN', 'PRNTAB') RETURNING 1")
+        Enter(screen, "obj_Iteminventorysubgroup_id", Sub(c) c.Text = "PRNTAB2")
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim carried As String = Query("DELETE FROM master_iteminventory WHERE iteminventory_id = 'PRN0901' RETURNING iteminventorysubgroup_id").Rows(0)(0).ToString.Trim
+        Query("DELETE FROM master_iteminventorysubgroup WHERE iteminventorysubgroup_id IN ('PRNTAB', 'PRNTAB2') RETURNING 1")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal("PRNTAB2", carried)
+        screen.Close()
+    End Sub
+
     <Fact>
     Public Sub MovingOnFromAnEditedSubgroupAsksAndSaves()
         EditAndMoveNext("uiMstIteminventorysubgroup", "DgvMstIteminventorysubgroup", "DgvMstIteminventorysubgroup_CellDoubleClick", "iteminventorysubgroup_id", "master_iteminventorysubgroup")

@@ -47,6 +47,15 @@ Partial Public Class ws
         End Using
     End Function
 
+    ''' <summary>A renamed subgroup (a Modified row of subgroups) carries the items and subgroups that name it.</summary>
+    Private Shared Sub CarrySubgroupRenames(ByVal subgroups As DataTable)
+        For Each row As DataRow In subgroups.Rows
+            If row.RowState <> DataRowState.Modified Then Continue For
+            ExecuteItemSql("UPDATE master_iteminventory SET iteminventorysubgroup_id = @p1 WHERE iteminventorysubgroup_id = @p0", row("iteminventorysubgroup_id", DataRowVersion.Original), row("iteminventorysubgroup_id"))
+            ExecuteItemSql("UPDATE master_iteminventorysubgroup SET iteminventorysubgroup_parent = @p1 WHERE iteminventorysubgroup_parent = @p0", row("iteminventorysubgroup_id", DataRowVersion.Original), row("iteminventorysubgroup_id"))
+        Next
+    End Sub
+
     ' ---- item ----
     <WebMethod()>
     Public Function uiMstIteminventory_OpenRowMaster(ByRef dataset As DataSet, ByVal channel_id As String, ByVal iteminventory_id As String) As Boolean
@@ -202,12 +211,7 @@ Partial Public Class ws
             SetDetailKeys(subgroups, "master_iteminventorysubgroup", "iteminventorygroup_id", id, Nothing)
             StampAudit(subgroups, "iteminventorysubgroup", UserName)
             SaveTable(subgroups, "master_iteminventorysubgroup", "iteminventorysubgroup_id")
-            ' A renamed subgroup carries the items and subgroups that name it.
-            For Each row As DataRow In subgroups.Rows
-                If row.RowState <> DataRowState.Modified Then Continue For
-                ExecuteItemSql("UPDATE master_iteminventory SET iteminventorysubgroup_id = @p1 WHERE iteminventorysubgroup_id = @p0", row("iteminventorysubgroup_id", DataRowVersion.Original), row("iteminventorysubgroup_id"))
-                ExecuteItemSql("UPDATE master_iteminventorysubgroup SET iteminventorysubgroup_parent = @p1 WHERE iteminventorysubgroup_parent = @p0", row("iteminventorysubgroup_id", DataRowVersion.Original), row("iteminventorysubgroup_id"))
-            Next
+            CarrySubgroupRenames(subgroups)
             Dim rows As DataSet = Nothing
             uiMstIteminventorygroup_OpenRowDetil(rows, channel_id, id)
             result.Merge(rows)
@@ -259,6 +263,7 @@ Partial Public Class ws
         StampAudit(table, "iteminventorysubgroup", UserName)
         objdst = New DataSet
         objdst.Tables.Add(SaveTable(table, "master_iteminventorysubgroup", "iteminventorysubgroup_id"))
+        CarrySubgroupRenames(table)
         Return True
     End Function
 
