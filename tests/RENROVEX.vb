@@ -131,6 +131,27 @@ Public Class RENROVEX
         screen.Close()
     End Sub
 
+    ' Lines 10 and 20 swap numbers in one Save: each text is stored under its new number.
+    <Fact>
+    Public Sub SwappedLineNumbersAreStored()
+        Dim id As String = Query("INSERT INTO master_pasal (pasal_name) VALUES ('tukar') RETURNING pasal_id").Rows(0)(0).ToString
+        Query("INSERT INTO master_pasaldetail (pasal_id, pasal_line, pasal_description) VALUES (?, 10, 'a'), (?, 20, 'b') RETURNING pasal_id", id, id)
+        Dim screen As Form = OpenList()
+        OpenPasal(screen, id)
+        Dim dgv As DataGridView = Grid(screen, "Dgvpasaldetil")
+        dgv.CurrentCell = dgv.Rows(0).Cells("pasal_line")
+        dgv.CurrentCell.Value = 20
+        dgv.EndEdit()
+        dgv.CurrentCell = dgv.Rows(1).Cells("pasal_line")
+        dgv.CurrentCell.Value = 10
+        dgv.EndEdit()
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal({"10:b", "20:a"}, Lines(id))
+        screen.Close()
+    End Sub
+
     ''' <summary>One row a page: the page count is the table's row count, Next shows the second row, the data tab opens it.</summary>
     Friend Shared Sub ListPagesAndOpensTheCurrentRow(ByVal program As String, ByVal table As String, ByVal column As String, ByVal grid As String, ByVal field As String)
         Dim screen As Form = Open(program)

@@ -45,7 +45,16 @@ Partial Public Class ws
         End If
         If lines IsNot Nothing Then
             Using connection As NpgsqlConnection = Connect(), transaction As NpgsqlTransaction = connection.BeginTransaction()
-                For Each row As DataRow In lines.Rows
+                ' Renumbered lines first step aside to free numbers (-1 - their earlier one), and deleted lines
+                ' go before the rest is stored, so no line meets another on its way to its new number (two may swap).
+                For Each row As DataRow In lines.Select("", "", DataViewRowState.ModifiedOriginal)
+                    Using command As New NpgsqlCommand("UPDATE master_pasaldetail SET pasal_line = -1 - pasal_line WHERE pasal_id = @id AND pasal_line = @old", connection, transaction)
+                        command.Parameters.AddWithValue("@id", pasal_id)
+                        command.Parameters.Add("@old", NpgsqlDbType.Integer).Value = row("pasal_line", DataRowVersion.Original)
+                        command.ExecuteNonQuery()
+                    End Using
+                Next
+                For Each row As DataRow In lines.Select("", "", DataViewRowState.Deleted).Concat(lines.Select("", "", DataViewRowState.CurrentRows))
                     Using command As New NpgsqlCommand("", connection, transaction)
                         command.Parameters.AddWithValue("@id", pasal_id)
                         command.Parameters.AddWithValue("@user", If(username, ""))
@@ -57,7 +66,7 @@ Partial Public Class ws
                                 "VALUES (@id, coalesce(@line, (SELECT coalesce(max(pasal_line), 0) + 10 FROM master_pasaldetail WHERE pasal_id = @id)), @descr, @user, now()) " &
                                 "ON CONFLICT (pasal_id, pasal_line) DO UPDATE SET pasal_description = @descr, pasal_modifyby = @user, pasal_modifydate = now()"
                             If row.RowState = DataRowState.Modified Then
-                                command.CommandText = "UPDATE master_pasaldetail SET pasal_line = @line WHERE pasal_id = @id AND pasal_line = @old; " & command.CommandText
+                                command.CommandText = "UPDATE master_pasaldetail SET pasal_line = @line WHERE pasal_id = @id AND pasal_line = -1 - @old; " & command.CommandText
                                 command.Parameters.Add("@old", NpgsqlDbType.Integer).Value = row("pasal_line", DataRowVersion.Original)
                             End If
                             command.Parameters.Add("@line", NpgsqlDbType.Integer).Value = row("pasal_line")
