@@ -275,11 +275,12 @@ Public Class GALREZA
         Return False
     End Function
 
+    ''' <summary>The picker is used once its Load has filled its tree (its list load pumps messages).</summary>
     <Fact>
     Public Sub RequirementPickerSetsTheRequirementAndStart()
         Dim screen As Form = OpenProject("uiTrnMaster_Project", "PJ00000000011")
         Dim row As Integer = RowOf(screen, "PJ00000000013")
-        WithDialog(Function(f) f.GetType.Name = "dlgRequirement",
+        WithDialog(Function(f) f.GetType.Name = "dlgRequirement" AndAlso CType(Member(f, "DgvMstProject"), C1FlexGrid).Rows.Count > 1,
                    Sub(f)
                        Dim tree As C1FlexGrid = CType(Member(f, "DgvMstProject"), C1FlexGrid)
                        Assert.True(ShowsText(tree, 2, 2), "name not shown")
