@@ -171,7 +171,7 @@ Public Class GALREZA
     <Fact>
     Public Sub RestoreTemplateAddsItsTreeWithNewIds()
         Dim screen As Form = Open("uiTrnMaster_Project")
-        WithDialog(Function(f) f.GetType.Name = "dlg_template",
+        WithDialog(Function(f) f.GetType.Name = "dlg_template" AndAlso CType(Member(f, "Dgv"), DataGridView).Rows.Count > 0,
                    Sub(f)
                        Dim dgv As DataGridView = CType(Member(f, "Dgv"), DataGridView)
                        Dim i As Integer = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("projecttemplate_id").Value).Trim = "TP00000000001").Index
