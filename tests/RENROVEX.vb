@@ -111,7 +111,7 @@ Public Class RENROVEX
         screen.Close()
     End Sub
 
-    ' Line 10 removed and line 20 renumbered 30 in one Save: 10 is gone, 20 is stored once, under 30.
+    ' Line 20 removed and line 10 renumbered 20 in one Save: the removed line goes first, 10 is stored once, under 20.
     <Fact>
     Public Sub RemovedLineIsDeletedAndRenumberedLineMovedOnSave()
         Dim id As String = Query("INSERT INTO master_pasal (pasal_name) VALUES ('baris') RETURNING pasal_id").Rows(0)(0).ToString
@@ -119,15 +119,15 @@ Public Class RENROVEX
         Dim screen As Form = OpenList()
         OpenPasal(screen, id)
         Dim dgv As DataGridView = Grid(screen, "Dgvpasaldetil")
-        dgv.CurrentCell = dgv.Rows(0).Cells("pasal_description")
+        dgv.CurrentCell = dgv.Rows(1).Cells("pasal_description")
         Click(screen, "tbtnRowDel")
         dgv.CurrentCell = dgv.Rows(0).Cells("pasal_line")
-        dgv.CurrentCell.Value = 30
+        dgv.CurrentCell.Value = 20
         dgv.EndEdit()
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Single)
-        Assert.Equal({"30:b"}, Lines(id))
+        Assert.Equal({"20:a"}, Lines(id))
         screen.Close()
     End Sub
 
