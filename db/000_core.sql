@@ -50,8 +50,6 @@ INSERT INTO master_setting (setting_id, setting_value) VALUES
     ('channel_id', 'HO'),
     ('currency_id', 'IDR'),
     ('coorporate_id', 'C01'),
-    ('App_BeginBalanceYear', '2024'),
-    ('App_BeginBalance_IsLocked', 'True'),
     ('PKKUWT_BY_NAME_LEFT', 'Admin HRD'),
     ('PKKUWT_POSITION_LEFT', 'HRD Manager'),
     ('mail_address', 'payroll@localhost'),
@@ -338,6 +336,13 @@ CREATE TABLE IF NOT EXISTS master_branch (
     branch_modifyby varchar,
     branch_modifydate datetime,
     rowid varchar
+);
+-- The branches of a region (008 links them, 004 lists them): a row is a link.
+CREATE TABLE IF NOT EXISTS master_regionbranch (
+    region_id bpchar, branch_id bpchar, regionbranch_codes varchar, regionbranch_codesal varchar,
+    regionbranch_codeh varchar, regionbranch_codel varchar, regionbranch_pic varchar, regionbranch_telp varchar,
+    regionbranch_modem varchar, regionbranch_isdisabled boolean DEFAULT false, rowid varchar,
+    PRIMARY KEY (region_id, branch_id)
 );
 CREATE TABLE IF NOT EXISTS master_strukturunit (
     strukturunit_id bpchar PRIMARY KEY,
