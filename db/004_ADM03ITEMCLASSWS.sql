@@ -68,7 +68,6 @@ CREATE TABLE IF NOT EXISTS master_iteminventoryassembly (iteminventory_id bpchar
     PRIMARY KEY (iteminventory_id, iteminventory_line));
 CREATE TABLE IF NOT EXISTS master_iteminventorycost (iteminventory_id bpchar, iteminventorycost_line bigint, iteminventorycost_descr varchar,
     iteminventorycost_idr numeric(18, 2) DEFAULT 0, PRIMARY KEY (iteminventory_id, iteminventorycost_line));
-ALTER TABLE master_branch ADD COLUMN IF NOT EXISTS region_id bpchar;
 
 CREATE OR REPLACE VIEW adm03_MstIteminventorytype_Select AS SELECT * FROM master_iteminventorytype;
 CREATE OR REPLACE VIEW adm03_MstIteminventorysubtype_Select AS SELECT * FROM master_iteminventorysubtype;
@@ -92,7 +91,8 @@ BEGIN
 END $$;
 CREATE OR REPLACE VIEW adm03_MstRegion_SelectComboDefault AS SELECT region_id, region_name, strukturunit_id FROM master_region;
 CREATE OR REPLACE VIEW adm03_MstBranch_SelectComboDefault AS SELECT branch_id, branch_name FROM master_branch;
-CREATE OR REPLACE VIEW adm03_MstBranch_SelectComboByRegion AS SELECT branch_id, branch_name, region_id, branch_isdisabled FROM master_branch;
+CREATE OR REPLACE VIEW adm03_MstBranch_SelectComboByRegion AS SELECT b.branch_id, b.branch_name, l.region_id, b.branch_isdisabled
+    FROM master_branch b JOIN master_regionbranch l ON l.branch_id = b.branch_id;
 CREATE OR REPLACE VIEW adm03_MstIteminventoryunittype_SelectComboDefault AS SELECT * FROM master_iteminventoryunittype;
 CREATE OR REPLACE VIEW adm03_MstIteminventoryunit_SelectComboDefault AS SELECT * FROM master_iteminventoryunit;
 CREATE OR REPLACE VIEW adm03_MstIteminventorytype_SelectComboDefault AS SELECT iteminventorytype_id, iteminventorytype_name FROM master_iteminventorytype;

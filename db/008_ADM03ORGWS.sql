@@ -22,13 +22,6 @@ CREATE TABLE IF NOT EXISTS master_strukturunitprop (
     strukturunitprop_value varchar, strukturunitprop_descr varchar, rowid varchar,
     PRIMARY KEY (strukturunit_id, strukturunitprop_line)
 );
--- The branches of a region: a row is a link.
-CREATE TABLE IF NOT EXISTS master_regionbranch (
-    region_id bpchar, branch_id bpchar, regionbranch_codes varchar, regionbranch_codesal varchar,
-    regionbranch_codeh varchar, regionbranch_codel varchar, regionbranch_pic varchar, regionbranch_telp varchar,
-    regionbranch_modem varchar, regionbranch_isdisabled boolean DEFAULT false, rowid varchar,
-    PRIMARY KEY (region_id, branch_id)
-);
 CREATE TABLE IF NOT EXISTS master_strukturunitapprovalauth (
     strukturunit_id bpchar, strukturunitapprovalauth_line bigint, strukturunitapprovalauth_type varchar,
     strukturunitapprovalauth_seq bigint, strukturunitapprovalauth_name varchar, strukturunitapprovalauth_position varchar,

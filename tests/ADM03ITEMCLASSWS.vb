@@ -542,6 +542,36 @@ Public Class ADM03ITEMCLASSWS
         screen.Close()
     End Sub
 
+    ' Opening balances are open on the seeded database, and a line's Branch lists its region's branches as 008 links them.
+    <Fact>
+    Public Sub SaldoLineTakesABranchOfItsRegionAndIsSaved()
+        Dim screen As Form = Open("uiMstIteminventory")
+        CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False
+        Click(screen, "tbtnLoad")
+        OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", "PC0001")
+        CType(Member(screen, "ftabDataDetil"), TabControl).SelectedTab = CType(Member(screen, "ftabDataDetil_Saldo"), TabPage)
+        Click(screen, "tbtnRowAdd")
+        Dim saldo As DataGridView = Grid(screen, "DgvBeginBalaceInventory")
+        For Each column As String In {"branch_id", "strukturunit_id"}
+            saldo.CurrentCell = saldo.Rows(0).Cells(column)
+            saldo.BeginEdit(False)
+            saldo.EndEdit()
+        Next
+        Dim branches As DataView = CType(CType(saldo.Rows(0).Cells("branch_id"), DataGridViewComboBoxCell).DataSource, DataTable).DefaultView
+        Assert.Equal({"0", "B01"}, branches.Cast(Of DataRowView).Select(Function(r) CStr(r("branch_id")).Trim).OrderBy(Function(v) v))
+        saldo.Rows(0).Cells("branch_id").Value = "B01"
+        saldo.Rows(0).Cells("strukturunit_id").Value = "10"
+        saldo.Rows(0).Cells("inventorymovingsaldo_qty").Value = 5
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim shown As String = CStr(saldo.Rows(0).Cells("branch_id").Value).Trim
+        Dim stored As DataTable = Query("DELETE FROM master_iteminventorybeginbalance WHERE iteminventory_id = 'PC0001' RETURNING branch_id")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal("B01", shown)
+        Assert.Equal("B01", CStr(stored.Rows(0)(0)).Trim)
+        screen.Close()
+    End Sub
+
     ' A picked component ends the pick dialog, and the item screen is usable again.
     <Fact>
     Public Sub ComponentPickLeavesTheScreenEnabled()

@@ -443,8 +443,9 @@ Partial Public Class uiMstIteminventory
             curfilter = String.Format("region_id='{0}'", str)
             dttmp.Clear()
             DataFillForCombo("branch_id", "branch_name", dttmp, "adm03_MstBranch_SelectComboByRegion", curfilter, "", "")
-            ' Disabled branches are hidden, but "0" is kept so an empty choice stays valid.
-            dttmp.DefaultView.RowFilter = "branch_id=0 or branch_isdisabled=0"
+            ' Disabled branches are hidden, but "0" is kept so an empty choice stays valid
+            ' (quoted: Mono compares a text column with a number as numbers, and fails on "B01").
+            dttmp.DefaultView.RowFilter = "branch_id='0' or branch_isdisabled=0"
             dttmp.DefaultView.Sort = "branch_name"
             branchcell.DataSource = dttmp
             branchcell.ValueMember = "branch_id"
