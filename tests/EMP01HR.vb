@@ -184,6 +184,22 @@ Public Class EMP01HR
     End Sub
 
     <Fact>
+    Public Sub ExitJustSavedIsDeletedWithoutOpeningTheList()
+        Dim screen As Form = Open("uiMstEmployeeExit")
+        OnDialogs(Pick("DgvEmployee", "employee_id", "E0002"))
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Employeexit_description", Sub(c) c.Text = "Moved abroad")
+        Enter(screen, "obj_Employeeexit_reason", Sub(c) CType(c, ComboBox).SelectedValue = "RESIGN")
+        Answer(DialogResult.OK)
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(0, Query("SELECT employee_id FROM master_employeeexit WHERE employee_id = 'E0002'").Rows.Count)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub ReasonComboShowingNoItemKeepsTheStoredReasonWhenLeft()
         Dim screen As Form = Open("uiMstEmployeeExit")
         CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0

@@ -352,7 +352,7 @@ Partial Public Class uiMstEmployeeExit
     Private Function uiMstEmployeeExit_Delete() As Boolean
         Dim obj As Object = obj_Employeeexit_id.Text
         RaiseEvent FormBeforeDelete(obj)
-        If DgvMstEmployeeexit.CurrentRow IsNot Nothing AndAlso Trim(obj_Employeeexit_id.Text) <> "" Then
+        If Trim(obj_Employeeexit_id.Text) <> "" Then
             If MessageBox.Show("Are you sure want to delete data ?", mUiName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Try
                     wsDataset.uiMstEmployeeExit_DeleteRow(obj_Employeeexit_id.Text, obj_Employee_id.Text)
