@@ -522,15 +522,21 @@ Public Class ADM03ITEMCLASSWS
         screen.Close()
     End Sub
 
-    ''' <summary>A line added to an item's properties and saved shows beside the lines saved before.</summary>
-    <Fact>
-    Public Sub SavedItemShowsItsEarlierLinesBesideTheNewOne()
+    ''' <summary>Opens the item on the data tab, selects its detail tab and adds a line there.</summary>
+    Private Shared Function AddLineOnItemTab(ByVal id As String, ByVal tab As String) As Form
         Dim screen As Form = Open("uiMstIteminventory")
         CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False
         Click(screen, "tbtnLoad")
-        OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", "PC0001")
-        CType(Member(screen, "ftabDataDetil"), TabControl).SelectedTab = CType(Member(screen, "ftabDataDetil_Property"), TabPage)
+        OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", id)
+        CType(Member(screen, "ftabDataDetil"), TabControl).SelectedTab = CType(Member(screen, tab), TabPage)
         Click(screen, "tbtnRowAdd")
+        Return screen
+    End Function
+
+    ''' <summary>A line added to an item's properties and saved shows beside the lines saved before.</summary>
+    <Fact>
+    Public Sub SavedItemShowsItsEarlierLinesBesideTheNewOne()
+        Dim screen As Form = AddLineOnItemTab("PC0001", "ftabDataDetil_Property")
         Dim props As DataGridView = Grid(screen, "DgvMstIteminventoryprop")
         props.Rows(1).Cells("iteminventoryprop_name").Value = "RAM"
         Answer()
@@ -545,12 +551,7 @@ Public Class ADM03ITEMCLASSWS
     ' Opening balances are open on the seeded database, and a line's Branch lists its region's branches as 008 links them.
     <Fact>
     Public Sub SaldoLineTakesABranchOfItsRegionAndIsSaved()
-        Dim screen As Form = Open("uiMstIteminventory")
-        CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False
-        Click(screen, "tbtnLoad")
-        OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", "PC0001")
-        CType(Member(screen, "ftabDataDetil"), TabControl).SelectedTab = CType(Member(screen, "ftabDataDetil_Saldo"), TabPage)
-        Click(screen, "tbtnRowAdd")
+        Dim screen As Form = AddLineOnItemTab("PC0001", "ftabDataDetil_Saldo")
         Dim saldo As DataGridView = Grid(screen, "DgvBeginBalaceInventory")
         For Each column As String In {"branch_id", "strukturunit_id"}
             saldo.CurrentCell = saldo.Rows(0).Cells(column)
