@@ -48,9 +48,10 @@ Public Class clsThread_OpenRowAbsence
                 m_MainWindow.receiveThread(ds, True, True)
                 System.Threading.Thread.Sleep(1000)
             Catch ex As Exception
-                ' On failure only the message is shown. receiveThread is not called, so the screen
-                ' gets no finish signal for this request.
+                ' On failure the message is shown and receiveThread is called, so the screen
+                ' gets its finish signal for this request.
                 MessageBox.Show(ex.Message)
+                m_MainWindow.receiveThread(ds, True, True)
             Finally
                 ' As in clsThread, the thread is aborted after its first pass, so a failed request
                 ' is not retried.
