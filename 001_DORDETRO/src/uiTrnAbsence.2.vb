@@ -91,13 +91,13 @@ Partial Public Class uiTrnAbsence
         Me.Cursor = Cursors.WaitCursor
         uiTrnAbsence_RowDetilAdd()
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowAdd_Click()
     End Function
     Public Overrides Function btnRowDel_Click() As Boolean
         Me.Cursor = Cursors.WaitCursor
         uiTrnAbsence_RowDetilDelete()
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowDel_Click()
     End Function
 
     Public Overrides Function btnFirst_Click() As Boolean
