@@ -344,7 +344,7 @@ Partial Public Class uiTrnAbsence
                 ElseIf ChangeStatus = DataRowState.Modified Then
 
                     afterUpdate_rowposition = Me.BindingContext(tbl_MstEmployee).Position
-                    tbl_MstEmployee.Rows.RemoveAt(afterUpdate_rowposition)
+                    tbl_MstEmployee.Rows.Remove(CType(Me.BindingContext(tbl_MstEmployee).Current, DataRowView).Row)
                     tbl_MstEmployee.Merge(tbl_MstEmployee_Temp)
                     Me.BindingContext(tbl_MstEmployee).Position = Me.BindingContext(tbl_MstEmployee).Count
                 End If

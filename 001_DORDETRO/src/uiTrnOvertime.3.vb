@@ -343,7 +343,7 @@ Partial Public Class uiTrnOvertime
 					' not hold it twice. This depends on the list position still pointing at that
 					' row.
 					currPosition = Me.BindingContext(tbl_MstEmployee).Position
-					tbl_MstEmployee.Rows.RemoveAt(currPosition)
+					tbl_MstEmployee.Rows.Remove(CType(Me.BindingContext(tbl_MstEmployee).Current, DataRowView).Row)
 					tbl_MstEmployee.Merge(tbl_MstEmployee_Temp)
 					Me.BindingContext(tbl_MstEmployee).Position = Me.BindingContext(tbl_MstEmployee).Count
 				End If
