@@ -30,7 +30,11 @@ Public Class uiTrnAbsenceOutlet
 #End Region
 
     Private Sub btnUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpload.Click
-        OpenRowDetil()
+        Try
+            OpenRowDetil()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, mUiName)
+        End Try
     End Sub
 
     Private Function OpenRowDetil() As Boolean
