@@ -94,7 +94,7 @@ Partial Class uiTrnAbsenceSearch
         uiTrnOvertime_RowDetilAdd()
 
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowAdd_Click()
     End Function
 
     Public Overrides Function btnRowDel_Click() As Boolean
@@ -103,7 +103,7 @@ Partial Class uiTrnAbsenceSearch
         uiTrnOvertime_RowDetilDelete()
 
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowDel_Click()
     End Function
     Public Overrides Function btnFirst_Click() As Boolean
         Me.Cursor = Cursors.WaitCursor
