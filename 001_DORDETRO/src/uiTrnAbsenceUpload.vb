@@ -104,14 +104,14 @@ Partial Public Class uiTrnAbsenceUpload
         Me.Cursor = Cursors.WaitCursor
 
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowAdd_Click()
     End Function
 
     Public Overrides Function btnRowDel_Click() As Boolean
         Me.Cursor = Cursors.WaitCursor
 
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowDel_Click()
     End Function
 
 
