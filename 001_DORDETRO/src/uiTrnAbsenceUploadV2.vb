@@ -94,7 +94,7 @@ Public Class uiTrnAbsenceUploadV2
 
         Me.Cursor = Cursors.Arrow
 
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowAdd_Click()
     End Function
 
     Public Overrides Function btnRowDel_Click() As Boolean
@@ -104,7 +104,7 @@ Public Class uiTrnAbsenceUploadV2
 
         Me.Cursor = Cursors.Arrow
 
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowDel_Click()
     End Function
 
     Public Overrides Function btnFirst_Click() As Boolean
