@@ -19,9 +19,9 @@ Public Class uiUploadData
         'format filter hanya file Excel bertipe xls
         .Filter = "File Excel (*.xls)|*.xls"
 
-        .ShowDialog()
-
-        TextBox1.Text = .FileName
+        If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+          TextBox1.Text = .FileName
+        End If
 
       End With
     Catch ex As Exception
@@ -40,13 +40,18 @@ Public Class uiUploadData
       ' Jet 4.0 with Excel 8.0 reads only .xls workbooks, matching the browse filter, and runs
       ' only in a 32-bit process.
       MyCn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & TextBox1.Text & ";Extended Properties = Excel 8.0;")
-      MyCn.Open()
-      ' The sheet must be named Sheet1. A workbook without that sheet name makes Fill throw.
-      Dim MyCmd As New OleDbCommand("select * from [Sheet1$]", MyCn)
-      MyDa.SelectCommand = MyCmd
-      MyDa.Fill(Myds)
-      DataGridView1.DataSource = Myds.Tables(0)
-      MyCn.Close()
+      Try
+        MyCn.Open()
+        ' The sheet must be named Sheet1. A workbook without that sheet name makes Fill throw.
+        Dim MyCmd As New OleDbCommand("select * from [Sheet1$]", MyCn)
+        MyDa.SelectCommand = MyCmd
+        MyDa.Fill(Myds)
+        DataGridView1.DataSource = Myds.Tables(0)
+      Catch ex As Exception
+        MsgBox("Error On : " & ex.Source & vbCr & ex.Message)
+      Finally
+        MyCn.Close()
+      End Try
     End If
   End Sub
 End Class
