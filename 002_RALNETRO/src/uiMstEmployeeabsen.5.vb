@@ -135,11 +135,11 @@ Partial Public Class uiMstEmployeeabsen
 
         Catch ex As OleDbException
 
-            Exit Try
+            Throw New Exception("Error Saving Data at Me.uiMstEmployeeTraining_SaveMaster(tbl_MstEmployee_Changes)" & vbCrLf & "OLE DB Error: " & ex.Message, ex)
 
         Catch ex As Exception
 
-            Exit Try
+            Throw New Exception("Error Saving Data at Me.uiMstEmployeeTraining_SaveMaster(tbl_MstEmployee_Changes)" & vbCrLf & ex.Message, ex)
 
         End Try
 
