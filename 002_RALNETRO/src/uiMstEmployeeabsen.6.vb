@@ -90,6 +90,7 @@ Partial Public Class uiMstEmployeeabsen
         dbCmd.Parameters.Add(New OleDbParameter("@employee_createby", OleDbType.VarWChar, 40))
         dbCmd.Parameters("@employee_createby").Value = DBNull.Value
         Try
+            dbConn.Open()
             dbCmd.ExecuteNonQuery()
             ' The neighbour to show next depends on where the deleted row sits. In the middle case
             ' the row is removed first, so the following row slides into rowIndex and is opened
@@ -121,7 +122,7 @@ Partial Public Class uiMstEmployeeabsen
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally
-
+            dbConn.Close()
         End Try
     End Function
 #End Region
@@ -363,6 +364,7 @@ Partial Public Class uiMstEmployeeabsen
                         ' employee_id is still the New Object set above. It is read from the temp
                         ' row only inside the Try.
                         RaiseEvent FormBeforeSave(employee_id)
+                        dbConn.Open()
                         tran = dbConn.BeginTransaction
                         Dim RowIDX As Integer
                         Try
@@ -413,6 +415,7 @@ Partial Public Class uiMstEmployeeabsen
                             MessageBox.Show("Data Cannot Be Saved" + vbCrLf + ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             SaveSuccess = False
                         Finally
+                            dbConn.Close()
                         End Try
                         RaiseEvent FormAfterSave(employee_id, result)
                     Case Windows.Forms.DialogResult.No
