@@ -25,8 +25,8 @@ Partial Public Class uiMstEmployeeabsen
         Dim rowTahun As DataRow
         Dim Parameters As Collection = New Collection()
 
-        ' Any exception inside this block ends the load at that step with no message, so the
-        ' toolbar state and combo bindings after it are not set.
+        ' Any exception inside this block ends the load at that step and is shown in a message
+        ' box, so the toolbar state and combo bindings after it are not set.
         Try
 
             If Not Me.Browser Is Nothing Then
@@ -149,7 +149,7 @@ Partial Public Class uiMstEmployeeabsen
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Master Employee Absen: uiMstEmployeeabsen_Load()", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -321,7 +321,7 @@ Partial Public Class uiMstEmployeeabsen
     End Sub
 
     ''' <summary>
-    ''' An empty id or "0" means none is set, and only the id box is cleared. Otherwise the name is
+    ''' An empty id or "0" means none is set, and the id and name boxes are cleared. Otherwise the name is
     ''' read from the cached company list. Single quotes are doubled so the filter literal stays
     ''' closed, e.g. ab'c becomes 'ab''c'. The first matching row is used, and no match makes
     ''' Rows(0) throw. The other For...Name functions below follow the same rules with their own
@@ -333,6 +333,7 @@ Partial Public Class uiMstEmployeeabsen
 
         If (company_id = "") Or (company_id = "0") Then
             Me.obj_Company_id.Text = ""
+            Me.obj_company_name.Text = ""
         Else
             vwhere = "company_id = '" & Replace(company_id, "'", "''") & "'"
             Me.DataFillFromCache(dt, "gc_MstCompany_SelectComboDefault", vwhere, "")
@@ -347,6 +348,7 @@ Partial Public Class uiMstEmployeeabsen
 
         If (office_id = "") Or (office_id = "0") Then
             Me.obj_Office_id.Text = ""
+            Me.obj_office_name.Text = ""
         Else
             vwhere = "office_id = '" & Replace(office_id, "'", "''") & "'"
             Me.DataFillFromCache(dt, "gc_MstOffice_SelectComboDefault", vwhere, "")
@@ -361,6 +363,7 @@ Partial Public Class uiMstEmployeeabsen
 
         If (division_id = "") Or (division_id = "0") Then
             Me.obj_Division_id.Text = ""
+            Me.obj_Division_name.Text = ""
         Else
             vwhere = "division_id = '" & Replace(division_id, "'", "''") & "'"
             Me.DataFillFromCache(dt, "gc_MstDivision_SelectComboDefault", vwhere, "")
@@ -376,6 +379,7 @@ Partial Public Class uiMstEmployeeabsen
 
         If (department_id = "") Or (department_id = "0") Then
             Me.obj_Department_id.Text = ""
+            Me.obj_Department_name.Text = ""
         Else
             vwhere = "department_id = '" & Replace(department_id, "'", "''") & "'"
             Me.DataFillFromCache(dt, "gc_MstDepartment_SelectComboDefault", vwhere, "")
@@ -390,6 +394,7 @@ Partial Public Class uiMstEmployeeabsen
 
         If (unit_id = "") Or (unit_id = "0") Then
             Me.obj_Unit_id.Text = ""
+            Me.obj_Unit_name.Text = ""
         Else
             vwhere = "unit_id = '" & Replace(unit_id, "'", "''") & "'"
             Me.DataFillFromCache(dt, "gc_MstUnit_SelectComboDefault", vwhere, "")
@@ -404,6 +409,7 @@ Partial Public Class uiMstEmployeeabsen
 
         If (grade_id = "") Or (grade_id = "0") Then
             Me.obj_Grade_id.Text = ""
+            Me.obj_Grade_name.Text = ""
         Else
             vwhere = "grade_id = '" & Replace(grade_id, "'", "''") & "'"
             Me.DataFillFromCache(dt, "gc_MstGrade_SelectComboDefault", vwhere, "")
@@ -418,6 +424,7 @@ Partial Public Class uiMstEmployeeabsen
 
         If (position_id = "") Or (position_id = "0") Then
             Me.obj_Position_id.Text = ""
+            Me.obj_Position_name.Text = ""
         Else
             vwhere = "position_id = '" & Replace(position_id, "'", "''") & "'"
             Me.DataFillFromCache(dt, "gc_MstPosition_SelectComboDefault", vwhere, "")

@@ -490,7 +490,7 @@ Partial Public Class uiMstEmployeeinsentif
     End Sub
 
     ''' <summary>
-    ''' "" or "0" means no value: the id box is emptied and the name box is left as it was.
+    ''' "" or "0" means no value: the id and name boxes are emptied.
     ''' Otherwise the cache must return a row, because Rows(0) throws on an empty result. The six
     ''' functions below follow the same rule.
     ''' </summary>
@@ -499,6 +499,7 @@ Partial Public Class uiMstEmployeeinsentif
 
         If company_id = "" Or company_id = "0" Then
             obj_Company_id.Text = ""
+            obj_company_name.Text = ""
         Else
             Dim whereClause As String = "company_id = '" & company_id & "'"
             DataFillFromCache(TableName, "gc_MstCompany_SelectComboDefault", whereClause, "")
@@ -511,6 +512,7 @@ Partial Public Class uiMstEmployeeinsentif
 
         If office_id = "" Or office_id = "0" Then
             obj_Office_id.Text = ""
+            obj_office_name.Text = ""
         Else
             Dim whereClause As String = "office_id = '" & office_id & "'"
             DataFillFromCache(TableName, "gc_MstOffice_SelectComboDefault", whereClause, "")
@@ -523,6 +525,7 @@ Partial Public Class uiMstEmployeeinsentif
 
         If division_id = "" Or division_id = "0" Then
             obj_Division_id.Text = ""
+            obj_Division_name.Text = ""
         Else
             Dim whereClause As String = "division_id = '" & division_id & "'"
             DataFillFromCache(TableName, "gc_MstDivision_SelectComboDefault", whereClause, "")
@@ -535,6 +538,7 @@ Partial Public Class uiMstEmployeeinsentif
 
         If department_id = "" Or department_id = "0" Then
             obj_Department_id.Text = ""
+            obj_Department_name.Text = ""
         Else
             Dim whereClause As String = "department_id = '" & department_id & "'"
             DataFillFromCache(TableName, "gc_MstDepartment_SelectComboDefault", whereClause, "")
@@ -548,6 +552,7 @@ Partial Public Class uiMstEmployeeinsentif
 
         If unit_id = "" Or unit_id = "0" Then
             obj_Unit_id.Text = ""
+            obj_Unit_name.Text = ""
         Else
             Dim whereClause As String = "unit_id = '" & unit_id & "'"
             DataFillFromCache(TableName, "gc_MstUnit_SelectComboDefault", whereClause, "")
@@ -560,6 +565,7 @@ Partial Public Class uiMstEmployeeinsentif
 
         If grade_id = "" Or grade_id = "0" Then
             obj_Grade_id.Text = ""
+            obj_Grade_name.Text = ""
         Else
             Dim whereClause As String = "grade_id = '" & grade_id & "'"
             DataFillFromCache(TableName, "gc_MstGrade_SelectComboDefault", whereClause, "")
@@ -572,6 +578,7 @@ Partial Public Class uiMstEmployeeinsentif
 
         If position_id = "" Or position_id = "0" Then
             obj_Position_id.Text = ""
+            obj_Position_name.Text = ""
         Else
             Dim whereClause As String = "position_id = '" & position_id & "'"
             DataFillFromCache(TableName, "gc_MstPosition_SelectComboDefault", whereClause, "")
