@@ -81,7 +81,7 @@ Partial Public Class uiTrnAbsence
             tbl_MstEmployee_Temp_Size = clsUtil.GetDataTableSize(tbl_MstEmployee_Temp)
             tbl_Absence_Size = clsUtil.GetDataTableSize(tbl_Absence)
         Catch ex As Exception
-            MessageBox.Show(ex.Source)
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 

@@ -59,7 +59,7 @@ Partial Public Class uiMstEmployeeabsen
             tbl_MstEmployee_Temp_Size = GetDataTableSize(tbl_MstEmployee_Temp)
             tbl_MstEmployeetraining_Size = GetDataTableSize(tbl_MstAbsen)
         Catch ex As Exception
-            MessageBox.Show(ex.Source)
+            MessageBox.Show(ex.Message)
         End Try
     End Function
     Private Function uiMstAbsen_Retrieve() As Boolean

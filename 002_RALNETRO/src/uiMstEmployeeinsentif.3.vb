@@ -300,7 +300,7 @@ Partial Public Class uiMstEmployeeinsentif
             tbl_Insentif_Size = clsUtil.GetDataTableSize(tbl_Insentif)
 
         Catch ex As Exception
-            MessageBox.Show(ex.Source)
+            MessageBox.Show(ex.Message)
         End Try
 
     End Function

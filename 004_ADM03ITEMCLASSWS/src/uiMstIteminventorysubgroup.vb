@@ -374,7 +374,7 @@ Public Class uiMstIteminventorysubgroup
             Me.BindingContext(Me.tbl_MstIteminventorysubgroup_Temp).EndCurrentEdit()
             tbl_MstIteminventorysubgroup_Temp_Size = GetDataTableSize(tbl_MstIteminventorysubgroup_Temp)
         Catch ex As Exception
-            MessageBox.Show(ex.Source)
+            MessageBox.Show(ex.Message)
         End Try
         RaiseEvent FormAfterNew(idbaru)
     End Function
