@@ -127,7 +127,7 @@ Partial Public Class uiMstEmployeeinsentif
                                 ' The old row at the current position is removed before merging
                                 ' the temp copy back in. The cursor then moves to the end.
                                 currentRow = Me.BindingContext(tbl_MstEmployee).Position
-                                tbl_MstEmployee.Rows.RemoveAt(currentRow)
+                                tbl_MstEmployee.Rows.Remove(CType(Me.BindingContext(tbl_MstEmployee).Current, DataRowView).Row)
                                 tbl_MstEmployee.Merge(tbl_MstEmployee_Temp)
                                 Me.BindingContext(tbl_MstEmployee).Position = Me.BindingContext(tbl_MstEmployee).Count
                             End If
@@ -137,7 +137,7 @@ Partial Public Class uiMstEmployeeinsentif
                         Catch ex As Exception
                             ' Any failure, including a False detail save, rolls back and returns
                             ' False, so the user stays on the record.
-                            trans.Rollback()
+                            If Not trans.Connection Is Nothing Then trans.Rollback()
                             SaveResult = FormSaveResult.SaveError
                             MessageBox.Show("Data Cannot Be Saved" & vbCrLf & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             MoveOK = False
@@ -314,7 +314,7 @@ Partial Public Class uiMstEmployeeinsentif
                 CreateDataGridViewComboBinding(DgvMstabsen, "tahun", "tahun", "tahun", tblTempTahun)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

@@ -83,16 +83,25 @@ Public Module OleDb
         Public Function BeginTransaction() As OleDbTransaction
             Dim t As NpgsqlTransaction = Nothing
             Run(Sub() t = Pg.BeginTransaction())
-            Return New OleDbTransaction(t)
+            Return New OleDbTransaction(t, Me)
         End Function
     End Class
 
     Public Class OleDbTransaction
         Friend ReadOnly Pg As NpgsqlTransaction
+        Private ReadOnly mConnection As OleDbConnection
 
-        Friend Sub New(transaction As NpgsqlTransaction)
+        Friend Sub New(transaction As NpgsqlTransaction, connection As OleDbConnection)
             Pg = transaction
+            mConnection = connection
         End Sub
+
+        ' Nothing once the transaction is committed or rolled back, as the framework's.
+        Public ReadOnly Property Connection As OleDbConnection
+            Get
+                Return If(Pg.Connection Is Nothing, Nothing, mConnection)
+            End Get
+        End Property
 
         Public Sub Commit()
             Run(Sub() Pg.Commit())
