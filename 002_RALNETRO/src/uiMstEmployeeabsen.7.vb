@@ -599,9 +599,8 @@ Partial Public Class uiMstEmployeeabsen
     
 
     ''' <summary>
-    ''' The builder opens only when the employee table has rows, and it gets a Clone, which carries
-    ''' the columns but no data. When the table is empty, result stays "" and the advanced search
-    ''' text is cleared.
+    ''' The builder opens only when the employee table has columns, and it gets a Clone, which carries
+    ''' the columns but no data. When the table has none, result keeps the advanced search text.
     ''' </summary>
     Private Sub lnkBuilder_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkBuilder.LinkClicked
         Dim dlgBuilder As dlgQueryBuilder
@@ -609,8 +608,8 @@ Partial Public Class uiMstEmployeeabsen
         Dim result As String
 
         dlgBuilder = New dlgQueryBuilder
-        result = ""
-        If (Not Me.tbl_MstEmployee.Rows.Count = 0) Then
+        result = Me.txtAdvSearch.Text
+        If (Not Me.tbl_MstEmployee.Columns.Count = 0) Then
             dlgBuilder.ShowInTaskbar = False
             dlgBuilder.StartPosition = FormStartPosition.CenterParent
             dlgBuilder.Init(Me.txtAdvSearch.Text, Me.tbl_MstEmployee.Clone)

@@ -161,10 +161,10 @@ Partial Public Class uiMstEmployeeinsentif
 
     Private Sub lnkBuilder_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkBuilder.LinkClicked
         Dim dlg As New dlgQueryBuilder
-        Dim Rtn As String = ""
-        ' With no rows loaded the builder is not opened, and Rtn stays empty. That empties the
-        ' advanced search text.
-        If tbl_MstEmployee.Rows.Count = 0 Then
+        Dim Rtn As String = txtAdvSearch.Text
+        ' With no columns loaded the builder is not opened, and Rtn keeps the current advanced
+        ' search text.
+        If tbl_MstEmployee.Columns.Count = 0 Then
 
         Else
             dlg.ShowInTaskbar = False
