@@ -892,7 +892,7 @@ Public Class clsDataset
         tbl.Columns("strukturunitapprovalauth_descr").DefaultValue = ""
         tbl.Columns("strukturunitapprovalauth_value").DefaultValue = 0
         tbl.Columns("strukturunitapprovalauth_date").DefaultValue = Now
-        tbl.Columns("strukturunitapprovalauth_isdisabled").DefaultValue = "0"
+        tbl.Columns("strukturunitapprovalauth_isdisabled").DefaultValue = 0
         tbl.Columns("strukturunitapprovalauth_header").DefaultValue = ""
         tbl.Columns("strukturunitapprovalauth_minvalues").DefaultValue = 0
         tbl.Columns("strukturunitapprovalauth_maxvalues").DefaultValue = 0
