@@ -182,14 +182,14 @@ Partial Public Class clsDataFiller
          Optional ByVal message As String = "") As Boolean
         datatable.Clear()
 
+        If procedure <> "" Then
+            DataFillUserParam(datatable, procedure, user, criteria, message)
+        End If
         Dim dr As DataRow
         dr = datatable.NewRow
         dr(valuemember) = "0"
         dr(displaymember) = " -- PILIH -- "
         datatable.Rows.InsertAt(dr, 0)
-        If procedure <> "" Then
-            DataFillUserParam(datatable, procedure, user, criteria, message)
-        End If
         combobox.DataSource = datatable
         combobox.ValueMember = valuemember
         combobox.DisplayMember = displaymember
