@@ -36,6 +36,9 @@ Public Class dlgMstIteminventoryNew
     ''' </summary>
     Const mUiName As String = "dlgMstIteminventoryNew"
 
+    Private Shared ReadOnly mFontNormal As New Font("Microsoft Sans Serif", 8)
+    Private Shared ReadOnly mFontBold As New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
+
     Public _CHANNEL As String
     Public _ITEMINVENTORYTYPE As String
     Public _ITEMINVENTORYSUBTYPE As String
@@ -404,13 +407,13 @@ Public Class dlgMstIteminventoryNew
         Dim irow As Integer = e.RowIndex
         Dim iCol As Integer = e.ColumnIndex
         Dim sColumnName As String = objDgv.Columns(iCol).Name
-        Dim ofont As New Font("Microsoft Sans Serif", 8)
+        Dim ofont As Font = mFontNormal
         ' The isgroup value is a string column converted to Boolean under Option Strict Off, so
         ' "0" reads as False.
         Dim boolIsGroup As Boolean = objDgv.Item("iteminventorysubgroup_isgroup", irow).Value
 
         If boolIsGroup Then
-            ofont = New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
+            ofont = mFontBold
         End If
 
         If (sColumnName = "iteminventorysubgroup_id") Then
