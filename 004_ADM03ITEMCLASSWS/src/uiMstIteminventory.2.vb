@@ -10,7 +10,7 @@ Partial Public Class uiMstIteminventory
 
     ''' <summary>
     ''' Clears the cursor only after the detail-row delete finishes. The result returned is the base
-    ''' first-record handler's, not the delete's.
+    ''' row-delete handler's.
     ''' </summary>
     Public Overrides Function btnRowDel_Click() As Boolean
         ' The wait cursor is only reset if the step returns normally. Nothing here catches an
@@ -18,7 +18,7 @@ Partial Public Class uiMstIteminventory
         Me.Cursor = Cursors.WaitCursor
         uiMstIteminventory_RowDetilDelete()
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowDel_Click()
     End Function
 
 
