@@ -485,6 +485,21 @@ Public Class ADM03ITEMCLASSWS
     End Sub
 
     <Fact>
+    Public Sub ItemDiscountLineAddedAsksBeforeMovingOn()
+        Dim screen As Form = Open("uiMstIteminventory")
+        CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False
+        Click(screen, "tbtnLoad")
+        OpenRecord(screen, "DgvMstIteminventory", "DgvMstIteminventory_CellDoubleClick", "iteminventory_id", "PC0004")
+        CType(Member(screen, "ftabDataDetil"), TabControl).SelectedTab = CType(Member(screen, "ftabDataDetil_DiscountRule"), TabPage)
+        Click(screen, "tbtnRowAdd")
+        Answer(DialogResult.Cancel)
+        Click(screen, "tbtnNext")
+        Assert.StartsWith("Data has been changed.", Messages.Single)
+        Assert.Equal("PC0004", CType(Member(screen, "obj_Iteminventory_id"), TextBox).Text.Trim)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub ItemPriceRuleAndPickedComponentAreSaved()
         Dim screen As Form = Open("uiMstIteminventory")
         CType(Member(screen, "chkSearchRegion"), CheckBox).Checked = False

@@ -416,6 +416,8 @@ Partial Public Class uiMstIteminventory
         Me.BindingContext(tbl_MstIteminventoryruleprice).EndCurrentEdit()
         Me.BindingContext(tbl_MstIteminventorybuffer).EndCurrentEdit()
         Me.BindingContext(tbl_MstIteminventoryBeginBalance).EndCurrentEdit()
+        Me.BindingContext(tbl_MstIteminventoryruledisc).EndCurrentEdit()
+        Me.BindingContext(tbl_MstIteminventoryassembly).EndCurrentEdit()
 
         ' Each table's size is compared with its stored _Size value. If all seven match, nothing
         ' counts as changed and the move goes ahead with no prompt and no GetChanges check.
@@ -489,7 +491,6 @@ Partial Public Class uiMstIteminventory
                                 ' find each table by name.
                                 DsTmp.Tables.Add(tblChanges)
                                 DsTmp.Tables(DsTmp.Tables.Count - 1).TableName = "tbl_MstIteminventory_Temp"
-                                tbl_MstIteminventory_Temp.AcceptChanges()
                             End If
 
                             If tblChanges_1 IsNot Nothing Then
@@ -498,9 +499,9 @@ Partial Public Class uiMstIteminventory
                                         tbl_MstIteminventoryprop.Rows(i).Item("iteminventory_id") = iteminventory_id
                                     End If
                                 Next
+                                tblChanges_1 = tbl_MstIteminventoryprop.GetChanges()
                                 DsTmp.Tables.Add(tblChanges_1)
                                 DsTmp.Tables(DsTmp.Tables.Count - 1).TableName = "tbl_MstIteminventoryprop"
-                                tbl_MstIteminventoryprop.AcceptChanges()
                             End If
 
                             If tblChanges_2 IsNot Nothing Then
@@ -509,9 +510,9 @@ Partial Public Class uiMstIteminventory
                                         tbl_MstIteminventoryruleprice.Rows(i).Item("iteminventory_id") = iteminventory_id
                                     End If
                                 Next
+                                tblChanges_2 = tbl_MstIteminventoryruleprice.GetChanges()
                                 DsTmp.Tables.Add(tblChanges_2)
                                 DsTmp.Tables(DsTmp.Tables.Count - 1).TableName = "tbl_MstIteminventoryruleprice"
-                                tbl_MstIteminventoryruleprice.AcceptChanges()
                             End If
 
                             If tblChanges_3 IsNot Nothing Then
@@ -520,9 +521,9 @@ Partial Public Class uiMstIteminventory
                                         tbl_MstIteminventoryruledisc.Rows(i).Item("iteminventory_id") = iteminventory_id
                                     End If
                                 Next
+                                tblChanges_3 = tbl_MstIteminventoryruledisc.GetChanges()
                                 DsTmp.Tables.Add(tblChanges_3)
                                 DsTmp.Tables(DsTmp.Tables.Count - 1).TableName = "tbl_MstIteminventoryruledisc"
-                                tbl_MstIteminventoryruledisc.AcceptChanges()
                             End If
 
                             If tblChanges_4 IsNot Nothing Then
@@ -531,9 +532,9 @@ Partial Public Class uiMstIteminventory
                                         tbl_MstIteminventorybuffer.Rows(i).Item("iteminventory_id") = iteminventory_id
                                     End If
                                 Next
+                                tblChanges_4 = tbl_MstIteminventorybuffer.GetChanges()
                                 DsTmp.Tables.Add(tblChanges_4)
                                 DsTmp.Tables(DsTmp.Tables.Count - 1).TableName = "tbl_MstIteminventorybuffer"
-                                tbl_MstIteminventorybuffer.AcceptChanges()
                             End If
 
                             If tblChanges_5 IsNot Nothing Then
@@ -542,9 +543,9 @@ Partial Public Class uiMstIteminventory
                                         tbl_MstIteminventoryBeginBalance.Rows(i).Item("iteminventory_id") = iteminventory_id
                                     End If
                                 Next
+                                tblChanges_5 = tbl_MstIteminventoryBeginBalance.GetChanges()
                                 DsTmp.Tables.Add(tblChanges_5)
                                 DsTmp.Tables(DsTmp.Tables.Count - 1).TableName = "tbl_MstIteminventoryBeginBalance"
-                                tbl_MstIteminventoryBeginBalance.AcceptChanges()
                             End If
 
                             If tblChanges_6 IsNot Nothing Then
@@ -553,9 +554,9 @@ Partial Public Class uiMstIteminventory
                                         tbl_MstIteminventoryassembly.Rows(i).Item("iteminventory_id") = iteminventory_id
                                     End If
                                 Next
+                                tblChanges_6 = tbl_MstIteminventoryassembly.GetChanges()
                                 DsTmp.Tables.Add(tblChanges_6)
                                 DsTmp.Tables(DsTmp.Tables.Count - 1).TableName = "tbl_MstIteminventoryassembly"
-                                tbl_MstIteminventoryassembly.AcceptChanges()
                             End If
 
                             saveResult = wsDataset.uiMstIteminventory_Save(iteminventory_id, DsTmp, _CHANNEL, UserName)
@@ -564,6 +565,14 @@ Partial Public Class uiMstIteminventory
                             If (saveResult = False) Then
                                 Throw New Exception("Cannot Save Data")
                             End If
+
+                            tbl_MstIteminventory_Temp.AcceptChanges()
+                            tbl_MstIteminventoryprop.AcceptChanges()
+                            tbl_MstIteminventoryruleprice.AcceptChanges()
+                            tbl_MstIteminventoryruledisc.AcceptChanges()
+                            tbl_MstIteminventorybuffer.AcceptChanges()
+                            tbl_MstIteminventoryBeginBalance.AcceptChanges()
+                            tbl_MstIteminventoryassembly.AcceptChanges()
 
                             If rowstate = DataRowState.Added Then
                                 Me.tbl_MstIteminventory.Merge(tbl_MstIteminventory_Temp)

@@ -1353,7 +1353,6 @@ Public Class uiMstIteminventorygroup
                                 dataSet.Tables.Add(dtGroupChanges)
                                 'set dataSet.Table name
                                 dataSet.Tables(dataSet.Tables.Count - 1).TableName = "tbl_MstIteminventorygroup_Temp"
-                                tbl_MstIteminventorygroup_Temp.AcceptChanges()
                             End If
 
                             If Not dtSubGroupChanges Is Nothing Then
@@ -1364,10 +1363,10 @@ Public Class uiMstIteminventorygroup
                                 Next
 
                                 'add value to dtSubGroupChanges
+                                dtSubGroupChanges = tbl_MstIteminventorysubgroup.GetChanges()
                                 dataSet.Tables.Add(dtSubGroupChanges)
                                 'set dataSet.Table name
                                 dataSet.Tables(dataSet.Tables.Count - 1).TableName = "tbl_MstIteminventorysubgroup"
-                                tbl_MstIteminventorysubgroup.AcceptChanges()
 
                             End If
 
@@ -1380,10 +1379,10 @@ Public Class uiMstIteminventorygroup
                                 Next
 
                                 'add value to dtUserChanges
+                                dtUserChanges = tbl_MstIteminventorygroup_RegionUser.GetChanges()
                                 dataSet.Tables.Add(dtUserChanges)
                                 'set dataSet.Table name
                                 dataSet.Tables(dataSet.Tables.Count - 1).TableName = "tbl_MstIteminventorygroup_RegionUser"
-                                tbl_MstIteminventorygroup_RegionUser.AcceptChanges()
 
                             End If
 
@@ -1396,10 +1395,10 @@ Public Class uiMstIteminventorygroup
                                 Next
 
                                 'add value to dtTransaksiChanges
+                                dtTransaksiChanges = tbl_MstIteminventorygroup_Transaksi.GetChanges()
                                 dataSet.Tables.Add(dtTransaksiChanges)
                                 'set dataSet.Table name
                                 dataSet.Tables(dataSet.Tables.Count - 1).TableName = "tbl_MstIteminventorygroup_Transaksi"
-                                tbl_MstIteminventorygroup_Transaksi.AcceptChanges()
 
                             End If
 
@@ -1409,6 +1408,11 @@ Public Class uiMstIteminventorygroup
                             If bolResult = False Then
                                 Throw New Exception("Cannot Save Data")
                             End If
+
+                            tbl_MstIteminventorygroup_Temp.AcceptChanges()
+                            tbl_MstIteminventorysubgroup.AcceptChanges()
+                            tbl_MstIteminventorygroup_RegionUser.AcceptChanges()
+                            tbl_MstIteminventorygroup_Transaksi.AcceptChanges()
 
                             'set currency manager position
                             If rowstate = DataRowState.Added Then
