@@ -6,13 +6,18 @@ Partial Public Class uiMstIteminventory
 
     Private Sub uiMstIteminventory_FormAfterSave(ByRef id As Object, ByVal result As uiBase.FormSaveResult)
         Me.Cursor = Cursors.WaitCursor
-        If txtImageAddress.Text <> "" Then
-            ' Runs only after the save, so the item id exists for the upload address. The box is
-            ' cleared on New and on opening a row, so only a file browsed during this edit is
-            ' sent.
-            My.Computer.Network.UploadFile(txtImageAddress.Text, _IMGSERVER & "/imagesupload.php?id=" & id)
-        End If
-        Me.Cursor = Cursors.Arrow
+        Try
+            If txtImageAddress.Text <> "" Then
+                ' Runs only after the save, so the item id exists for the upload address. The box is
+                ' cleared on New and on opening a row, so only a file browsed during this edit is
+                ' sent.
+                My.Computer.Network.UploadFile(txtImageAddress.Text, _IMGSERVER & "/imagesupload.php?id=" & id)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            Me.Cursor = Cursors.Arrow
+        End Try
     End Sub
 
     Private Sub uiMstIteminventory_FormBeforeNew(ByRef result As Object)
@@ -209,7 +214,7 @@ Partial Public Class uiMstIteminventory
             CreateDataGridViewComboBinding(DgvBeginBalaceInventory, "strukturunit_id", "strukturunit_id", "strukturunit_name", tbl_MstStrukturunit_GridSaldo)
             CreateDataGridViewComboBinding(DgvBeginBalaceInventory, "currency_id", "currency_id", "currency_name", tbl_MstCurrency_GridSaldo)
             CreateDataGridViewComboBinding(DgvBeginBalaceInventory, "iteminventoryunit_id", "iteminventoryunit_id", "iteminventoryunit_name", tbl_MstIteminventoryUnit_GridSaldo)
-            CreateDataGridViewComboBinding(DgvMstIteminventorycomp, "iteminventoryunit_id", "iteminventoryunit_id", "iteminventoryunit_id", tbl_MstIteminventoryUnit_GridComp)
+            CreateDataGridViewComboBinding(DgvMstIteminventorycomp, "iteminventoryunit_id", "iteminventoryunit_id", "iteminventoryunit_name", tbl_MstIteminventoryUnit_GridComp)
             CreateDataGridViewComboBinding(DgvMstIteminventorycomp, "iteminventory_assname", "iteminventory_id", "iteminventory_name", tbl_MstIteminventory_GridComp)
 
 
@@ -359,7 +364,8 @@ Partial Public Class uiMstIteminventory
         If TypeOf e.Control Is TextBox Then
             Dim txtBox As TextBox
             txtBox = e.Control
-            AddHandler txtBox.KeyPress, AddressOf obj_keypress
+            RemoveHandler txtBox.KeyPress, AddressOf obj_keypress
+            If obj.CurrentCell.OwningColumn.Name <> "iteminventoryruleprice_descr" Then AddHandler txtBox.KeyPress, AddressOf obj_keypress
         End If
     End Sub
 
