@@ -414,7 +414,7 @@ Partial Class uiMstIteminventory
         '
         'txtSearchColour
         '
-        Me.txtSearchColour.Location = New System.Drawing.Point(653, 8)
+        Me.txtSearchColour.Location = New System.Drawing.Point(653, 36)
         Me.txtSearchColour.Name = "txtSearchColour"
         Me.txtSearchColour.Size = New System.Drawing.Size(64, 20)
         Me.txtSearchColour.TabIndex = 86
@@ -431,7 +431,7 @@ Partial Class uiMstIteminventory
         '
         'txtSearchSize
         '
-        Me.txtSearchSize.Location = New System.Drawing.Point(653, 36)
+        Me.txtSearchSize.Location = New System.Drawing.Point(653, 8)
         Me.txtSearchSize.Name = "txtSearchSize"
         Me.txtSearchSize.Size = New System.Drawing.Size(64, 20)
         Me.txtSearchSize.TabIndex = 84
