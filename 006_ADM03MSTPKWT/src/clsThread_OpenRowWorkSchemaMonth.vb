@@ -56,8 +56,9 @@ Public Class clsThread_OpenRowWorkSchemaMonth
                 m_MainWindow.receiveThread(ds, True, True)
                 Thread.Sleep(1000)
             Catch e As Exception
-                ' Here a failure only shows the message; receiveThread is not called.
+                ' Here a failure shows the message and still tells the form the load has finished.
                 MessageBox.Show(e.Message)
+                m_MainWindow.receiveThread(ds, True, True)
             Finally
                 ' The abort ends the thread after one pass, so the loop body never repeats.
                 If Thread.CurrentThread.IsAlive Then
