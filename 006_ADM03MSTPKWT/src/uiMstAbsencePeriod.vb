@@ -140,13 +140,13 @@ Partial Public Class uiMstAbsenceperiod
         Me.Cursor = Cursors.WaitCursor
         uiMstAbsencePeriod_RowDetilAdd()
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowAdd_Click()
     End Function
     Public Overrides Function btnRowDel_Click() As Boolean
         Me.Cursor = Cursors.WaitCursor
         uiMstAbsencePeriod_RowDetilDelete()
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowDel_Click()
     End Function
     Public Overrides Function btnFirst_Click() As Boolean
         Me.Cursor = Cursors.WaitCursor
@@ -401,6 +401,9 @@ Partial Public Class uiMstAbsenceperiod
                 End If
 
                 wsSaveStatus = wsDataset.uiMstAbsencePeriod_Save(ds_save_data, MasterID, UserName)
+                If wsSaveStatus = False Then
+                    Throw New Exception("Cannot Save Master Data")
+                End If
 
                 If Not tbl_MstAbsencePeriod_Temp_Changes Is Nothing Then
                     tbl_MstAbsencePeriod_Temp.Clear()

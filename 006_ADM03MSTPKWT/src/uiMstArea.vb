@@ -438,6 +438,7 @@ Public Class uiMstArea
                 End If
 
                 result = wsDataset.uiMstArea_Save(dbDset, area_id, UserName)
+                If Not result Then Throw New Exception("Cannot Save Data")
                 If Not tbl_MstArea_Temp_Changes Is Nothing Then
                     tbl_MstArea_Temp.Clear()
                     ' Reload the form record from dbDset, so whatever that table holds after the

@@ -440,6 +440,7 @@ Public Class uiMstPkwt
 
 
                 blRes = wsDataset.uiMstEmployeepkwt_Save(ds, CStr(MasterKeyFieldID), UserName)
+                If Not blRes Then Throw New Exception("Cannot Save Data")
 
                 If Not dtMstTmpChange Is Nothing Then
                     tbl_MstPkwt_Temp.Clear()

@@ -385,6 +385,7 @@ Public Class uiMstPlaceofbirth
                 End If
 
                 bolRes = wsDataset.uiMstplaceofbirth_Save(tbl_changes, placeofbirth_id, UserName)
+                If Not bolRes Then Throw New Exception("Cannot Save Data")
 
 
                 If tbl_MstPlaceofbirth_Temp_Changes IsNot Nothing Then
