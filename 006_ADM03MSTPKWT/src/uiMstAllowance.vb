@@ -154,14 +154,14 @@ Public Class uiMstAllowance
         Me.Cursor = Cursors.WaitCursor
         uiMstAllowance_RowDetilAdd()
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowAdd_Click()
     End Function
 
     Public Overrides Function btnRowDel_Click() As Boolean
         Me.Cursor = Cursors.WaitCursor
         uiMstAllowance_RowDetilDelete()
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowDel_Click()
     End Function
 
     Public Overrides Function btnFirst_Click() As Boolean
@@ -472,6 +472,9 @@ CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "allowance_modifydate", 
                 bolResult = wsDataset.uiMstAllowance_Save(objResult, _
                     SavedID, _
                     UserName)
+                If Not bolResult Then
+                    Throw New Exception("Cannot Save Master Data")
+                End If
 
                 If Not tbl_MstAllowance_Temp_Changes Is Nothing Then
                     tbl_MstAllowance_Temp.Clear()
@@ -629,6 +632,7 @@ CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "allowance_modifydate", 
     Private Function uiMstAllowance_DeleteRow(ByVal rowIndex As Integer) As Boolean
 
         Dim id As String = DgvMstAllowance.Rows(rowIndex).Cells("allowance_id").Value
+        Dim delRow As DataRow = CType(DgvMstAllowance.Rows(rowIndex).DataBoundItem, DataRowView).Row
 
         Try
             wsDataset.uiMstAllowance_DeleteRow(id)
@@ -638,18 +642,18 @@ CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "allowance_modifydate", 
                 If rowIndex = 0 Then 'First Row
                     rowIndexOpen = rowIndex + 1
                     uiMstAllowance_OpenRow(rowIndexOpen)
-                    tbl_MstAllowance.Rows.RemoveAt(rowIndex)
+                    tbl_MstAllowance.Rows.Remove(delRow)
                 ElseIf rowIndex = (DgvMstAllowance.Rows.Count - 1) Then 'Last Row
                     rowIndexOpen = rowIndex - 1
                     uiMstAllowance_OpenRow(rowIndexOpen)
-                    tbl_MstAllowance.Rows.RemoveAt(rowIndex)
+                    tbl_MstAllowance.Rows.Remove(delRow)
                 Else 'Middle Row
-                    tbl_MstAllowance.Rows.RemoveAt(rowIndex)
+                    tbl_MstAllowance.Rows.Remove(delRow)
                     uiMstAllowance_OpenRow(rowIndex)
                 End If
             Else
                 tbl_MstAllowance_Temp.Clear()
-                tbl_MstAllowance.Rows.RemoveAt(rowIndex)
+                tbl_MstAllowance.Rows.Remove(delRow)
             End If
 
         Catch ex As OleDb.OleDbException
@@ -1297,7 +1301,7 @@ CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "allowance_modifydate", 
             uiMstAllowance_Retrieve()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
 
             bnMoveNextItem.Enabled = True
@@ -1321,7 +1325,7 @@ CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "allowance_modifydate", 
             uiMstAllowance_Retrieve()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
 
             bnMovePreviousItem.Enabled = True
