@@ -493,6 +493,19 @@ Public Class ADM03MSTPKWT
         screen.Close()
     End Sub
 
+    ' A department renamed alone is saved when the user moves on and answers Yes.
+    <Fact>
+    Public Sub DivisionDepartmentEditIsSavedOnMove()
+        Dim screen As Form = OpenRecord("uiMstDivision", "division_id", "DIV1")
+        Dim departments As DataTable = CType(Member(screen, "tbl_MstDepartment"), DataTable)
+        departments.Rows.Cast(Of DataRow).Single(Function(r) r("department_id").ToString.Trim = "DEP1")("department_name") = "Personalia Baru"
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnFirst")
+        Assert.Contains("Data Saved", Messages)
+        Assert.Equal(1, Query("UPDATE master_department SET department_name = 'Personalia' WHERE department_id = 'DEP1' AND department_name = 'Personalia Baru' RETURNING 1").Rows.Count)
+        screen.Close()
+    End Sub
+
     <Fact>
     Public Sub PagerMovesBackAfterMovingOn()
         Dim screen As Form = Open("uiMstArea")

@@ -1031,6 +1031,23 @@ Public Class uiMstDivision
 
                                 tbl_MstDivision_Temp.AcceptChanges()
                             End If
+
+                            If dtDepartmentNewChanges IsNot Nothing Then
+                                For Each drDept As DataRow In dtDepartmentNewChanges.Rows
+                                    If drDept.RowState = DataRowState.Added Then
+                                        drDept.Item("division_id") = newID
+                                    End If
+                                Next
+
+                                Dim DeptToPost As New DataSet
+                                DeptToPost.Tables.Add(dtDepartmentNewChanges)
+                                DeptToPost.Tables(DeptToPost.Tables.Count - 1).TableName = "tbl_Departement_Temp"
+
+                                status = wsDataset.uiMstDivision_Save(DeptToPost, newID, UserName)
+                                If status = False Then Throw New Exception("Cannot Save Department Data")
+
+                                tbl_MstDepartment.AcceptChanges()
+                            End If
                             'Commit Data
                             dbTrans.Commit()
 
@@ -1468,7 +1485,7 @@ Public Class uiMstDivision
         Select Case salesbtn
 
             Case DgvMstDepartment.Columns("btnUnit").Index
-                dlg = dlgMstUnit_Open(DgvMstDepartment.Rows(e.RowIndex).Cells("department_id").Value)
+                dlg = dlgMstUnit_Open(Convert.ToString(DgvMstDepartment.Rows(e.RowIndex).Cells("department_id").Value))
         End Select
     End Sub
 
