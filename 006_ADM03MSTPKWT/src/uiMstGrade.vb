@@ -570,6 +570,7 @@ Partial Public Class uiMstGrade
                 End If
 
                 Dim hasilku As Boolean = Me.wsDataset.uiMstGrade_Save(dstb, grade_id, UserName)
+                If Not hasilku Then Throw New Exception("Cannot Save Data")
 
                 If Not tbl_MstGrade_Temp_Changes Is Nothing Then
                     Me.tbl_MstGrade_Temp.Clear()
@@ -608,6 +609,8 @@ Partial Public Class uiMstGrade
 
                     Me.uiMstGrade_OpenRowDetil(grade_id, dbConn)
 
+                Else
+                    Me.tbl_MstPosition.AcceptChanges()
                 End If
             Catch ex As Exception
 
@@ -787,7 +790,9 @@ Partial Public Class uiMstGrade
         RaiseEvent FormBeforeDelete(grade_id)
         Me.Cursor = Cursors.WaitCursor
 
-        If Not Me.DgvMstGrade.CurrentRow Is Nothing Then
+        If Not Me.DgvMstGrade.CurrentRow Is Nothing AndAlso _
+           Not (Me.ftabMain.SelectedIndex = 1 AndAlso Me.tbl_MstGrade_Temp.Rows.Count > 0 AndAlso _
+                Me.tbl_MstGrade_Temp.Rows(0).RowState = DataRowState.Added) Then
             response = MessageBox.Show("Are you sure want to delete data ?", _
                                        mUiName, _
                                        MessageBoxButtons.YesNo, _
@@ -1149,6 +1154,7 @@ Partial Public Class uiMstGrade
                         ' closed in Finally.
                         dbConn.Open()
                         dbTrans = dbConn.BeginTransaction
+                        Dim tbl_MstGrade_Temp_Saved As DataTable = Me.tbl_MstGrade_Temp.Copy()
 
                         Try
 
@@ -1221,6 +1227,8 @@ Partial Public Class uiMstGrade
                             ValidateData = True
                         Catch ex As Exception
                             dbTrans.Rollback()
+                            Me.tbl_MstGrade_Temp.Clear()
+                            Me.tbl_MstGrade_Temp.Merge(tbl_MstGrade_Temp_Saved)
                             saveresult = FormSaveResult.SaveError
                             MessageBox.Show("Data Cannot Be Saved" & vbCrLf & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             ValidateData = False
