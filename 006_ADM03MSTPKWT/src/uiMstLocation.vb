@@ -421,6 +421,7 @@ Public Class uiMstLocation
                 Dim bolresult As Boolean
 
                 bolresult = wsDataset.uiMstLocation_Save(ds, objID, UserName)
+                If Not bolresult Then Throw New Exception("Cannot Save Data")
 
                 If Not (tblMstLocation_TempChanges Is Nothing) Then
                     Me.tbl_MstLocation_Temp.Clear()
@@ -433,7 +434,7 @@ Public Class uiMstLocation
                     Me.BindingContext(Me.tbl_MstLocation).Position = Me.BindingContext(Me.tbl_MstLocation).Count
                 ElseIf tbl_MstLocation_TempState = DataRowState.Modified Then
                     Dim SelectedCel As Integer
-                    SelectedCel = Me.BindingContext(Me.tbl_MstLocation).Position
+                    SelectedCel = Me.tbl_MstLocation.Rows.IndexOf(CType(Me.BindingContext(Me.tbl_MstLocation).Current, DataRowView).Row)
                     Me.tbl_MstLocation.Rows.RemoveAt(SelectedCel)
                     Me.tbl_MstLocation.Merge(tbl_MstLocation_Temp)
                     Me.BindingContext(Me.tbl_MstLocation).Position = Me.BindingContext(Me.tbl_MstLocation).Count
@@ -563,6 +564,7 @@ Public Class uiMstLocation
 
     Private Function uiMstLocation_DeleteRow(ByVal rowIndex As Integer) As Boolean
         Dim currLocationId As String = Me.DgvMstLocation.Rows(rowIndex).Cells("Location_id").Value
+        Dim currRow As DataRow = CType(Me.DgvMstLocation.Rows(rowIndex).DataBoundItem, DataRowView).Row
         Dim selectedRowIndex As Integer
 
         Try
@@ -573,18 +575,18 @@ Public Class uiMstLocation
                 If rowIndex = 0 Then
                     selectedRowIndex = rowIndex + 1
                     Me.uiMstLocation_OpenRow(selectedRowIndex)
-                    Me.tbl_MstLocation.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstLocation.Rows.Remove(currRow)
                 ElseIf rowIndex = Me.DgvMstLocation.Rows.Count - 1 Then
                     selectedRowIndex = rowIndex - 1
                     Me.uiMstLocation_OpenRow(selectedRowIndex)
-                    Me.tbl_MstLocation.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstLocation.Rows.Remove(currRow)
                 Else
-                    Me.tbl_MstLocation.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstLocation.Rows.Remove(currRow)
                     Me.uiMstLocation_OpenRow(rowIndex)
                 End If
             Else
                 Me.tbl_MstLocation_Temp.Clear()
-                Me.tbl_MstLocation.Rows.RemoveAt(rowIndex)
+                Me.tbl_MstLocation.Rows.Remove(currRow)
 
             End If
 
@@ -1139,7 +1141,7 @@ Public Class uiMstLocation
                 uiMstLocation_Retrieve()
             End If
         Catch Ex As Exception
-
+            MsgBox(Ex.Message)
         Finally
             Me.bnMoveNextItem.Enabled = True
         End Try
