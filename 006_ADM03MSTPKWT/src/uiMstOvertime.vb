@@ -148,7 +148,7 @@ Public Class uiMstOvertime
         ' Menampilkan Cursor
         Me.Cursor = Cursors.Arrow
 
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowAdd_Click()
     End Function
 
     Public Overrides Function btnRowDel_Click() As Boolean
@@ -160,7 +160,7 @@ Public Class uiMstOvertime
         ' Menampilkan Cursor
         Me.Cursor = Cursors.Arrow
 
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowDel_Click()
     End Function
 
 
@@ -529,6 +529,7 @@ Public Class uiMstOvertime
                 End If
 
                 ret = wsDataset.uiMstOvertime_Save(ds, overtime_id, UserName)
+                If Not ret Then Throw New Exception("Cannot Save Data")
 
                 '
                 ' for Master
@@ -557,7 +558,7 @@ Public Class uiMstOvertime
                 result = FormSaveResult.SaveSuccess
                 MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                If DgvMstOvertimedetail.Rows.Count > 0 Then
+                If DgvMstOvertimedetail.Rows.Count > 0 Or Not tbl_MstOvertimedetail_Changes Is Nothing Then
                     uiMstOvertime_OpenRowDetil(overtime_id, MydbConn)
                 End If
 
