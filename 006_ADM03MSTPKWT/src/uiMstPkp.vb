@@ -488,6 +488,9 @@ Public Class uiMstPkp
                 End If
 
                 retVal = Me.wsDataset.uiMstPKP_Save(dss, key, Me.UserName)
+                If retVal = False Then
+                    Throw New Exception("Cannot Save Master Data")
+                End If
 
                 If Not tbl_MstPkp_Temp_Changes Is Nothing Then
                     tbl_MstPkp_Temp.Clear()
@@ -508,7 +511,7 @@ Public Class uiMstPkp
                         ' Remove-then-merge puts the saved copy at the end of the list, not in its
                         ' old place.
                         Dim rowIndex As Integer = Me.BindingContext(tbl_MstPkp).Position
-                        tbl_MstPkp.Rows.RemoveAt(rowIndex)
+                        tbl_MstPkp.Rows.Remove(tbl_MstPkp.DefaultView(rowIndex).Row)
                         tbl_MstPkp.Merge(tbl_MstPkp_Temp)
                         Me.BindingContext(tbl_MstPkp).Position = Me.BindingContext(tbl_MstPkp).Count
                     End If
@@ -658,13 +661,13 @@ Public Class uiMstPkp
                 If rowIndex = 0 Then 'delete first row
                     newRowIndex = rowIndex + 1
                     Me.uiMstPkp_OpenRow(newRowIndex)
-                    Me.tbl_MstPkp.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstPkp.Rows.Remove(Me.tbl_MstPkp.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = Me.DgvMstPkp.Rows.Count - 1 Then 'delete last row
                     newRowIndex = rowIndex - 1
                     Me.uiMstPkp_OpenRow(newRowIndex)
-                    Me.tbl_MstPkp.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstPkp.Rows.Remove(Me.tbl_MstPkp.DefaultView(rowIndex).Row)
                 Else        'delete row after first and before last
-                    Me.tbl_MstPkp.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstPkp.Rows.Remove(Me.tbl_MstPkp.DefaultView(rowIndex).Row)
                     Me.uiMstPkp_OpenRow(rowIndex)
                 End If
             Else
@@ -932,7 +935,7 @@ Public Class uiMstPkp
                             Else
                                 If MasterDataState = DataRowState.Modified Then     'ns for edit record
                                     Dim rowIndex As Integer = Me.BindingContext(tbl_MstPkp).Position
-                                    tbl_MstPkp.Rows.RemoveAt(rowIndex)
+                                    tbl_MstPkp.Rows.Remove(tbl_MstPkp.DefaultView(rowIndex).Row)
                                     tbl_MstPkp.Merge(tbl_MstPkp_Temp)
                                     Me.BindingContext(tbl_MstPkp).Position = Me.BindingContext(tbl_MstPkp).Count
                                 End If
