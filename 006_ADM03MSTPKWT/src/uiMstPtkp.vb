@@ -385,6 +385,9 @@ Public Class uiMstPtkp
                 End If
 
                 bolRes = wsDataset.uiMstPTKP_Save(dataset_temp, CType(ID, String), UserName)
+                If bolRes = False Then
+                    Throw New Exception("Cannot Save Master Data")
+                End If
 
                 If tbl_MstPtkp_Temp_Changes IsNot Nothing Then
                     tbl_MstPtkp_Temp.Clear()
