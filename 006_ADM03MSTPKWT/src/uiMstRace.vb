@@ -381,6 +381,7 @@ Public Class uiMstRace
 
                 'Save to server
                 FlagChanges = wsDataset.uiMstRace_Save(DsData, pkid, UserName)
+                If Not FlagChanges Then Throw New Exception("Cannot Save Data")
 
                 If Not tbl_temp Is Nothing Then
                     tbl_MstRace_Temp.Clear()
@@ -985,6 +986,7 @@ Public Class uiMstRace
             Call uiMstRace_Retrieve()
             Exit Sub
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             bnMoveNextItem.Enabled = True
         End Try
@@ -1001,6 +1003,7 @@ Public Class uiMstRace
 
             Exit Sub
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             bnMovePreviousItem.Enabled = True
         End Try
@@ -1013,6 +1016,7 @@ Public Class uiMstRace
             Call uiMstRace_Retrieve()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             bnMoveLastItem.Enabled = True
         End Try
@@ -1025,6 +1029,7 @@ Public Class uiMstRace
             bnpage.Text = 1
             Call uiMstRace_Retrieve()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             bnMoveFirstItem.Enabled = True
         End Try
