@@ -386,6 +386,9 @@ Public Class uiMstSalaryperiod
                 End If
 
                 Issaved = wsDataset.uiMstSalaryPeriod_Save(dsChanges, salaryperiod_id, UserName)
+                If Issaved = False Then
+                    Throw New Exception("Cannot Save Data")
+                End If
                 If Not MasterData_Changes Is Nothing Then
                     tbl_MstSalaryperiod_Temp.Clear()
                     tbl_MstSalaryperiod_Temp.Merge(dsChanges.Tables("tbl_salaryperiod_Temp"))
