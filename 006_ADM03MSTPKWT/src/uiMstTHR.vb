@@ -450,6 +450,7 @@ Partial Public Class uiMstThr
                     dsChanges.Tables(dsChanges.Tables.Count - 1).TableName = "tbl_THR_Temp"
                 End If
                 blnSaveMasterResult = wsDataset.uiMstTHR_Save(dsChanges, CStr(thr_id), UserName)
+                If Not blnSaveMasterResult Then Throw New Exception("Cannot Save Master Data")
 
                 If Not (tbl_MstThr_temp_Changes Is Nothing) Then
                     tbl_MstThr_Temp.Clear()
