@@ -298,7 +298,7 @@ Public Class uiMstTraining
                     tmpDataSet.Tables.Add(tbl_MstTrainingtype_Temp_Changes)
                     tmpDataSet.Tables(tmpDataSet.Tables.Count - 1).TableName = "tbl_TrainingType_Temp"
                 End If
-                wsDataset.uiMstTrainingType_Save(tmpDataSet, trainingtype_id, UserName)
+                If Not wsDataset.uiMstTrainingType_Save(tmpDataSet, trainingtype_id, UserName) Then Throw New Exception("Cannot Save Data")
                 If Not tbl_MstTrainingtype_Temp_Changes Is Nothing Then
                     tbl_MstTrainingtype_Temp.Clear()
                     tbl_MstTrainingtype_Temp.Merge(tmpDataSet.Tables("tbl_TrainingType_Temp"))
@@ -310,7 +310,7 @@ Public Class uiMstTraining
                     tbl_MstTrainingtype.Merge(tbl_MstTrainingtype_Temp)
                     BindingContext.Item(tbl_MstTrainingtype).Position = BindingContext.Item(tbl_MstTrainingtype).Count
                 ElseIf MasterDataState = DataRowState.Modified Then
-                    Dim rowIndex As Integer = BindingContext.Item(tbl_MstTrainingtype).Position
+                    Dim rowIndex As Integer = tbl_MstTrainingtype.Rows.IndexOf(CType(BindingContext.Item(tbl_MstTrainingtype).Current, DataRowView).Row)
                     tbl_MstTrainingtype.Rows.RemoveAt(rowIndex)
                     tbl_MstTrainingtype.Merge(tbl_MstTrainingtype_Temp)
                     BindingContext.Item(tbl_MstTrainingtype).Position = BindingContext.Item(tbl_MstTrainingtype).Count
@@ -411,6 +411,7 @@ Public Class uiMstTraining
 
     Private Function uiMstTrainingType_DeleteRow(ByVal rowIndex As Integer) As Boolean
         Dim trainingtype_id As String = CType(DgvMstTraining.Rows(rowIndex).Cells("trainingtype_id").Value, String)
+        Dim delRow As DataRow = CType(DgvMstTraining.Rows(rowIndex).DataBoundItem, DataRowView).Row
 
         Try
 
@@ -420,18 +421,18 @@ Public Class uiMstTraining
                 If rowIndex = 0 Then
                     Dim newRowIndex As Integer = rowIndex + 1
                     uiMstTrainingType_OpenRow(newRowIndex)
-                    tbl_MstTrainingtype.Rows.RemoveAt(rowIndex)
+                    tbl_MstTrainingtype.Rows.Remove(delRow)
                 ElseIf rowIndex = DgvMstTraining.Rows.Count - 1 Then
                     Dim newRowIndex As Integer = rowIndex - 1
                     uiMstTrainingType_OpenRow(newRowIndex)
-                    tbl_MstTrainingtype.Rows.RemoveAt(rowIndex)
+                    tbl_MstTrainingtype.Rows.Remove(delRow)
                 Else
-                    tbl_MstTrainingtype.Rows.RemoveAt(rowIndex)
+                    tbl_MstTrainingtype.Rows.Remove(delRow)
                     uiMstTrainingType_OpenRow(rowIndex)
                 End If
             Else
                 tbl_MstTrainingtype_Temp.Clear()
-                tbl_MstTrainingtype.Rows.RemoveAt(rowIndex)
+                tbl_MstTrainingtype.Rows.Remove(delRow)
             End If
 
         Catch oleExc As OleDbException
@@ -606,7 +607,7 @@ Public Class uiMstTraining
         Dim trainingtype_id As New Object
 
         Me.BindingContext.Item(tbl_MstTrainingtype_Temp).EndCurrentEdit()
-        If GetDataTableSize(tbl_MstTrainingtype_Temp) = tbl_MstTrainingtype_Temp_Size Then
+        If GetDataTableSize(tbl_MstTrainingtype_Temp) = tbl_MstTrainingtype_Temp_Size AndAlso tbl_MstTrainingtype_Temp.GetChanges(DataRowState.Modified) Is Nothing Then
             IsChanged = False
             Return True
         Else
