@@ -386,6 +386,7 @@ Partial Public Class uiMstUmr
                     ds.Tables(ds.Tables.Count - 1).TableName = "tbl_UMR_Temp"
                 End If
                 MasterDataSave = wsDataset.uiMstUMR_Save(ds, ID, UserName)
+                If Not MasterDataSave Then Throw New Exception("Cannot Save Data")
 
                 If ss Is Nothing = False Then
                     tbl_MstUmr_Temp.Clear()
@@ -399,7 +400,7 @@ Partial Public Class uiMstUmr
                     Me.BindingContext(tbl_MstUmr).Position = Me.BindingContext(tbl_MstUmr).Count
                 ElseIf tbl_MstUmr_Temp_MasterRowstate = DataRowState.Modified Then
                     i = Me.BindingContext(tbl_MstUmr).Position
-                    tbl_MstUmr.Rows.RemoveAt(i)
+                    tbl_MstUmr.Rows.Remove(CType(Me.BindingContext(tbl_MstUmr).Current, DataRowView).Row)
                     tbl_MstUmr.Merge(tbl_MstUmr_Temp)
                     Me.BindingContext(tbl_MstUmr).Position = Me.BindingContext(tbl_MstUmr).Count
                 End If
@@ -498,24 +499,25 @@ Partial Public Class uiMstUmr
     Private Function uiMstUmr_DeleteRow(ByVal rowIndex As Integer) As Boolean
         Dim mr As Integer
         Dim i As String = DgvMstUmr.Rows(rowIndex).Cells("UMR_id").Value
+        Dim drv As DataRowView = CType(DgvMstUmr.Rows(rowIndex).DataBoundItem, DataRowView)
         Try
             wsDataset.uiMstUMR_DeleteRow(i)
             If DgvMstUmr.Rows.Count > 1 Then
                 If rowIndex = 0 Then
                     mr = rowIndex + 1
                     uiMstUmr_OpenRow(mr)
-                    tbl_MstUmr.Rows.RemoveAt(rowIndex)
+                    tbl_MstUmr.Rows.Remove(drv.Row)
                 ElseIf rowIndex = DgvMstUmr.Rows.Count - 1 Then
                     mr = rowIndex - 1
                     uiMstUmr_OpenRow(mr)
-                    tbl_MstUmr.Rows.RemoveAt(rowIndex)
+                    tbl_MstUmr.Rows.Remove(drv.Row)
                 Else
-                    tbl_MstUmr.Rows.RemoveAt(rowIndex)
+                    tbl_MstUmr.Rows.Remove(drv.Row)
                     uiMstUmr_OpenRow(rowIndex)
                 End If
             Else
                 tbl_MstUmr_Temp.Clear()
-                tbl_MstUmr.Rows.RemoveAt(rowIndex)
+                tbl_MstUmr.Rows.Remove(drv.Row)
             End If
         Catch oleDbExec As OleDbException
             MessageBox.Show(oleDbExec.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -735,7 +737,7 @@ Partial Public Class uiMstUmr
                                 Me.BindingContext(tbl_MstUmr).Position = Me.BindingContext(tbl_MstUmr).Count
                             ElseIf tbl_MstUmr_Temp_MasterRowstate = DataRowState.Modified Then
                                 i = Me.BindingContext(tbl_MstUmr).Position
-                                tbl_MstUmr.Rows.RemoveAt(i)
+                                tbl_MstUmr.Rows.Remove(CType(Me.BindingContext(tbl_MstUmr).Current, DataRowView).Row)
                                 tbl_MstUmr.Merge(tbl_MstUmr_Temp)
                                 Me.BindingContext(tbl_MstUmr).Position = Me.BindingContext(tbl_MstUmr).Count
                             End If
