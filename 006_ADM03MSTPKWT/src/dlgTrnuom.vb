@@ -65,8 +65,8 @@ Public Class dlgTrnuom
         tblMstUnit.Columns("unit_city").DefaultValue = ""
         tblMstUnit.Columns("unit_ext").DefaultValue = ""
         tblMstUnit.Columns("unit_createby").DefaultValue = ""
-        ' Now() is evaluated once, when the table is created, so every row added later gets that
-        ' same time; a dialog opened at 09:00 stamps a row added at 09:30 with 09:00.
+        ' Now() is evaluated once, when the table is created; the dialog refreshes these defaults
+        ' before each row it adds.
         tblMstUnit.Columns("unit_createdate").DefaultValue = Now()
         tblMstUnit.Columns("unit_modifyby").DefaultValue = ""
         tblMstUnit.Columns("unit_modifydate").DefaultValue = Now()
@@ -241,6 +241,8 @@ Public Class dlgTrnuom
 
     Private Sub tbtnRowAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbtnRowAdd.Click
         ' A row added with no values takes the column defaults and appears through the binding.
+        tbl_MstUnit.Columns("unit_createdate").DefaultValue = Now()
+        tbl_MstUnit.Columns("unit_modifydate").DefaultValue = Now()
         tbl_MstUnit.Rows.Add()
     End Sub
 
@@ -296,11 +298,11 @@ Public Class dlgTrnuom
 
                 idMstUnitheader = mitem
                 If Not tblMstUnit Is Nothing Then
-                    For i = 0 To tbl_MstUnit.Rows.Count - 1
-                        If tbl_MstUnit.Rows(i).RowState = DataRowState.Added Then
+                    For i = 0 To tblMstUnit.Rows.Count - 1
+                        If tblMstUnit.Rows(i).RowState = DataRowState.Added Then
                             ' New rows take the id passed to dlgSetDataitemid as their
                             ' department_id.
-                            tbl_MstUnit.Rows(i)("department_id") = idMstUnitheader
+                            tblMstUnit.Rows(i)("department_id") = idMstUnitheader
                         End If
                     Next
 
