@@ -342,6 +342,7 @@ Public Class uiMstComponent
                     ds.Tables(ds.Tables.Count - 1).TableName = "tbl_MstComponent_Temp"
                 End If
                 saveresult = wsDataset.uiMstComponent_Save(ds, primary_key, UserName)
+                If Not saveresult Then Throw New Exception("Cannot Save Master Data")
 
                 If Not tbl_MstComponent_Temp_Changes Is Nothing Then
                     ' The table is cleared, refilled from the dataset and accepted, so it comes
@@ -445,6 +446,7 @@ Public Class uiMstComponent
         Try
             ' The server delete runs first. If it throws, nothing is removed from the local list.
             wsDataset.uiMstComponent_DeleteRow(mcomponent_id)
+            Dim delRow As DataRow = CType(DgvMstComponent.Rows(rowIndex).DataBoundItem, DataRowView).Row
 
             ' The code picks a neighbour to open after the removal. Row 0 opens the next row, and
             ' the last row opens the previous one. A middle row is removed first, so the same
@@ -453,13 +455,13 @@ Public Class uiMstComponent
                 If rowIndex = 0 Then
                     Dim iRow As Integer = rowIndex + 1
                     uiMstComponent_OpenRow(iRow)
-                    tbl_MstComponent.Rows.RemoveAt(rowIndex)
+                    tbl_MstComponent.Rows.Remove(delRow)
                 ElseIf rowIndex = DgvMstComponent.Rows.Count - 1 Then
                     Dim iRow As Integer = rowIndex - 1
                     uiMstComponent_OpenRow(iRow)
-                    tbl_MstComponent.Rows.RemoveAt(rowIndex)
+                    tbl_MstComponent.Rows.Remove(delRow)
                 Else
-                    tbl_MstComponent.Rows.RemoveAt(rowIndex)
+                    tbl_MstComponent.Rows.Remove(delRow)
                     uiMstComponent_OpenRow(rowIndex)
                 End If
             Else
@@ -665,9 +667,9 @@ Public Class uiMstComponent
                             ' transaction, unlike uiMstComponent_Save, which goes through the web
                             ' service. Any exception rolls back, returns False so the move is
                             ' blocked, and the Finally closes the connection.
-                            sqlConn.Open()
-                            sqlTrans = sqlConn.BeginTransaction()
                             Try
+                                sqlConn.Open()
+                                sqlTrans = sqlConn.BeginTransaction()
                                 ' The row state and key must be read before AcceptChanges, because
                                 ' that call resets the row to Unchanged. Otherwise the Added or
                                 ' Modified branch below could never be chosen.
@@ -698,7 +700,7 @@ Public Class uiMstComponent
                                 If True Then MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 CONFIRM_CONFIRMCHANGESAVEDATA = True
                             Catch ex As Exception
-                                sqlTrans.Rollback()
+                                If Not sqlTrans Is Nothing Then sqlTrans.Rollback()
                                 resultSave = FormSaveResult.SaveError
                                 MessageBox.Show("Data Cannot Be Saved" & vbCrLf & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 CONFIRM_CONFIRMCHANGESAVEDATA = False
@@ -882,7 +884,7 @@ Public Class uiMstComponent
         Catch ex As Exception
 
         Finally
-            bnMoveNextItem.Enabled = True
+            If bnpage.Text <> bntotalPages.Text Then bnMoveNextItem.Enabled = True
         End Try
     End Sub
     Private Sub bnMovePreviousItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMovePreviousItem.Click
@@ -894,7 +896,7 @@ Public Class uiMstComponent
             End If
         Catch ex As Exception
         Finally
-            bnMovePreviousItem.Enabled = True
+            If bnpage.Text <> "1" Then bnMovePreviousItem.Enabled = True
         End Try
     End Sub
     Private Sub bnMoveLastItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMoveLastItem.Click
@@ -905,7 +907,7 @@ Public Class uiMstComponent
             uiMstComponent_Retrieve()
         Catch ex As Exception
         Finally
-            bnMoveLastItem.Enabled = True
+            If bnpage.Text <> bntotalPages.Text Then bnMoveLastItem.Enabled = True
         End Try
     End Sub
     Private Sub bnMoveFirstItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMoveFirstItem.Click
@@ -915,7 +917,7 @@ Public Class uiMstComponent
             uiMstComponent_Retrieve()
         Catch ex As Exception
         Finally
-            bnMoveFirstItem.Enabled = True
+            If bnpage.Text <> "1" Then bnMoveFirstItem.Enabled = True
         End Try
     End Sub
     Private Sub bnRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnRefresh.Click
