@@ -425,7 +425,7 @@ Public Class uiMstGroupSchema
                 End If
                 'refresh open row detail (a new header has its id from the save now)
                 GroupSchema_id = tbl_MstGroupSchema_Temp.Rows(0)("GroupSchema_id")
-                If DgvMstGroupSchemadetail.Rows.Count > 0 Then
+                If DgvMstGroupSchemadetail.Rows.Count > 0 Or Not tbl_MstGroupSchemadetail_Changes Is Nothing Then
                     uiMstGroupSchema_OpenRowDetil(GroupSchema_id, dbConn)
                 End If
 
