@@ -127,7 +127,7 @@ Partial Public Class uiMstTraining
     Public Overrides Function btnRowAdd_Click() As Boolean
         Cursor = Cursors.WaitCursor
         Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowAdd_Click()
     End Function
     Public Overrides Function btnRowDel_Click() As Boolean
         Cursor = Cursors.WaitCursor
@@ -403,6 +403,7 @@ Partial Public Class uiMstTraining
                 End If
                 isSuccess = wsDataset.uiMstTrainingType_Save(dSet, contentid, _
                                                         UserName)
+                If Not isSuccess Then Throw New Exception("Cannot Save Master Data")
 
                 If Not objMasterChanged Is Nothing Then
                     tbl_MstTrainingtype_Temp.Clear()
@@ -524,6 +525,7 @@ Partial Public Class uiMstTraining
     Private Function uiMstTrainingType_DeleteRow(ByVal rowIndex As Int32) As Boolean
 
         Dim trainingtype_id As String = DgvMstTraining.Rows(rowIndex).Cells("trainingtype_id").Value
+        Dim delRow As DataRow = CType(DgvMstTraining.Rows(rowIndex).DataBoundItem, DataRowView).Row
         Dim aa As Int32
         Try
             wsDataset.uiMstTrainingType_DeleteRow(trainingtype_id)
@@ -532,19 +534,19 @@ Partial Public Class uiMstTraining
                 If rowIndex = 0 Then
                     aa = rowIndex + 1
                     uiMstTrainingType_OpenRow(aa)
-                    tbl_MstTrainingtype.Rows.RemoveAt(rowIndex)
+                    tbl_MstTrainingtype.Rows.Remove(delRow)
                 ElseIf rowIndex = DgvMstTraining.Rows.Count - 1 Then
                     aa = rowIndex - 1
                     uiMstTrainingType_OpenRow(aa)
-                    tbl_MstTrainingtype.Rows.RemoveAt(rowIndex)
+                    tbl_MstTrainingtype.Rows.Remove(delRow)
                 Else
-                    tbl_MstTrainingtype.Rows.RemoveAt(rowIndex)
+                    tbl_MstTrainingtype.Rows.Remove(delRow)
                     uiMstTrainingType_OpenRow(rowIndex)
                 End If
             Else
                 'Data member only 1
                 tbl_MstTrainingtype_Temp.Clear()
-                tbl_MstTrainingtype.Rows.RemoveAt(rowIndex)
+                tbl_MstTrainingtype.Rows.Remove(delRow)
             End If
         Catch errOleDb As OleDbException
             MessageBox.Show(errOleDb.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
