@@ -646,6 +646,9 @@ New_Exit:
             tbl_MstBranch_Temp = dsInfo.Tables("datatable")
             BindingStart()
         Catch ex As Exception
+            BindingStop()
+            tbl_MstBranch_Temp = tbl_MstBranch_Temp_Restore
+            BindingStart()
             Throw New Exception("MstBranch: uiMstBranch_OpenRowMaster()" + vbCrLf + ex.Message)
         Finally
 
@@ -896,7 +899,7 @@ New_Exit:
                             Dim bSave As Boolean = wsDataset.uiMstBranch_Save(xField_PK_Value, DataSet, UserName)
                             If bSave = False Then Throw New Exception("Cannot Save Data")
                             'terima balikan row dari dataset hasil simpan - acceptchanges
-                            If tbl_MstBranch_Temp IsNot Nothing Then
+                            If tbl_MstBranch_Temp IsNot Nothing AndAlso tbl_MstBranch_Changes IsNot Nothing Then
                                 tbl_MstBranch_Temp.Clear()
                                 tbl_MstBranch_Temp.Merge(DataSet.Tables("tbl_MstBranch_Temp"))
                                 tbl_MstBranch_Temp.AcceptChanges()
