@@ -253,7 +253,6 @@ Public Class uiMstRegion
         CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "branch_name", "Branch", "branch_name", 100), _
         CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "regionbranch_codes", "Codes", "regionbranch_codes", 100), _
         CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "regionbranch_codesal", "Codesal", "regionbranch_codesal", 100), _
-        CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "regionbranch_codeh", "Codesal", "regionbranch_codeh", 100), _
         CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "regionbranch_codeh", "Codeh", "regionbranch_codeh", 100), _
         CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "regionbranch_codel", "Codel", "regionbranch_codel", 100), _
         CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "regionbranch_pic", "Pic", "regionbranch_pic", 100), _
@@ -393,6 +392,7 @@ Public Class uiMstRegion
             ' does not count as changed in ConfirmSaveBeforeMove.
             Me.tbl_MstRegion_Temp_Size = clsUtil.GetDataTableSize(Me.tbl_MstRegion_Temp)
             Me.tbl_MstRegionprop_Size = clsUtil.GetDataTableSize(Me.tbl_MstRegionprop)
+            Me.uiMstRegion_OpenRowRegionBranch("", New OleDb.OleDbConnection(Me.DSN), "")
         Catch ex As Exception
             MessageBox.Show(ex.Source)
         End Try
@@ -464,7 +464,7 @@ Public Class uiMstRegion
             dbConn.Open()
             dbTrans = dbConn.BeginTransaction
             Try
-                ' Captured before the master save, whose AcceptChanges resets the row to
+                ' Captured before the saves, since AcceptChanges after commit resets the row to
                 ' Unchanged. The list update after commit depends on this value.
                 MasterDataState = Me.tbl_MstRegion_Temp.Rows(0).RowState
 
@@ -473,7 +473,6 @@ Public Class uiMstRegion
                 objStatus = Me.tbl_MstRegion_Temp.Rows(0).Item("region_id")
                 If Not tbl_MstRegion_Temp_Changes Is Nothing Then
                     ReturnStatus = Me.uiMstRegion_SaveMaster(dbConn, dbTrans, objStatus, tbl_MstRegion_Temp_Changes, MasterDataState)
-                    Me.tbl_MstRegion_Temp.AcceptChanges()
                 End If
                 If Not tbl_MstRegionprop_Changes Is Nothing Then
                     ' Only Added rows take the new id; loaded rows already carry it.
@@ -483,7 +482,6 @@ Public Class uiMstRegion
                         End If
                     Next
                     ReturnStatus = Me.uiMstRegion_SaveDetil(dbConn, dbTrans, objStatus, tbl_MstRegionprop_Changes, MasterDataState)
-                    Me.tbl_MstRegionprop.AcceptChanges()
                 End If
 
                 If Not tbl_MstRegionbranch_Changes Is Nothing Then
@@ -493,12 +491,14 @@ Public Class uiMstRegion
                         End If
                     Next
                     ReturnStatus = Me.uiMstRegion_SaveRegionBranch(dbConn, dbTrans, objStatus, tbl_MstRegionbranch_Changes, MasterDataState)
-                    Me.tbl_MstRegionbranch.AcceptChanges()
                 End If
 
                 ' Commit comes after all three saves, and any exception before it rolls back the
                 ' whole set.
                 dbTrans.Commit()
+                Me.tbl_MstRegion_Temp.AcceptChanges()
+                Me.tbl_MstRegionprop.AcceptChanges()
+                Me.tbl_MstRegionbranch.AcceptChanges()
                 If MasterDataState = DataRowState.Added Then
                     ' A new record is merged into the list and the list moves to its end. A
                     ' Position of Count is clamped by the currency manager to the last row.
@@ -590,6 +590,8 @@ Public Class uiMstRegion
         Dim dbDataAdapterMRegion As New OleDb.OleDbDataAdapter()
         dbDataAdapterMRegion.UpdateCommand = dbCmdUpdate
         dbDataAdapterMRegion.InsertCommand = dbCmdInsert
+        ' Saved rows keep their state; the caller accepts them once the transaction commits.
+        dbDataAdapterMRegion.AcceptChangesDuringUpdate = False
         Try
             dbDataAdapterMRegion.Update(objTbl)
             ' Read back after Update because the commands keep the default UpdatedRowSource.
@@ -1145,7 +1147,6 @@ Public Class uiMstRegion
                                 If ReturnStatus = False Then
                                     Throw New System.Exception("Cannot Save Master Data")
                                 End If
-                                Me.tbl_MstRegion_Temp.AcceptChanges()
                             End If
                             If Not tbl_MstRegionprop_Changes Is Nothing Then
                                 For j = 0 To Me.tbl_MstRegionprop.Rows.Count - 1
@@ -1157,7 +1158,6 @@ Public Class uiMstRegion
                                 If ReturnStatus = False Then
                                     Throw New System.Exception("Cannot Save Detil Data")
                                 End If
-                                Me.tbl_MstRegionprop.AcceptChanges()
                             End If
 
                             If Not tbl_MstRegionbranch_Changes Is Nothing Then
@@ -1170,11 +1170,13 @@ Public Class uiMstRegion
                                 If ReturnStatus = False Then
                                     Throw New System.Exception("Cannot Save Detil Data")
                                 End If
-                                Me.tbl_MstRegionbranch.AcceptChanges()
                             End If
 
 
                             dbTrans.Commit()
+                            Me.tbl_MstRegion_Temp.AcceptChanges()
+                            Me.tbl_MstRegionprop.AcceptChanges()
+                            Me.tbl_MstRegionbranch.AcceptChanges()
                             If MasterDataState = DataRowState.Added Then
                                 Me.tbl_MstRegion.Merge(Me.tbl_MstRegion_Temp)
                                 Me.BindingContext(Me.tbl_MstRegion).Position = Me.BindingContext(Me.tbl_MstRegion).Count

@@ -232,6 +232,7 @@ Public Module OleDb
         Public Property InsertCommand As OleDbCommand
         Public Property UpdateCommand As OleDbCommand
         Public Property DeleteCommand As OleDbCommand
+        Public Property AcceptChangesDuringUpdate As Boolean = True
 
         Public Sub New(Optional selectCommand As OleDbCommand = Nothing)
             Me.SelectCommand = selectCommand
@@ -258,7 +259,8 @@ Public Module OleDb
         End Function
 
         ' Each Added, Modified or Deleted row, in table order, goes to InsertCommand, UpdateCommand
-        ' or DeleteCommand (a missing one throws), and is accepted once done. The first row that an
+        ' or DeleteCommand (a missing one throws), and is accepted once done (unless
+        ' AcceptChangesDuringUpdate is False). The first row that an
         ' insert or update returns is copied into the row's columns of the same names, as the
         ' framework's default UpdatedRowSource Both does (the framework's DbDataAdapter can't take
         ' this part over: it fails on the void column of a function that returns nothing).
@@ -281,7 +283,7 @@ Public Module OleDb
                         If closed Then command.Connection.Close()
                     End Try
                 End Using
-                row.AcceptChanges()
+                If AcceptChangesDuringUpdate Then row.AcceptChanges()
             Next
             Return rows.Length
         End Function
