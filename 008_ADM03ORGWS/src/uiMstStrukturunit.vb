@@ -66,6 +66,8 @@ Public Class uiMstStrukturunit
     Dim tbl_MstUser As New DataTable
     Public WithEvents fLoadingIndicator As New frmLoading
     Dim tbl_MstUserGridD As New DataTable
+    Dim fntGridRegular As New Font("Microsoft Sans Serif", 8, FontStyle.Regular)
+    Dim fntGridBold As New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
     Friend wsDataset As New WSServices.wsADMORG
     Friend proxyObject As Net.WebProxy
 
@@ -584,8 +586,10 @@ Public Class uiMstStrukturunit
 
     Private Function uiMstStrukturunit_DeleteRow(ByVal rowIndex As Integer) As Boolean
         Dim id As String = CType(DgvMstStrukturunit.Rows(rowIndex).Cells("strukturunit_id").Value, String)
-        wsDataset.uiMstStrukturunit_DeleteRow(id)
         Try
+            If Not wsDataset.uiMstStrukturunit_DeleteRow(id) Then
+                Throw New Exception("Cannot Delete Data")
+            End If
             ' Grid row indexes are used as table row indexes, which holds only while the list is
             ' neither sorted nor filtered. The neighbour to show is picked by where the deleted
             ' row sits.
@@ -1171,12 +1175,12 @@ Public Class uiMstStrukturunit
         Dim rowIdx As Integer = e.RowIndex
         Dim colIdx As Integer = e.ColumnIndex
         Dim colNme As String = objDgv.Columns.Item(colIdx).Name
-        Dim objFont As New Font("Microsoft Sans Serif", 8, FontStyle.Regular)
+        Dim objFont As Font = fntGridRegular
 
         ' This reads the group flag for every cell of every row. The bold font it picks is applied
         ' only to the name and ID cells below.
         Dim isGroup As Boolean = objDgv.Item("strukturunit_isgroup", rowIdx).Value
-        If isGroup Then objFont = New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
+        If isGroup Then objFont = fntGridBold
 
         If colNme = "strukturunit_name" Then 'penamaan kolom program misalnya
             Dim cellStyle As DataGridViewCell = objDgv.Item("strukturunit_name", rowIdx)
