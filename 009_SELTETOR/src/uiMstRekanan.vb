@@ -766,9 +766,9 @@ Public Class uiMstRekanan
                             tbl_MstRekanancontact.Rows(i).Item("rekanan_id") = l_MstRekananId
                         End If
                     Next
+                    ChangesTblMstRekanancontact = tbl_MstRekanancontact.GetChanges()
                     tmp_DsMstRekanan.Tables.Add(ChangesTblMstRekanancontact)
                     tmp_DsMstRekanan.Tables(tmp_DsMstRekanan.Tables.Count - 1).TableName = "tbl_MstRekanancontact"
-                    tbl_MstRekanancontact.AcceptChanges()
 
                 End If
 
@@ -778,9 +778,9 @@ Public Class uiMstRekanan
                             tbl_MstRekananbank.Rows(i).Item("rekanan_id") = l_MstRekananId
                         End If
                     Next
+                    ChangesTblMstRekananbank = tbl_MstRekananbank.GetChanges()
                     tmp_DsMstRekanan.Tables.Add(ChangesTblMstRekananbank)
                     tmp_DsMstRekanan.Tables(tmp_DsMstRekanan.Tables.Count - 1).TableName = "tbl_MstRekananbank"
-                    tbl_MstRekananbank.AcceptChanges()
                 End If
 
                 bolSaved = wsDataset.uiMstRekanan_Save(l_MstRekananId, tmp_DsMstRekanan)
@@ -788,6 +788,8 @@ Public Class uiMstRekanan
                 If bolSaved = False Then
                     Throw New Exception("Cannot Save Data")
                 End If
+                If Not ChangesTblMstRekanancontact Is Nothing Then tbl_MstRekanancontact.AcceptChanges()
+                If Not ChangesTblMstRekananbank Is Nothing Then tbl_MstRekananbank.AcceptChanges()
 
 
                 If Not (ChangesTblMstRekanan Is Nothing) Then
@@ -861,18 +863,18 @@ Public Class uiMstRekanan
                     If rowIndex = 0 Then
                         tmp_index = rowIndex + 1
                         uiMstRekanan_OpenRow(tmp_index)
-                        Me.tbl_MstRekanan.Rows.RemoveAt(rowIndex)
+                        Me.tbl_MstRekanan.Rows.Remove(Me.tbl_MstRekanan.DefaultView(rowIndex).Row)
                     ElseIf rowIndex = Me.DgvMstRekanan.Rows.Count - 1 Then
                         tmp_index = rowIndex - 1
                         uiMstRekanan_OpenRow(tmp_index)
-                        Me.tbl_MstRekanan.Rows.RemoveAt(rowIndex)
+                        Me.tbl_MstRekanan.Rows.Remove(Me.tbl_MstRekanan.DefaultView(rowIndex).Row)
                     Else
-                        Me.tbl_MstRekanan.Rows.RemoveAt(rowIndex)
+                        Me.tbl_MstRekanan.Rows.Remove(Me.tbl_MstRekanan.DefaultView(rowIndex).Row)
                         uiMstRekanan_OpenRow(rowIndex)
                     End If
                 Else
                     tbl_MstRekanan_Temp.Clear()
-                    Me.tbl_MstRekanan.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstRekanan.Rows.Remove(Me.tbl_MstRekanan.DefaultView(rowIndex).Row)
                 End If
 
             Catch ex As OleDb.OleDbException
@@ -1001,7 +1003,7 @@ Public Class uiMstRekanan
             bolCanContinue = True
         End If
 
-        If bolCanContinue = True Then
+        If bolCanContinue = True AndAlso Me.DgvMstRekanan.Rows.Count > 0 Then
             Me.DgvMstRekanan.CurrentCell = Me.DgvMstRekanan.Item(1, 0)
             uiMstRekanan_RefreshPosition()
         End If
@@ -1025,7 +1027,7 @@ Public Class uiMstRekanan
             bolCanContinue = True
         End If
 
-        If bolCanContinue = True Then
+        If bolCanContinue = True AndAlso Not Me.DgvMstRekanan.CurrentCell Is Nothing Then
             If Me.DgvMstRekanan.CurrentCell.RowIndex > 0 Then
                 Me.DgvMstRekanan.CurrentCell = Me.DgvMstRekanan.Item(1, Me.DgvMstRekanan.CurrentCell.RowIndex - 1)
                 uiMstRekanan_RefreshPosition()
@@ -1052,7 +1054,7 @@ Public Class uiMstRekanan
             bolCanContinue = True
         End If
 
-        If bolCanContinue = True Then
+        If bolCanContinue = True AndAlso Not Me.DgvMstRekanan.CurrentCell Is Nothing Then
             If Me.DgvMstRekanan.CurrentCell.RowIndex < Me.DgvMstRekanan.Rows.Count - 1 Then
                 Me.DgvMstRekanan.CurrentCell = Me.DgvMstRekanan.Item(1, Me.DgvMstRekanan.CurrentCell.RowIndex + 1)
                 uiMstRekanan_RefreshPosition()
@@ -1078,7 +1080,7 @@ Public Class uiMstRekanan
             bolCanContinue = True
         End If
 
-        If bolCanContinue = True Then
+        If bolCanContinue = True AndAlso Me.DgvMstRekanan.Rows.Count > 0 Then
             Me.DgvMstRekanan.CurrentCell = Me.DgvMstRekanan.Item(1, Me.DgvMstRekanan.Rows.Count - 1)
             uiMstRekanan_RefreshPosition()
         End If
@@ -1141,7 +1143,6 @@ Public Class uiMstRekanan
                             If Not ChangesTblMstRekanan Is Nothing Then
                                 tmp_DsMstRekanan.Tables.Add(ChangesTblMstRekanan)
                                 tmp_DsMstRekanan.Tables(tmp_DsMstRekanan.Tables.Count - 1).TableName = "tbl_MstRekanan_Temp"
-                                tbl_MstRekanan_Temp.AcceptChanges()
                             End If
 
                             If Not ChangesTblMstRekanancontact Is Nothing Then
@@ -1150,10 +1151,10 @@ Public Class uiMstRekanan
                                         tbl_MstRekanancontact.Rows(i).Item("rekanan_id") = tmp_MstRekananId
                                     End If
                                 Next
+                                ChangesTblMstRekanancontact = tbl_MstRekanancontact.GetChanges()
 
                                 tmp_DsMstRekanan.Tables.Add(ChangesTblMstRekanancontact)
                                 tmp_DsMstRekanan.Tables(tmp_DsMstRekanan.Tables.Count - 1).TableName = "tbl_MstRekanancontact"
-                                tbl_MstRekanancontact.AcceptChanges()
                             End If
 
                             If Not ChangesTblMstRekananbank Is Nothing Then
@@ -1162,10 +1163,10 @@ Public Class uiMstRekanan
                                         tbl_MstRekananbank.Rows(i).Item("rekanan_id") = tmp_MstRekananId
                                     End If
                                 Next
+                                ChangesTblMstRekananbank = tbl_MstRekananbank.GetChanges()
 
                                 tmp_DsMstRekanan.Tables.Add(ChangesTblMstRekananbank)
                                 tmp_DsMstRekanan.Tables(tmp_DsMstRekanan.Tables.Count - 1).TableName = "tbl_MstRekananbank"
-                                tbl_MstRekananbank.AcceptChanges()
                             End If
 
                             bolSaved = wsDataset.uiMstRekanan_Save(tmp_MstRekananId, tmp_DsMstRekanan)
@@ -1173,6 +1174,9 @@ Public Class uiMstRekanan
                             If bolSaved = False Then
                                 Throw New Exception("Cannot Save Data")
                             End If
+                            If Not ChangesTblMstRekanan Is Nothing Then tbl_MstRekanan_Temp.AcceptChanges()
+                            If Not ChangesTblMstRekanancontact Is Nothing Then tbl_MstRekanancontact.AcceptChanges()
+                            If Not ChangesTblMstRekananbank Is Nothing Then tbl_MstRekananbank.AcceptChanges()
 
                             Dim xcnt As Integer
 
@@ -1184,6 +1188,7 @@ Public Class uiMstRekanan
                                 clsUtil.UpdateDataRow(Me.tbl_MstRekanan, xcnt, Me.tbl_MstRekanan_Temp.Rows(0))
                             End If
 
+                            objTrans.Commit()
                             saveResult = uiBase.FormSaveResult.SaveSuccess
                             If True Then MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             bolResult = True
@@ -1195,6 +1200,7 @@ Public Class uiMstRekanan
                                     "Data Cannot Be Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             bolResult = False
                         End Try
+                        objConn.Close()
 
                         RaiseEvent FormAfterSave(tmp_MstRekananId, saveResult)
 
@@ -1316,7 +1322,7 @@ Public Class uiMstRekanan
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             fLoadingIndicator.Hide()
         End Try

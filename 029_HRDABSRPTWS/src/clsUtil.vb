@@ -427,11 +427,12 @@ Public Class clsUtil
     End Function
 
     ''' <summary>
-    ''' Copies the values of source into row rowIndex of table, column by column for the columns both
-    ''' hold (a list row refreshed from its saved record), and accepts them.
+    ''' Copies the values of source into the row at rowIndex of table's list (its default view, as the
+    ''' bound list shows it, also when sorted), column by column for the columns both hold (a list row
+    ''' refreshed from its saved record), and accepts them.
     ''' </summary>
     Public Shared Function UpdateDataRow(ByVal table As DataTable, ByVal rowIndex As Integer, ByVal source As DataRow) As Boolean
-        Dim target As DataRow = table.Rows(rowIndex)
+        Dim target As DataRow = table.DefaultView(rowIndex).Row
         For Each column As DataColumn In source.Table.Columns
             If table.Columns.Contains(column.ColumnName) Then target(column.ColumnName) = source(column)
         Next
