@@ -258,6 +258,33 @@ Public Class SELTETOR
         screen.Close()
     End Sub
 
+    ''' <summary>With the list sorted by a column header, a saved record replaces its own list row and a deleted one leaves the list.</summary>
+    <Fact>
+    Public Sub SortedListKeepsItsRowsAfterSaveAndDelete()
+        Query("INSERT INTO master_rekanantype VALUES ('T7', 'Zz Dua', ''), ('T8', 'Zz Satu', '') RETURNING 1")
+        Dim screen As Form = Open("uiMstRekanantype")
+        Click(screen, "tbtnLoad")
+        Dim g As DataGridView = Grid(screen, "DgvMstRekanantype")
+        Dim listed = Function() g.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("rekanantype_id").Value).Trim & " " & CStr(r.Cells("rekanantype_name").Value)).OrderBy(Function(t) t).ToList
+        Dim stored = Function() Query("SELECT rekanantype_id, rekanantype_name FROM master_rekanantype").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)).Trim & " " & CStr(r(1))).OrderBy(Function(t) t).ToList
+        g.Sort(g.Columns("rekanantype_name"), System.ComponentModel.ListSortDirection.Descending)
+        OpenRow(screen, "DgvMstRekanantype", 0)
+        Type(screen, "obj_Rekanantype_name", "Zz Tiga")
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim afterSave = {stored(), listed()}
+        Click(screen, "tbtnLoad")
+        g.Sort(g.Columns("rekanantype_name"), System.ComponentModel.ListSortDirection.Descending)
+        OpenRow(screen, "DgvMstRekanantype", 0)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Dim afterDelete = {stored(), listed()}
+        Query("DELETE FROM master_rekanantype WHERE rekanantype_id IN ('T7', 'T8') RETURNING 1")
+        Assert.Equal(afterSave(0), afterSave(1))
+        Assert.Equal(afterDelete(0), afterDelete(1))
+        screen.Close()
+    End Sub
+
     ''' <summary>Boxes entered and left with nothing typed change nothing: a move asks nothing, Save stores nothing.</summary>
     <Fact>
     Public Sub RekananBoxesEnteredAndLeftUnchangedLeaveTheRecordUnchanged()

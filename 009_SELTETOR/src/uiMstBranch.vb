@@ -444,7 +444,7 @@ Public Class uiMstBranch
             tbl_MstBranch.Merge(objTbl)
         ElseIf MasterDataState = DataRowState.Modified Then
             rowIndex = Me.BindingContext(tbl_MstBranch).Position
-            tbl_MstBranch.Rows.RemoveAt(rowIndex)
+            tbl_MstBranch.Rows.Remove(tbl_MstBranch.DefaultView(rowIndex).Row)
             tbl_MstBranch.Merge(objTbl)
         End If
 
@@ -517,20 +517,20 @@ Public Class uiMstBranch
                 If rowIndex = 0 Then
                     Dim newRowIndex As Integer = rowIndex + 1
                     Call uiMstBranc_OpenRow(newRowIndex)
-                    tbl_MstBranch.Rows.RemoveAt(rowIndex)
+                    tbl_MstBranch.Rows.Remove(tbl_MstBranch.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstBranch.Rows.Count - 1 Then
                     Dim newRowIndex As Integer = rowIndex - 1
                     Call uiMstBranc_OpenRow(newRowIndex)
-                    tbl_MstBranch.Rows.RemoveAt(rowIndex)
+                    tbl_MstBranch.Rows.Remove(tbl_MstBranch.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstBranch.Rows.RemoveAt(rowIndex)
+                    tbl_MstBranch.Rows.Remove(tbl_MstBranch.DefaultView(rowIndex).Row)
                     Call uiMstBranc_OpenRow(rowIndex)
                 End If
             Else
                 ' The last remaining row is being deleted, so nothing is left to open and the
                 ' editor table is emptied instead.
                 tbl_MstBranch_Temp.Clear()
-                tbl_MstBranch.Rows.RemoveAt(rowIndex)
+                tbl_MstBranch.Rows.Remove(tbl_MstBranch.DefaultView(rowIndex).Row)
             End If
         Catch ex As OleDbException
             MessageBox.Show(ex.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -609,7 +609,7 @@ Public Class uiMstBranch
             allow = True
         End If
 
-        If allow Then
+        If allow AndAlso DgvMstBranch.Rows.Count > 0 Then
             ' Setting CurrentCell moves the grid's current row, which RefreshPosition reads.
             ' Column 1 is used as the target cell.
             DgvMstBranch.CurrentCell = DgvMstBranch.Item(1, 0)
@@ -634,7 +634,7 @@ Public Class uiMstBranch
             allow = True
         End If
 
-        If allow Then
+        If allow AndAlso Not DgvMstBranch.CurrentCell Is Nothing Then
             ' On the first row nothing moves.
             If DgvMstBranch.CurrentCell.RowIndex > 0 Then
                 DgvMstBranch.CurrentCell = DgvMstBranch.Item(1, DgvMstBranch.CurrentCell.RowIndex - 1)
@@ -660,7 +660,7 @@ Public Class uiMstBranch
             allow = True
         End If
 
-        If allow Then
+        If allow AndAlso Not DgvMstBranch.CurrentCell Is Nothing Then
             ' On the last row nothing moves.
             If DgvMstBranch.CurrentCell.RowIndex < DgvMstBranch.Rows.Count - 1 Then
                 DgvMstBranch.CurrentCell = DgvMstBranch.Item(1, DgvMstBranch.CurrentCell.RowIndex + 1)
@@ -686,7 +686,7 @@ Public Class uiMstBranch
             allow = True
         End If
 
-        If allow Then
+        If allow AndAlso DgvMstBranch.Rows.Count > 0 Then
             DgvMstBranch.CurrentCell = DgvMstBranch.Item(1, DgvMstBranch.Rows.Count - 1)
             Call uiMstBranc_RefreshPosition()
         End If

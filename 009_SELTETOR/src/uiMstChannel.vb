@@ -364,7 +364,7 @@ Public Class uiMstChannel
             tbl_MstChannel.Merge(objTbl)
         ElseIf MasterDataState = DataRowState.Modified Then
             i = Me.BindingContext(tbl_MstChannel).Position
-            tbl_MstChannel.Rows.RemoveAt(i)
+            tbl_MstChannel.Rows.Remove(tbl_MstChannel.DefaultView(i).Row)
             tbl_MstChannel.Merge(objTbl)
         End If
         ' Count is one past the last index, and the currency manager clamps it, so this selects
@@ -434,20 +434,20 @@ Public Class uiMstChannel
                 If rowIndex = 0 Then
                     i = rowIndex + 1
                     uiMstChannel_OpenRow(i)
-                    tbl_MstChannel.Rows.RemoveAt(rowIndex)
+                    tbl_MstChannel.Rows.Remove(tbl_MstChannel.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstChannel.Rows.Count - 1 Then
                     i = rowIndex - 1
                     uiMstChannel_OpenRow(i)
-                    tbl_MstChannel.Rows.RemoveAt(rowIndex)
+                    tbl_MstChannel.Rows.Remove(tbl_MstChannel.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstChannel.Rows.RemoveAt(rowIndex)
+                    tbl_MstChannel.Rows.Remove(tbl_MstChannel.DefaultView(rowIndex).Row)
                     uiMstChannel_OpenRow(rowIndex)
                 End If
             Else
                 ' This was the only row, so the detail table is emptied and no other row is
                 ' opened.
                 tbl_MstChannel_Temp.Clear()
-                tbl_MstChannel.Rows.RemoveAt(rowIndex)
+                tbl_MstChannel.Rows.Remove(tbl_MstChannel.DefaultView(rowIndex).Row)
             End If
 
         Catch ex As OleDbException

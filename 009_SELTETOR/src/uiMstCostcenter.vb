@@ -290,7 +290,7 @@ Public Class uiMstCostcenter
             Me.tbl_MstCostcenter.Merge(objTbl)
         ElseIf MasterDataState = DataRowState.Modified Then
             Dim ix As Integer = Me.BindingContext(Me.tbl_MstCostcenter).Position
-            Me.tbl_MstCostcenter.Rows.RemoveAt(ix)
+            Me.tbl_MstCostcenter.Rows.Remove(Me.tbl_MstCostcenter.DefaultView(ix).Row)
             Me.tbl_MstCostcenter.Merge(objTbl)
         End If
         ' Count is one past the last index, and the currency manager clamps it to the last row.
@@ -345,18 +345,18 @@ Public Class uiMstCostcenter
             If Me.DgvMstCostcenter.Rows.Count > 1 Then
                 If (rowIndex = 0) Then
                     Me.uiMstCostcenter_OpenRow(rowIndex + 1)
-                    Me.tbl_MstCostcenter.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstCostcenter.Rows.Remove(Me.tbl_MstCostcenter.DefaultView(rowIndex).Row)
                 ElseIf (rowIndex = (Me.DgvMstCostcenter.Rows.Count() - 1)) Then
                     Me.uiMstCostcenter_OpenRow(rowIndex - 1)
-                    Me.tbl_MstCostcenter.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstCostcenter.Rows.Remove(Me.tbl_MstCostcenter.DefaultView(rowIndex).Row)
                 Else
-                    Me.tbl_MstCostcenter.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstCostcenter.Rows.Remove(Me.tbl_MstCostcenter.DefaultView(rowIndex).Row)
                     Me.uiMstCostcenter_OpenRow(rowIndex)
                 End If
             Else
                 ' When this was the only row, the Data tab is left empty.
                 Me.tbl_MstCostcenter_Temp.Clear()
-                Me.tbl_MstCostcenter.Rows.RemoveAt(rowIndex)
+                Me.tbl_MstCostcenter.Rows.Remove(Me.tbl_MstCostcenter.DefaultView(rowIndex).Row)
             End If
         Catch oleEx As OleDb.OleDbException
             MessageBox.Show(oleEx.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -430,7 +430,7 @@ Public Class uiMstCostcenter
             Case Else 'LIST TAB
                 MovePerimitted = True
         End Select
-        If MovePerimitted Then
+        If MovePerimitted AndAlso Me.DgvMstCostcenter.Rows.Count > 0 Then
             ' Column 1 is used only to set the current cell, and this changes the current row.
             Me.DgvMstCostcenter.CurrentCell = Me.DgvMstCostcenter.Item(1, 0)
             Me.uiMstCostcenter_RefreshPosition()
@@ -450,7 +450,7 @@ Public Class uiMstCostcenter
             Case Else 'LIST TAB
                 MovePerimitted = True
         End Select
-        If MovePerimitted Then
+        If MovePerimitted AndAlso Not Me.DgvMstCostcenter.CurrentCell Is Nothing Then
             ' At the first row the move is skipped. Next does the same at the last row.
             If (Me.DgvMstCostcenter.CurrentCell.RowIndex > 0) Then
                 Me.DgvMstCostcenter.CurrentCell = Me.DgvMstCostcenter.Item(1, Me.DgvMstCostcenter.CurrentCell.RowIndex - 1)
@@ -472,7 +472,7 @@ Public Class uiMstCostcenter
             Case Else 'LIST TAB
                 MovePerimitted = True
         End Select
-        If MovePerimitted Then
+        If MovePerimitted AndAlso Not Me.DgvMstCostcenter.CurrentCell Is Nothing Then
             If (Me.DgvMstCostcenter.CurrentCell.RowIndex < (Me.DgvMstCostcenter.Rows.Count - 1)) Then
                 Me.DgvMstCostcenter.CurrentCell = Me.DgvMstCostcenter.Item(1, Me.DgvMstCostcenter.CurrentCell.RowIndex + 1)
                 Me.uiMstCostcenter_RefreshPosition()
@@ -493,7 +493,7 @@ Public Class uiMstCostcenter
             Case Else 'LIST TAB
                 MovePerimitted = True
         End Select
-        If MovePerimitted Then
+        If MovePerimitted AndAlso Me.DgvMstCostcenter.Rows.Count > 0 Then
             Me.DgvMstCostcenter.CurrentCell = Me.DgvMstCostcenter.Item(1, Me.DgvMstCostcenter.Rows.Count - 1)
             Me.uiMstCostcenter_RefreshPosition()
         End If

@@ -403,7 +403,7 @@ Public Class uiMstCurrency
         ElseIf MasterDataState = DataRowState.Modified Then
             ' This relies on the list position still pointing at the record that was edited.
             Dim lRowIndex As Integer = Me.BindingContext(tbl_MstCurrency).Position
-            Me.tbl_MstCurrency.Rows.RemoveAt(lRowIndex)
+            Me.tbl_MstCurrency.Rows.Remove(Me.tbl_MstCurrency.DefaultView(lRowIndex).Row)
             Me.tbl_MstCurrency.Merge(objTbl)
         End If
         ' CurrencyManager clamps a position past the end to Count - 1, so this selects the last
@@ -445,8 +445,8 @@ Public Class uiMstCurrency
     End Function
 
     ''' <summary>
-    ''' rowIndex is used both for the grid and for tbl_MstCurrency, so grid rows must stay in table
-    ''' order for RemoveAt to hit the deleted record.
+    ''' rowIndex is used both for the grid and for tbl_MstCurrency's view, which the grid shows in
+    ''' its own order, so the deleted record is removed however the grid is sorted.
     ''' </summary>
     Private Function uiMstCurrency_DeleteRow(ByVal rowIndex As Integer) As Boolean
         Dim _conn As New OleDbConnection(DSN)
@@ -479,19 +479,19 @@ Public Class uiMstCurrency
                 If rowIndex = 0 Then
                     NewRow = rowIndex + 1
                     Call uiMstCurrency_OpenRow(NewRow)
-                    Me.tbl_MstCurrency.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstCurrency.Rows.Remove(Me.tbl_MstCurrency.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = Me.DgvMstCurrency.Rows.Count - 1 Then
                     NewRow = rowIndex - 1
                     Call uiMstCurrency_OpenRow(NewRow)
-                    Me.tbl_MstCurrency.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstCurrency.Rows.Remove(Me.tbl_MstCurrency.DefaultView(rowIndex).Row)
                 Else
-                    Me.tbl_MstCurrency.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstCurrency.Rows.Remove(Me.tbl_MstCurrency.DefaultView(rowIndex).Row)
                     Call uiMstCurrency_OpenRow(rowIndex)
                 End If
             Else
                 ' The only remaining row was deleted, so the form record is emptied as well.
                 Me.tbl_MstCurrency_Temp.Clear()
-                Me.tbl_MstCurrency.Rows.RemoveAt(rowIndex)
+                Me.tbl_MstCurrency.Rows.Remove(Me.tbl_MstCurrency.DefaultView(rowIndex).Row)
             End If
         Catch Exp As OleDbException
             MessageBox.Show(Exp.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -574,7 +574,7 @@ Public Class uiMstCurrency
             SaveConfirmation = True
         End If
 
-        If SaveConfirmation = True Then
+        If SaveConfirmation = True AndAlso Me.DgvMstCurrency.Rows.Count > 0 Then
             ' Setting the current cell moves the grid's current row, which RefreshPosition then
             ' loads.
             Me.DgvMstCurrency.CurrentCell = DgvMstCurrency(1, 0)
@@ -598,7 +598,7 @@ Public Class uiMstCurrency
             SaveConfirmation = True
         End If
 
-        If SaveConfirmation = True Then
+        If SaveConfirmation = True AndAlso Not Me.DgvMstCurrency.CurrentCell Is Nothing Then
             ' Stays put on the first row.
             If Me.DgvMstCurrency.CurrentCell.RowIndex > 0 Then
                 Me.DgvMstCurrency.CurrentCell = DgvMstCurrency(1, Me.DgvMstCurrency.CurrentCell.RowIndex - 1)
@@ -624,7 +624,7 @@ Public Class uiMstCurrency
             SaveConfirmation = True
         End If
 
-        If SaveConfirmation = True Then
+        If SaveConfirmation = True AndAlso Not Me.DgvMstCurrency.CurrentCell Is Nothing Then
             ' Stays put on the last row.
             If Me.DgvMstCurrency.CurrentCell.RowIndex < Me.DgvMstCurrency.Rows.Count - 1 Then
                 Me.DgvMstCurrency.CurrentCell = DgvMstCurrency(1, Me.DgvMstCurrency.CurrentCell.RowIndex + 1)
@@ -652,7 +652,7 @@ Public Class uiMstCurrency
             SaveConfirmation = True
         End If
 
-        If SaveConfirmation = True Then
+        If SaveConfirmation = True AndAlso Me.DgvMstCurrency.Rows.Count > 0 Then
             Me.DgvMstCurrency.CurrentCell = DgvMstCurrency(1, Me.DgvMstCurrency.Rows.Count - 1)
             Call uiMstCurrency_RefreshPosition()
 

@@ -387,7 +387,7 @@ Public Class uiMstRegion
             ' copy. This relies on that position still pointing at the record opened in the detail
             ' tab.
             Dim RowIndex As Integer = Me.BindingContext(tbl_MstRegion).Position
-            tbl_MstRegion.Rows.RemoveAt(RowIndex)
+            tbl_MstRegion.Rows.Remove(tbl_MstRegion.DefaultView(RowIndex).Row)
             tbl_MstRegion.Merge(objTbl)
         End If
 
@@ -463,13 +463,13 @@ Public Class uiMstRegion
                 If rowIndex = 0 Then
                     Dim newindex As Integer = rowIndex + 1
                     uiMstRegion_OpenRow(newindex)
-                    tbl_MstRegion.Rows.RemoveAt(rowIndex)
+                    tbl_MstRegion.Rows.Remove(tbl_MstRegion.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstRegion.Rows.Count - 1 Then
                     Dim newindex As Integer = rowIndex - 1
                     uiMstRegion_OpenRow(newindex)
-                    tbl_MstRegion.Rows.RemoveAt(rowIndex)
+                    tbl_MstRegion.Rows.Remove(tbl_MstRegion.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstRegion.Rows.RemoveAt(rowIndex)
+                    tbl_MstRegion.Rows.Remove(tbl_MstRegion.DefaultView(rowIndex).Row)
                     uiMstRegion_OpenRow(rowIndex)
                 End If
             Else
@@ -477,7 +477,7 @@ Public Class uiMstRegion
                 ' This was the only row, so there is no neighbour to open and the detail table is
                 ' emptied instead.
                 tbl_MstRegion_Temp.Clear()
-                tbl_MstRegion.Rows.RemoveAt(rowIndex)
+                tbl_MstRegion.Rows.Remove(tbl_MstRegion.DefaultView(rowIndex).Row)
             End If
 
         Catch xcpOleDb As OleDb.OleDbException
@@ -572,7 +572,7 @@ Public Class uiMstRegion
                 confirmResult = True
         End Select
 
-        If confirmResult = True Then
+        If confirmResult = True AndAlso DgvMstRegion.Rows.Count > 0 Then
             ' Setting the current cell moves the grid's current row; column 1 is the name column.
             DgvMstRegion.CurrentCell = DgvMstRegion.Item(1, 0)
             ' The detail is reloaded only when the detail tab is shown.
@@ -597,7 +597,7 @@ Public Class uiMstRegion
                 confirmResult = True
         End Select
 
-        If confirmResult = True Then
+        If confirmResult = True AndAlso Not DgvMstRegion.CurrentCell Is Nothing Then
             ' At the first row nothing happens.
             If DgvMstRegion.CurrentCell.RowIndex > 0 Then
                 DgvMstRegion.CurrentCell = DgvMstRegion.Item(1, DgvMstRegion.CurrentCell.RowIndex - 1)
@@ -624,7 +624,7 @@ Public Class uiMstRegion
                 confirmResult = True
         End Select
 
-        If confirmResult = True Then
+        If confirmResult = True AndAlso Not DgvMstRegion.CurrentCell Is Nothing Then
             ' At the last row nothing happens.
             If DgvMstRegion.CurrentCell.RowIndex < DgvMstRegion.Rows.Count - 1 Then
                 DgvMstRegion.CurrentCell = DgvMstRegion.Item(1, DgvMstRegion.CurrentCell.RowIndex + 1)
@@ -650,7 +650,7 @@ Public Class uiMstRegion
                 confirmResult = True
         End Select
 
-        If confirmResult = True Then
+        If confirmResult = True AndAlso DgvMstRegion.Rows.Count > 0 Then
             DgvMstRegion.CurrentCell = DgvMstRegion.Item(1, DgvMstRegion.Rows.Count - 1)
             uiMstRegion_RefreshPosition()
         End If

@@ -245,7 +245,7 @@ Public Class uiMstRekanantype
         ElseIf MasterDataState = DataRowState.Modified Then
 
             Dim position As Integer = Me.BindingContext(tbl_MstRekanantype).Position
-            tbl_MstRekanantype.Rows.RemoveAt(position)
+            tbl_MstRekanantype.Rows.Remove(tbl_MstRekanantype.DefaultView(position).Row)
 
             tbl_MstRekanantype.Merge(objTbl)
 
@@ -315,13 +315,14 @@ Public Class uiMstRekanantype
 
 
         Dim newRowIndex As Integer
+        Dim delRow As DataRow = CType(DgvMstRekanantype.Rows(rowIndex).DataBoundItem, DataRowView).Row
         Try
 
             dbConn.Open()
             cmDelete.ExecuteNonQuery()
 
-            ' rowIndex is used directly as an index into tbl_MstRekanantype, so grid row order
-            ' must match table row order. OpenRow reads the id from the grid at the given index.
+            ' The table row is taken from the grid row's bound item, so grid row order need not
+            ' match table row order. OpenRow reads the id from the grid at the given index.
             ' It must run while that index still names the row to show. Example with 5 rows:
             ' deleting index 0 opens index 1, then removes index 0. Deleting index 2 removes it
             ' first, then opens index 2, which now holds the old row 3.
@@ -329,14 +330,14 @@ Public Class uiMstRekanantype
                 If rowIndex = 0 Then
                     newRowIndex = rowIndex + 1
                     uiMstRekanantype_OpenRow(newRowIndex)
-                    tbl_MstRekanantype.Rows.RemoveAt(rowIndex)
+                    tbl_MstRekanantype.Rows.Remove(delRow)
                 Else
                     If rowIndex = DgvMstRekanantype.Rows.Count - 1 Then
                         newRowIndex = rowIndex - 1
                         uiMstRekanantype_OpenRow(newRowIndex)
-                        tbl_MstRekanantype.Rows.RemoveAt(rowIndex)
+                        tbl_MstRekanantype.Rows.Remove(delRow)
                     Else
-                        tbl_MstRekanantype.Rows.RemoveAt(rowIndex)
+                        tbl_MstRekanantype.Rows.Remove(delRow)
                         uiMstRekanantype_OpenRow(rowIndex)
                     End If
                 End If
@@ -344,7 +345,7 @@ Public Class uiMstRekanantype
                 ' The deleted row was the only one, so there is nothing to show and the Data tab
                 ' is cleared.
                 tbl_MstRekanantype_Temp.Clear()
-                tbl_MstRekanantype.Rows.RemoveAt(rowIndex)
+                tbl_MstRekanantype.Rows.Remove(delRow)
             End If
 
 
@@ -452,7 +453,7 @@ Public Class uiMstRekanantype
             SaveConfirmation = True
         End If
 
-        If SaveConfirmation Then
+        If SaveConfirmation AndAlso DgvMstRekanantype.Rows.Count > 0 Then
 
             DgvMstRekanantype.CurrentCell = DgvMstRekanantype.Item(1, 0)
 
@@ -479,7 +480,7 @@ Public Class uiMstRekanantype
             SaveConfirmation = True
         End If
 
-        If SaveConfirmation Then
+        If SaveConfirmation AndAlso Not DgvMstRekanantype.CurrentCell Is Nothing Then
             ' Stops at the first row. Next stops at the last row.
             If DgvMstRekanantype.CurrentCell.RowIndex > 0 Then
                 DgvMstRekanantype.CurrentCell = DgvMstRekanantype.Item(1, DgvMstRekanantype.CurrentCell.RowIndex - 1)
@@ -508,7 +509,7 @@ Public Class uiMstRekanantype
             SaveConfirmation = True
         End If
 
-        If SaveConfirmation Then
+        If SaveConfirmation AndAlso Not DgvMstRekanantype.CurrentCell Is Nothing Then
             If DgvMstRekanantype.CurrentCell.RowIndex < DgvMstRekanantype.Rows.Count - 1 Then
 
                 DgvMstRekanantype.CurrentCell = DgvMstRekanantype.Item(1, DgvMstRekanantype.CurrentCell.RowIndex + 1)
@@ -537,7 +538,7 @@ Public Class uiMstRekanantype
             SaveConfirmation = True
         End If
 
-        If SaveConfirmation Then
+        If SaveConfirmation AndAlso DgvMstRekanantype.Rows.Count > 0 Then
             DgvMstRekanantype.CurrentCell = DgvMstRekanantype.Item(1, DgvMstRekanantype.Rows.Count - 1)
 
             uiMstRekanantype_RefreshPosition()

@@ -490,7 +490,7 @@ Public Class uiMstSub1
             ' For an update, the list row at the current binding position is taken to be the
             ' edited record. It is removed and the saved copy is merged in. Added records are only
             ' merged.
-            tbl_MstSub1.Rows.RemoveAt(Index)
+            tbl_MstSub1.Rows.Remove(tbl_MstSub1.DefaultView(Index).Row)
             tbl_MstSub1.Merge(objTbl)
         End If
         ' Sets the position to Count, one past the last row. The binding manager keeps positions
@@ -574,24 +574,24 @@ Public Class uiMstSub1
                 If rowIndex = 0 Then
                     Index = rowIndex + 1
                     uiMstSub1_OpenRow(Index)
-                    tbl_MstSub1.Rows.RemoveAt(rowIndex)
+                    tbl_MstSub1.Rows.Remove(tbl_MstSub1.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstSub1.Rows.Count - 1 Then
                     ' When the last row is deleted, the previous row is opened first. Its index
                     ' stays the same after the removal.
                     Index = rowIndex - 1
                     uiMstSub1_OpenRow(Index)
-                    tbl_MstSub1.Rows.RemoveAt(rowIndex)
+                    tbl_MstSub1.Rows.Remove(tbl_MstSub1.DefaultView(rowIndex).Row)
                 Else
                     ' In the middle of the list, the row is removed first, so rowIndex now points
                     ' at the record that followed.
-                    tbl_MstSub1.Rows.RemoveAt(rowIndex)
+                    tbl_MstSub1.Rows.Remove(tbl_MstSub1.DefaultView(rowIndex).Row)
                     uiMstSub1_OpenRow(rowIndex)
                 End If
             Else
                 ' When the only row is deleted, nothing is left to open, so the edit table is
                 ' cleared.
                 tbl_MstSub1_Temp.Clear()
-                tbl_MstSub1.Rows.RemoveAt(rowIndex)
+                tbl_MstSub1.Rows.Remove(tbl_MstSub1.DefaultView(rowIndex).Row)
             End If
 
         Catch dbExcept As OleDb.OleDbException
@@ -689,7 +689,7 @@ Public Class uiMstSub1
                 SaveFirst = True
         End Select
 
-        If SaveFirst Then
+        If SaveFirst AndAlso DgvMstSub1.Rows.Count > 0 Then
             ' Column 1 is used only to place the current cell. Moving it changes CurrentRow.
             DgvMstSub1.CurrentCell = DgvMstSub1.Item(1, 0)
             Call Me.uiMstSub1_RefreshPosition()
@@ -716,7 +716,7 @@ Public Class uiMstSub1
                 savePrev = True
         End Select
 
-        If savePrev Then
+        If savePrev AndAlso Not DgvMstSub1.CurrentCell Is Nothing Then
             ' At the first row nothing moves.
             If DgvMstSub1.CurrentCell.RowIndex > 0 Then
                 DgvMstSub1.CurrentCell = DgvMstSub1.Item(1, DgvMstSub1.CurrentCell.RowIndex - 1)
@@ -745,7 +745,7 @@ Public Class uiMstSub1
                 saveNext = True
         End Select
 
-        If saveNext Then
+        If saveNext AndAlso Not DgvMstSub1.CurrentCell Is Nothing Then
             ' At the last row nothing moves.
             If DgvMstSub1.CurrentCell.RowIndex < DgvMstSub1.Rows.Count - 1 Then
                 DgvMstSub1.CurrentCell = DgvMstSub1.Item(1, DgvMstSub1.CurrentCell.RowIndex + 1)
@@ -774,7 +774,7 @@ Public Class uiMstSub1
                 SaveLast = True
         End Select
 
-        If SaveLast Then
+        If SaveLast AndAlso DgvMstSub1.Rows.Count > 0 Then
             DgvMstSub1.CurrentCell = DgvMstSub1.Item(1, DgvMstSub1.Rows.Count - 1)
             Call Me.uiMstSub1_RefreshPosition()
         End If
