@@ -336,7 +336,7 @@ Public Class uiMstStrukturlevel
             ' merged. This relies on the list position still pointing at the record that was
             ' opened.
             Pos = Me.BindingContext(tbl_MstStrukturlevel).Position
-            tbl_MstStrukturlevel.Rows.RemoveAt(Pos)
+            tbl_MstStrukturlevel.Rows.Remove(tbl_MstStrukturlevel.DefaultView(Pos).Row)
             tbl_MstStrukturlevel.Merge(objTbl)
         End If
 
@@ -361,7 +361,7 @@ Public Class uiMstStrukturlevel
 
         Me.Cursor = Cursors.WaitCursor
 
-        If Not DgvMstStrukturlevel.CurrentRow Is Nothing Then
+        If Not DgvMstStrukturlevel.CurrentRow Is Nothing AndAlso Not (tbl_MstStrukturlevel_Temp.Rows.Count > 0 AndAlso tbl_MstStrukturlevel_Temp.Rows(0).RowState = DataRowState.Added) Then
             DeleteResponse = MessageBox.Show("Are you sure want to delete data ?", mUiName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
             If DeleteResponse = vbYes Then
@@ -374,8 +374,8 @@ Public Class uiMstStrukturlevel
     End Function
     Private Function uiMstStrukturlevel_DeleteRow(ByVal rowIndex As Integer) As Boolean
         Dim dbConn As New OleDb.OleDbConnection(DSN)
-        ' The id is read from the grid, and later the same index is removed from the table. Grid
-        ' row order must match table row order.
+        ' The id is read from the grid, and later the row at the same index of the grid's view is
+        ' removed from the table.
         Dim strukturlevel_id As String = DgvMstStrukturlevel.Rows(rowIndex).Cells("strukturlevel_id").Value
         Dim dbCmd As New OleDb.OleDbCommand("ms_MstStrukturlevel_Delete", dbConn)
         Dim newIndex As Integer
@@ -397,20 +397,20 @@ Public Class uiMstStrukturlevel
                 If rowIndex = 0 Then
                     newIndex = rowIndex + 1
                     uiMstStrukturlevel_OpenRow(newIndex)
-                    tbl_MstStrukturlevel.Rows.RemoveAt(rowIndex)
+                    tbl_MstStrukturlevel.Rows.Remove(tbl_MstStrukturlevel.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstStrukturlevel.Rows.Count - 1 Then
                     newIndex = rowIndex - 1
                     uiMstStrukturlevel_OpenRow(newIndex)
-                    tbl_MstStrukturlevel.Rows.RemoveAt(rowIndex)
+                    tbl_MstStrukturlevel.Rows.Remove(tbl_MstStrukturlevel.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstStrukturlevel.Rows.RemoveAt(rowIndex)
+                    tbl_MstStrukturlevel.Rows.Remove(tbl_MstStrukturlevel.DefaultView(rowIndex).Row)
                     uiMstStrukturlevel_OpenRow(rowIndex)
                 End If
             Else
                 ' With only this row left there is no neighbour to open, so the Data tab is
                 ' emptied.
                 tbl_MstStrukturlevel_Temp.Clear()
-                tbl_MstStrukturlevel.Rows.RemoveAt(rowIndex)
+                tbl_MstStrukturlevel.Rows.Remove(tbl_MstStrukturlevel.DefaultView(rowIndex).Row)
             End If
         Catch oleDBExcep As OleDb.OleDbException
             MessageBox.Show(oleDBExcep.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -491,9 +491,9 @@ Public Class uiMstStrukturlevel
                 ConfirmMoving = True
         End Select
 
-        If ConfirmMoving Then
-            ' Column 1 is the name column. Setting CurrentCell also moves CurrentRow. This expects
-            ' at least one row, because Item(1, 0) throws on an empty grid.
+        If ConfirmMoving AndAlso DgvMstStrukturlevel.Rows.Count > 0 Then
+            ' Column 1 is the name column. Setting CurrentCell also moves CurrentRow. Nothing moves
+            ' on an empty grid.
             DgvMstStrukturlevel.CurrentCell = DgvMstStrukturlevel.Item(1, 0)
             uiMstStrukturlevel_RefreshPosition()
         End If
@@ -515,7 +515,7 @@ Public Class uiMstStrukturlevel
                 ConfirmMoving = True
         End Select
 
-        If ConfirmMoving Then
+        If ConfirmMoving AndAlso Not DgvMstStrukturlevel.CurrentCell Is Nothing Then
             ' Stays put on the first row instead of wrapping.
             If DgvMstStrukturlevel.CurrentCell.RowIndex > 0 Then
                 DgvMstStrukturlevel.CurrentCell = DgvMstStrukturlevel.Item(1, DgvMstStrukturlevel.CurrentCell.RowIndex - 1)
@@ -541,7 +541,7 @@ Public Class uiMstStrukturlevel
                 ConfirmMoving = True
         End Select
 
-        If ConfirmMoving Then
+        If ConfirmMoving AndAlso Not DgvMstStrukturlevel.CurrentCell Is Nothing Then
             ' Stays put on the last row instead of wrapping.
             If DgvMstStrukturlevel.CurrentCell.RowIndex < DgvMstStrukturlevel.Rows.Count - 1 Then
                 DgvMstStrukturlevel.CurrentCell = DgvMstStrukturlevel.Item(1, DgvMstStrukturlevel.CurrentCell.RowIndex + 1)
@@ -566,7 +566,7 @@ Public Class uiMstStrukturlevel
                 ConfirmMoving = True
         End Select
 
-        If ConfirmMoving Then
+        If ConfirmMoving AndAlso DgvMstStrukturlevel.Rows.Count > 0 Then
             DgvMstStrukturlevel.CurrentCell = DgvMstStrukturlevel.Item(1, DgvMstStrukturlevel.Rows.Count - 1)
             uiMstStrukturlevel_RefreshPosition()
         End If
