@@ -447,7 +447,7 @@ Public Class uiMstStrukturunit
             ' for editing. If the list moved in between, a different row is removed before the
             ' saved copy is merged in.
             SavedRow = BindingContext(tbl_MstStrukturunit).Position
-            tbl_MstStrukturunit.Rows.RemoveAt(SavedRow)
+            tbl_MstStrukturunit.Rows.Remove(tbl_MstStrukturunit.DefaultView(SavedRow).Row)
             tbl_MstStrukturunit.Merge(objTbl)
         End If
         ' CurrencyManager clamps a Position at or past Count to the last row, so this moves the
@@ -522,20 +522,20 @@ Public Class uiMstStrukturunit
                 If rowIndex = 0 Then
                     nextIndex = rowIndex + 1
                     Call uiMstStrukturunit_OpenRow(nextIndex)
-                    tbl_MstStrukturunit.Rows.RemoveAt(rowIndex)
+                    tbl_MstStrukturunit.Rows.Remove(tbl_MstStrukturunit.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstStrukturunit.Rows.Count - 1 Then
                     nextIndex = rowIndex - 1
                     Call uiMstStrukturunit_OpenRow(nextIndex)
-                    tbl_MstStrukturunit.Rows.RemoveAt(rowIndex)
+                    tbl_MstStrukturunit.Rows.Remove(tbl_MstStrukturunit.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstStrukturunit.Rows.RemoveAt(rowIndex)
+                    tbl_MstStrukturunit.Rows.Remove(tbl_MstStrukturunit.DefaultView(rowIndex).Row)
                     Call uiMstStrukturunit_OpenRow(rowIndex)
                 End If
             Else
                 ' With only one row left, there is no neighbour to open, so the edit table is
                 ' emptied instead.
                 tbl_MstStrukturunit_Temp.Clear()
-                tbl_MstStrukturunit.Rows.RemoveAt(rowIndex)
+                tbl_MstStrukturunit.Rows.Remove(tbl_MstStrukturunit.DefaultView(rowIndex).Row)
             End If
         Catch myOleDbException As OleDbException
             MessageBox.Show(myOleDbException.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -624,7 +624,7 @@ Public Class uiMstStrukturunit
             ConfirmOK = True
         End If
 
-        If ConfirmOK Then
+        If ConfirmOK AndAlso DgvMstStrukturunit.Rows.Count > 0 Then
             ' Column 1 is used to set the current cell, so the grid needs at least two columns and
             ' one row here.
             DgvMstStrukturunit.CurrentCell = DgvMstStrukturunit.Item(1, 0)
@@ -646,7 +646,7 @@ Public Class uiMstStrukturunit
             ConfirmOK = True
         End If
 
-        If ConfirmOK Then
+        If ConfirmOK AndAlso Not DgvMstStrukturunit.CurrentCell Is Nothing Then
             ' Stays put on the first row; 1043 does the same on the last row.
             If Not DgvMstStrukturunit.CurrentCell.RowIndex <= 0 Then
                 DgvMstStrukturunit.CurrentCell = DgvMstStrukturunit.Item(1, DgvMstStrukturunit.CurrentCell.RowIndex - 1)
@@ -669,7 +669,7 @@ Public Class uiMstStrukturunit
             ConfirmOK = True
         End If
 
-        If ConfirmOK Then
+        If ConfirmOK AndAlso Not DgvMstStrukturunit.CurrentCell Is Nothing Then
             If Not DgvMstStrukturunit.CurrentCell.RowIndex >= DgvMstStrukturunit.Rows.Count - 1 Then
                 DgvMstStrukturunit.CurrentCell = DgvMstStrukturunit.Item(1, DgvMstStrukturunit.CurrentCell.RowIndex + 1)
                 Call uiMstStrukturunit_RefreshPosition()
@@ -691,7 +691,7 @@ Public Class uiMstStrukturunit
             ConfirmOK = True
         End If
 
-        If ConfirmOK Then
+        If ConfirmOK AndAlso DgvMstStrukturunit.Rows.Count > 0 Then
             DgvMstStrukturunit.CurrentCell = DgvMstStrukturunit.Item(1, DgvMstStrukturunit.Rows.Count - 1)
             Call uiMstStrukturunit_RefreshPosition()
         End If
