@@ -546,7 +546,7 @@ Public Class uiMstSub2
             ' The grid's current position must still point at the edited record, since that row is
             ' removed and replaced by the saved copy.
             flagNewRowCounter = Me.BindingContext.Item(tbl_MstSub2).Position
-            tbl_MstSub2.Rows.RemoveAt(flagNewRowCounter)
+            tbl_MstSub2.Rows.Remove(CType(Me.BindingContext.Item(tbl_MstSub2).Current, DataRowView).Row)
             tbl_MstSub2.Merge(objTbl)
 
         End If
@@ -573,8 +573,9 @@ Public Class uiMstSub2
 
         Me.Cursor = Cursors.WaitCursor
         ' Define Open Dialog Message
-        If Not DgvMstSub2.CurrentRow Is Nothing Then
-            ' Without a current grid row there is no prompt and nothing is deleted.
+        If Not DgvMstSub2.CurrentRow Is Nothing AndAlso Not (tbl_MstSub2_Temp.Rows.Count > 0 AndAlso tbl_MstSub2_Temp.Rows(0).RowState = DataRowState.Added) Then
+            ' Without a current grid row, or while an unsaved new record is shown, there is no
+            ' prompt and nothing is deleted.
             Message = MessageBox.Show("Are you sure want to delete data ?", mUiName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If Message = MsgBoxResult.Yes Then
                 ' Deleting
@@ -596,6 +597,7 @@ Public Class uiMstSub2
 
         ' Set FIELD KEY
         sub2_id = DgvMstSub2.Rows(rowIndex).Cells("sub2_id").Value
+        Dim delRow As DataRow = CType(DgvMstSub2.Rows(rowIndex).DataBoundItem, DataRowView).Row
 
         Dim dbCmd As New OleDb.OleDbCommand("ms_MstSub2_Delete", dbConn)
         dbCmd.CommandType = CommandType.StoredProcedure
@@ -642,18 +644,18 @@ Public Class uiMstSub2
                     ' that record becomes index 0.
                     rowPos = rowIndex + 1
                     uiMstSub2_OpenRow(rowPos)
-                    tbl_MstSub2.Rows.RemoveAt(rowIndex)
+                    tbl_MstSub2.Rows.Remove(delRow)
                     ' Continuing Edit with 1 row before
                 ElseIf rowIndex = DgvMstSub2.Rows.Count - 1 Then
                     ' Last row: open the row above before removing; its index does not change.
                     rowPos = rowIndex - 1
                     uiMstSub2_OpenRow(rowPos)
-                    tbl_MstSub2.Rows.RemoveAt(rowIndex)
+                    tbl_MstSub2.Rows.Remove(delRow)
                 Else
                     ' Middle row: remove first, so rowIndex now holds the following record. With 5
                     ' rows, deleting index 2 leaves the old index 3 at index 2, and that one is
                     ' opened.
-                    tbl_MstSub2.Rows.RemoveAt(rowIndex)
+                    tbl_MstSub2.Rows.Remove(delRow)
                     uiMstSub2_OpenRow(rowIndex)
                 End If
             Else
