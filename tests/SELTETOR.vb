@@ -285,6 +285,24 @@ Public Class SELTETOR
         screen.Close()
     End Sub
 
+    ''' <summary>A region ticked for an opened user is a change: moving on asks, and Yes saves it.</summary>
+    <Fact>
+    Public Sub RegionTickedIsSavedOnMoveWhenAnsweredYes()
+        Dim screen As Form = Open("uiMstUser")
+        Click(screen, "tbtnLoad")
+        OpenUser(screen, "staff")
+        Dim g As DataGridView = Grid(screen, "DgvUserRegion")
+        Dim i As Integer = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("region_id").Value).Trim = "R02").Index
+        g.Rows(i).Cells("selected").Value = True
+        Invoke(screen, "DgvUserRegion_CellClick", g, New DataGridViewCellEventArgs(0, i))
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnFirst")
+        Dim saved As Integer = Rows("master_userregion", "username = 'staff' AND region_id = 'R02'")
+        Query("DELETE FROM master_userregion WHERE username = 'staff' RETURNING 1")
+        Assert.Equal(1, saved)
+        screen.Close()
+    End Sub
+
     ''' <summary>Boxes entered and left with nothing typed change nothing: a move asks nothing, Save stores nothing.</summary>
     <Fact>
     Public Sub RekananBoxesEnteredAndLeftUnchangedLeaveTheRecordUnchanged()

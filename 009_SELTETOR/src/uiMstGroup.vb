@@ -761,7 +761,7 @@ Public Class uiMstGroup
         End Select
 
         'PERFORMER WE CAN MOVE THE RECORD 
-        If CanMoveRecord Then
+        If CanMoveRecord AndAlso DgvMain.Rows.Count > 0 Then
             ' Column 1 is group_name as laid out in FormatDgvMain; only the row matters for the
             ' move.
             DgvMain.CurrentCell = DgvMain(1, 0)
@@ -785,7 +785,7 @@ Public Class uiMstGroup
             Case Else 'Browse
                 CanMoveRecord = True 'turn pointer ON since current tab is browse
         End Select
-        If CanMoveRecord Then
+        If CanMoveRecord AndAlso Not DgvMain.CurrentCell Is Nothing Then
             Dim CurrentRow As Integer = DgvMain.CurrentCell.RowIndex
             ' Stops at the first row instead of wrapping.
             If CurrentRow > 0 Then
@@ -812,7 +812,7 @@ Public Class uiMstGroup
             Case Else 'Browse
                 CanMoveRecord = True 'turn pointer ON since current tab is browse
         End Select
-        If CanMoveRecord Then
+        If CanMoveRecord AndAlso Not DgvMain.CurrentCell Is Nothing Then
             Dim CurrentRow As Integer = DgvMain.CurrentCell.RowIndex
             ' Rows.Count - 1 is the last data row, because AllowUserToAddRows is False and the
             ' grid has no new-row placeholder.
@@ -840,7 +840,7 @@ Public Class uiMstGroup
                 CanMoveRecord = True 'turn pointer ON since current tab is browse
         End Select
 
-        If CanMoveRecord Then
+        If CanMoveRecord AndAlso DgvMain.Rows.Count > 0 Then
             ' The last index is Rows.Count - 1 for the same reason: there is no new-row
             ' placeholder.
             DgvMain.CurrentCell = DgvMain(1, DgvMain.Rows.Count - 1)
@@ -885,21 +885,21 @@ Public Class uiMstGroup
                         If RowIndex = 0 Then
                             Dim OpenRowIndex As Integer = RowIndex + 1
                             Group_OpenRow(OpenRowIndex)
-                            tblGroup.Rows.RemoveAt(RowIndex)
+                            tblGroup.Rows.Remove(tblGroup.DefaultView(RowIndex).Row)
                         ElseIf RowIndex = DgvMain.Rows.Count - 1 Then
                             Dim OpenRowIndex As Integer = RowIndex - 1
                             Group_OpenRow(OpenRowIndex)
-                            tblGroup.Rows.RemoveAt(RowIndex)
+                            tblGroup.Rows.Remove(tblGroup.DefaultView(RowIndex).Row)
 
                         Else
-                            tblGroup.Rows.RemoveAt(RowIndex)
+                            tblGroup.Rows.Remove(tblGroup.DefaultView(RowIndex).Row)
                             Group_OpenRow(RowIndex)
                         End If
                     Else
                         ' Only one row was left, so there is no neighbour to open and the edit
                         ' fields are emptied instead.
                         tblGroupTemp.Clear()
-                        tblGroup.Rows.RemoveAt(RowIndex)
+                        tblGroup.Rows.Remove(tblGroup.DefaultView(RowIndex).Row)
                     End If
 
                 Catch ex As OleDb.OleDbException

@@ -603,6 +603,7 @@ Public Class uiMstUser
                 If SHOW_SAVE_CONFIRMATION Then
                     MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
+                Return True
 
             Catch ex As Exception
                 MessageBox.Show("Data Cannot Be Saved" & vbCrLf & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -867,12 +868,21 @@ Public Class uiMstUser
 
         'Get Changes
         DgvUserGroup.EndEdit()
+        DgvUserRegion.EndEdit()
+        DgvUserBranch.EndEdit()
+        DgvUserStrukturunit.EndEdit()
         BindingContext(tblUserTemp).EndCurrentEdit()
         BindingContext(tblUserGroup).EndCurrentEdit()
+        BindingContext(tblUserRegion).EndCurrentEdit()
+        BindingContext(tblUserBranch).EndCurrentEdit()
+        BindingContext(tblUserStrukturunit).EndCurrentEdit()
         Dim dtMaster As DataTable = tblUserTemp.GetChanges
         Dim dtGroup As DataTable = tblUserGroup.GetChanges
+        Dim dtRegion As DataTable = tblUserRegion.GetChanges
+        Dim dtBranch As DataTable = tblUserBranch.GetChanges
+        Dim dtStrukturunit As DataTable = tblUserStrukturunit.GetChanges
 
-        If dtMaster IsNot Nothing Or dtGroup IsNot Nothing Then
+        If dtMaster IsNot Nothing Or dtGroup IsNot Nothing Or dtRegion IsNot Nothing Or dtBranch IsNot Nothing Or dtStrukturunit IsNot Nothing Then
             Select Case MessageBox.Show(Message, mUiName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Case DialogResult.Yes
                     Try
@@ -884,11 +894,29 @@ Public Class uiMstUser
                             dsMasterUser.Tables.Add(dtGroup)
                             dsMasterUser.Tables(dsMasterUser.Tables.Count - 1).TableName = "tblUserGroup"
                         End If
+                        If dtRegion IsNot Nothing Then
+                            dsMasterUser.Tables.Add(dtRegion)
+                            dsMasterUser.Tables(dsMasterUser.Tables.Count - 1).TableName = "tblUserRegion"
+                        End If
+                        If dtBranch IsNot Nothing Then
+                            dsMasterUser.Tables.Add(dtBranch)
+                            dsMasterUser.Tables(dsMasterUser.Tables.Count - 1).TableName = "tblUserBranch"
+                        End If
+                        If dtStrukturunit IsNot Nothing Then
+                            dsMasterUser.Tables.Add(dtStrukturunit)
+                            dsMasterUser.Tables(dsMasterUser.Tables.Count - 1).TableName = "tblUserStrukturunit"
+                        End If
                         result = wsDataset.uiMstUser_Save(dsMasterUser, txtUsername.Text)
                         If result = False Then
                             Throw New Exception("Cannot Save Data")
                         End If
                         MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        tblUserTemp.AcceptChanges()
+                        tblUserGroup.AcceptChanges()
+                        tblUserRegion.AcceptChanges()
+                        tblUserBranch.AcceptChanges()
+                        tblUserStrukturunit.AcceptChanges()
+                        res_click = True
                     Catch ex As Exception
                         MessageBox.Show(ex.Message & vbCrLf & "Data Cannot Be Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
@@ -918,7 +946,7 @@ Public Class uiMstUser
                 check = True
         End Select
 
-        If check = True Then
+        If check = True AndAlso Me.DgvMain.Rows.Count > 0 Then
             Me.DgvMain.CurrentCell = DgvMain.Item(1, 0)
             RefreshPosition()
         End If
@@ -940,7 +968,7 @@ Public Class uiMstUser
                 check = True
         End Select
 
-        If check = True Then
+        If check = True AndAlso Me.DgvMain.CurrentCell IsNot Nothing Then
             move_to = Me.DgvMain.CurrentCell.RowIndex
             If move_to > 0 Then
                 Me.DgvMain.CurrentCell = DgvMain.Item(1, move_to - 1)
@@ -965,7 +993,7 @@ Public Class uiMstUser
                 check = True
         End Select
 
-        If check = True Then
+        If check = True AndAlso Me.DgvMain.CurrentCell IsNot Nothing Then
             move_to = Me.DgvMain.CurrentCell.RowIndex
             If move_to < Me.DgvMain.Rows.Count - 1 Then
                 Me.DgvMain.CurrentCell = DgvMain.Item(1, move_to + 1)
@@ -989,7 +1017,7 @@ Public Class uiMstUser
                 check = True
         End Select
 
-        If check = True Then
+        If check = True AndAlso Me.DgvMain.Rows.Count > 0 Then
             Me.DgvMain.CurrentCell = DgvMain.Item(1, Me.DgvMain.Rows.Count - 1)
             RefreshPosition()
         End If
@@ -1005,6 +1033,7 @@ Public Class uiMstUser
 
             Dim dgvCell As DataGridViewCell = DgvMain.Rows(RowIndex).Cells("username")
             Dim dgvValue As String = CStr(dgvCell.Value)
+            Dim rowToRemove As DataRow = CType(DgvMain.Rows(RowIndex).DataBoundItem, DataRowView).Row
             Dim result As DialogResult = MessageBox.Show("Are you sure want to delete '" & _
                 dgvValue & "' ?", _
                 mUiName, MessageBoxButtons.YesNo, _
@@ -1022,21 +1051,21 @@ Public Class uiMstUser
 
                             move_to = RowIndex + 1
                             User_OpenRow(move_to)
-                            tblUser.Rows.RemoveAt(RowIndex)
+                            tblUser.Rows.Remove(rowToRemove)
                         ElseIf RowIndex = DgvMain.Rows.Count - 1 Then
 
                             move_to = RowIndex - 1
                             User_OpenRow(move_to)
-                            tblUser.Rows.RemoveAt(RowIndex)
+                            tblUser.Rows.Remove(rowToRemove)
                         Else
 
-                            tblUser.Rows.RemoveAt(RowIndex)
+                            tblUser.Rows.Remove(rowToRemove)
                             User_OpenRow(RowIndex)
                         End If
                     Else
 
                         tblUserTemp.Clear()
-                        tblUser.Rows.RemoveAt(RowIndex)
+                        tblUser.Rows.Remove(rowToRemove)
                     End If
 
                 Catch oleexc As OleDbException

@@ -627,7 +627,7 @@ Public Class uiMstUserProgram
             IsOk = True
         End If
 
-        If IsOk Then
+        If IsOk AndAlso DgvMain.Rows.Count > 0 Then
             ' Setting CurrentCell also moves CurrentRow, which RefreshPosition reads to decide
             ' which user to open.
             DgvMain.CurrentCell = DgvMain(1, 0)
@@ -653,7 +653,7 @@ Public Class uiMstUserProgram
             IsOk = True
         End If
 
-        If IsOk Then
+        If IsOk AndAlso Not DgvMain.CurrentCell Is Nothing Then
             currIndex = DgvMain.CurrentCell.RowIndex
             ' At the first row, Prev does nothing.
             If currIndex > 0 Then
@@ -681,7 +681,7 @@ Public Class uiMstUserProgram
             IsOk = True
         End If
 
-        If IsOk Then
+        If IsOk AndAlso Not DgvMain.CurrentCell Is Nothing Then
             currIndex = DgvMain.CurrentCell.RowIndex
             ' At the last row, Next does nothing.
             If currIndex < (DgvMain.Rows.Count - 1) Then
@@ -710,7 +710,7 @@ Public Class uiMstUserProgram
             IsOk = True
         End If
 
-        If IsOk Then
+        If IsOk AndAlso DgvMain.Rows.Count > 0 Then
             DgvMain.CurrentCell = DgvMain(1, DgvMain.Rows.Count - 1)
             RefreshPosition()
         End If
@@ -735,7 +735,7 @@ Public Class uiMstUserProgram
 
     ''' <summary>
     ''' Deletes the user through the service, then removes the row locally and opens a neighbouring
-    ''' user. The order differs by position because RemoveAt shifts every later row index down by
+    ''' user. The order differs by position because removing a row shifts every later row index down by
     ''' one. Row 0 opens row 1 first, while it still has that index. A middle row is removed first,
     ''' so the same RowIndex then points at the following user. Example: deleting row 3 of 6 removes
     ''' it, and the old row 4 becomes row 3 and is opened.
@@ -761,20 +761,20 @@ Public Class uiMstUserProgram
                             iCurrentRow = RowIndex + 1
                             User_OpenRow(iCurrentRow)
                             'record dihapus 
-                            tblUser.Rows.RemoveAt(RowIndex)
+                            tblUser.Rows.Remove(tblUser.DefaultView(RowIndex).Row)
                         ElseIf RowIndex = (DgvMain.Rows.Count - 1) Then
                             'current row dgv move to previous record
                             iCurrentRow = RowIndex - 1
                             User_OpenRow(iCurrentRow)
                             'record dihapus 
-                            tblUser.Rows.RemoveAt(RowIndex)
+                            tblUser.Rows.Remove(tblUser.DefaultView(RowIndex).Row)
                         Else
-                            tblUser.Rows.RemoveAt(RowIndex)
+                            tblUser.Rows.Remove(tblUser.DefaultView(RowIndex).Row)
                             User_OpenRow(RowIndex)
                         End If
                     Else
                         tblUserTemp.Clear()
-                        tblUser.Rows.RemoveAt(RowIndex)
+                        tblUser.Rows.Remove(tblUser.DefaultView(RowIndex).Row)
                     End If
 
                 Catch exOle As OleDb.OleDbException
