@@ -147,6 +147,7 @@ Public Class PrnMain
         frmPreview.ShowInTaskbar = False
         ' Modal, so this handler does not return until the preview window is closed.
         frmPreview.ShowDialog(FRMui)
+        frmPreview.Dispose()
 
     End Sub
 
@@ -172,7 +173,7 @@ Public Class PrnMain
                     .project_idr = CDec(clsUtil.IsDbNull(oldata.Rows(j)("project_idr"), 0))
                     .actualspk = CDec(clsUtil.IsDbNull(oldata.Rows(j)("actualspk"), 0))
                     .actualpayment = CDec(clsUtil.IsDbNull(oldata.Rows(j)("actualpayment"), 0))
-                    .project_path = CStr(clsUtil.IsDbNull(oldata.Rows(j)("project_path"), 0))
+                    .project_path = CStr(clsUtil.IsDbNull(oldata.Rows(j)("project_path"), ""))
                 End With
                 oclass.Add(obj)
             Next
