@@ -226,7 +226,7 @@ Public Class dlgRequirement
                 recursive(dv(i)("project_id"), tbl_MstProject, 0)
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -270,7 +270,7 @@ Public Class dlgRequirement
         DgvMstProject(row, 22) = drow("strukturunit_id")
         DgvMstProject(row, 23) = drow("channel_id")
         DgvMstProject(row, 24) = level
-        DgvMstProject(DgvMstProject.Row, 25) = ""
+        DgvMstProject(row, 25) = ""
 
     End Function
     ''' <summary>
