@@ -60,6 +60,9 @@ Public Class dlgSelect_ProjectProgress
     End Function
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        If DgvMstProjectProgress.CurrentRow IsNot Nothing AndAlso TypeOf DgvMstProjectProgress.CurrentRow.DataBoundItem Is DataRowView Then
+            RetObj = CType(DgvMstProjectProgress.CurrentRow.DataBoundItem, DataRowView).Row
+        End If
         DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
