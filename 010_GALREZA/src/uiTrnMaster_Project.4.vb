@@ -22,8 +22,14 @@ Partial Public Class uiTrnMaster_Project
 
         ' The connection and transaction are opened before the Try so that Trans is always set
         ' when the Catch rolls back.
-        Cnn.Open()
-        Trans = Cnn.BeginTransaction
+        Try
+            Cnn.Open()
+            Trans = Cnn.BeginTransaction
+        Catch
+            Cnn.Close()
+            Me.Cursor = Cursors.Arrow
+            Throw
+        End Try
 
         Try
             With DgvMstProject
@@ -104,6 +110,7 @@ Partial Public Class uiTrnMaster_Project
 
         Me.Cursor = Cursors.Arrow
 
+        Return Saved
     End Function
 
 End Class
