@@ -159,6 +159,7 @@ Partial Public Class uiTrnMaster_Project
         Try
 
             wsDataset.uiTrnMaster_Project_DeleteRow(project_id, UserName, UserNameweb, UserPassword)
+            Return True
 
         Catch ole As OleDb.OleDbException
 
