@@ -80,8 +80,8 @@ Partial Public Class uiTrnMaster_Project
                 dr("project_foreignrate_rev1") = clsUtil.IsDbNull(.Item(.Row + i, col_RateRev1), 0)
 
                 dr("project_idr_rev2") = clsUtil.IsDbNull(.Item(.Row + i, col_IdrRev2), 0)
-                dr("project_foreign_rev2") = clsUtil.IsDbNull(.Item(.Row + i, col_ForeignRev1), 0)
-                dr("project_foreignrate_rev2") = clsUtil.IsDbNull(.Item(.Row + i, col_RateRev1), 0)
+                dr("project_foreign_rev2") = clsUtil.IsDbNull(.Item(.Row + i, col_ForeignRev2), 0)
+                dr("project_foreignrate_rev2") = clsUtil.IsDbNull(.Item(.Row + i, col_RateRev2), 0)
 
                 dr("project_isapproved") = clsUtil.IsDbNull(.Item(.Row + i, col_Approved), 0)
             End With
@@ -130,8 +130,8 @@ Partial Public Class uiTrnMaster_Project
                 dr("project_foreignrate_rev1") = clsUtil.IsDbNull(.Item(.Rows.Count - 1, col_RateRev1), 0)
 
                 dr("project_idr_rev2") = clsUtil.IsDbNull(.Item(.Rows.Count - 1, col_IdrRev2), 0)
-                dr("project_foreign_rev2") = clsUtil.IsDbNull(.Item(.Rows.Count - 1, col_ForeignRev1), 0)
-                dr("project_foreignrate_rev2") = clsUtil.IsDbNull(.Item(.Rows.Count - 1, col_RateRev1), 0)
+                dr("project_foreign_rev2") = clsUtil.IsDbNull(.Item(.Rows.Count - 1, col_ForeignRev2), 0)
+                dr("project_foreignrate_rev2") = clsUtil.IsDbNull(.Item(.Rows.Count - 1, col_RateRev2), 0)
 
                 dr("project_isapproved") = .Item(.Rows.Count - 1, col_Approved)
             End With
