@@ -83,7 +83,7 @@ Partial Public Class uiTrnMaster_Project
         DgvMstProject(DgvMstProject.Row, col_flag) = "new"
 
         DgvMstProject(DgvMstProject.Row, col_LeadTime) = 0
-        DgvMstProject(rowparent, col_project_isgroup) = True
+        If rowparent > 0 Then DgvMstProject(rowparent, col_project_isgroup) = True
         DgvMstProject(DgvMstProject.Row, col_Qty) = 0
         DgvMstProject(DgvMstProject.Row, col_Price) = 0
         DgvMstProject(DgvMstProject.Row, col_Unit) = ""
@@ -317,7 +317,7 @@ Partial Public Class uiTrnMaster_Project
         DgvMstProject(row, col_channel_id) = drow("channel_id")
         DgvMstProject(row, col_level) = level
         ' An empty flag marks the loaded row as unchanged.
-        DgvMstProject(DgvMstProject.Row, col_flag) = ""
+        DgvMstProject(row, col_flag) = ""
         DgvMstProject(row, col_LeadTime) = drow("project_interval")
         DgvMstProject(row, col_Qty) = drow("project_qty")
         DgvMstProject(row, col_Price) = drow("project_unitprice")
