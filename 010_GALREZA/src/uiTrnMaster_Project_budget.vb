@@ -173,14 +173,14 @@ Public Class uiTrnMaster_Project_budget
     End Sub
 
     ''' <summary>
-    ''' Same layout as format_DgvTree, but with Cols.Count set to 42, one fewer column.
+    ''' Same layout as format_DgvTree, with Cols.Count set to 43.
     ''' </summary>
     Public Overrides Sub format_DgvTree1()
         With Me.DgvMstProject
             'BEGIN format_DgvTree
             .Tree.Column = 0
             .Rows.Count = 1
-            .Cols.Count = 42
+            .Cols.Count = 43
 
             .Rows(0).Height = 30
 
@@ -356,7 +356,7 @@ Public Class uiTrnMaster_Project_budget
                         .Cols(1).AllowEditing = False
                         .Cols(29).AllowEditing = False
                     Case 15, 16, 17
-                        Me.DgvMstProject.AllowEditing = True
+                        Me.DgvMstProject.AllowEditing = (Project_Status = 0 And Project_isapproved = False And Not CBool(.Item(.Row, 10)))
                         ' Rows in a foreign currency take their amount as Foreign and Rate, so the
                         ' IDR column is locked. Rows in the domestic currency take only the IDR
                         ' amount.
@@ -390,7 +390,7 @@ Public Class uiTrnMaster_Project_budget
                 End Select
             End With
         Catch ex As Exception
-
+            Me.DgvMstProject.AllowEditing = False
         End Try
     End Sub
 #End Region
