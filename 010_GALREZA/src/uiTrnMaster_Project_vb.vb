@@ -47,7 +47,6 @@ Partial Public Class uiTrnMaster_Project
         For i = obj.Rows.Fixed To obj.Rows.Count - 1
             If parent = obj.Rows(i).Item(colID) Then
                 obj.Rows(i).Item(colSummary) = __tChild
-                obj.Rows(i).Item(col_flag) = "update"
                 If obj.Rows(i).Item(col_flag) <> "new" Then obj.Rows(i).Item(col_flag) = "update"
             End If
         Next
@@ -130,11 +129,14 @@ Partial Public Class uiTrnMaster_Project
         Dim t As String
         Dim __step As Integer
         Dim __step_total As Integer
-        ' Counts the row and every later row whose path starts with its path, so descendants
-        ' travel with it. For example, index 5 with path "1.2" and rows 6 and 7 under it gives 3.
+        ' Counts the row and the following rows whose path starts with its path, up to the first
+        ' row that does not, so descendants travel with it. For example, index 5 with path "1.2"
+        ' and rows 6 and 7 under it gives 3.
         For i = index To obj.Rows.Count - 1
             If Mid(obj.Rows(i).Item(col_project_path), 1, Len(__projectpath_current)) = __projectpath_current Then
                 __step_total = __step_total + 1
+            Else
+                Exit For
             End If
         Next
         For __step = 1 To index
@@ -174,7 +176,7 @@ Partial Public Class uiTrnMaster_Project
                 asyFile = System.Reflection.Assembly.LoadFrom(FileReport)
                 asy = asyFile
                 objRpt = asy.CreateInstance(tReportfileName)
-                lLoad = True
+                lLoad = Not objRpt Is Nothing
             Catch ex As Exception
                 lLoad = False
             End Try
@@ -200,7 +202,7 @@ Partial Public Class uiTrnMaster_Project
                 ObjPrintForm.PrintDocuments()
             Else
                 obj = objRpt
-                obj.Prepare(Me, SelectedRowCollection)
+                obj.Prepare(Me, __Project_id)
                 obj.PrintDocuments()
             End If
         End If
@@ -249,6 +251,7 @@ Partial Public Class uiTrnMaster_Project
                 recursive_Template(nextRow, tdv.Item(i).Item("projecttemplate_id"), projectVtemplate, parentlevel)
             Next
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
