@@ -306,9 +306,9 @@ Public Class uiTrnMaster_project_revisi1
                 ' Only the column flag changes here. The grid-level AllowEditing keeps whatever
                 ' value it already had.
                 DgvMstProject.Cols(1).AllowEditing = False
-            ' This branch does not check the group flag in column 10 or the project status.
+            ' This branch checks the group flag in column 10 and the project status.
             Case 18, 19, 20
-                DgvMstProject.AllowEditing = True
+                DgvMstProject.AllowEditing = Not (DgvMstProject(DgvMstProject.Row, 10) = True) And Project_Status = 1 And Not Project_isapproved
                 ' The currency in column 29 decides the edits. A domestic row edits only IDR (18).
                 ' A foreign row edits only Foreign and Rate (19, 20).
                 If DgvMstProject(DgvMstProject.Row, 29) <> Domestic_Currency Then
