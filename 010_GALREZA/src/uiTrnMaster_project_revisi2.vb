@@ -150,7 +150,7 @@ Public Class uiTrnMaster_project_revisi2
     End Sub
 
     ''' <summary>
-    ''' This uses the same layout as format_DgvTree, except that Cols.Count is 42 and column 11 gets
+    ''' This uses the same layout as format_DgvTree, except that column 11 gets
     ''' no caption.
     ''' </summary>
     Overrides Sub format_DgvTree1()
@@ -159,7 +159,7 @@ Public Class uiTrnMaster_project_revisi2
             .Tree.Column = 0
 
             .Rows.Count = 1
-            .Cols.Count = 42
+            .Cols.Count = 43
             .Rows(0).Height = 30
 
             .Cols(1).Caption = "ID"
@@ -298,10 +298,14 @@ Public Class uiTrnMaster_project_revisi2
                 ' Only the column flag is set. The grid-wide AllowEditing keeps whatever value the
                 ' previous cell left.
                 DgvMstProject.Cols(1).AllowEditing = False
-            ' Amount columns skip the group and approval checks below. Column 29 on the current
+            ' Amount columns apply the same group and approval checks as below. Column 29 on the current
             ' row decides the split. Domestic currency opens only IDR. Any other currency opens
             ' Foreign and Rate and locks IDR, since IDR is derived there.
             Case 21, 22, 23
+                If DgvMstProject(DgvMstProject.Row, 10) = True Or Not (Project_Status = 2 And Project_isapproved = False) Then
+                    DgvMstProject.AllowEditing = False
+                    Return
+                End If
                 DgvMstProject.AllowEditing = True
                 If DgvMstProject(DgvMstProject.Row, 29) <> Domestic_Currency Then 'kalo bukan rupiah
                     DgvMstProject.Cols(21).AllowEditing = False
