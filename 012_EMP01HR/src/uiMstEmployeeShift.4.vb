@@ -181,6 +181,7 @@ Partial Public Class uiMstEmployeeShift
 
                         End If
                     Next
+                    dtChangeDetail = tbl_MstEmployeeShiftDetil.GetChanges
                     dsSave.Tables.Add(dtChangeDetail)
                     dsSave.Tables(dsSave.Tables.Count - 1).TableName = "tbl_MstEmployeeshiftDetil_Temp"
                 End If
@@ -207,7 +208,7 @@ Partial Public Class uiMstEmployeeShift
         End If
         RaiseEvent FormAfterSave(MonthBuffer, uiMstEmployeeShift_Save_)
         Me.Cursor = Cursors.Arrow
-        Return Nothing
+        Return uiMstEmployeeShift_Save_ <> FormSaveResult.SaveError
 
     End Function
 #Region "Transaction Methods"
@@ -312,9 +313,9 @@ Partial Public Class uiMstEmployeeShift
             tbl_MstEmployeeshift_Temp.Merge(objTbl)
 
         Catch exOleDb As OleDbException
-
+            Return False
         Catch ex As Exception
-
+            Return False
         End Try
 
         Return True

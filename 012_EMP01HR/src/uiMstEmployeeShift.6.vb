@@ -73,8 +73,7 @@ Partial Public Class uiMstEmployeeShift : Inherits uiBase
                         ' key is still a new empty Object here. The employee id is read only after
                         ' the transaction starts.
                         ' Saved through the service, as btnSave does.
-                        uiMstEmployeeShift_Save()
-                        Cancel = True
+                        Cancel = uiMstEmployeeShift_Save()
                     Case Windows.Forms.DialogResult.No
                         Cancel = True
                     Case Windows.Forms.DialogResult.Cancel
