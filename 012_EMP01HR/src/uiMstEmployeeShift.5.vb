@@ -30,9 +30,9 @@ Partial Public Class uiMstEmployeeShift
             .CommandType = CommandType.StoredProcedure
 
             .Parameters.Add(New OleDbParameter("@employeeShift_id", OleDbType.VarWChar, 100, "employeeShift_id"))
-            ' This parameter has no source column. It is set once below, so every row in objTbl is
-            ' saved under the same employee_id whatever its own column holds.
-            .Parameters.Add(New OleDbParameter("@employee_id", OleDbType.VarWChar, 100))
+            ' This parameter is bound to each row's own employee_id column. The value set below is
+            ' replaced per row when the adapter saves objTbl.
+            .Parameters.Add(New OleDbParameter("@employee_id", OleDbType.VarWChar, 100, "employee_id"))
             .Parameters.Add(New OleDbParameter("@employeeShift_name", OleDbType.VarWChar, 510, "employeeShift_name"))
             .Parameters.Add(New OleDbParameter("@employeeShift_hour", OleDbType.Integer, 4, "employeeShift_hour"))
             .Parameters.Add(New OleDbParameter("@employeeShift_vendor", OleDbType.VarWChar, 510, "employeeShift_vendor"))
@@ -56,7 +56,7 @@ Partial Public Class uiMstEmployeeShift
         With comm_update
             .CommandType = CommandType.StoredProcedure
             .Parameters.Add(New OleDbParameter("@employeeShift_id", OleDbType.VarWChar, 100, "employeeShift_id"))
-            .Parameters.Add(New OleDbParameter("@employee_id", OleDbType.VarWChar, 100))
+            .Parameters.Add(New OleDbParameter("@employee_id", OleDbType.VarWChar, 100, "employee_id"))
             .Parameters.Add(New OleDbParameter("@employeeShift_name", OleDbType.VarWChar, 510, "employeeShift_name"))
             .Parameters.Add(New OleDbParameter("@employeeShift_hour", OleDbType.Integer, 4, "employeeShift_hour"))
             .Parameters.Add(New OleDbParameter("@employeeShift_vendor", OleDbType.VarWChar, 510, "employeeShift_vendor"))
@@ -337,7 +337,7 @@ Partial Public Class uiMstEmployeeShift
                 CekName = clsUtil.IsDbNull(dt.Rows(i)("employee_name"), "")
 
                 For j As Integer = 0 To tblMstTest.Rows.Count - 1
-                    If CekId = tblMstTest.Rows(j)("employee_id") Then
+                    If tblMstTest.Rows(j).RowState <> DataRowState.Deleted AndAlso CekId = tblMstTest.Rows(j)("employee_id") Then
                         MsgBox(("Data Karyawan " & CekName & " Sudah ada di Periode tersebut"), MsgBoxStyle.Information)
                         ' Only the latest duplicate ID is kept. A row is added when its ID differs
                         ' from it. A blank ID equals the unset value under VB string comparison,
