@@ -390,6 +390,7 @@ Partial Public Class uiMstEmployeeShift
             bntotalPages.Text = IIf(tblRows Mod Page > 0, Math.Floor(tblRows / Page) + 1, tblRows / Page)
 
             FormatToolbarList()
+            Return True
 
         Catch ex As Exception
 

@@ -107,7 +107,7 @@ Partial Public Class uiMstEmployeeShift : Inherits uiBase
 
         Dim col_Param As New Collection
 
-        ' Any exception ends loading silently, and the remaining steps, including the default
+        ' Any exception ends loading with a message, and the remaining steps, including the default
         ' toolbar state, are skipped.
         Try
 
@@ -177,6 +177,7 @@ Partial Public Class uiMstEmployeeShift : Inherits uiBase
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub
@@ -434,13 +435,15 @@ Partial Public Class uiMstEmployeeShift : Inherits uiBase
         ' The button is disabled while the page loads so repeated clicks cannot start a second
         ' retrieve. Finally re-enables it even if the load fails.
         bnMoveNextItem.Enabled = False
+        Dim prevPage As String = bnpage.Text
         Try
             ' Next never moves past the total page count.
             If CInt(bnpage.Text) < CInt(bntotalPages.Text) Then
                 bnpage.Text = CInt(bnpage.Text) + 1
-                uiMstEmployeeShift_Retrieve()
+                If Not uiMstEmployeeShift_Retrieve() Then bnpage.Text = prevPage
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             bnMoveNextItem.Enabled = True
         End Try
@@ -448,11 +451,12 @@ Partial Public Class uiMstEmployeeShift : Inherits uiBase
 
     Private Sub bnMovePreviousItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMovePreviousItem.Click
         bnMovePreviousItem.Enabled = False
+        Dim prevPage As String = bnpage.Text
         Try
             ' Previous never moves below page 1.
             If CInt(bnpage.Text) > 1 Then
                 bnpage.Text = CInt(bnpage.Text) - 1
-                uiMstEmployeeShift_Retrieve()
+                If Not uiMstEmployeeShift_Retrieve() Then bnpage.Text = prevPage
             End If
         Catch ex As Exception
         Finally
@@ -462,11 +466,13 @@ Partial Public Class uiMstEmployeeShift : Inherits uiBase
 
     Private Sub bnMoveLastItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMoveLastItem.Click
         bnMoveLastItem.Enabled = False
+        Dim prevPage As String = bnpage.Text
         Try
             ' Last jumps straight to the total page count.
             bnpage.Text = CInt(bntotalPages.Text)
-            uiMstEmployeeShift_Retrieve()
+            If Not uiMstEmployeeShift_Retrieve() Then bnpage.Text = prevPage
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             bnMoveLastItem.Enabled = True
         End Try
@@ -474,9 +480,10 @@ Partial Public Class uiMstEmployeeShift : Inherits uiBase
 
     Private Sub bnMoveFirstItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMoveFirstItem.Click
         bnMoveFirstItem.Enabled = False
+        Dim prevPage As String = bnpage.Text
         Try
             bnpage.Text = 1
-            uiMstEmployeeShift_Retrieve()
+            If Not uiMstEmployeeShift_Retrieve() Then bnpage.Text = prevPage
         Catch ex As Exception
         Finally
             bnMoveFirstItem.Enabled = True
