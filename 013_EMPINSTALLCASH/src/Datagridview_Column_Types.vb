@@ -20,7 +20,7 @@ Public Class DataGridViewCalendarColumn
             'Ensure that the cell used for the template is 
             'a CalendarCell.
             If Not value Is Nothing AndAlso _
-            Not value.GetType.IsAssignableFrom(GetType(CalendarCell)) Then
+            Not GetType(CalendarCell).IsAssignableFrom(value.GetType) Then
                 Throw New InvalidCastException("Must be a CalendarCell")
             End If
             ' Nothing is accepted here and clears the template.
