@@ -205,7 +205,7 @@ Public Class clsDataset
         mTable.Columns.Add(New DataColumn("installment_id", GetType(String)))
         mTable.Columns.Add(New DataColumn("installment_amount", GetType(Decimal)))
         mTable.Columns.Add(New DataColumn("installment_bank", GetType(Decimal)))
-        mTable.Columns.Add(New DataColumn("loan_amount", GetType(String)))
+        mTable.Columns.Add(New DataColumn("loan_amount", GetType(Decimal)))
         mTable.Columns.Add(New DataColumn("transaction_installmentid", GetType(String)))
 
         mTable.Columns.Item("employee_id").DefaultValue = ""
