@@ -270,7 +270,7 @@ Public Class dlgSelect_Employee
         Dim grade_id As String = ""
         Dim employeetype_id As String = ""
         Dim employee_outdate As String = ""
-        Dim i As Integer
+        Dim i As Integer = -1
         Dim i_idx As Integer
         Dim position As String = ""
 
@@ -279,6 +279,8 @@ Public Class dlgSelect_Employee
                 i = i_idx
             End If
         Next
+
+        If i < 0 Then Return False
 
         employee_id = DgvEmployee.Rows(i).Cells("employee_id").Value
         RetData.Add(employee_id, "employee_id")
