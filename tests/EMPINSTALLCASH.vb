@@ -128,6 +128,15 @@ Public Class EMPINSTALLCASH
         Answer(DialogResult.OK)
         Click(screen, "tbtnSave")
         Assert.Equal("Installment Can't be Empty!!!", Messages.Single)
+        ' OK on the loaded list with no loan ticked picks none either.
+        OnPicker(Sub(dlg)
+                     Invoke(dlg, "btn_Load_Click", Nothing, EventArgs.Empty)
+                     Invoke(dlg, "OK_Button_Click", Nothing, EventArgs.Empty)
+                 End Sub)
+        Click(screen, "tbtnNew")
+        Answer(DialogResult.OK)
+        Click(screen, "tbtnSave")
+        Assert.Equal("Installment Can't be Empty!!!", Messages.Single)
         screen.Close()
     End Sub
 

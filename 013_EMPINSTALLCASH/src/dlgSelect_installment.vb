@@ -273,7 +273,7 @@ Public Class dlgSelect_installment
         Dim linstallment_amount As Decimal = 0
         Dim linstallment_bank As Decimal = 0
 
-        Dim i, iRowSelect As Integer
+        Dim i As Integer, iRowSelect As Integer = -1
         Dim ldepartment_id As String = ""
 
         Dim lremaining As Decimal = 0
@@ -284,6 +284,8 @@ Public Class dlgSelect_installment
                 iRowSelect = i
             End If
         Next
+
+        If iRowSelect < 0 Then Return lok
 
         lEmployeeID = Me.DgvEmployee.Rows(iRowSelect).Cells("employee_id").Value
         mRet.Add(lEmployeeID, "employee_id")
