@@ -311,7 +311,7 @@ Partial Public Class uiEmpInstallment
         Exit Sub
         ' This guard stops the Decimal division by the instalment count below, which would throw
         ' DivideByZeroException on zero. The text is compared as a number, so "00" is caught too.
-        If obj_Installment_number.Text = 0 Then
+        If Not IsNumeric(obj_Installment_number.Text) OrElse obj_Installment_number.Text = 0 Then
             message = "installment Can't be Empty!!!"
             objFormError.SetError(obj_Installment_number, message)
             MsgBox(message, MsgBoxStyle.Information)
@@ -320,7 +320,13 @@ Partial Public Class uiEmpInstallment
         End If
 
 
-        ' CDec throws on empty or non-numeric text, and nothing in this handler catches it.
+        If Not IsNumeric(obj_Installment_amount.Text) OrElse Not IsNumeric(obj_Bank_interest.Text) OrElse Not IsNumeric(obj_Installment_amountyear.Text) Then
+            message = "amount, interest and yearly interest must be numeric!!!"
+            MsgBox(message, MsgBoxStyle.Information)
+            Exit Sub
+        End If
+
+        ' The texts are checked as numeric above before CDec converts them.
         Installment_amount = CDec(obj_Installment_amount.Text)
         bank_interest = CDec(obj_Bank_interest.Text)
         Installment_number = CDec(obj_Installment_number.Text)
