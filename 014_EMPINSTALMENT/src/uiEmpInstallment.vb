@@ -111,6 +111,7 @@ Partial Public Class uiEmpInstallment
             Case 1
                 uiMstEmployeeExit_PrintData(True)
         End Select
+        Cursor = Cursors.Arrow
         Return MyBase.btnPrint_Click()
     End Function
 
