@@ -18,7 +18,7 @@ Public Class clsMstEmployeeTraining
 	Private m_employeetraining_vendor As String
 	Private m_employeetraining_trainer As String
 	Private m_employeetraining_materitraining As String
-	Private m_employeetraining_place As Date
+	Private m_employeetraining_place As String
 	Private m_employeetraining_location As String
 	Private m_employeetraining_startdate As Date
 	Private m_employeetraining_enddate As Date
