@@ -29,6 +29,7 @@ Public Class dlgMstEmployeeTrainingPrint
     ''' throws inside Load's Try and shows only an error box.
     ''' </summary>
     Public Function SetIDCriteria(ByVal channel_id As String, ByVal idscol As Collection, ByVal SptServer As String, ByVal Limit As Integer) As Boolean
+        Me.channel_id = channel_id
         Me.ids = idscol
         Me.SptServer = SptServer
         Me.Limit = Limit
@@ -111,7 +112,7 @@ Public Class dlgMstEmployeeTrainingPrint
             EmployeetrainingId = tbl_MstEmployeeTraining.Rows(i)("employeetraining_id").ToString()
             EmployeetrainingName = clsUtil.GetDataFromDatatable(tblemployeetraining, "employeetraining_id", "employeetraining_name", EmployeetrainingId)
 
-            If tbl_MstEmployeeTraining.Rows(i)("employeetraining_id ").ToString <> FilterEmployee Then
+            If tbl_MstEmployeeTraining.Rows(i)("employeetraining_id").ToString <> FilterEmployee Then
                 I2 = 0
             End If
             I2 = I2 + 1
@@ -125,7 +126,7 @@ Public Class dlgMstEmployeeTrainingPrint
                 .employeetraining_place = tbl_MstEmployeeTraining.Rows(i)("employeetraining_place").ToString()
                 .employeetraining_point = tbl_MstEmployeeTraining.Rows(i)("employeetraining_point").ToString()
             End With
-            FilterEmployee = tbl_MstEmployeeTraining.Rows(i)("employeetraining_id ").ToString()
+            FilterEmployee = tbl_MstEmployeeTraining.Rows(i)("employeetraining_id").ToString()
             DtlReportData.Add(MyDataObject)
         Next
         ' This name must match the dataset name in the report definition, or the subreport shows
