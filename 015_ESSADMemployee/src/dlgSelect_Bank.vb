@@ -34,8 +34,8 @@ Public Class dlgSelect_Bank
             .AllowUserToResizeRows = False
             ' Must stay off so that binding tbl_Bank later shows only these five columns.
             .AutoGenerateColumns = False
-            ' The user cannot toggle ticks directly. A row is ticked only by the CellClick
-            ' handler, and nothing here clears a tick once set.
+            ' The user cannot toggle ticks directly. A row is ticked or cleared only by the
+            ' CellClick handler.
             .ReadOnly = True
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
         End With
@@ -118,7 +118,8 @@ Public Class dlgSelect_Bank
     Private Sub DgvBank_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvBank.CellClick
         ' Index -1 is the header row, which has no check cell to set.
         If e.RowIndex <> -1 Then
-            DgvBank.Rows.Item(e.RowIndex).Cells("check").Value = True
+            Dim chk As DataGridViewCell = DgvBank.Rows.Item(e.RowIndex).Cells("check")
+            chk.Value = Not (chk.Value IsNot Nothing AndAlso Not IsDBNull(chk.Value) AndAlso CBool(chk.Value))
         End If
     End Sub
 End Class
