@@ -35,7 +35,7 @@ Public Class dlgSelect_Component
             ' Must stay off so that binding tbl_Component later shows only these five columns.
             .AutoGenerateColumns = False
             ' The user cannot toggle ticks directly. A row is ticked only by the CellClick
-            ' handler, and nothing here clears a tick once set.
+            ' handler, and clicking a ticked row again clears its tick.
             .ReadOnly = True
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
         End With
@@ -118,7 +118,8 @@ Public Class dlgSelect_Component
     Private Sub Dgvcomponent_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvComponent.CellClick
         ' Index -1 is the header row, which has no check cell to set.
         If e.RowIndex <> -1 Then
-            DgvComponent.Rows.Item(e.RowIndex).Cells("check").Value = True
+            Dim checkCell As DataGridViewCell = DgvComponent.Rows.Item(e.RowIndex).Cells("check")
+            checkCell.Value = Not (TypeOf checkCell.Value Is Boolean AndAlso CBool(checkCell.Value))
         End If
     End Sub
 End Class
