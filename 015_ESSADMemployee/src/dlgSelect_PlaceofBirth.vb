@@ -101,20 +101,21 @@ Public Class dlgSelect_PlaceofBirth
     Private Function dlgPlaceofBirth_Accept() As Boolean
         Dim lcol As New Collection
         Dim idxrow As Integer
-        Dim idxselrow As Integer
+        Dim idxselrow As Integer = -1
         Dim strsearch As String = ""
         Dim strkey As String = ""
         Dim i As Integer
 
         ' Only one row can be ticked, since a click clears the others. If none is ticked,
-        ' idxselrow stays 0 and the first row is returned.
+        ' nothing is returned and the dialog stays open.
         For i = 0 To DgvPlaceofBirth.RowCount - 1
             If DgvPlaceofBirth.Rows(i).Cells("check").Value = True Then
                 idxselrow = i
             End If
         Next i
-        ' With no rows loaded this throws, and OK_Button_Click shows the message while the dialog
-        ' stays open.
+
+        If idxselrow < 0 Then Return False
+
         strsearch = DgvPlaceofBirth.Rows(idxselrow).Cells("placeofbirth_id").Value
         ' The collection keys match the column names, and the values are read back by these keys.
         lcol.Add(strsearch, "placeofbirth_id")

@@ -90,7 +90,7 @@ Public Class dlgSelect_Race
         Dim tmpKeyValue As String = ""
         Dim tmpKeyID As String = ""
 
-        Dim selectRow As Integer
+        Dim selectRow As Integer = -1
         Dim cntRow As Integer
 
         ' If more than one row were ticked, the last one found would win.
@@ -99,6 +99,8 @@ Public Class dlgSelect_Race
                 selectRow = cntRow
             End If
         Next
+
+        If selectRow < 0 Then Return False
 
         tmpKeyID = Me.DgvRace.Rows(selectRow).Cells("race_id").Value
         sqlRetObj.Add(tmpKeyID, "race_id")
