@@ -54,7 +54,10 @@ Partial Public Class uiTrnPayroll
             End If
         End If
 
-        uiTrnPayroll_NewData()
+        If Not uiTrnPayroll_NewData() Then
+            Cursor = Cursors.Arrow
+            Return False
+        End If
 
         Cursor = Cursors.Arrow
         Return MyBase.btnNew_Click()
@@ -339,8 +342,14 @@ Partial Public Class uiTrnPayroll
             tbl_TrnPayrollDetil_Size = clsUtil.GetDataTableSize(tbl_TrnPayrollDetil)
 
         Catch ex As Exception
-            MessageBox.Show(ex.Source)
+            Me.BindingContext(tbl_TrnPayroll_Temp).CancelCurrentEdit()
+            tbl_TrnPayroll_Temp_Size = clsUtil.GetDataTableSize(tbl_TrnPayroll_Temp)
+            tbl_TrnPayrollDetil_Size = clsUtil.GetDataTableSize(tbl_TrnPayrollDetil)
+            MessageBox.Show(ex.Message)
+            Return False
         End Try
+
+        Return True
 
 
     End Function
