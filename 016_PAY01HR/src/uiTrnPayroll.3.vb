@@ -302,7 +302,9 @@ Partial Public Class uiTrnPayroll
             tbl_TrnPayroll_Temp.Clear()
             tbl_TrnPayroll_Temp.Merge(objTbl)
         Catch dbErr As OleDbException
+            Return False
         Catch ex As Exception
+            Return False
         End Try
 
         Return True
