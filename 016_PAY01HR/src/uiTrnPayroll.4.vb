@@ -323,7 +323,7 @@ Partial Public Class uiTrnPayroll : Inherits PAY01HR.uiBase
 				' earlier in this loop are checked too, so an employee picked twice in the dialog
 				' is added once.
 				For j = 0 To tbl_EmployeeShiftChanges.Rows.Count - 1
-					If employee_id = tbl_EmployeeShiftChanges.Rows(j)("employee_id") Then
+					If tbl_EmployeeShiftChanges.Rows(j).RowState <> DataRowState.Deleted AndAlso employee_id = tbl_EmployeeShiftChanges.Rows(j)("employee_id") Then
 						MsgBox("Data Karyawan " + employee_name + " Sudah ada di Periode tersebut", MsgBoxStyle.Information)
 						temp_employee_id = employee_id
 					Else
