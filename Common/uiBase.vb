@@ -677,7 +677,8 @@ Partial Public Class uiBase
 
     Public Function CreateDataGridViewComboBinding(ByVal dgv As DataGridView, ByVal columnName As String, ByVal valuemember As String, _
                                                    ByVal displaymember As String, ByVal datatable As DataTable) As Boolean
-        Dim column As DataGridViewComboBoxColumn = CType(dgv.Columns(columnName), DataGridViewComboBoxColumn)
+        Dim column As DataGridViewComboBoxColumn = TryCast(dgv.Columns(columnName), DataGridViewComboBoxColumn)
+        If column Is Nothing Then Return False
         column.CellTemplate = New ComboValueCell
         column.DataSource = datatable
         column.ValueMember = valuemember

@@ -70,6 +70,7 @@ Partial Public Class uiTrnPayroll
                         ' later fails.
                         RaiseEvent FormBeforeSave(employee_id)
 
+                        cnHRIS.Open()
                         Tra = cnHRIS.BeginTransaction
                         Dim fsr As FormSaveResult
                         Try
@@ -115,7 +116,7 @@ Partial Public Class uiTrnPayroll
                             ElseIf Status = DataRowState.Modified Then
                                 ' The edited row is removed at the current position before the
                                 ' merge, so the list ends up with the merged copy instead of both.
-                                Dim idx As Integer = Me.BindingContext(tbl_TrnPayroll).Position
+                                Dim idx As Integer = tbl_TrnPayroll.Rows.IndexOf(CType(Me.BindingContext(tbl_TrnPayroll).Current, DataRowView).Row)
                                 tbl_TrnPayroll.Rows.RemoveAt(idx)
                                 tbl_TrnPayroll.Merge(tbl_TrnPayroll_Temp)
                                 ' Setting Position to Count makes the currency manager move to the
@@ -136,7 +137,7 @@ Partial Public Class uiTrnPayroll
                             MessageBox.Show("Data Cannot Be Saved" & vbCrLf & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Result = False
                         Finally
-
+                            cnHRIS.Close()
                         End Try
 
                         ' Raised whatever the outcome. fsr is assigned in both the Try and the
@@ -238,6 +239,7 @@ Partial Public Class uiTrnPayroll
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
