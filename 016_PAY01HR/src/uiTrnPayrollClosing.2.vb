@@ -319,7 +319,9 @@ Partial Class uiTrnPayrollClosing
             Me.tbl_TrnPayrollPosting_Temp_Size = clsUtil.GetDataTableSize(Me.tbl_TrnPayrollPosting_Temp)
             Me.tbl_TrnPayrollPostingDetil_Size = clsUtil.GetDataTableSize(Me.tbl_TrnPayrollPostingDetil)
         Catch ex As Exception
-            MessageBox.Show(ex.Source)
+            Me.BindingContext(Me.tbl_TrnPayrollPosting_Temp).CancelCurrentEdit()
+            MessageBox.Show(ex.Message)
+            Return False
         End Try
     End Function
 

@@ -375,7 +375,8 @@ Partial Public Class uiTrnPayrollPosting
             tbl_TrnPayrollPostingDetil_Size = clsUtil.GetDataTableSize(tbl_TrnPayrollPostingDetil)
 
         Catch exp As Exception
-            MessageBox.Show(exp.Source)
+            BindingContext(tbl_TrnPayrollPosting_Temp).CancelCurrentEdit()
+            MessageBox.Show(exp.Message)
         End Try
     End Function
 
