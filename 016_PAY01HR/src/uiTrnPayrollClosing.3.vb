@@ -284,6 +284,7 @@ Partial Public Class uiTrnPayrollClosing
                         End If
                     Next
 
+                    tbl_detail = tbl_TrnPayrollPostingDetil.GetChanges()
                     dsTable.Tables.Add(tbl_detail)
                     dsTable.Tables(dsTable.Tables.Count - 1).TableName = "tbl_TrnPayrollPostingdetil_Temp"
                 End If
