@@ -145,7 +145,15 @@ Partial Public Class uiTrnPayrollClosing
             tbl_TrnPayrollPosting_Temp.Merge(objTbl)
 
         Catch exp As OleDbException
+            Throw New Exception("Error Saving Data at Me.uiTrnPayrollPosting_SaveMaster(tbl_TrnPayrollPosting_Changes)" _
+                                & ControlChars.NewLine _
+                                & "OLE DB Error: " & exp.Message)
+
         Catch exc As Exception
+            Throw New Exception("Error Saving Data at Me.uiTrnPayrollPosting_SaveMaster(tbl_TrnPayrollPosting_Changes)" _
+                                & ControlChars.NewLine _
+                                & exc.Message)
+
         End Try
 
         Return True
