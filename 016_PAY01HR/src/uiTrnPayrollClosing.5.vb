@@ -496,7 +496,7 @@ Partial Public Class uiTrnPayrollClosing
                                     ' For an edited record, the row at the current binding
                                     ' position is removed and the edited copy merged in, so the
                                     ' list does not show the old and new versions together.
-                                    tbl_TrnPayrollPosting.Rows.RemoveAt(objResult)
+                                    tbl_TrnPayrollPosting.Rows.Remove(tbl_TrnPayrollPosting.DefaultView(objResult).Row)
                                     tbl_TrnPayrollPosting.Merge(tbl_TrnPayrollPosting_Temp)
                                     Me.BindingContext(tbl_TrnPayrollPosting).Position = Me.BindingContext(tbl_TrnPayrollPosting).Count
                                 End If
@@ -634,7 +634,7 @@ Partial Public Class uiTrnPayrollClosing
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

@@ -87,7 +87,7 @@ Partial Public Class uiTrnPayrollPosting
                                 Dim position As Integer = BindingContext(tbl_TrnPayrollPosting).Position
                                 ' The current row is removed first so the merged, updated copy
                                 ' ends up as the last row, which the next line moves to.
-                                tbl_TrnPayrollPosting.Rows.RemoveAt(position)
+                                tbl_TrnPayrollPosting.Rows.Remove(tbl_TrnPayrollPosting.DefaultView(position).Row)
                                 tbl_TrnPayrollPosting.Merge(tbl_TrnPayrollPosting_Temp)
                                 BindingContext(tbl_TrnPayrollPosting).Position = BindingContext(tbl_TrnPayrollPosting).Count
                             End If
