@@ -137,6 +137,7 @@ Partial Public Class uiTrnPayrollClosing
         ' overlapping loads. It is re-enabled after the Try block whether or not the load
         ' succeeds.
         bnMoveNextItem.Enabled = False
+        Dim oldPage As String = bnpage.Text
         Try
             ' This keeps the page within 1 to the page count; on page 3 of 3 a click does nothing.
             If CInt(bnpage.Text) < CInt(bntotalPages.Text) Then
@@ -144,43 +145,50 @@ Partial Public Class uiTrnPayrollClosing
                 uiTrnPayrollPosting_Retrieve()
             End If
         Catch ex As Exception
-
+            bnpage.Text = oldPage
+            MessageBox.Show(ex.Message)
         End Try
         bnMoveNextItem.Enabled = True
     End Sub
 
     Private Sub bnMovePreviousItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMovePreviousItem.Click
         bnMovePreviousItem.Enabled = False
+        Dim oldPage As String = bnpage.Text
         Try
             If CInt(bnpage.Text) > 1 Then
                 bnpage.Text = CInt(bnpage.Text) - 1
                 uiTrnPayrollPosting_Retrieve()
             End If
         Catch ex As Exception
-
+            bnpage.Text = oldPage
+            MessageBox.Show(ex.Message)
         End Try
         bnMovePreviousItem.Enabled = True
     End Sub
 
     Private Sub bnMoveLastItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMoveLastItem.Click
         bnMoveLastItem.Enabled = False
+        Dim oldPage As String = bnpage.Text
         Try
-            ' CInt throws if the page count text is not numeric, and the catch below absorbs it.
+            ' CInt throws if the page count text is not numeric; the catch below shows it.
             bnpage.Text = CInt(bntotalPages.Text)
             uiTrnPayrollPosting_Retrieve()
         Catch ex As Exception
-
+            bnpage.Text = oldPage
+            MessageBox.Show(ex.Message)
         End Try
         bnMoveLastItem.Enabled = True
     End Sub
 
     Private Sub bnMoveFirstItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bnMoveFirstItem.Click
         bnMoveFirstItem.Enabled = False
+        Dim oldPage As String = bnpage.Text
         Try
             bnpage.Text = 1
             uiTrnPayrollPosting_Retrieve()
         Catch ex As Exception
-
+            bnpage.Text = oldPage
+            MessageBox.Show(ex.Message)
         End Try
         bnMoveFirstItem.Enabled = True
     End Sub
