@@ -161,6 +161,7 @@ Partial Public Class uiTrnPayroll
                         End If
                     Next
 
+                    tempDataTbl_PayrollDetil = tbl_TrnPayrollDetil.GetChanges()
                     dsChanges.Tables.Add(tempDataTbl_PayrollDetil)
                     dsChanges.Tables(dsChanges.Tables.Count - 1).TableName = "tbl_TrnPayrolldetil_Temp"
                 End If

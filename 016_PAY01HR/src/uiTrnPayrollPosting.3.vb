@@ -273,6 +273,7 @@ Partial Public Class uiTrnPayrollPosting
 
                         End If
                     Next i
+                    tblDetail = tbl_TrnPayrollPostingDetil.GetChanges
                     ' tblDetail is a separate table produced by GetChanges, so it belongs to no
                     ' DataSet and can be added here.
                     DsData.Tables.Add(tblDetail)
@@ -425,9 +426,9 @@ Partial Public Class uiTrnPayrollPosting
             tbl_TrnPayrollPosting_Temp.Clear()
             tbl_TrnPayrollPosting_Temp.Merge(objTbl)
         Catch objErrDb As OleDbException
-
+            Return False
         Catch ex As Exception
-
+            Return False
         End Try
 
         Return True
