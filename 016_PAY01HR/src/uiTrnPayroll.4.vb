@@ -258,7 +258,9 @@ Partial Public Class uiTrnPayroll : Inherits PAY01HR.uiBase
 		Try
 
 
-			tbl_TrnPayrollDetil_Temp = ds.Tables("tbl_TrnPayrolldetil_Temp")
+			If Not ds.Tables("tbl_TrnPayrolldetil_Temp") Is Nothing Then
+				tbl_TrnPayrollDetil_Temp = ds.Tables("tbl_TrnPayrolldetil_Temp")
+			End If
 
 		Catch eLocal As Exception
 			' term--di tutup sementara: KONEKSI

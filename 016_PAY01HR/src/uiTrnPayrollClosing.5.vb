@@ -76,7 +76,9 @@ Partial Public Class uiTrnPayrollClosing
         tbl_TrnPayrollPostingDetil_Temp.Clear()
 
         Try
-            tbl_TrnPayrollPostingDetil_Temp = ds.Tables("tbl_TrnPayrollPostingdetil_Temp")
+            If Not ds.Tables("tbl_TrnPayrollPostingdetil_Temp") Is Nothing Then
+                tbl_TrnPayrollPostingDetil_Temp = ds.Tables("tbl_TrnPayrollPostingdetil_Temp")
+            End If
         Catch ex As Exception
             Throw New Exception("PAYROLL CLOSING: uiTrnPayrollPosting_OpenRowDetil()" & vbCrLf & ex.Message)
         End Try

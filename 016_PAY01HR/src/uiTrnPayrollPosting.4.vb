@@ -251,7 +251,9 @@ ByVal dbConn As OleDbConnection) As Boolean
         Me.tbl_TrnPayrollPostingDetil_Temp.Clear()
 
         Try
-            Me.tbl_TrnPayrollPostingDetil_Temp = ds.Tables("tbl_TrnPayrollPostingdetil_Temp")
+            If Not ds.Tables("tbl_TrnPayrollPostingdetil_Temp") Is Nothing Then
+                Me.tbl_TrnPayrollPostingDetil_Temp = ds.Tables("tbl_TrnPayrollPostingdetil_Temp")
+            End If
         Catch ex As Exception
             Throw New Exception(mUiName & ": uiTrnPayrollPosting_OpenRowDetil()" & vbCrLf & ex.Message)
         End Try
