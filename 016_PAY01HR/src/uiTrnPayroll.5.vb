@@ -100,14 +100,13 @@ Partial Public Class uiTrnPayroll
                                     Throw New Exception("Cannot Save Detil Data")
 
                                 End If
-                                ' AcceptChanges is reached only after a successful detail save. On
-                                ' failure the rows keep their pending state and can be saved
-                                ' again.
-                                tbl_TrnPayrollDetil.AcceptChanges()
                             End If
                             'special block for detil
 
                             Tra.Commit()
+                            ' AcceptChanges is reached only after a committed save. On failure
+                            ' the rows keep their pending state and can be saved again.
+                            tbl_TrnPayrollDetil.AcceptChanges()
                             ' The in-memory list is updated only after the commit, so a
                             ' rolled-back save never shows up in the grid.
                             If Status = DataRowState.Added Then

@@ -475,15 +475,15 @@ Partial Public Class uiTrnPayrollClosing
                                     If ResultSaveDetil = False Then
                                         Throw (New System.Exception("Cannot Save Detil Data"))
                                     End If
-                                    ' Once the detail save succeeds, accepting changes stops these
-                                    ' rows from being reported by GetChanges on the next check.
-                                    tbl_TrnPayrollPostingDetil.AcceptChanges()
                                 End If
 
                                 'insert to detil table end
 
                                 dbTrans.Commit()
                                 'commit here
+                                ' Once the save is committed, accepting changes stops these
+                                ' rows from being reported by GetChanges on the next check.
+                                tbl_TrnPayrollPostingDetil.AcceptChanges()
 
                                 'after command execution, changes must be merged to make sure that changes are tracked
                                 'in other word changes are accepted and original values updated to current value

@@ -73,11 +73,11 @@ Partial Public Class uiTrnPayrollPosting
                                 If Not uiTrnPayrollPosting_SaveDetil(cn, cmd, code, dtChanged_Detil, rowstate) Then
                                     Throw New Exception("Cannot Save Detil Data")
                                 End If
-                                ' Marks the detail rows unchanged so the next GetChanges does not
-                                ' offer them for saving again.
-                                tbl_TrnPayrollPostingDetil.AcceptChanges()
                             End If
                             cmd.Commit()
+                            ' Marks the detail rows unchanged so the next GetChanges does not
+                            ' offer them for saving again.
+                            tbl_TrnPayrollPostingDetil.AcceptChanges()
                             If rowstate = DataRowState.Added Then
                                 tbl_TrnPayrollPosting.Merge(tbl_TrnPayrollPosting_Temp)
                                 ' Setting Position to Count goes past the end; the binding clamps
@@ -205,6 +205,7 @@ Partial Public Class uiTrnPayrollPosting
             PnlDfSearch.Visible = False
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -498,8 +499,9 @@ Partial Public Class uiTrnPayrollPosting
 
     Private Sub bnMoveNextItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMoveNextItem.Click
         ' Disabling the button during the retrieve blocks repeated clicks. Finally re-enables it
-        ' even when the retrieve throws, and any error is discarded.
+        ' unless the final page is reached; on an error the page is restored and the error shown.
         bnMoveNextItem.Enabled = False
+        Dim prevPage As String = bnpage.Text
         Try
             ' The page never moves past the total page count.
             If CInt(bnpage.Text) < CInt(bntotalPages.Text) Then
@@ -507,8 +509,10 @@ Partial Public Class uiTrnPayrollPosting
                 uiTrnPayrollPosting_Retrieve()
             End If
         Catch ex As Exception
+            bnpage.Text = prevPage
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
-            bnMoveNextItem.Enabled = True
+            bnMoveNextItem.Enabled = Val(bnpage.Text) < Val(bntotalPages.Text)
         End Try
 
     End Sub

@@ -614,6 +614,7 @@ Partial Public Class uiTrnPayrollUnposting
             PnlDfSearch.Visible = False
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
