@@ -97,6 +97,11 @@ Public Class HRDSLIPRPTWS
         Click(screen, "tbtnLoad")
         rows = CType(Member(Member(Member(screen, "ReportViewer1"), "LocalReport"), "DataSources"), IList)(0).Value
         Assert.Equal({"2018.002"}, Values(rows, "nik").Distinct)
+        ' A ticked category with no category chosen filters by nothing, not by the last run's NIK.
+        CType(Member(screen, "obj_category"), ComboBox).SelectedIndex = -1
+        Click(screen, "tbtnLoad")
+        rows = CType(Member(Member(Member(screen, "ReportViewer1"), "LocalReport"), "DataSources"), IList)(0).Value
+        Assert.Equal(CInt(Query("SELECT count(*) AS n FROM transaksi_payrollhistory WHERE payroll_month = 1 AND payroll_year = ?", Today.Year).Rows(0)("n")), rows.Count)
         screen.Close()
     End Sub
 End Class

@@ -47,6 +47,7 @@ Public Class uiRptRekapComplete
             DepName = obj_unit.Text.ToString
         ElseIf chk_category.Checked = True And (obj_department.SelectedValue = "0" Or obj_department.SelectedValue <> "0") Then
 
+            criteria = ""
             If obj_category.SelectedItem = "NIK" Then
                 criteria = "b.employee_personalid='" & Replace(txt_category.Text, "'", "''") & "'"
             ElseIf obj_category.SelectedItem = "Nama" Then
@@ -143,9 +144,10 @@ Public Class uiRptRekapComplete
                 objPeriod = New ReportParameter("periode", "Periode : " + obj_bulan.Text + " " + obj_tahun.Text)
                 objDepartment = New ReportParameter("department", DepName)
 
-                objReportViewer.LocalReport.SetParameters(New ReportParameter() {objtRmtOldAsli, objtRmtOld, objDep, objRptTitle, objPeriod, objDepartment})
+                objReportViewer.LocalReport.SetParameters(New ReportParameter() {objRptTitle, objPeriod, objDepartment})
 
             Catch ex2 As Exception
+                MessageBox.Show(ex2.Message)
             End Try
         Finally
             fLoadingIndicator.Hide()
