@@ -112,7 +112,7 @@ Public Class uiRptRekapDeptHO
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {param2})
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' Runs on success and on failure, so the loading indicator is always hidden before
             ' returning.
@@ -176,14 +176,18 @@ Public Class uiRptRekapDeptHO
             Try
                 Cursor = Cursors.WaitCursor
                 bok = ConvertToCsv(dtb, filename)
-                MessageBox.Show("Data Has Been Exported.")
+                If bok Then
+                    MessageBox.Show("Data Has Been Exported.")
+                Else
+                    MessageBox.Show(" Failed to Export ", "Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
             Catch ex As Exception
                 MessageBox.Show(" Failed to Export " & vbCrLf + " Message : " & ex.Message, "Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally
                 Cursor = Cursors.Arrow
             End Try
         End If
-        Return True
+        Return bok
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -122,6 +122,7 @@ Public Class uiRptRekapGaji
             Me.objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {mParamPeriode})
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             fLoadingIndicator.Hide()
         End Try
@@ -198,7 +199,12 @@ Public Class uiRptRekapGaji
                 Try
                     Me.Cursor = Cursors.WaitCursor
                     hasil = clsUtil.ConvertToCsv(table, fileName)
-                    MessageBox.Show("Data Has Been Exported.")
+                    If hasil Then
+                        MessageBox.Show("Data Has Been Exported.")
+                    Else
+                        MessageBox.Show(" Failed to Export ", "Failed", MessageBoxButtons.OK, _
+                        MessageBoxIcon.Information)
+                    End If
                 Catch ex As Exception
                     MessageBox.Show(" Failed to Export " & vbCrLf _
                     & " Message : " & ex.Message, "Failed", MessageBoxButtons.OK, _
@@ -209,8 +215,8 @@ Public Class uiRptRekapGaji
             End If
         End If
 
-        ' This returns True whether or not the file was written.
-        Return True
+        ' This returns True only when the file was written.
+        Return hasil
     End Function
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click

@@ -215,7 +215,11 @@ Public Class uiRptRekapGajiAll
             Try
                 Cursor = Cursors.WaitCursor
                 succes = clsUtil.ConvertToCsv(CsvDataUnion, ls_path)
-                MessageBox.Show("Data Has Been Exported.")
+                If succes Then
+                    MessageBox.Show("Data Has Been Exported.")
+                Else
+                    MessageBox.Show(" Failed to Export ", "Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
 
             Catch ex As Exception
                 MessageBox.Show(" Failed to Export " & vbCrLf & _
@@ -227,7 +231,7 @@ Public Class uiRptRekapGajiAll
             End Try
         End If
 
-        Return True
+        Return succes
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -108,7 +108,7 @@ Public Class uiRptRekapOffice
             Me.objReportViewer.LocalReport.SetParameters(New ReportParameter() {ReportParam})
             Me.objReportViewer.LocalReport.SetParameters(New ReportParameter() {ReportParam2})
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' The loading form is hidden even when setting report parameters fails.
             fLoadingIndicator.Hide()
@@ -172,7 +172,11 @@ Public Class uiRptRekapOffice
                 Try
                     Me.Cursor = Cursors.WaitCursor
                     R = clsUtil.ConvertToCsv(tbl, fn)
-                    MessageBox.Show("Data Has Been Exported.")
+                    If R Then
+                        MessageBox.Show("Data Has Been Exported.")
+                    Else
+                        MessageBox.Show(" Failed to Export ", "Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End If
                 Catch ex As System.Exception
                     MessageBox.Show(" Failed to Export " & vbCrLf & " Message : " & ex.Message, "Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -186,7 +190,7 @@ Public Class uiRptRekapOffice
 
         End If
 
-        Return True
+        Return R
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -137,7 +137,7 @@ Public Class uiRptRekapOutlet
             Me.objReportViewer.LocalReport.SetParameters(New ReportParameter() {p2})
             Me.objReportViewer.LocalReport.SetParameters(New ReportParameter() {p3})
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             fLoadingIndicator.Hide()
         End Try
@@ -183,7 +183,11 @@ Public Class uiRptRekapOutlet
                 Try
                     Me.Cursor = Cursors.WaitCursor
                     success = clsUtil.ConvertToCsv(DtTemp, csvLocation)
-                    MessageBox.Show("Data Has Been Exported.")
+                    If success Then
+                        MessageBox.Show("Data Has Been Exported.")
+                    Else
+                        MessageBox.Show(" Failed to Export ", "Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End If
                 Catch ex As Exception
                     MessageBox.Show(" Failed to Export " & vbCrLf & " Message : " & ex.Message, "Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Finally
@@ -192,7 +196,7 @@ Public Class uiRptRekapOutlet
 
             End If
         End If
-        Return True
+        Return success
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
