@@ -141,6 +141,7 @@ Public Class uiRptRekapGajiAll
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {month})
 
         Catch ex As Exception
+            MessageBox.Show(" Failed to Retrieve Report " & vbCrLf & " Message : " & ex.Message, "Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             fLoadingIndicator.Hide()
         End Try
