@@ -104,6 +104,7 @@ Public Class uiRptRekapHOComplete
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {ReportParameter4})
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
 
             fLoadingIndicator.Hide()
