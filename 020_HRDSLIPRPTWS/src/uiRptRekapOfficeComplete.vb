@@ -104,7 +104,7 @@ Public Class uiRptRekapOfficeComplete
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {param2})
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         Finally
             fLoadingIndicator.Hide()
 
