@@ -100,7 +100,7 @@ Public Class uiRptRekapOutletComplete
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {mrp_periode})
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {mrp_department})
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         Finally
             fLoadingIndicator.Hide()
         End Try
