@@ -58,6 +58,16 @@ Public Class HRDEMAILRPTWS
     End Sub
 
     <Fact>
+    Public Sub PreviewByADepartmentAloneAfterADivisionShowsThatDepartment()
+        Dim screen As Form = OpenFor("DIV1", "")
+        Preview(screen)
+        Choose(screen, "0", "")
+        CType(Member(screen, "obj_department"), ComboBox).SelectedValue = "DEP2"
+        Assert.Equal({"2018.002"}, Preview(screen).Select(Function(r) CStr(r.employee_personalid)).Distinct())
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub DepartmentAndUnitListsFollowTheChoiceAbove()
         Dim screen As Form = OpenFor("DIV2", "")
         Invoke(screen, "obj_department_DropDown", Nothing, EventArgs.Empty)

@@ -37,8 +37,8 @@ Public Class uiRptSlipGajiJt
 
         ' The branches are tried in order. A non-empty NIK reaches its own branch only when the
         ' division branches fail, and then it filters by employee alone. All filters at "0" means
-        ' an empty criteria, which is no filter. If no branch matches, criteria keeps its value
-        ' from the previous run because it is a field.
+        ' an empty criteria, which is no filter. Any other combination filters by whichever of
+        ' division, department and unit are set.
         If Me.obj_division_id.SelectedValue <> "0" And Me.obj_department.SelectedValue <> "0" And Me.obj_Unit_id.SelectedValue <> "0" And Me.txt_NIK.Text = "" Then
             criteria = "division_id='" & Me.obj_division_id.SelectedValue & "' and department_id='" & Me.obj_department.SelectedValue & "' and unit_id ='" & Me.obj_Unit_id.SelectedValue & "'"
 
@@ -57,6 +57,17 @@ Public Class uiRptSlipGajiJt
 
             criteria = ""
 
+        Else
+            criteria = ""
+            If Me.obj_division_id.SelectedValue <> "0" Then criteria = "division_id='" & Me.obj_division_id.SelectedValue & "'"
+            If Me.obj_department.SelectedValue <> "0" Then
+                If criteria <> "" Then criteria &= " and "
+                criteria &= "department_id='" & Me.obj_department.SelectedValue & "'"
+            End If
+            If Me.obj_Unit_id.SelectedValue <> "0" Then
+                If criteria <> "" Then criteria &= " and "
+                criteria &= "unit_id ='" & Me.obj_Unit_id.SelectedValue & "'"
+            End If
         End If
 
 
@@ -144,7 +155,7 @@ aa:
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {rpramt12})
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             ' The loading form is hidden on every path, including after an exception.
             fLoadingIndicator.Hide()

@@ -40,8 +40,8 @@ Public Class uiRptSlipGajiJt
     Dim dp As DataView
     Private obj_clspdf As New clsSlipGaji
     ''' <summary>
-    ''' Builds the preview rows for the selected period and filter. Failures inside end up in the
-    ''' empty Catch, so the caller gets the rows built so far, possibly none.
+    ''' Builds the preview rows for the selected period and filter. A failure inside is passed on
+    ''' to the caller.
     ''' </summary>
     Public Overrides Function RetrieveReport() As ArrayList
         Dim DataList As New ArrayList
@@ -77,6 +77,17 @@ Public Class uiRptSlipGajiJt
             criteria = "employee_personalid='" & txt_NIK.Text.Replace("'", "''") & "'"
         ElseIf obj_division_id.SelectedValue = "0" And obj_department.SelectedValue = "0" And obj_Unit_id.SelectedValue = "0" And (txt_NIK.Text <> "0" Or txt_NIK.Text <> "") Then
             criteria = ""
+        Else
+            criteria = ""
+            If obj_division_id.SelectedValue <> "0" Then criteria = "division_id='" & obj_division_id.SelectedValue & "'"
+            If obj_department.SelectedValue <> "0" Then
+                If criteria <> "" Then criteria &= " and "
+                criteria &= "department_id='" & obj_department.SelectedValue & "'"
+            End If
+            If obj_Unit_id.SelectedValue <> "0" Then
+                If criteria <> "" Then criteria &= " and "
+                criteria &= "unit_id ='" & obj_Unit_id.SelectedValue & "'"
+            End If
         End If
 
         fLoadingIndicator.Show()
@@ -112,7 +123,7 @@ Public Class uiRptSlipGajiJt
                 dtx.DefaultView.RowFilter = criteria2
             Catch ex As Exception
                 ' Only the message is kept when the exception is rethrown, and the outer Catch
-                ' then absorbs it. The preview shows whatever rows were built before the failure.
+                ' shows it.
                 Throw New Exception(ex.Message)
             Finally
             End Try
@@ -164,6 +175,7 @@ Public Class uiRptSlipGajiJt
             Me.objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {objRdsOCSummary3})
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
 
             fLoadingIndicator.Hide()
@@ -272,6 +284,17 @@ Public Class uiRptSlipGajiJt
             criteria = "employee_personalid='" & txt_NIK.Text.Replace("'", "''") & "'"
         ElseIf obj_division_id.SelectedValue = "0" And obj_department.SelectedValue = "0" And obj_Unit_id.SelectedValue = "0" And (txt_NIK.Text <> "0" Or txt_NIK.Text <> "") Then
             criteria = ""
+        Else
+            criteria = ""
+            If obj_division_id.SelectedValue <> "0" Then criteria = "division_id='" & obj_division_id.SelectedValue & "'"
+            If obj_department.SelectedValue <> "0" Then
+                If criteria <> "" Then criteria &= " and "
+                criteria &= "department_id='" & obj_department.SelectedValue & "'"
+            End If
+            If obj_Unit_id.SelectedValue <> "0" Then
+                If criteria <> "" Then criteria &= " and "
+                criteria &= "unit_id ='" & obj_Unit_id.SelectedValue & "'"
+            End If
         End If
 
         ' start_bulan shows the month before the selected one. For example, a selected value of 5
@@ -596,6 +619,17 @@ Public Class uiRptSlipGajiJt
             criteria = "employee_personalid='" & txt_NIK.Text.Replace("'", "''") & "'"
         ElseIf obj_division_id.SelectedValue = "0" And obj_department.SelectedValue = "0" And obj_Unit_id.SelectedValue = "0" And (txt_NIK.Text <> "0" Or txt_NIK.Text <> "") Then
             criteria = ""
+        Else
+            criteria = ""
+            If obj_division_id.SelectedValue <> "0" Then criteria = "division_id='" & obj_division_id.SelectedValue & "'"
+            If obj_department.SelectedValue <> "0" Then
+                If criteria <> "" Then criteria &= " and "
+                criteria &= "department_id='" & obj_department.SelectedValue & "'"
+            End If
+            If obj_Unit_id.SelectedValue <> "0" Then
+                If criteria <> "" Then criteria &= " and "
+                criteria &= "unit_id ='" & obj_Unit_id.SelectedValue & "'"
+            End If
         End If
 
         fLoadingIndicator.Show()
