@@ -150,7 +150,7 @@ Public Class PrnEmployeeReport
 
         Dim myDatasource2 As Microsoft.Reporting.WinForms.ReportDataSource = _
             New Microsoft.Reporting.WinForms.ReportDataSource()
-        myDatasource2.Name = "EMP01HRINFO_Datasource_clsMstEmployeeEducation"
+        myDatasource2.Name = "EMP01HRINFO_Datasource_clsMstEmployeeeducation"
         myDatasource2.Value = mydtempEducation
 
         Dim myDatasource3 As Microsoft.Reporting.WinForms.ReportDataSource = _
@@ -320,6 +320,7 @@ Public Class PrnEmployeeReport
         ' The window is modal and owned by FRMui, so this handler does not return until the
         ' preview is closed.
         myForms.ShowDialog(Me.FRMui)
+        myForms.Dispose()
     End Sub
 
     ''' <summary>
