@@ -38,6 +38,7 @@ Public Class clsDirectPrinting
         ' PrintPage advances this index, so it must restart at zero for each print run.
         m_currentPageIndex = 0
         Print()
+        Return m_streams.Count > 0 AndAlso m_currentPageIndex = m_streams.Count
     End Function
 
     Private Function CreateStream(ByVal name As String, ByVal fileNameExtension As String, ByVal encoding As System.Text.Encoding, ByVal mimeType As String, ByVal willSeek As Boolean) As IO.Stream
@@ -51,6 +52,11 @@ Public Class clsDirectPrinting
     Private Function Export(ByVal report As Microsoft.Reporting.WinForms.LocalReport) As Boolean
         Dim deviceInfo As String = "<DeviceInfo> <OutputFormat>EMF</OutputFormat> <PageWidth>8.27in</PageWidth> <PageHeight>11.69in</PageHeight> <MarginTop>0.05in</MarginTop> <MarginLeft>0.5in</MarginLeft> <MarginRight>0.3in</MarginRight> <MarginBottom>0.5in</MarginBottom></DeviceInfo>"
         Dim warnings() As Microsoft.Reporting.WinForms.Warning = Nothing
+        If m_streams IsNot Nothing Then
+            For Each oldStream As IO.Stream In m_streams
+                oldStream.Close()
+            Next
+        End If
         m_streams = New List(Of IO.Stream)()
         report.Render("Image", deviceInfo, AddressOf CreateStream, warnings)
         For Each stream As IO.Stream In m_streams
@@ -61,8 +67,9 @@ Public Class clsDirectPrinting
     End Function
 
     Private Sub PrintPage(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
-        Dim pageImage As New System.Drawing.Imaging.Metafile(m_streams(m_currentPageIndex))
-        ev.Graphics.DrawImage(pageImage, 0, 0)
+        Using pageImage As New System.Drawing.Imaging.Metafile(m_streams(m_currentPageIndex))
+            ev.Graphics.DrawImage(pageImage, 0, 0)
+        End Using
         m_currentPageIndex += 1
         ' Keeps PrintDocument calling PrintPage until every rendered page has been drawn.
         ev.HasMorePages = (m_currentPageIndex < m_streams.Count)
@@ -72,22 +79,25 @@ Public Class clsDirectPrinting
         If m_streams Is Nothing Or m_streams.Count = 0 Then
             Exit Sub
         End If
-        Dim dlgPrint As New System.Windows.Forms.PrintDialog()
-        dlgPrint.Document = New System.Drawing.Printing.PrintDocument()
-        With dlgPrint
-            .AllowSomePages = False
-            .AllowPrintToFile = False
-        End With
-        If dlgPrint.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-            AddHandler dlgPrint.Document.PrintPage, AddressOf PrintPage
-            dlgPrint.Document.Print()
-        End If
-        ' Runs whether or not the dialog was confirmed; an invalid printer only writes to the
-        ' console.
-        If Not dlgPrint.PrinterSettings.IsValid Then
-            Dim msg As String = String.Format("Can't find printer ""{0}"".", dlgPrint.PrinterSettings.PrinterName)
-            Console.WriteLine(msg)
-            Exit Sub
-        End If
+        Using dlgPrint As New System.Windows.Forms.PrintDialog()
+            Using printDoc As New System.Drawing.Printing.PrintDocument()
+                dlgPrint.Document = printDoc
+                With dlgPrint
+                    .AllowSomePages = False
+                    .AllowPrintToFile = False
+                End With
+                If dlgPrint.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                    ' Runs once the dialog is confirmed; an invalid printer only writes to the
+                    ' console.
+                    If Not dlgPrint.PrinterSettings.IsValid Then
+                        Dim msg As String = String.Format("Can't find printer ""{0}"".", dlgPrint.PrinterSettings.PrinterName)
+                        Console.WriteLine(msg)
+                        Exit Sub
+                    End If
+                    AddHandler dlgPrint.Document.PrintPage, AddressOf PrintPage
+                    dlgPrint.Document.Print()
+                End If
+            End Using
+        End Using
     End Sub
 End Class
