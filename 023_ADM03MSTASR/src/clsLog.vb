@@ -8,6 +8,7 @@ Public Class Clslog
 
     Dim sLogPath As String
     Dim sLogFileName As String
+    Private Shared ReadOnly oLogLock As New Object
 
     Public Sub New(ByVal LogPath As String)
         ' The folder is created here once, so Write and write_filedat can open files in it without
@@ -33,13 +34,14 @@ Public Class Clslog
 
         RightNow = New Date(DateTime.Now.Ticks)
 
-        SyncLock sw
+        SyncLock oLogLock
             ' OpenOrCreate opens at position 0, so this seek is what makes the write append
             ' instead of overwriting earlier lines.
             sw.BaseStream.Seek(0, SeekOrigin.End)
             ' Hour, minute and second are padded to two digits. Milliseconds are not padded, so 7
             ' ms prints as ".7".
             sw.WriteLine(RightNow.Date & " " & RightNow.Hour.ToString.PadLeft(2, "0") & ":" & RightNow.Minute.ToString.PadLeft(2, "0") & ":" & RightNow.Second.ToString.PadLeft(2, "0") & "." & RightNow.Millisecond & vbTab & "  :  " & sMessage)
+            sw.Flush()
         End SyncLock
 
         sw.Close()
@@ -62,6 +64,7 @@ Public Class Clslog
             Throw
         Finally
             stream.Flush()
+            If writer IsNot Nothing Then writer.Close()
             stream.Close()
             stream.Dispose()
         End Try
@@ -110,8 +113,10 @@ Public Class Clslog
         Try
             ' byData(1024) holds 1025 bytes. Each chunk is appended after a space, so the result
             ' starts with a space.
-            While fs.Read(byData, 0, byData.Length) > 0
-                sql = sql & " " & encoding.GetString(byData)
+            Dim nRead As Integer = fs.Read(byData, 0, byData.Length)
+            While nRead > 0
+                sql = sql & " " & encoding.GetString(byData, 0, nRead)
+                nRead = fs.Read(byData, 0, byData.Length)
             End While
             sMessage = sql
         Catch ex As Exception
