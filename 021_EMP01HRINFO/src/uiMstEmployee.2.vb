@@ -166,14 +166,14 @@ Partial Public Class uiMstEmployee
         Me.Cursor = Cursors.WaitCursor
         uiMstEmployee_RowDetilAdd()
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowAdd_Click()
     End Function
 
     Public Overrides Function btnRowDel_Click() As Boolean
         Me.Cursor = Cursors.WaitCursor
         uiMstEmployee_RowDetilDelete()
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowDel_Click()
     End Function
 
     Public Overrides Function btnFirst_Click() As Boolean

@@ -118,14 +118,14 @@ Partial Public Class uiMstEmployeeSalaryNew
         Me.Cursor = Cursors.WaitCursor
         uiMstEmployeeSalary_RowDetilAdd()
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowAdd_Click()
     End Function
 
     Public Overrides Function btnRowDel_Click() As Boolean
         Me.Cursor = Cursors.WaitCursor
         uiMstEmployeeSalary_RowDetilDelete()
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowDel_Click()
     End Function
 
     ' Button Navigator

@@ -105,7 +105,7 @@ Partial Public Class uiMstEmpUpdate
         uiMstEmployee_RowDetilAdd()
 
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowAdd_Click()
     End Function
     Public Overrides Function btnRowDel_Click() As Boolean
         Me.Cursor = Cursors.WaitCursor
@@ -113,7 +113,7 @@ Partial Public Class uiMstEmpUpdate
         uiMstEmployee_RowDetilDelete()
 
         Me.Cursor = Cursors.Arrow
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowDel_Click()
     End Function
 
     Public Overrides Function btnFirst_Click() As Boolean
