@@ -336,9 +336,12 @@ Partial Public Class uiMstEmployeeSalaryNew
             tbl_MstEmployeesalary_Size = clsUtil.GetDataTableSize(tbl_MstEmployeesalary)
 
         Catch ex As Exception
-            ' Only the exception source is shown; execution goes on and FormAfterNew is still
-            ' raised.
-            MessageBox.Show(ex.Source)
+            ' The error message is shown, the sizes are taken from the current state, and
+            ' FormAfterNew is not raised.
+            MessageBox.Show(ex.Message)
+            tbl_MstEmployee_Temp_Size = clsUtil.GetDataTableSize(tbl_MstEmployee_Temp)
+            tbl_MstEmployeesalary_Size = clsUtil.GetDataTableSize(tbl_MstEmployeesalary)
+            Return False
         End Try
 
         RaiseEvent FormAfterNew(objBaru)
