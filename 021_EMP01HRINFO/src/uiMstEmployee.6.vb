@@ -384,9 +384,9 @@ Partial Public Class uiMstEmployee
     End Sub
     Private Sub lnkBuilder_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkBuilder.LinkClicked
         Dim MyQueryBuilder As New dlgQueryBuilder
-        Dim strHasil As String = ""
-        ' The builder opens only when the list has rows. Otherwise strHasil stays "" and the
-        ' advanced search text is cleared below.
+        Dim strHasil As String = txtAdvSearch.Text
+        ' The builder opens only when the list has rows. Otherwise the advanced search text stays
+        ' as it is.
         If tbl_MstEmployee.Rows.Count <> 0 Then
             With MyQueryBuilder
                 .ShowInTaskbar = False

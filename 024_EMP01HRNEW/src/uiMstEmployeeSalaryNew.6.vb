@@ -121,7 +121,7 @@ Partial Public Class uiMstEmployeeSalaryNew
 
     Private Sub lnkBuilder_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkBuilder.LinkClicked
         Dim dlg As New dlgQueryBuilder
-        Dim strValue As String = ""
+        Dim strValue As String = txtAdvSearch.Text
         If tbl_MstEmployee.Rows.Count <> 0 Then
             dlg.ShowInTaskbar = False
             dlg.StartPosition = FormStartPosition.CenterParent

@@ -512,10 +512,9 @@ Partial Public Class uiMstEmpUpdate
 
     Private Sub lnkBuilder_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkBuilder.LinkClicked
         Dim oDialog As dlgQueryBuilder = New dlgQueryBuilder
-        Dim sqlString As String = ""
+        Dim sqlString As String = txtAdvSearch.Text
         ' The builder opens only when the list has rows. It receives Clone(), which copies the
-        ' table's columns but not its rows. With an empty list sqlString stays empty and the
-        ' advanced search text is cleared.
+        ' table's columns but not its rows. With an empty list the advanced search text stays.
         If tbl_MstEmployee.Rows.Count <> 0 Then
             oDialog.ShowInTaskbar = False
             oDialog.StartPosition = FormStartPosition.CenterParent
