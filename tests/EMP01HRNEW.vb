@@ -105,6 +105,20 @@ Public Class EMP01HRNEW
     End Sub
 
     <Fact>
+    Public Sub ComponentPickerOkWithoutATickAddsNoRow()
+        Dim screen As Form = OpenEmployee(0)
+        Dim before As Integer = Grid(screen, "DgvMstEmployeesalary").Rows.Count
+        OnDialogs(Sub(dlg)
+                      Invoke(dlg, "btn_Load_Click", Nothing, EventArgs.Empty)
+                      Invoke(dlg, "OK_Button_Click", Member(dlg, "OK_Button"), EventArgs.Empty)
+                      Invoke(dlg, "Cancel_Button_Click", Nothing, EventArgs.Empty)
+                  End Sub)
+        Click(screen, "tbtnRowAdd")
+        Assert.Equal(before, Grid(screen, "DgvMstEmployeesalary").Rows.Count)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub DeletedComponentRowIsDeletedOnSave()
         Dim screen As Form = OpenEmployee(1)
         Dim id As String = CType(Member(screen, "obj_Employee_id"), TextBox).Text.Trim

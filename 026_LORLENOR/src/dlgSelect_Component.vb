@@ -121,15 +121,15 @@ Public Class dlgSelect_Component
         Dim i As Integer
         Dim Component_id As String = ""
         Dim Component_name As String = ""
-        Dim z As Integer = 0
+        Dim z As Integer = -1
         For i = 0 To DgvComponent.RowCount - 1 Step 1
-            ' The last ticked row wins. If nothing is ticked, z stays 0 and the first row is
-            ' returned. With no rows loaded, Rows(0) throws, and OK_Button_Click shows the
-            ' message.
+            ' The last ticked row wins. If nothing is ticked, or no rows are loaded, z stays -1
+            ' and the dialog stays open without returning a row.
             If DgvComponent.Rows(i).Cells("check").Value = True Then
                 z = i
             End If
         Next
+        If z < 0 Then Exit Function
         Component_id = DgvComponent.Rows(z).Cells("Component_id").Value
         tbl_temp.Add(Component_id, "Component_id")
         Component_name = DgvComponent.Rows(z).Cells("Component_name").Value
