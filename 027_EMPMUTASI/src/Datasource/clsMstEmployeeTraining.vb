@@ -17,7 +17,7 @@ Public Class clsMstEmployeeTraining
     Private m_employeetraining_vendor As String
     Private m_employeetraining_trainer As String
     Private m_employeetraining_materitraining As String
-    Private m_employeetraining_place As Date
+    Private m_employeetraining_place As String
     Private m_employeetraining_location As String
     Private m_employeetraining_startdate As Date
     Private m_employeetraining_enddate As Date
@@ -100,7 +100,7 @@ Public Class clsMstEmployeeTraining
             Return CStr(m_employeetraining_place)
         End Get
         Set(ByVal value As String)
-            m_employeetraining_place = CDate(value)
+            m_employeetraining_place = value
         End Set
     End Property
 
