@@ -421,11 +421,11 @@ Public Class PrnEmployeeReport
             flgStatus1 = 1 'Success
 
         Catch ex As Exception
-            ' Errors do not propagate. The user sees the message, and the caller receives whatever
-            ' rows were mapped before the failure, possibly none, so the report still renders with
-            ' that partial list. A column name missing from the procedure's result also lands
-            ' here, because the row indexer throws on an unknown name.
+            ' Errors do not propagate. The user sees the message, and the caller receives an empty
+            ' list rather than the rows mapped before the failure. A column name missing from the
+            ' procedure's result also lands here, because the row indexer throws on an unknown name.
             MessageBox.Show(ex.Message, "Print Employee Detail ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            mya.Clear()
         End Try
 
         Return mya
@@ -469,6 +469,7 @@ Public Class PrnEmployeeReport
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Print Employee Education ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            mya.Clear()
         End Try
 
         Return mya
@@ -510,6 +511,7 @@ Public Class PrnEmployeeReport
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Print Employee Family ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            mya.Clear()
         End Try
 
         Return mya
@@ -552,6 +554,7 @@ Public Class PrnEmployeeReport
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Print Employee Work Experience ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            mya.Clear()
         End Try
 
         Return mya
@@ -594,6 +597,7 @@ Public Class PrnEmployeeReport
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Print Employee Training Experience ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            mya.Clear()
         End Try
 
         Return mya
@@ -636,6 +640,7 @@ Public Class PrnEmployeeReport
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Print Employee Family Relation ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            mya.Clear()
         End Try
 
         Return mya
@@ -678,6 +683,7 @@ Public Class PrnEmployeeReport
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Print Employee Contract ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            mya.Clear()
         End Try
 
         Return mya
@@ -725,6 +731,7 @@ Public Class PrnEmployeeReport
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Print Employee Mutation ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            mya.Clear()
         End Try
 
         Return mya

@@ -182,6 +182,7 @@ Public Class PrnEmployeeReport
         ' The dialog is modal with FRMui as owner, and the call returns only after the preview
         ' window is closed.
         lclForm.ShowDialog(FRMui)
+        lclForm.Dispose()
 
     End Sub
 
@@ -260,6 +261,7 @@ Public Class PrnEmployeeReport
             isok = 1
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Print Employee Detail ", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            lstTobeReturn.Clear()
         End Try
 
         Return lstTobeReturn
@@ -273,8 +275,8 @@ Public Class PrnMain_ExitList
 
     Public Sub New()
         MyBase.New()
-        ' This table lives as long as the instance, and ProcessFromQuery_Master only merges into
-        ' it, so rows from an earlier Print or Preview stay in it for the next one.
+        ' This table lives as long as the instance; ProcessFromQuery_Master clears it and then
+        ' merges into it on each Print or Preview.
         tbl_MstEmployeeexit = CreateTblMstEmployeeexit()
     End Sub
 
@@ -392,6 +394,7 @@ Public Class PrnMain_ExitList
         lclForm.StartPosition = FormStartPosition.CenterScreen
         lclForm.ShowInTaskbar = False
         lclForm.ShowDialog(FRMui)
+        lclForm.Dispose()
     End Sub
 
     Public Function ProcessSelectedData(ByVal rows As DataGridViewSelectedRowCollection) As Collection
@@ -421,6 +424,7 @@ Public Class PrnMain_ExitList
 
         Try
             ''Master data
+            tbl_MstEmployeeexit.Clear()
             For i = 1 To ids.Count
                 DataFill(tblMstEmployeeExit, "MstEmployeeexit_Select_Form", ids(i), "")
                 ' tbl_MstEmployeeexit has no primary key, so Merge appends every row of
@@ -429,6 +433,7 @@ Public Class PrnMain_ExitList
                 ' employee_outdate, are added to the target by Merge's default
                 ' MissingSchemaAction.Add.
                 tbl_MstEmployeeexit.Merge(tblMstEmployeeExit)
+                tblMstEmployeeExit.Clear()
             Next
 
             For i = 0 To tbl_MstEmployeeexit.Rows.Count - 1
@@ -470,6 +475,7 @@ Public Class PrnMain_ExitList
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Print Employee Exit Masterrrrr", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            arlData.Clear()
         End Try
 
         Return arlData
