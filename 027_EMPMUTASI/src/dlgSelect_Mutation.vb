@@ -159,8 +159,8 @@ Public Class dlgSelect_Mutation
                 row = tbl_return.NewRow()
                 row.Item("employeemutation_type") = obj_mutation.Text
                 row.Item("employeemutation_sk") = obj_sk_no.Text
-                ' The structure combos are read even if they were never opened, so a value chosen
-                ' before a parent changed can still be returned here.
+                ' The structure combos are read even if they were never opened. A department, unit
+                ' or position is cleared when its parent is picked, so no stale child is returned.
                 row.Item("office_id") = obj_Office_id.SelectedValue
                 row.Item("division_id") = obj_Division_id.SelectedValue
                 row.Item("department_id") = obj_Department_id.SelectedValue
@@ -303,9 +303,9 @@ Public Class dlgSelect_Mutation
 
     Private Sub obj_Office_id_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles obj_Office_id.DropDown
         ' Each DropDown refills its list from the current parent selection, so a changed parent
-        ' shows up the next time the child is opened. A child that is already selected is not
-        ' reset when its parent changes. With no company selected, the filter becomes
-        ' company_id=''.
+        ' shows up the next time the child is opened. A selected office is not reset when the
+        ' company changes; department, unit and position are cleared when their parent is
+        ' picked. With no company selected, the filter becomes company_id=''.
         frmUI.DataFill(tbl_MstEmployee_office, "gc_MstOffice_SelectComboDefault", String.Format("company_id='{0}'", Me.obj_Company_id.SelectedValue), "")
         ComboLink(obj_Office_id, "office_id", "office_name", tbl_MstEmployee_office, True)
     End Sub
@@ -336,6 +336,19 @@ Public Class dlgSelect_Mutation
 
     Private Sub obj_Position_id_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles obj_Position_id.SelectedIndexChanged
 
+    End Sub
+
+    Private Sub obj_Division_id_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles obj_Division_id.SelectionChangeCommitted
+        obj_Department_id.SelectedIndex = -1
+        obj_Unit_id.SelectedIndex = -1
+    End Sub
+
+    Private Sub obj_Department_id_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles obj_Department_id.SelectionChangeCommitted
+        obj_Unit_id.SelectedIndex = -1
+    End Sub
+
+    Private Sub obj_Grade_id_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles obj_Grade_id.SelectionChangeCommitted
+        obj_Position_id.SelectedIndex = -1
     End Sub
 
     Private Sub obj_statusdetail_id_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles obj_statusdetail_id.DropDown
