@@ -95,7 +95,7 @@ Public Class PrnMain_Training
         localreport.EnableExternalImages = True
         localreport.EnableHyperlinks = True
 
-        localreport.SetParameters(New ReportParameter)
+        localreport.SetParameters(New ReportParameter() {})
 
         ' Cleared first so this single source is the only one bound.
         localreport.DataSources.Clear()
@@ -140,6 +140,7 @@ Public Class PrnMain_Training
         frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowInTaskbar = False
         frm.ShowDialog(FRMui)
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -168,6 +169,7 @@ Public Class PrnMain_Training
         Dim id As String = ""
         Dim intRes As Integer
         Try
+            tbl_MstEmployeetraining.Clear()
             ' Collection is 1-based, so three ids are read as ids(1) to ids(3).
             For i = 1 To ids.Count
                 DataFill(tblTmp, "MstEmployeetraining_Select_Form", ids(i), "")
@@ -199,6 +201,7 @@ Public Class PrnMain_Training
             Next
             intRes = 1
         Catch ex As Exception
+            dtsources.Clear()
             MessageBox.Show(ex.Message, "Print Employee training", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Return dtsources
