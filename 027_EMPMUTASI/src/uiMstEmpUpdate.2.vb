@@ -80,7 +80,7 @@ Partial Public Class uiMstEmpUpdate
     Public Overrides Function btnPrint_Click() As Boolean
         Me.Cursor = Cursors.WaitCursor
 
-        uiMstEmployee_Print(True)
+        uiMstEmployee_Print(False)
         Me.Cursor = Cursors.Arrow
         Return MyBase.btnPrint_Click()
     End Function
