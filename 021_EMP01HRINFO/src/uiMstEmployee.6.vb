@@ -114,6 +114,7 @@ Partial Public Class uiMstEmployee
 
         memGraphic.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
         memGraphic.DrawImage(imageFile, 0, 0, 96, 100)
+        memGraphic.Dispose()
 
         imageFile.Dispose()
         thumbnail.Dispose()

@@ -330,6 +330,7 @@ Partial Public Class uiMstEmpUpdate
 
         'then draw the image to the destination
         grphx.DrawImage(finalimage, 0, 0, 96, 100)
+        grphx.Dispose()
         finalimage.Dispose()
 
         ' Dispose of the temporary bitmap to save system resources
