@@ -419,7 +419,8 @@ Public Class uiMstComponent
             ' only once the user has changed something.
             tbl_MstComponent_Temp_Size = clsUtil.GetDataTableSize(tbl_MstComponent_Temp)
         Catch ex As Exception
-            MessageBox.Show(ex.Source)
+            tbl_MstComponent_Temp_Size = clsUtil.GetDataTableSize(tbl_MstComponent_Temp)
+            MessageBox.Show(ex.Message)
         End Try
 
     End Function
@@ -567,7 +568,7 @@ Public Class uiMstComponent
                     ' copies. The saved row then sits at the end, and the position follows it
                     ' there.
                     intIndex = Me.BindingContext(tbl_MstComponent).Position
-                    tbl_MstComponent.Rows.RemoveAt(intIndex)
+                    tbl_MstComponent.Rows.Remove(CType(Me.BindingContext(tbl_MstComponent).Current, DataRowView).Row)
                     tbl_MstComponent.Merge(tbl_MstComponent_Temp)
                     Me.BindingContext(tbl_MstComponent).Position = Me.BindingContext(tbl_MstComponent).Count
                 Else
@@ -711,12 +712,12 @@ Public Class uiMstComponent
                 ' example, with 5 rows, deleting index 2 opens the old index 3.
                 If rowIndex = 0 Then
                     uiMstComponent_OpenRow(rowIndex + 1)
-                    tbl_MstComponent.Rows.RemoveAt(rowIndex)
+                    tbl_MstComponent.Rows.Remove(CType(DgvMstComponent.Rows(rowIndex).DataBoundItem, DataRowView).Row)
                 ElseIf rowIndex = DgvMstComponent.Rows.Count - 1 Then
                     uiMstComponent_OpenRow(rowIndex - 1)
-                    tbl_MstComponent.Rows.RemoveAt(rowIndex)
+                    tbl_MstComponent.Rows.Remove(CType(DgvMstComponent.Rows(rowIndex).DataBoundItem, DataRowView).Row)
                 Else
-                    tbl_MstComponent.Rows.RemoveAt(rowIndex)
+                    tbl_MstComponent.Rows.Remove(CType(DgvMstComponent.Rows(rowIndex).DataBoundItem, DataRowView).Row)
                     uiMstComponent_OpenRow(rowIndex)
                 End If
             Else
@@ -1004,9 +1005,9 @@ Public Class uiMstComponent
                         ' here we are doing two field of table, so we should make sure
                         ' that we use transaction mechanism to prevent one table I/U/D while
                         ' other table save is Failed
-                        dbConn.Open()
-                        dbTrans = dbConn.BeginTransaction()
                         Try
+                            dbConn.Open()
+                            dbTrans = dbConn.BeginTransaction()
 
                             ' because we using transaction mechanism here, then the RowState
                             ' has nor changed to "UnChanged" status even Accept Changes
@@ -1034,7 +1035,7 @@ Public Class uiMstComponent
                                 Me.BindingContext(tbl_MstComponent).Position = Me.BindingContext(tbl_MstComponent).Count
                             ElseIf masterDataState = DataRowState.Modified Then
                                 intIndex = Me.BindingContext(tbl_MstComponent).Position
-                                tbl_MstComponent.Rows.RemoveAt(intIndex)
+                                tbl_MstComponent.Rows.Remove(CType(Me.BindingContext(tbl_MstComponent).Current, DataRowView).Row)
                                 tbl_MstComponent.Merge(tbl_MstComponent_Temp)
                                 Me.BindingContext(tbl_MstComponent).Position = Me.BindingContext(tbl_MstComponent).Count
                             Else
@@ -1050,7 +1051,7 @@ Public Class uiMstComponent
                             ' Any failure, including the wrapped exception from
                             ' uiMstComponent_SaveMaster, rolls back. It also returns False so the
                             ' caller does not leave the record.
-                            dbTrans.Rollback()
+                            If Not dbTrans Is Nothing Then dbTrans.Rollback()
                             SavingState = FormSaveResult.SaveError
                             MessageBox.Show("Data Cannot Be Saved" & vbCrLf & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             cancel = False
@@ -1289,7 +1290,7 @@ Public Class uiMstComponent
             Call Me.uiMstComponent_Retrieve()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, , Nothing)
 
         Finally
             Me.bnMoveNextItem.Enabled = True
@@ -1308,7 +1309,7 @@ Public Class uiMstComponent
             Call Me.uiMstComponent_Retrieve()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, , Nothing)
 
         Finally
             Me.bnMovePreviousItem.Enabled = True

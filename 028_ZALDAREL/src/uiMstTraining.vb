@@ -401,7 +401,7 @@ Public Class uiMstTraining
                     Me.BindingContext(tbl_MstTraining).Position = Me.BindingContext(tbl_MstTraining).Count
                 ElseIf MasterDataState = DataRowState.Modified Then
                     rowIndex = Me.BindingContext(tbl_MstTraining).Position
-                    Me.tbl_MstTraining.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstTraining.Rows.Remove(CType(Me.BindingContext(tbl_MstTraining).Current, DataRowView).Row)
                     tbl_MstTraining.Merge(tbl_MstTraining_Temp)
                     Me.BindingContext(tbl_MstTraining).Position = Me.BindingContext(tbl_MstTraining).Count
                 End If
@@ -693,13 +693,13 @@ Public Class uiMstTraining
                 If rowIndex = 0 Then
                     idLocationToRowIndex = rowIndex + 1
                     uiMstTraining_OpenRow(idLocationToRowIndex)
-                    Me.tbl_MstTraining.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstTraining.Rows.Remove(CType(Me.DgvMstTraining.Rows(rowIndex).DataBoundItem, DataRowView).Row)
                 ElseIf rowIndex = Me.DgvMstTraining.Rows.Count - 1 Then
                     idLocationToRowIndex = rowIndex - 1
                     uiMstTraining_OpenRow(idLocationToRowIndex)
-                    Me.tbl_MstTraining.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstTraining.Rows.Remove(CType(Me.DgvMstTraining.Rows(rowIndex).DataBoundItem, DataRowView).Row)
                 Else
-                    Me.tbl_MstTraining.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstTraining.Rows.Remove(CType(Me.DgvMstTraining.Rows(rowIndex).DataBoundItem, DataRowView).Row)
                     uiMstTraining_OpenRow(rowIndex)
                 End If
             Else
@@ -1006,10 +1006,10 @@ Public Class uiMstTraining
                         RaiseEvent FormBeforeSave(training_id)
 
                         'Save Data
-                        dbConn.Open()
-                        dbTrans = dbConn.BeginTransaction
-
                         Try
+                            dbConn.Open()
+                            dbTrans = dbConn.BeginTransaction
+
                             'Update MasterData
                             MasterDataState = tbl_MstTraining_Temp.Rows(0).RowState
                             training_id = tbl_MstTraining_Temp.Rows(0).Item("training_id")
@@ -1051,7 +1051,7 @@ Public Class uiMstTraining
                                 Me.BindingContext(tbl_MstTraining).Position = Me.BindingContext(tbl_MstTraining).Count
                             ElseIf MasterDataState = DataRowState.Modified Then
                                 rowIndex = Me.BindingContext(tbl_MstTraining).Position
-                                Me.tbl_MstTraining.Rows.RemoveAt(rowIndex)
+                                Me.tbl_MstTraining.Rows.Remove(CType(Me.BindingContext(tbl_MstTraining).Current, DataRowView).Row)
                                 tbl_MstTraining.Merge(tbl_MstTraining_Temp)
                                 Me.BindingContext(tbl_MstTraining).Position = Me.BindingContext(tbl_MstTraining).Count
                             End If
@@ -1063,7 +1063,7 @@ Public Class uiMstTraining
                             saveError = True
 
                         Catch ex As Exception
-                            dbTrans.Rollback()
+                            If Not dbTrans Is Nothing Then dbTrans.Rollback()
                             saveResult = uiBase.FormSaveResult.SaveError
 
                             MessageBox.Show("Data Cannot Be Saved" & vbNewLine & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
