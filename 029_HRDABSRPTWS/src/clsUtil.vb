@@ -86,7 +86,7 @@ Public Class clsUtil
     End Function
 
     ''' <summary>
-    ''' Uses the same gathering as RefParserLike; criteriaPlus is appended ahead of each added OR,
+    ''' Uses the same gathering as RefParserLike; criteriaPlus is appended after each clause,
     ''' with no parentheses.
     ''' </summary>
     Public Shared Function RefParserLikeItem(ByVal txtField As String, ByVal txtSearchRef As System.Windows.Forms.TextBox, Optional ByVal criteriaPlus As String = "") As String
@@ -124,10 +124,10 @@ Public Class clsUtil
         For j = 0 To ln
             If j > 0 Then
                 If arStringRef(j) <> "" Then
-                    result = result + criteriaPlus + " OR " + txtField + " Like '%" + arStringRef(j).Replace("'", "''") + "%' "
+                    result = result + " OR " + txtField + " Like '%" + arStringRef(j).Replace("'", "''") + "%' " + criteriaPlus
                 End If
             Else
-                result = txtField + " Like '%" + arStringRef(0).Replace("'", "''") + "%' "
+                result = txtField + " Like '%" + arStringRef(0).Replace("'", "''") + "%' " + criteriaPlus
             End If
         Next
 
@@ -183,10 +183,10 @@ Public Class clsUtil
                 dec = arStr(1)
                 ' Every word carries a leading space, so 12.75 gives "  dua belas koma  tujuh
                 ' puluh lima".
-                Return neg + " " + Num2Word(CLng(bil)) + " koma " + _
-                            Num2Word(CLng(dec))
+                Return neg + " " + If(CLng(bil) = 0, " nol", Num2Word(CLng(bil))) + " koma " + _
+                            If(dec.StartsWith("0"), " nol", "") + Num2Word(CLng(dec))
             Else
-                Return neg + " " + Num2Word(CLng(bil))
+                Return neg + " " + If(CLng(bil) = 0, " nol", Num2Word(CLng(bil)))
             End If
 
         End If
