@@ -22,8 +22,8 @@ Public Class uiRptAbsensi
         fLoadingIndicator.Show()
         fLoadingIndicator.SetMessage("")
         fLoadingIndicator.Refresh()
-        ' Any exception below is swallowed, so the caller gets whatever rows were added before the
-        ' failure.
+        ' Any exception below is shown in a message box, and the caller gets whatever rows were added
+        ' before the failure.
         Try
             Try
                 ' Clears the previous run's rows, so they never reappear if no new set arrives.
@@ -84,7 +84,7 @@ Public Class uiRptAbsensi
             objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {mParam})
             objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {mFilter})
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             ' Runs on every path, so the loading form never stays open.
             fLoadingIndicator.Hide()
