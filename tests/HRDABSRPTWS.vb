@@ -48,6 +48,8 @@ Public Class HRDABSRPTWS
         Dim rows As ArrayList = Load(screen, 1, 13)
         Assert.Equal(3, rows.Count)
         Assert.All(rows.Cast(Of Object), Sub(r) Assert.Equal("Pajak", CStr(r.unit_name)))
+        Choose(screen, "obj_department", "0")
+        Assert.Equal(3, Load(screen, 1, 13).Count)
         Choose(screen, "obj_division", "0")
         Choose(screen, "obj_department", "0")
         CType(Member(screen, "obj_nik"), TextBox).Text = "2015.001"

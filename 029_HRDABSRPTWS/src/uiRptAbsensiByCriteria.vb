@@ -72,6 +72,9 @@ Public Class uiRptAbsensiByCriteria
             ' Division and department are still included here, even when they are "0".
             criteria = "division_id='" & obj_division.SelectedValue & "' and department_id='" & obj_department.SelectedValue & "' and unit_id='" & obj_unit.SelectedValue & "'"
             ls_department = obj_unit.Text
+        ElseIf obj_division.SelectedValue <> "0" And obj_nik.Text = "" Then
+            criteria = "division_id='" & obj_division.SelectedValue & "'"
+            ls_department = obj_division.Text
         Else
             criteria = "employee_personalid='" + obj_nik.Text.Replace("'", "''") + "'"
             ls_department = obj_nik.Text
@@ -157,7 +160,7 @@ Public Class uiRptAbsensiByCriteria
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {Paramdept})
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             ' Runs on every path, so the loading form never stays on screen after an error.
             fLoadingIndicator.Hide()
