@@ -7,6 +7,7 @@ Public Class Clslog
 
     Private sLogPath As String
     Private sLogFileName As String
+    Private Shared ReadOnly oWriteLock As New Object
 
     ''' <summary>
     ''' The folder is created if missing. Every log and data file below lives in it.
@@ -35,12 +36,13 @@ Public Class Clslog
         sw = New IO.StreamWriter(fs)
         Dim myTime As New DateTime(Now.Ticks)
 
-        SyncLock sw
+        SyncLock oWriteLock
             sw.BaseStream.Seek(0, IO.SeekOrigin.End)
 
             ' The date part follows the current culture's format. Milliseconds are not padded, so
             ' 7 ms is written as ".7".
             sw.WriteLine(myTime.Date & " " & myTime.Hour.ToString.PadLeft(2, "0") & ":" & myTime.Minute.ToString.PadLeft(2, "0") & ":" & myTime.Second.ToString.PadLeft(2, "0") & "." & myTime.Millisecond & vbTab & "  :  " & sMessage)
+            sw.Flush()
 
         End SyncLock
         sw.Close()
@@ -63,10 +65,11 @@ Public Class Clslog
         Try
             m_writer = New C1ZStreamWriter(m_stream)
             ds.WriteXml(m_writer, XmlWriteMode.WriteSchema)
+            m_writer.Close()
         Catch ex As Exception
             Throw
         Finally
-            m_stream.Flush()
+            If m_stream.CanWrite Then m_stream.Flush()
             m_stream.Close()
             m_stream.Dispose()
         End Try
@@ -119,9 +122,12 @@ Public Class Clslog
         sPath = path
         Try
 
+            Dim dec As Decoder = utf.GetDecoder()
+            Dim chars(utf.GetMaxCharCount(writeData.Length)) As Char
             Dim bytesRead As Integer = aFile.Read(writeData, 0, writeData.Length)
             Do While bytesRead > 0
-                hexval = hexval & " " & utf.GetString(writeData, 0, bytesRead)
+                Dim charCount As Integer = dec.GetChars(writeData, 0, bytesRead, chars, 0)
+                hexval = hexval & " " & New String(chars, 0, charCount)
                 bytesRead = aFile.Read(writeData, 0, writeData.Length)
             Loop
 
