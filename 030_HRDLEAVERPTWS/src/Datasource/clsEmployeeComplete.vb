@@ -9,11 +9,10 @@ Public Class clsEmployeeComplete
     Private m_employee_name As String
     Private m_nik As String
     ''' <summary>
-    ''' This is a plain Date, while the entrydate property is Date?. An unset entry date reads back
-    ''' as Date.MinValue rather than Nothing, and Nothing given through the property cannot be held.
+    ''' This is a Date?, like the entrydate property. An unset entry date reads back as Nothing.
     ''' outdate, dateofbirth and employee_date are true nullables.
     ''' </summary>
-    Private m_entrydate As Date
+    Private m_entrydate As Date?
     Private m_outdate As Date?
     Private m_placeofbirth_id As String
     Private m_dateofbirth As Date?
@@ -120,7 +119,7 @@ Public Class clsEmployeeComplete
         End Set
     End Property
     ''' <summary>
-    ''' The getter widens a plain Date, so the result always has a value.
+    ''' Nothing means no entry date was set.
     ''' </summary>
     Property entrydate() As Date?
         Get
