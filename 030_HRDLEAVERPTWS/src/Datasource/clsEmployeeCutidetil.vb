@@ -9,11 +9,10 @@ Public Class clsEmployeeCutidetil
     Private m_nik As String
 
     ''' <summary>
-    ''' This is a plain Date, although the property over it is Date?. An unset value reads back as
-    ''' Date.MinValue, never Nothing. A value given to the setter must carry a date, because this
-    ''' field cannot hold Nothing.
+    ''' This is a Date?, like the property over it. An unset value reads back as Nothing, and the
+    ''' setter accepts Nothing.
     ''' </summary>
-    Private m_entrydate As Date
+    Private m_entrydate As Date?
     Private m_company_name As String
     Private m_office_name As String
     Private m_division_name As String
