@@ -16,6 +16,7 @@ Public Class uiRptEmpLeavedetil
     ''' </summary>
     Public worker As Boolean = True
     Public finish As Boolean = False
+    Dim running As Boolean = False
     Dim criteria As String
     Dim procedure As String
     Private WithEvents fLoadingIndicator As New frmLoading
@@ -111,6 +112,7 @@ Public Class uiRptEmpLeavedetil
 
         Dim ldt_period As String = obj_tahun.Text
 
+        running = True
         fLoadingIndicator.Show()
         fLoadingIndicator.SetMessage("")
         fLoadingIndicator.Refresh()
@@ -118,8 +120,8 @@ Public Class uiRptEmpLeavedetil
             Try
 
                 If dataset IsNot Nothing Then dataset.Clear()
-                ' CInt throws if the year box is empty or not numeric. The outer Catch swallows
-                ' that and an empty list is returned.
+                ' CInt throws if the year box is empty or not numeric. The outer Catch shows
+                ' that in a message box.
                 Dim t As New clsThreadPegawaicutidetil(pDataset, wsDataset.Url, CInt(obj_tahun.Text), criteria, Me, "", "", 0, proxy, proxyip, proxyport, UserNameweb, UserPassword)
                 Dim thread As New System.Threading.Thread(AddressOf t.RetrieveReport)
                 ' A background thread does not keep the process alive if the form closes during
@@ -127,8 +129,8 @@ Public Class uiRptEmpLeavedetil
                 thread.IsBackground = True
                 thread.Start()
                 ' Pumps the message loop until the background thread reports completion through
-                ' ReceiveThread. DoEvents lets other UI events, including another report request,
-                ' run during the wait.
+                ' ReceiveThread. DoEvents lets other UI events run during the wait; a Load clicked
+                ' meanwhile is ignored (btnLoad_Click).
                 While worker
                     System.Windows.Forms.Application.DoEvents()
                     If finish = True Then worker = False
@@ -188,13 +190,22 @@ Public Class uiRptEmpLeavedetil
             Me.objReportViewer.LocalReport.SetParameters(New ReportParameter() {params_4})
             Me.objReportViewer.LocalReport.SetParameters(New ReportParameter() {params_2})
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         Finally
             ' Runs even on failure, so the loading form never stays open.
             fLoadingIndicator.Hide()
+            running = False
         End Try
         Return lc_Objects
     End Function
 
+    ''' <summary>
+    ''' A Load clicked while the report still waits for its rows is ignored.
+    ''' </summary>
+    Public Overrides Function btnLoad_Click() As Boolean
+        If running Then Return False
+        Return MyBase.btnLoad_Click()
+    End Function
 
     ''' <summary>
     ''' Stores the data before setting the flags, so the wait loop finds mdataset already set when
