@@ -122,6 +122,7 @@ Public Class uiRptEmployeeLeave : Inherits uiRptBase
 
             tbl_worksched.DefaultView.RowFilter = rowfilter
         Catch ex As Exception
+            fLoadingIndicator.Hide()
             Throw New Exception(ex.Message)
         Finally
 
@@ -163,6 +164,7 @@ Public Class uiRptEmployeeLeave : Inherits uiRptBase
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {reportTitle2})
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {reportTitle1})
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             fLoadingIndicator.Hide()
         End Try

@@ -88,6 +88,7 @@ Public Class uiRptEmployeeComplete
             dtTable.DefaultView.RowFilter = sortString
 
         Catch ex As Exception
+            fLoadingIndicator.Hide()
             Throw New Exception(ex.Message)
         Finally
         End Try
