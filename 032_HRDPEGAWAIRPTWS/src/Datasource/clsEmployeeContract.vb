@@ -40,7 +40,7 @@ Public Class clsEmployeeContract
         End Set
     End Property
 
-    Private m_employee_dateofbirth As Date
+    Private m_employee_dateofbirth As String
     Public Property employee_dateofbirth() As String
         Get
             Return m_employee_dateofbirth
