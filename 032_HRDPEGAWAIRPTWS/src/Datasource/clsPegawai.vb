@@ -57,7 +57,7 @@ Public Class clsPegawai
     Private m_employeetype_id As String
     Private m_employeetypedetail_id As String
     Private m_ptkp_id As String
-    Private m_employee_jamsostekflag As Integer
+    Private m_employee_jamsostekflag As String
 
     ''' <summary>
     ''' Integer that defaults to 0 when not assigned.
