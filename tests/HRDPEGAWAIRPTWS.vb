@@ -35,6 +35,7 @@ Public Class HRDPEGAWAIRPTWS
         Dim dep2 As List(Of String) = Load(screen, "obj_department", "DEP2")
         Assert.DoesNotContain("Rina Wulandari", dep2)
         Assert.True(CBool(Rows(dep2.IndexOf("Yusuf Hamdani")).jamsostekflag))
+        Assert.Contains("Yusuf Hamdani", Load(screen, "obj_department", "0", "obj_unit", "UNT2"))
         Assert.Contains("Rina Wulandari", Load(screen, "obj_department", "0", "chk_category", True, "obj_category", "Posisi", "txt_category", "Staff"))
         Assert.All(Rows.Cast(Of Object)(), Sub(r) Assert.StartsWith("Staff", CStr(r.position_name)))
         Assert.Equal({"Yusuf Hamdani"}, Load(screen, "obj_category", "NIK", "txt_category", "2020.032"))

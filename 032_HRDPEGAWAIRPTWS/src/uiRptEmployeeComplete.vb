@@ -37,7 +37,7 @@ Public Class uiRptEmployeeComplete
             department_name = obj_department.Text.ToString()
         ElseIf Not obj_unit.SelectedValue = "0" And chk_category.Checked = False Then
 
-            criteria = "b.department_id='" & obj_department.SelectedValue & "' and b.unit_id='" & obj_unit.SelectedValue & "'"
+            criteria = If(obj_department.SelectedValue = "0", "", "b.department_id='" & obj_department.SelectedValue & "' and ") & "b.unit_id='" & obj_unit.SelectedValue & "'"
             department_name = obj_unit.Text.ToString()
         ElseIf chk_category.Checked = True And (obj_department.SelectedValue = "0" Or obj_department.SelectedValue <> "0") Then
 
@@ -129,7 +129,7 @@ Public Class uiRptEmployeeComplete
                 .fingerid = IsDbNull(dtView(i)("employee_fingerid"), "")
                 .ktp = IsDbNull(dtView(i)("employee_idno"), "")
                 .address1 = IsDbNull(dtView(i)("employee_address1"), "")
-                .address2 = IsDbNull(dtView(i)("employee_address1"), "")
+                .address2 = IsDbNull(dtView(i)("employee_address2"), "")
                 .telp1 = IsDbNull(dtView(i)("employee_notelp1"), "")
                 .telp2 = IsDbNull(dtView(i)("employee_notelp2"), "")
                 .npwp = IsDbNull(dtView(i)("employee_npwp"), "")

@@ -189,7 +189,7 @@ Public Class uiRptEmployeeDeleted
                     .fingerid = IsDbNull(dvReport(i)("employee_fingerid"), "")
                     .ktp = IsDbNull(dvReport(i)("employee_idno"), "")
                     .address1 = IsDbNull(dvReport(i)("employee_address1"), "")
-                    .address2 = IsDbNull(dvReport(i)("employee_address1"), "")
+                    .address2 = IsDbNull(dvReport(i)("employee_address2"), "")
                     .telp1 = IsDbNull(dvReport(i)("employee_notelp1"), "")
                     .telp2 = IsDbNull(dvReport(i)("employee_notelp2"), "")
                     .npwp = IsDbNull(dvReport(i)("employee_npwp"), "")
