@@ -143,6 +143,7 @@ Public Class uiRptEmployeeContract
             objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {RptParam})
             objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {RptParam02})
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         Finally
             fLoadingIndicator.Hide()
         End Try
