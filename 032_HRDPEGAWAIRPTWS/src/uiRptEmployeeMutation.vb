@@ -111,6 +111,7 @@ Public Class uiRptEmployeeMutation
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {rvReportParameter})
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {rvPeriodeParameter})
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             fLoadingIndicator.Hide()
         End Try
