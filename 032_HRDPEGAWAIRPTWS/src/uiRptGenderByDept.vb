@@ -77,6 +77,7 @@ Public Class uiRptGenderByDept
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {rvReportParameter})
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {rvPeriodeParameter})
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         Finally
             fLoadingIndicator.Hide()
         End Try
