@@ -103,7 +103,7 @@ Public Class uiRptPegawai
                     .employee_fingerid = clsUtil.IsDbNull(dvTmp(iIdx).Item("employee_fingerid"), "")
                     .employee_idno = clsUtil.IsDbNull(dvTmp(iIdx).Item("employee_idno"), "")
                     .employee_address1 = clsUtil.IsDbNull(dvTmp(iIdx).Item("employee_address1"), "")
-                    .employee_address2 = clsUtil.IsDbNull(dvTmp(iIdx).Item("employee_address1"), "")
+                    .employee_address2 = clsUtil.IsDbNull(dvTmp(iIdx).Item("employee_address2"), "")
                     .employee_notelp1 = clsUtil.IsDbNull(dvTmp(iIdx).Item("employee_notelp1"), "")
                     .employee_notelp2 = clsUtil.IsDbNull(dvTmp(iIdx).Item("employee_notelp2"), "")
                     .employee_npwp = clsUtil.IsDbNull(dvTmp(iIdx).Item("employee_npwp"), "")
@@ -132,6 +132,7 @@ Public Class uiRptPegawai
             objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {rparam2})
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             ' Runs on success and on failure, so the loading form never stays open.
             fLoadingIndicator.Hide()
