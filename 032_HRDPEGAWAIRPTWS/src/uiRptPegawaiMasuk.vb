@@ -103,6 +103,7 @@ Public Class uiRptPegawaiMasuk
             objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {rparam2})
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' Hides the loading form on every path.
             fLoadingIndicator.Hide()
