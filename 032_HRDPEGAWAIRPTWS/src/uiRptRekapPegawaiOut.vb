@@ -94,6 +94,7 @@ Public Class uiRptRekapPegawaiOut
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {rptHead})
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {rptDate})
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             fLoadingIndicator.Hide()
         End Try
