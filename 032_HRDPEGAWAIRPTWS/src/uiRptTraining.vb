@@ -105,6 +105,7 @@ Public Class uiRptTraining
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {rptHead})
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {rptDate})
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Training Report", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' Runs on every path, so the loading window never stays open.
             fLoadingIndicator.Hide()
