@@ -359,7 +359,7 @@ Public Class uiMstComponent
                 ElseIf dr = DataRowState.Modified Then
                     Dim pos As Integer
                     pos = Me.BindingContext(tbl_MstComponent).Position
-                    tbl_MstComponent.Rows.RemoveAt(pos)
+                    tbl_MstComponent.Rows.Remove(tbl_MstComponent.DefaultView(pos).Row)
                     tbl_MstComponent.Merge(tbl_MstComponent_Temp)
                     Me.BindingContext(tbl_MstComponent).Position = Me.BindingContext(tbl_MstComponent).Count
                 End If
@@ -468,7 +468,7 @@ Public Class uiMstComponent
                 ' When this was the only row, nothing is left to open, so the edit record is
                 ' emptied too.
                 tbl_MstComponent_Temp.Clear()
-                tbl_MstComponent.Rows.RemoveAt(rowIndex)
+                tbl_MstComponent.Rows.Remove(delRow)
             End If
         Catch oleDBEx As OleDbException
             MessageBox.Show(oleDBEx.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -692,7 +692,7 @@ Public Class uiMstComponent
                                 ElseIf dr = DataRowState.Modified Then
                                     Dim pos As Integer
                                     pos = Me.BindingContext(tbl_MstComponent).Position
-                                    tbl_MstComponent.Rows.RemoveAt(pos)
+                                    tbl_MstComponent.Rows.Remove(tbl_MstComponent.DefaultView(pos).Row)
                                     tbl_MstComponent.Merge(tbl_MstComponent_Temp)
                                     Me.BindingContext(tbl_MstComponent).Position = Me.BindingContext(tbl_MstComponent).Count
                                 End If

@@ -415,7 +415,7 @@ Public Class uiMstGroupSchema
                 End If
                 If MasterDataState = DataRowState.Modified Then
                     Dim pos As Integer = Me.BindingContext(tbl_MstGroupSchema).Position
-                    tbl_MstGroupSchema.Rows.RemoveAt(pos)
+                    tbl_MstGroupSchema.Rows.Remove(tbl_MstGroupSchema.DefaultView(pos).Row)
                     tbl_MstGroupSchema.Merge(tbl_MstGroupSchema_Temp)
                     Me.BindingContext(tbl_MstGroupSchema).Position = Me.BindingContext(tbl_MstGroupSchema).Count
                 End If
@@ -567,19 +567,19 @@ Public Class uiMstGroupSchema
                 If rowIndex = 0 Then    'If the row is the first
                     selectedrowindex = rowIndex + 1
                     uiMstGroupSchema_OpenRow(selectedrowindex)
-                    tbl_MstGroupSchema.Rows.RemoveAt(rowIndex)
+                    tbl_MstGroupSchema.Rows.Remove(tbl_MstGroupSchema.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstGroupSchema.Rows.Count - 1 Then     'If the row is the last
                     selectedrowindex = rowIndex - 1
                     uiMstGroupSchema_OpenRow(selectedrowindex)
-                    tbl_MstGroupSchema.Rows.RemoveAt(rowIndex)
+                    tbl_MstGroupSchema.Rows.Remove(tbl_MstGroupSchema.DefaultView(rowIndex).Row)
                 Else                'If row is in between first and last
-                    tbl_MstGroupSchema.Rows.RemoveAt(rowIndex)
+                    tbl_MstGroupSchema.Rows.Remove(tbl_MstGroupSchema.DefaultView(rowIndex).Row)
                     uiMstGroupSchema_OpenRow(rowIndex)
                 End If
 
             Else 'if there is only one row in datagrid
                 tbl_MstGroupSchema_Temp.Clear() 'empty the master data
-                tbl_MstGroupSchema.Rows.RemoveAt(rowIndex)
+                tbl_MstGroupSchema.Rows.Remove(tbl_MstGroupSchema.DefaultView(rowIndex).Row)
             End If
 
         Catch ex As OleDbException

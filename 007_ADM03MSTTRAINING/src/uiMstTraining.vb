@@ -417,7 +417,7 @@ Partial Public Class uiMstTraining
                 ElseIf MasterDataState = DataRowState.Modified Then
                     'Get Pointer Index
                     i32Index = BindingContext(tbl_MstTrainingtype).Position
-                    tbl_MstTrainingtype.Rows.RemoveAt(i32Index)
+                    tbl_MstTrainingtype.Rows.Remove(tbl_MstTrainingtype.DefaultView(i32Index).Row)
                     'Merge with Temporary Master TRANSACTION Data
                     tbl_MstTrainingtype.Merge(tbl_MstTrainingtype_Temp)
                     'Relocate IPrimaryDataBind Pointer Index
@@ -744,7 +744,7 @@ Partial Public Class uiMstTraining
                             ElseIf rowStateMaster = DataRowState.Modified Then
                                 'Get Pointer index
                                 DbRowCount = BindingContext(tbl_MstTrainingtype).Position
-                                tbl_MstTrainingtype.Rows.RemoveAt(DbRowCount)
+                                tbl_MstTrainingtype.Rows.Remove(tbl_MstTrainingtype.DefaultView(DbRowCount).Row)
                                 tbl_MstTrainingtype.Merge(tbl_MstTrainingtype_Temp)
                                 'Relocate IPrimaryDataBind pointer index
                                 BindingContext(tbl_MstTrainingtype).Position = BindingContext(tbl_MstTrainingtype).Count
