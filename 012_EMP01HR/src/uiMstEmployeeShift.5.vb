@@ -184,20 +184,20 @@ Partial Public Class uiMstEmployeeShift
                     ' At the ends the neighbour is opened before the removal, while rowOpen still
                     ' points at the intended row.
                     Call uiMstEmployeeShift_OpenRow(rowOpen)
-                    tbl_MstEmployeeShift.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployeeShift.Rows.Remove(tbl_MstEmployeeShift.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstEmployeeShift.Rows.Count - 1 Then
                     rowOpen = rowIndex - 1
                     Call uiMstEmployeeShift_OpenRow(rowOpen)
-                    tbl_MstEmployeeShift.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployeeShift.Rows.Remove(tbl_MstEmployeeShift.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstEmployeeShift.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployeeShift.Rows.Remove(tbl_MstEmployeeShift.DefaultView(rowIndex).Row)
                     Call uiMstEmployeeShift_OpenRow(rowIndex)
                 End If
             Else
                 ' With a single row there is nothing to open next, so only the cached temp rows
                 ' are cleared.
                 tbl_MstEmployeeshift_Temp.Clear()
-                tbl_MstEmployeeShift.Rows.RemoveAt(rowIndex)
+                tbl_MstEmployeeShift.Rows.Remove(tbl_MstEmployeeShift.DefaultView(rowIndex).Row)
             End If
         Catch ex As OleDb.OleDbException
             MessageBox.Show(ex.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
