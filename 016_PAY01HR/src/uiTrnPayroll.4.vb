@@ -151,8 +151,8 @@ Partial Public Class uiTrnPayroll : Inherits PAY01HR.uiBase
 		Dim dbConn As New OleDbConnection(DSN)
 		Dim intTo As Integer
 		Dim payroll_year, payroll_month As String
-		' The grid index is also used to remove from tbl_TrnPayroll, so the grid and the table
-		' must list periods in the same order.
+		' The grid index also picks the row to remove from tbl_TrnPayroll, through its default
+		' view, which lists the periods as the grid does.
 		payroll_year = CType(DgvTrnPayroll.Rows(rowIndex).Cells("payroll_year").Value, String)
 		payroll_month = CType(DgvTrnPayroll.Rows(rowIndex).Cells("payroll_month").Value, String)
 
@@ -171,17 +171,17 @@ Partial Public Class uiTrnPayroll : Inherits PAY01HR.uiBase
 					intTo = rowIndex + 1
 					uiTrnPayroll_OpenRow(intTo)
 
-					tbl_TrnPayroll.Rows.RemoveAt(rowIndex)
+					tbl_TrnPayroll.Rows.Remove(tbl_TrnPayroll.DefaultView(rowIndex).Row)
 				ElseIf rowIndex = DgvTrnPayroll.Rows.Count - 1 Then
 					intTo = rowIndex - 1
 					uiTrnPayroll_OpenRow(intTo)
 
-					tbl_TrnPayroll.Rows.RemoveAt(rowIndex)
+					tbl_TrnPayroll.Rows.Remove(tbl_TrnPayroll.DefaultView(rowIndex).Row)
 				Else
 					' For a middle row, the following row slides into rowIndex once this one is
 					' removed. With 3 rows and rowIndex 1, the old row 2 becomes row 1 and is
 					' opened.
-					tbl_TrnPayroll.Rows.RemoveAt(rowIndex)
+					tbl_TrnPayroll.Rows.Remove(tbl_TrnPayroll.DefaultView(rowIndex).Row)
 					uiTrnPayroll_OpenRow(rowIndex)
 				End If
 
@@ -189,7 +189,7 @@ Partial Public Class uiTrnPayroll : Inherits PAY01HR.uiBase
 				' When this is the only row, there is no neighbour to open, so only the cached
 				' table is emptied.
 				tbl_TrnPayroll_Temp.Clear()
-				tbl_TrnPayroll.Rows.RemoveAt(rowIndex)
+				tbl_TrnPayroll.Rows.Remove(tbl_TrnPayroll.DefaultView(rowIndex).Row)
 			End If
 
 		Catch dbErr As OleDbException
