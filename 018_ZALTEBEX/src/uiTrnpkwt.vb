@@ -573,7 +573,7 @@ End Function
             rowposition = BindingContext(tbl_Trnpkwt).Position
             ' This relies on the list's current position still being the record that was opened
             ' for editing. That row is replaced by the saved copy.
-            tbl_Trnpkwt.Rows.RemoveAt(rowposition)
+            tbl_Trnpkwt.Rows.Remove(tbl_Trnpkwt.DefaultView(rowposition).Row)
             tbl_Trnpkwt.Merge(tbl_Trnpkwt_Temp)
 
             BindingContext(tbl_Trnpkwt).Position = BindingContext(tbl_Trnpkwt).Count
@@ -639,22 +639,22 @@ End Function
         If rowIndex = 0 Then
           TotalRows = rowIndex + 1
           uiTrnpkwtdetail_OpenRow(TotalRows)
-          tbl_Trnpkwt.Rows.RemoveAt(rowIndex)
+          tbl_Trnpkwt.Rows.Remove(tbl_Trnpkwt.DefaultView(rowIndex).Row)
         ElseIf rowIndex = DgvTrnpkwt.Rows.Count - 1 Then
           TotalRows = rowIndex - 1
           uiTrnpkwtdetail_OpenRow(TotalRows)
-          tbl_Trnpkwt.Rows.RemoveAt(rowIndex)
+          tbl_Trnpkwt.Rows.Remove(tbl_Trnpkwt.DefaultView(rowIndex).Row)
         Else
           ' For a middle row, the row is removed first, so rowIndex then points at the row that
           ' followed it.
-          tbl_Trnpkwt.Rows.RemoveAt(rowIndex)
+          tbl_Trnpkwt.Rows.Remove(tbl_Trnpkwt.DefaultView(rowIndex).Row)
           uiTrnpkwtdetail_OpenRow(rowIndex)
         End If
       Else
         ' After the only row is deleted, the header table is emptied so the Data tab shows no
         ' record.
         tbl_Trnpkwt_Temp.Clear()
-        tbl_Trnpkwt.Rows.RemoveAt(rowIndex)
+        tbl_Trnpkwt.Rows.Remove(tbl_Trnpkwt.DefaultView(rowIndex).Row)
       End If
     Catch ex As OleDbException
       MessageBox.Show(ex.Message, "OLE DB Error", _
