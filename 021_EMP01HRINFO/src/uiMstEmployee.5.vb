@@ -141,7 +141,7 @@ Partial Public Class uiMstEmployee
 
         Try
             dbConn.Open()
-            ' If the procedure fails, control jumps to a Catch before any RemoveAt, so the row
+            ' If the procedure fails, control jumps to a Catch before any Remove, so the row
             ' stays in the table and on screen.
             MyCommand.ExecuteNonQuery()
             ' Each branch opens a neighbouring record so the form stops showing the deleted one.
@@ -151,21 +151,21 @@ Partial Public Class uiMstEmployee
             If DgvMstEmployee.Rows.Count > 1 Then
                 If rowIndex = 0 Then
                     uiMstEmployee_OpenRow(rowIndex + 1)
-                    ' rowIndex addresses both DgvMstEmployee and tbl_MstEmployee, so the grid must
-                    ' list the table's rows in the same order.
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    ' rowIndex picks the row in DgvMstEmployee and, through tbl_MstEmployee's default
+                    ' view, the same row in the table.
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstEmployee.Rows.Count - 1 Then
                     uiMstEmployee_OpenRow(rowIndex - 1)
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                     uiMstEmployee_OpenRow(rowIndex)
                 End If
             Else
                 ' With only one record left there is no neighbour to open, so the temporary table
                 ' is cleared instead.
                 tbl_MstEmployee_Temp.Clear()
-                tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
             End If
         Catch oleExcept As OleDbException
             MessageBox.Show(oleExcept.Message, "OLE DB Error", _
