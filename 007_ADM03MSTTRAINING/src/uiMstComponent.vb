@@ -636,9 +636,10 @@ Public Class uiMstComponent
 
         Me.BindingContext(tbl_MstComponent_Temp).EndCurrentEdit()
         ' Change detection compares the table's current size with the size stored in
-        ' tbl_MstComponent_Temp_Size. The blank row from uiMstComponent_NewData has state Added
-        ' but matches its stored size, so an untouched new record moves on without a prompt.
-        If clsUtil.GetDataTableSize(tbl_MstComponent_Temp) = tbl_MstComponent_Temp_Size Then
+        ' tbl_MstComponent_Temp_Size and looks for edited rows. The blank row from
+        ' uiMstComponent_NewData has state Added but matches its stored size, so an untouched new
+        ' record moves on without a prompt.
+        If clsUtil.GetDataTableSize(tbl_MstComponent_Temp) = tbl_MstComponent_Temp_Size And tbl_MstComponent_Temp.GetChanges(DataRowState.Modified) Is Nothing Then
             CONFIRM_SAVING = False
             Return True
         Else

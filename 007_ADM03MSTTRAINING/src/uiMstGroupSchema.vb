@@ -808,8 +808,8 @@ Public Class uiMstGroupSchema
         'bandingin ukuran Datatable-nya sekarang dengan ukuran awal
         'jika sama, maka kemungkinan tidak ada perubahan
         'jika beda, maka beneran berubah
-        If clsUtil.GetDataTableSize(tbl_MstGroupSchema_Temp) = tbl_MstGroupSchema_Temp_Size And _
-        clsUtil.GetDataTableSize(tbl_MstGroupSchemadetail) = tbl_MstGroupSchemadetail_Size Then
+        If clsUtil.GetDataTableSize(tbl_MstGroupSchema_Temp) = tbl_MstGroupSchema_Temp_Size And tbl_MstGroupSchema_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+        clsUtil.GetDataTableSize(tbl_MstGroupSchemadetail) = tbl_MstGroupSchemadetail_Size And tbl_MstGroupSchemadetail.GetChanges(DataRowState.Modified) Is Nothing Then
             bolEditingData = False
             Return True
         Else

@@ -700,7 +700,7 @@ Partial Public Class uiMstTraining
         BindingContext(tbl_MstTrainingtype_Temp).EndCurrentEdit()
 
         'check changes
-        If clsUtil.GetDataTableSize(tbl_MstTrainingtype_Temp) = tbl_MstTrainingtype_Temp_Size Then
+        If clsUtil.GetDataTableSize(tbl_MstTrainingtype_Temp) = tbl_MstTrainingtype_Temp_Size And tbl_MstTrainingtype_Temp.GetChanges(DataRowState.Modified) Is Nothing Then
             'tak ada perubahan
             checkIfHasChanges = False
             Return True
