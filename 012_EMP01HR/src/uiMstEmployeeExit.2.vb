@@ -338,7 +338,7 @@ Partial Public Class uiMstEmployeeExit
     Private Function uiMstEmployeeExit_ConfirmSaveBeforeMove(ByVal Message As String) As Boolean
         Me.BindingContext(tbl_MstEmployeeexit_Temp).EndCurrentEdit()
         Me.BindingContext(tbl_MstAssetdetail).EndCurrentEdit()
-        If clsUtil.GetDataTableSize(tbl_MstEmployeeexit_Temp) = tbl_MstEmployeeexit_Temp_Size And clsUtil.GetDataTableSize(tbl_MstAssetdetail) = tbl_MstAssetdetail_Size Then Return True
+        If clsUtil.GetDataTableSize(tbl_MstEmployeeexit_Temp) = tbl_MstEmployeeexit_Temp_Size And tbl_MstEmployeeexit_Temp.GetChanges(DataRowState.Modified) Is Nothing And clsUtil.GetDataTableSize(tbl_MstAssetdetail) = tbl_MstAssetdetail_Size And tbl_MstAssetdetail.GetChanges(DataRowState.Modified) Is Nothing Then Return True
         If tbl_MstEmployeeexit_Temp.GetChanges() Is Nothing And tbl_MstAssetdetail.GetChanges() Is Nothing Then Return True
         Select Case MessageBox.Show(Message, mUiName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             Case Windows.Forms.DialogResult.Yes

@@ -695,17 +695,17 @@ Public Class uiMstEmployeeReminder
 
 
         ' Change detection compares the current size of the temp table with the size recorded by
-        ' uiMstEmployeereminder_NewData. When they match, the move goes ahead without any prompt
-        ' and nothing is saved.
-        If clsUtil.GetDataTableSize(tbl_MstEmployeereminder_Temp) = tbl_MstEmployeereminder_Temp_Size Then
+        ' uiMstEmployeereminder_NewData. When they match and no row was edited, the move goes
+        ' ahead without any prompt and nothing is saved.
+        If clsUtil.GetDataTableSize(tbl_MstEmployeereminder_Temp) = tbl_MstEmployeereminder_Temp_Size And tbl_MstEmployeereminder_Temp.GetChanges(DataRowState.Modified) Is Nothing Then
             DataIsLocked = False
             Return True
         Else
             DataIsLocked = True
         End If
 
-        ' Reaching this point means the sizes differed, so DataIsLocked is True. Because of that,
-        ' this block runs even when the grid has no current cell.
+        ' Reaching this point means the sizes differed or a row was edited, so DataIsLocked is
+        ' True. Because of that, this block runs even when the grid has no current cell.
         If Not (DgvMstEmployeereminder.CurrentCell Is Nothing) Or DataIsLocked = True Then
 
 

@@ -46,7 +46,7 @@ Partial Public Class uiMstEmployeeShift : Inherits uiBase
         BindingContext(tbl_MstEmployeeshift_Temp).EndCurrentEdit()
         BindingContext(tbl_MstEmployeeShiftDetil).EndCurrentEdit()
         '1. Confirm if userdata is not change, then return true
-        If clsUtil.GetDataTableSize(tbl_MstEmployeeshift_Temp) = tbl_MstEmployeeshift_Temp_Size And clsUtil.GetDataTableSize(tbl_MstEmployeeShiftDetil) = tbl_MstEmployeeshiftDetil_Size Then
+        If clsUtil.GetDataTableSize(tbl_MstEmployeeshift_Temp) = tbl_MstEmployeeshift_Temp_Size And tbl_MstEmployeeshift_Temp.GetChanges(DataRowState.Modified) Is Nothing And clsUtil.GetDataTableSize(tbl_MstEmployeeShiftDetil) = tbl_MstEmployeeshiftDetil_Size And tbl_MstEmployeeShiftDetil.GetChanges(DataRowState.Modified) Is Nothing Then
             cancelAction = False
             Return True
         Else
