@@ -41,9 +41,9 @@ Partial Public Class uiTrnPayroll
 
 
         ' The sizes recorded in the two size fields are the baseline. If both tables still match
-        ' them, nothing is treated as changed and the dialog is skipped entirely.
-        If clsUtil.GetDataTableSize(tbl_TrnPayroll_Temp) = tbl_TrnPayroll_Temp_Size And _
-           clsUtil.GetDataTableSize(tbl_TrnPayrollDetil) = tbl_TrnPayrollDetil_Size Then
+        ' them and hold no edited row, nothing is treated as changed and the dialog is skipped.
+        If clsUtil.GetDataTableSize(tbl_TrnPayroll_Temp) = tbl_TrnPayroll_Temp_Size And tbl_TrnPayroll_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+           clsUtil.GetDataTableSize(tbl_TrnPayrollDetil) = tbl_TrnPayrollDetil_Size And tbl_TrnPayrollDetil.GetChanges(DataRowState.Modified) Is Nothing Then
             Move = False
             Return True
         Else

@@ -410,9 +410,9 @@ Partial Public Class uiTrnPayrollClosing
         Me.BindingContext(tbl_TrnPayrollPostingDetil).EndCurrentEdit()
 
         ' A change is detected by comparing both tables' sizes with the stored sizes. When both
-        ' match, the move goes ahead with no prompt and no save.
-        If clsUtil.GetDataTableSize(tbl_TrnPayrollPosting_Temp) = tbl_TrnPayrollPosting_Temp_Size And _
-        clsUtil.GetDataTableSize(tbl_TrnPayrollPostingDetil) = tbl_TrnPayrollPostingDetil_Size Then
+        ' match and no row was edited, the move goes ahead with no prompt and no save.
+        If clsUtil.GetDataTableSize(tbl_TrnPayrollPosting_Temp) = tbl_TrnPayrollPosting_Temp_Size And tbl_TrnPayrollPosting_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+        clsUtil.GetDataTableSize(tbl_TrnPayrollPostingDetil) = tbl_TrnPayrollPostingDetil_Size And tbl_TrnPayrollPostingDetil.GetChanges(DataRowState.Modified) Is Nothing Then
             HasChanged = False
             Return True
         Else

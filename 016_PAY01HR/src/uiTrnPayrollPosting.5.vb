@@ -20,10 +20,10 @@ Partial Public Class uiTrnPayrollPosting
         BindingContext(tbl_TrnPayrollPosting_Temp).EndCurrentEdit()
         BindingContext(tbl_TrnPayrollPostingDetil).EndCurrentEdit()
 
-        ' Both tables must match their stored sizes for the early return. Any difference falls
-        ' through to the change check below without prompting yet.
-        If clsUtil.GetDataTableSize(tbl_TrnPayrollPosting_Temp) = tbl_TrnPayrollPosting_Temp_Size And _
-            clsUtil.GetDataTableSize(tbl_TrnPayrollPostingDetil) = tbl_TrnPayrollPostingDetil_Size Then
+        ' Both tables must match their stored sizes and hold no edited row for the early return.
+        ' Any difference falls through to the change check below without prompting yet.
+        If clsUtil.GetDataTableSize(tbl_TrnPayrollPosting_Temp) = tbl_TrnPayrollPosting_Temp_Size And tbl_TrnPayrollPosting_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_TrnPayrollPostingDetil) = tbl_TrnPayrollPostingDetil_Size And tbl_TrnPayrollPostingDetil.GetChanges(DataRowState.Modified) Is Nothing Then
             MustRefreshRowFilter = False
             Return True
         Else
