@@ -876,10 +876,10 @@ End Function
     Dim retsave As Boolean
     BindingContext(tbl_Trnpkwt_Temp).EndCurrentEdit()
     BindingContext(tbl_Trnpkwtdetail).EndCurrentEdit()
-    ' When neither table's size differs from the snapshot taken by uiTrnpkwtdetail_NewData, the
-    ' move goes ahead without asking.
-    If clsUtil.GetDataTableSize(tbl_Trnpkwt_Temp) = tbl_Trnpkwt_Temp_Size And _
-        clsUtil.GetDataTableSize(tbl_Trnpkwtdetail) = tbl_Trnpkwtdetail_Size Then
+    ' When neither table's size differs from the snapshot taken by uiTrnpkwtdetail_NewData and
+    ' neither holds an edited row, the move goes ahead without asking.
+    If clsUtil.GetDataTableSize(tbl_Trnpkwt_Temp) = tbl_Trnpkwt_Temp_Size And tbl_Trnpkwt_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+        clsUtil.GetDataTableSize(tbl_Trnpkwtdetail) = tbl_Trnpkwtdetail_Size And tbl_Trnpkwtdetail.GetChanges(DataRowState.Modified) Is Nothing Then
       retval = False
       Return True
     Else
