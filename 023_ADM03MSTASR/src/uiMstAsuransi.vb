@@ -420,7 +420,7 @@ Partial Public Class uiMstAsuransi
                         ' The list's current position must still point at the edited record,
                         ' because that row is removed and the saved copy is appended at the end.
                         ID1 = Me.BindingContext(tbl_MstAsuransi).Position
-                        tbl_MstAsuransi.Rows.RemoveAt(ID1)
+                        tbl_MstAsuransi.Rows.Remove(tbl_MstAsuransi.DefaultView(ID1).Row)
                         tbl_MstAsuransi.Merge(tbl_MstAsuransi_Temp)
                         Me.BindingContext(tbl_MstAsuransi).Position = Me.BindingContext(tbl_MstAsuransi).Count
                     End If
@@ -537,20 +537,20 @@ Partial Public Class uiMstAsuransi
                 If rowIndex = 0 Then
                     rowToBeOpen = rowIndex + 1
                     uiMstAsuransi_OpenRow(rowToBeOpen)
-                    tbl_MstAsuransi.Rows.RemoveAt(rowIndex)
+                    tbl_MstAsuransi.Rows.Remove(tbl_MstAsuransi.DefaultView(rowIndex).Row)
                 Else
                     If rowIndex = DgvMstAsuransi.Rows.Count - 1 Then
                         rowToBeOpen = rowIndex - 1
                         uiMstAsuransi_OpenRow(rowToBeOpen)
-                        tbl_MstAsuransi.Rows.RemoveAt(rowIndex)
+                        tbl_MstAsuransi.Rows.Remove(tbl_MstAsuransi.DefaultView(rowIndex).Row)
                     Else
-                        tbl_MstAsuransi.Rows.RemoveAt(rowIndex)
+                        tbl_MstAsuransi.Rows.Remove(tbl_MstAsuransi.DefaultView(rowIndex).Row)
                         uiMstAsuransi_OpenRow(rowIndex)
                     End If
                 End If
             Else
                 tbl_MstAsuransi_Temp.Clear()
-                tbl_MstAsuransi.Rows.RemoveAt(rowIndex)
+                tbl_MstAsuransi.Rows.Remove(tbl_MstAsuransi.DefaultView(rowIndex).Row)
             End If
         Catch ex As OleDbException
             MessageBox.Show(ex.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -782,7 +782,7 @@ Partial Public Class uiMstAsuransi
                             Else
                                 If deMstAsuransiStat = DataRowState.Modified Then
                                     ID1 = Me.BindingContext(tbl_MstAsuransi).Position
-                                    tbl_MstAsuransi.Rows.RemoveAt(ID1)
+                                    tbl_MstAsuransi.Rows.Remove(tbl_MstAsuransi.DefaultView(ID1).Row)
                                     tbl_MstAsuransi.Merge(tbl_MstAsuransi_Temp)
                                     Me.BindingContext(tbl_MstAsuransi).Position = Me.BindingContext(tbl_MstAsuransi).Count
                                 End If
