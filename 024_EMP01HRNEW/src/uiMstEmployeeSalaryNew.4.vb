@@ -300,18 +300,18 @@ Partial Public Class uiMstEmployeeSalaryNew
                 If rowIndex = 0 Then
                     Dim i As Integer = rowIndex + 1
                     uiMstEmployeeSalary_OpenRow(i)
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstEmployee.Rows.Count - 1 Then
                     Dim i As Integer = rowIndex - 1
                     uiMstEmployeeSalary_OpenRow(i)
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                     uiMstEmployeeSalary_OpenRow(rowIndex)
                 End If
             Else
                 tbl_MstEmployee_Temp.Clear()
-                tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
             End If
 
 
