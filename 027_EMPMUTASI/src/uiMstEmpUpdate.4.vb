@@ -29,19 +29,19 @@ Partial Public Class uiMstEmpUpdate
                 If rowIndex = 0 Then
                     lRowIndex = rowIndex + 1
                     Call uiMstEmployee_OpenRow(lRowIndex)
-                    ' The grid row index is used as the table row index, so grid and
-                    ' tbl_MstEmployee rows must stay in the same order.
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    ' The grid row index is a position in tbl_MstEmployee's view, which the grid
+                    ' shows, so the row is taken from the view however the grid is sorted.
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstEmployee.Rows.Count - 1 Then
                     ' Deleting the last row: the previous record is opened. Its index is not
                     ' affected by the removal, so the order does not matter here.
                     lRowIndex = rowIndex - 1
                     Call uiMstEmployee_OpenRow(lRowIndex)
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                 Else
                     ' Middle row: remove first so the following record slides into rowIndex, then
                     ' open it. With 5 rows, deleting index 2 opens the record that was at index 3.
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                     Call uiMstEmployee_OpenRow(rowIndex)
                 End If
 
@@ -49,7 +49,7 @@ Partial Public Class uiMstEmpUpdate
                 ' Last remaining row: no record is left to open, so the detail table is emptied
                 ' directly.
                 tbl_MstEmployee_Temp.Clear()
-                tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
             End If
 
         Catch oleDbExcept As OleDbException
@@ -208,19 +208,19 @@ Partial Public Class uiMstEmpUpdate
                 If rowIndex = 0 Then
                     lRowIndex = rowIndex + 1
                     Call uiMstEmployee_OpenRow(lRowIndex)
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstEmployee.Rows.Count - 1 Then
                     lRowIndex = rowIndex - 1
                     Call uiMstEmployee_OpenRow(lRowIndex)
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                     Call uiMstEmployee_OpenRow(rowIndex)
                 End If
 
             Else
                 tbl_MstEmployee_Temp.Clear()
-                tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
             End If
 
         Catch oleDbExcept As OleDbException
