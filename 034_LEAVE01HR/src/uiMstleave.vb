@@ -440,7 +440,7 @@ Partial Public Class uiMstleave
                     ' For a modified header, the list row at the current position is removed and
                     ' the saved row is merged back in.
                     Dim rowIndex As Integer = Me.BindingContext(tbl_MstEmployeeleave).Position
-                    tbl_MstEmployeeleave.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployeeleave.Rows.Remove(tbl_MstEmployeeleave.DefaultView(rowIndex).Row)
                     tbl_MstEmployeeleave.Merge(tbl_MstEmployeeleave_Temp)
                     Me.BindingContext(tbl_MstEmployeeleave).Position = Me.BindingContext(tbl_MstEmployeeleave).Count
                 End If
@@ -558,22 +558,22 @@ Partial Public Class uiMstleave
                     If rowIndex = 0 Then
                         Dim rowIdx As Integer = rowIndex + 1
                         uiMstleave_OpenRow(rowIdx)
-                        tbl_MstEmployeeleave.Rows.RemoveAt(rowIndex)
+                        tbl_MstEmployeeleave.Rows.Remove(tbl_MstEmployeeleave.DefaultView(rowIndex).Row)
                     ElseIf rowIndex = DgvMstEmployeeleave.Rows.Count - 1 Then
                         Dim rowIdx As Integer = rowIndex - 1
                         uiMstleave_OpenRow(rowIdx)
-                        tbl_MstEmployeeleave.Rows.RemoveAt(rowIndex)
+                        tbl_MstEmployeeleave.Rows.Remove(tbl_MstEmployeeleave.DefaultView(rowIndex).Row)
                     Else
                         ' For a middle row the removal comes first, so the same index then holds
                         ' the following row. Deleting index 2 of 5 opens what was index 3.
-                        tbl_MstEmployeeleave.Rows.RemoveAt(rowIndex)
+                        tbl_MstEmployeeleave.Rows.Remove(tbl_MstEmployeeleave.DefaultView(rowIndex).Row)
                         uiMstleave_OpenRow(rowIndex)
                     End If
                 Else
                     ' Only one row was left, so the header is cleared and no record stays on
                     ' screen.
                     tbl_MstEmployeeleave_Temp.Clear()
-                    tbl_MstEmployeeleave.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployeeleave.Rows.Remove(tbl_MstEmployeeleave.DefaultView(rowIndex).Row)
 
                 End If
 
@@ -928,7 +928,7 @@ Partial Public Class uiMstleave
                                 Me.BindingContext(tbl_MstEmployeeleave).Position = Me.BindingContext(tbl_MstEmployeeleave).Count
                             ElseIf objDataTableState = DataRowState.Modified Then
                                 Dim rowIndex As Integer = Me.BindingContext(tbl_MstEmployeeleave).Position
-                                tbl_MstEmployeeleave.Rows.RemoveAt(rowIndex)
+                                tbl_MstEmployeeleave.Rows.Remove(tbl_MstEmployeeleave.DefaultView(rowIndex).Row)
                                 tbl_MstEmployeeleave.Merge(tbl_MstEmployeeleave_Temp)
                                 Me.BindingContext(tbl_MstEmployeeleave).Position = Me.BindingContext(tbl_MstEmployeeleave).Count
                             End If
