@@ -436,7 +436,7 @@ Partial Public Class uiTrnleave
 
                     'update existing record
                     delIndex = Me.BindingContext(tbl_leave).Position
-                    tbl_leave.Rows.RemoveAt(delIndex)
+                    tbl_leave.Rows.Remove(tbl_leave.DefaultView(delIndex).Row)
                     tbl_leave.Merge(tbl_leave_Temp)
                     Me.BindingContext(tbl_leave).Position = Me.BindingContext(tbl_leave).Count
                 Else
@@ -543,16 +543,16 @@ Partial Public Class uiTrnleave
                     uiTrnleave_OpenRow(openRowIndex)
 
                     'delete DgvTrnleave row
-                    tbl_leave.Rows.RemoveAt(rowIndex)
+                    tbl_leave.Rows.Remove(tbl_leave.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvTrnleave.Rows.Count - 1 Then
                     openRowIndex = rowIndex - 1
                     uiTrnleave_OpenRow(openRowIndex)
 
                     'delete DgvTrnleave row
-                    tbl_leave.Rows.RemoveAt(rowIndex)
+                    tbl_leave.Rows.Remove(tbl_leave.DefaultView(rowIndex).Row)
                 Else
                     'delete DgvTrnleave row
-                    tbl_leave.Rows.RemoveAt(rowIndex)
+                    tbl_leave.Rows.Remove(tbl_leave.DefaultView(rowIndex).Row)
                     uiTrnleave_OpenRow(rowIndex)
                 End If
             Else
@@ -560,7 +560,7 @@ Partial Public Class uiTrnleave
                 'delete Header table
                 tbl_leave_Temp.Clear()
                 'delete DgvTrnleave row
-                tbl_leave.Rows.RemoveAt(rowIndex)
+                tbl_leave.Rows.Remove(tbl_leave.DefaultView(rowIndex).Row)
             End If
 
         Catch ex As OleDb.OleDbException

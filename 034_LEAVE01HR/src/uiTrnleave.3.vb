@@ -286,7 +286,7 @@ Partial Public Class uiTrnleave
                                 ' being edited. It is removed and the merged copy is appended, so
                                 ' an edited record moves to the end of tbl_leave.
                                 Dim CurRow As Integer = BindingContext(tbl_leave).Position
-                                tbl_leave.Rows.RemoveAt(CurRow)
+                                tbl_leave.Rows.Remove(tbl_leave.DefaultView(CurRow).Row)
                                 tbl_leave.Merge(tbl_leave_Temp)
                                 BindingContext(tbl_leave).Position = BindingContext(tbl_leave).Count
                             End If
