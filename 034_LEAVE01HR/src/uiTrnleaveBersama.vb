@@ -232,7 +232,7 @@ Partial Public Class uiTrnleaveBersama : Inherits uiBase
                                 ' The old copy at the current list position is removed before the
                                 ' merge, so the list does not show the record twice.
                                 Dim rowposition As Integer = Me.BindingContext(tbl_leave).Position
-                                tbl_leave.Rows.RemoveAt(rowposition)
+                                tbl_leave.Rows.Remove(tbl_leave.DefaultView(rowposition).Row)
                                 tbl_leave.Merge(tbl_leave_Temp)
                                 Me.BindingContext(tbl_leave).Position = Me.BindingContext(tbl_leave).Count
                             End If
