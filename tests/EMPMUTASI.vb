@@ -192,4 +192,22 @@ Public Class EMPMUTASI
         Assert.Equal("M0001|Payroll|Pajak", String.Join("|", Preview.Rows(0)("employee_id"), Preview.Rows(0)("Unit_Name"), Preview.Rows(0)("Unit_Namemutasi")))
         screen.Close()
     End Sub
+
+    ''' <summary>With the list sorted by a column header, a deleted employee leaves the list and the other stays.</summary>
+    <Fact>
+    Public Sub SortedListLosesTheDeletedEmployee()
+        Query("INSERT INTO master_employee (employee_id, employee_name, company_id) SELECT t.id, t.name, company_id FROM master_employee, (VALUES ('T7001', 'Zz Dua'), ('T7002', 'Zz Satu')) t (id, name) WHERE employee_id = 'M0001' RETURNING 1")
+        Dim screen As Form = List("employee_id LIKE 'T7%'")
+        Dim g As DataGridView = Grid(screen, "DgvMstEmployee")
+        g.Sort(g.Columns("employee_name"), System.ComponentModel.ListSortDirection.Descending)
+        Invoke(screen, "DgvMstEmployee_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(1, 0))
+        Application.DoEvents()
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Dim listed = g.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("employee_id").Value).Trim).ToList
+        Dim stored = Query("SELECT employee_id FROM master_employee WHERE employee_id LIKE 'T7%'").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)).Trim).ToList
+        Query("DELETE FROM master_employee WHERE employee_id LIKE 'T7%' RETURNING 1")
+        Assert.Equal(stored, listed)
+        screen.Close()
+    End Sub
 End Class
