@@ -731,9 +731,9 @@ Partial Public Class uiMstAsuransi
         'get data from all controls
         Me.BindingContext(tbl_MstAsuransi_Temp).EndCurrentEdit()
 
-        ' An equal size is taken to mean nothing was edited, and the move goes ahead with no
-        ' prompt.
-        If clsUtil.GetDataTableSize(tbl_MstAsuransi_Temp) = tbl_MstAsuransi_Temp_Size Then
+        ' An equal size and no modified row are taken to mean nothing was edited, and the move
+        ' goes ahead with no prompt.
+        If clsUtil.GetDataTableSize(tbl_MstAsuransi_Temp) = tbl_MstAsuransi_Temp_Size And tbl_MstAsuransi_Temp.GetChanges(DataRowState.Modified) Is Nothing Then
             bolChange = False
             Return True
         Else
