@@ -28,8 +28,8 @@ Partial Public Class uiMstEmployeeSalaryNew
         BindingContext.Item(tbl_MstEmployeesalary).EndCurrentEdit()
 
         '!!! Jika data dalam keadaan sudah tersimpan, dilarang melakukan perintah Save
-        If clsUtil.GetDataTableSize(tbl_MstEmployee_Temp) = tbl_MstEmployee_Temp_Size _
-            And clsUtil.GetDataTableSize(tbl_MstEmployeesalary) = tbl_MstEmployeesalary_Size Then
+        If clsUtil.GetDataTableSize(tbl_MstEmployee_Temp) = tbl_MstEmployee_Temp_Size And tbl_MstEmployee_Temp.GetChanges(DataRowState.Modified) Is Nothing _
+            And clsUtil.GetDataTableSize(tbl_MstEmployeesalary) = tbl_MstEmployeesalary_Size And tbl_MstEmployeesalary.GetChanges(DataRowState.Modified) Is Nothing Then
             'Do Nothing
             requery = False
             Return True
