@@ -549,10 +549,10 @@ Partial Public Class uiMstEmpUpdate
         Me.BindingContext(tbl_MstEmployee_Temp).EndCurrentEdit()
         Me.BindingContext(tbl_MstEmployeemutation).EndCurrentEdit()
 
-        ' Fast path: if both tables still match their stored sizes, nothing is compared further
-        ' and the move is allowed.
-        If clsUtil.GetDataTableSize(tbl_MstEmployee_Temp) = tbl_MstEmployee_Temp_Size _
-        And clsUtil.GetDataTableSize(tbl_MstEmployeemutation) = TBL_MstEmployeemutation_Size Then
+        ' Fast path: if both tables still match their stored sizes and hold no modified row, nothing
+        ' is compared further and the move is allowed.
+        If clsUtil.GetDataTableSize(tbl_MstEmployee_Temp) = tbl_MstEmployee_Temp_Size And tbl_MstEmployee_Temp.GetChanges(DataRowState.Modified) Is Nothing _
+        And clsUtil.GetDataTableSize(tbl_MstEmployeemutation) = TBL_MstEmployeemutation_Size And tbl_MstEmployeemutation.GetChanges(DataRowState.Modified) Is Nothing Then
             isDataChanged = False
             Return True
         Else
