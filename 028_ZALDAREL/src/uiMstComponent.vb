@@ -972,7 +972,7 @@ Public Class uiMstComponent
         Me.BindingContext(tbl_MstComponent_Temp).EndCurrentEdit()
 
         'If there was a change in grid, then execute
-        If clsUtil.GetDataTableSize(tbl_MstComponent_Temp) = Me.tbl_MstComponent_Temp_Size Then
+        If clsUtil.GetDataTableSize(tbl_MstComponent_Temp) = Me.tbl_MstComponent_Temp_Size And tbl_MstComponent_Temp.GetChanges(DataRowState.Modified) Is Nothing Then
             bolcancelnewdialog = False
             Return True
         End If

@@ -973,14 +973,14 @@ Public Class uiMstTraining
         moveByProgram = False
         ' Pending text-box and grid edits are pushed into the tables first, or the checks below
         ' would miss the last edit. Changes are found by comparing each table's size with the
-        ' snapshot taken in uiMstTraining_NewData. When both sizes match, the move is allowed at
-        ' once without asking.
+        ' snapshot taken in uiMstTraining_NewData. When both sizes match and no row is modified, the
+        ' move is allowed at once without asking.
         Me.BindingContext(Me.tbl_MstTraining_Temp).EndCurrentEdit()
         Me.BindingContext(Me.tbl_MstTrainingdetail).EndCurrentEdit()
 
         'Cek apakah ada data yang diubah
-        If (clsUtil.GetDataTableSize(Me.tbl_MstTraining_Temp) = Me.tbl_MstTraining_Temp_Size) And _
-            (clsUtil.GetDataTableSize(Me.tbl_MstTrainingdetail) = Me.tbl_MstTrainingdetail_Size) Then
+        If (clsUtil.GetDataTableSize(Me.tbl_MstTraining_Temp) = Me.tbl_MstTraining_Temp_Size) And Me.tbl_MstTraining_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            (clsUtil.GetDataTableSize(Me.tbl_MstTrainingdetail) = Me.tbl_MstTrainingdetail_Size) And Me.tbl_MstTrainingdetail.GetChanges(DataRowState.Modified) Is Nothing Then
             DataChanged = False
             Return True
         Else
