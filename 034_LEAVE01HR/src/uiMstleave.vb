@@ -849,8 +849,9 @@ Partial Public Class uiMstleave
         Me.BindingContext(tbl_MstEmployeeleaveyear).EndCurrentEdit()
 
         ' Edits are found by comparing GetDataTableSize with the sizes recorded when NewData last
-        ' ran. When both sizes match, the move is allowed at once without asking.
-        If GetDataTableSize(tbl_MstEmployeeleave_Temp) = tbl_MstEmployeeleave_Temp_Size And GetDataTableSize(tbl_MstEmployeeleaveyear) = tbl_MstEmployeeleaveyear_Size Then
+        ' ran. When both sizes match and no row is modified, the move is allowed at once without
+        ' asking.
+        If GetDataTableSize(tbl_MstEmployeeleave_Temp) = tbl_MstEmployeeleave_Temp_Size And tbl_MstEmployeeleave_Temp.GetChanges(DataRowState.Modified) Is Nothing And GetDataTableSize(tbl_MstEmployeeleaveyear) = tbl_MstEmployeeleaveyear_Size And tbl_MstEmployeeleaveyear.GetChanges(DataRowState.Modified) Is Nothing Then
 
             IsPerfomSave = False
             Return True

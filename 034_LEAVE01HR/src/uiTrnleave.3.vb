@@ -194,9 +194,9 @@ Partial Public Class uiTrnleave
         BindingContext(tbl_leave_Temp).EndCurrentEdit()
         BindingContext(tbl_Leavedetil).EndCurrentEdit()
 
-        ' If both tables still measure the same as the sizes recorded earlier, nothing counts as
-        ' changed. The move then goes ahead with no prompt and no save.
-        If clsUtil.GetDataTableSize(tbl_leave_Temp) = tbl_Leave_Temp_Size And clsUtil.GetDataTableSize(tbl_Leavedetil) = tbl_Leavedetil_Size Then
+        ' If both tables still measure the same as the sizes recorded earlier and hold no modified
+        ' row, nothing counts as changed. The move then goes ahead with no prompt and no save.
+        If clsUtil.GetDataTableSize(tbl_leave_Temp) = tbl_Leave_Temp_Size And tbl_leave_Temp.GetChanges(DataRowState.Modified) Is Nothing And clsUtil.GetDataTableSize(tbl_Leavedetil) = tbl_Leavedetil_Size And tbl_Leavedetil.GetChanges(DataRowState.Modified) Is Nothing Then
             NewDataSaved = False
             Return True
         End If

@@ -170,9 +170,10 @@ Partial Public Class uiTrnleaveBersama : Inherits uiBase
         Me.BindingContext(tbl_Leavedetil).EndCurrentEdit()
 
         ' The sizes stored in tbl_Leave_Temp_Size and tbl_Leavedetil_Size are the baseline; when
-        ' both tables still match them, the move goes ahead without asking and nothing is saved.
-        If clsUtil.GetDataTableSize(tbl_leave_Temp) = tbl_Leave_Temp_Size And _
-            clsUtil.GetDataTableSize(tbl_Leavedetil) = tbl_Leavedetil_Size Then
+        ' both tables still match them and hold no modified row, the move goes ahead without asking
+        ' and nothing is saved.
+        If clsUtil.GetDataTableSize(tbl_leave_Temp) = tbl_Leave_Temp_Size And tbl_leave_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_Leavedetil) = tbl_Leavedetil_Size And tbl_Leavedetil.GetChanges(DataRowState.Modified) Is Nothing Then
             bolCancelNewDialog = False
             Return True
         End If
