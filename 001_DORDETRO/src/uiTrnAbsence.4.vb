@@ -155,7 +155,7 @@ Partial Public Class uiTrnAbsence
             For Each r As DataRow In tbl_Absence.Select("", "", DataViewRowState.CurrentRows)
                 wsDataset.uiTrnAbsence_DeleteRow(CStr(r("absence_id")))
             Next
-            tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+            tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
             tbl_Absence.Clear()
             tbl_Absence.AcceptChanges()
             tbl_MstEmployee_Temp.Clear()
