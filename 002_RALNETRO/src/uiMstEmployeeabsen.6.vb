@@ -102,20 +102,20 @@ Partial Public Class uiMstEmployeeabsen
                 If rowIndex = 0 Then
                     Dim r As Integer = rowIndex + 1
                     uiMstAbsen_OpenRow(r)
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstEmployee.Rows.Count - 1 Then
                     Dim r As Integer = rowIndex - 1
                     uiMstAbsen_OpenRow(r)
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                     uiMstAbsen_OpenRow(rowIndex)
                 End If
             Else
                 ' On the only row there is no neighbour to open, so the temp master is cleared
                 ' instead.
                 tbl_MstEmployee_Temp.Clear()
-                tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
             End If
         Catch ex As OleDbException
             MessageBox.Show(ex.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -202,9 +202,8 @@ Partial Public Class uiMstEmployeeinsentif
 
         Dim objConn As New OleDbConnection(DSN)
         Dim objCmdMaster As OleDbCommand
-        ' The same index is used to read the grid and to remove from tbl_MstEmployee, so grid row
-        ' order must match table row order; sorting or filtering the grid would remove a different
-        ' row.
+        ' The same index is used to read the grid and to take the row from tbl_MstEmployee's view,
+        ' which the grid shows in its own order, so a sorted grid removes the deleted row.
         Dim strCriteria_CurrencyID As String = DgvMstEmployee.Rows(rowIndex).Cells.Item("employee_id").Value
 
         objCmdMaster = New OleDbCommand("empMstEmployee_Delete", objConn)
@@ -301,22 +300,22 @@ Partial Public Class uiMstEmployeeinsentif
                     ' Index 1 is read from the grid before the removal, while it still names the
                     ' row that is about to become index 0.
                     uiMstinsentif_OpenRow(row)
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstEmployee.Rows.Count - 1 Then
                     row = rowIndex - 1
                     uiMstinsentif_OpenRow(row)
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                 Else
                     ' In the middle case the removal comes first, so the same index now points at
                     ' the row that followed the deleted one.
-                    tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
                     uiMstinsentif_OpenRow(rowIndex)
                 End If
             Else
                 ' With a single row there is no neighbour to open, so the temp table is cleared
                 ' and the last row removed.
                 tbl_MstEmployee_Temp.Clear()
-                tbl_MstEmployee.Rows.RemoveAt(rowIndex)
+                tbl_MstEmployee.Rows.Remove(tbl_MstEmployee.DefaultView(rowIndex).Row)
             End If
 
         Catch oledbex As OleDbException
