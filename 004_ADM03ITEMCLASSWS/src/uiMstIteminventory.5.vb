@@ -286,7 +286,7 @@ Partial Public Class uiMstIteminventory
             id = CStr(DgvMstIteminventory.Rows(rowIndex).Cells("iteminventory_id").Value)
             Try
                 wsDataset.uiMstIteminventory_DeleteRow(CStr(id))
-                tbl_MstIteminventory.Rows.RemoveAt(rowIndex)
+                tbl_MstIteminventory.Rows.Remove(tbl_MstIteminventory.DefaultView(rowIndex).Row)
                 tbl_MstIteminventory.AcceptChanges()
                 If DgvMstIteminventory.Rows.Count > 0 Then
                     uiMstIteminventory_OpenRow(Math.Min(rowIndex, DgvMstIteminventory.Rows.Count - 1))

@@ -969,19 +969,19 @@ Public Class uiMstIteminventorygroup
                 If rowIndex = 0 Then
                     newValue = rowIndex + 1
                     uiMstIteminventorygroup_OpenRow(newValue)
-                    tbl_MstIteminventorygroup.Rows.RemoveAt(rowIndex)
+                    tbl_MstIteminventorygroup.Rows.Remove(tbl_MstIteminventorygroup.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstIteminventorygroup.Rows.Count - 1 Then
                     newValue = rowIndex - 1
                     uiMstIteminventorygroup_OpenRow(newValue)
-                    tbl_MstIteminventorygroup.Rows.RemoveAt(rowIndex)
+                    tbl_MstIteminventorygroup.Rows.Remove(tbl_MstIteminventorygroup.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstIteminventorygroup.Rows.RemoveAt(rowIndex)
+                    tbl_MstIteminventorygroup.Rows.Remove(tbl_MstIteminventorygroup.DefaultView(rowIndex).Row)
                     uiMstIteminventorygroup_OpenRow(rowIndex)
                 End If
             Else
                 ' With only one row left, the form is emptied instead of opening a neighbour.
                 tbl_MstIteminventorygroup_Temp.Clear()
-                tbl_MstIteminventorygroup.Rows.RemoveAt(rowIndex)
+                tbl_MstIteminventorygroup.Rows.Remove(tbl_MstIteminventorygroup.DefaultView(rowIndex).Row)
             End If
         Catch sqlEx As OleDb.OleDbException
             MessageBox.Show(sqlEx.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

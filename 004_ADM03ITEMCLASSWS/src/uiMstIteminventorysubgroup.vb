@@ -518,8 +518,8 @@ Public Class uiMstIteminventorysubgroup
         Dim iMoveRow As Integer
 
         ' Key values are read from the grid before the service call, because the row is removed
-        ' from tbl_MstIteminventorysubgroup afterwards. The grid index is also used as the table
-        ' row index, so the grid and the table must be in the same order.
+        ' from tbl_MstIteminventorysubgroup afterwards. The grid index is also used on the table's
+        ' view, which the grid shows in its own order, so a sorted grid removes the right row.
         region_id = Me.DgvMstIteminventorysubgroup.Rows(rowIndex).Cells("region_id").Value
         iteminventorytype_id = Me.DgvMstIteminventorysubgroup.Rows(rowIndex).Cells("iteminventorytype_id").Value
         iteminventorysubtype_id = Me.DgvMstIteminventorysubgroup.Rows(rowIndex).Cells("iteminventorysubtype_id").Value
@@ -536,20 +536,20 @@ Public Class uiMstIteminventorysubgroup
                 If rowIndex = 0 Then
                     iMoveRow = rowIndex + 1
                     uiMstIteminventorysubgroup_OpenRow(iMoveRow)
-                    Me.tbl_MstIteminventorysubgroup.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstIteminventorysubgroup.Rows.Remove(Me.tbl_MstIteminventorysubgroup.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = Me.DgvMstIteminventorysubgroup.Rows.Count - 1 Then
                     iMoveRow = rowIndex - 1
                     uiMstIteminventorysubgroup_OpenRow(iMoveRow)
-                    Me.tbl_MstIteminventorysubgroup.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstIteminventorysubgroup.Rows.Remove(Me.tbl_MstIteminventorysubgroup.DefaultView(rowIndex).Row)
                 Else
-                    Me.tbl_MstIteminventorysubgroup.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstIteminventorysubgroup.Rows.Remove(Me.tbl_MstIteminventorysubgroup.DefaultView(rowIndex).Row)
                     uiMstIteminventorysubgroup_OpenRow(rowIndex)
                 End If
             Else
                 ' With one row left there is nothing to show next, so the edit table is emptied
                 ' along with the list.
                 Me.tbl_MstIteminventorysubgroup_Temp.Clear()
-                Me.tbl_MstIteminventorysubgroup.Rows.RemoveAt(rowIndex)
+                Me.tbl_MstIteminventorysubgroup.Rows.Remove(Me.tbl_MstIteminventorysubgroup.DefaultView(rowIndex).Row)
             End If
 
         Catch ex As OleDb.OleDbException
