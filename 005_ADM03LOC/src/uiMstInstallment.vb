@@ -552,7 +552,7 @@ Public Class uiMstInstallment
                     ' Data tab. That row is removed and the saved copy is merged in its place at
                     ' the end.
                     rowIndex = Me.BindingContext(tbl_MstInstallment).Position
-                    tbl_MstInstallment.Rows.RemoveAt(rowIndex)
+                    tbl_MstInstallment.Rows.Remove(tbl_MstInstallment.DefaultView(rowIndex).Row)
                     tbl_MstInstallment.Merge(tbl_MstInstallment_Temp)
                     Me.BindingContext(tbl_MstInstallment).Position = Me.BindingContext(tbl_MstInstallment).Count
 
@@ -676,8 +676,8 @@ Public Class uiMstInstallment
     Private Function uiMstSection_DeleteRow(ByVal rowIndex As Integer) As Boolean
 
         Dim id As String
-        ' rowIndex is used both as a grid row index and as a tbl_MstInstallment row index, so the
-        ' two must stay in the same order.
+        ' rowIndex is used both as a grid row index and on tbl_MstInstallment's view, which the
+        ' grid shows in its own order, so a sorted grid removes the right row.
         id = DgvMstInstallment.Rows(rowIndex).Cells("installment_id").Value
         Dim newRowIndex As Integer
 
@@ -693,18 +693,18 @@ Public Class uiMstInstallment
                     'First Row
                     newRowIndex = rowIndex + 1
                     uiMstSection_OpenRow(newRowIndex)
-                    tbl_MstInstallment.Rows.RemoveAt(rowIndex)
+                    tbl_MstInstallment.Rows.Remove(tbl_MstInstallment.DefaultView(rowIndex).Row)
 
                 ElseIf rowIndex = (DgvMstInstallment.Rows.Count - 1) Then
                     newRowIndex = rowIndex - 1
                     uiMstSection_OpenRow(newRowIndex)
-                    tbl_MstInstallment.Rows.RemoveAt(rowIndex)
+                    tbl_MstInstallment.Rows.Remove(tbl_MstInstallment.DefaultView(rowIndex).Row)
 
 
                 Else
                     ' For a middle row, removal comes first, so the same index then holds the
                     ' following record.
-                    tbl_MstInstallment.Rows.RemoveAt(rowIndex)
+                    tbl_MstInstallment.Rows.Remove(tbl_MstInstallment.DefaultView(rowIndex).Row)
                     uiMstSection_OpenRow(rowIndex)
 
 
@@ -713,7 +713,7 @@ Public Class uiMstInstallment
             Else
                 ' Deleting the only row leaves the Data tab bound to an empty table.
                 tbl_MstInstallment_Temp.Clear()
-                tbl_MstInstallment.Rows.RemoveAt(rowIndex)
+                tbl_MstInstallment.Rows.Remove(tbl_MstInstallment.DefaultView(rowIndex).Row)
 
             End If
 
