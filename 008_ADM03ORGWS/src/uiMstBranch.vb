@@ -565,25 +565,25 @@ New_Exit:
             ' The server delete runs first. If it throws, the list and the open record are left as
             ' they were.
             wsDataset.uiMstBranch_DeleteRow(Branch_codex)
-            ' The grid row index doubles as the index into tbl_MstBranch.Rows. The two agree only
-            ' while the grid shows the table in its own row order.
+            ' The grid row index doubles as the index into tbl_MstBranch's view, which the grid
+            ' shows in its own order, so a sorted grid removes the right row.
             If DgvMstBranch.Rows.Count > 1 Then
                 If rowIndex = 0 Then
                     ' For the first row, the row below is opened before removal, because after
-                    ' RemoveAt that row moves up to index 0.
+                    ' the removal that row moves up to index 0.
                     Dim iCurrRow As Integer = rowIndex + 1 : uiMstBranch_OpenRow(iCurrRow)
-                    tbl_MstBranch.Rows.RemoveAt(rowIndex)
+                    tbl_MstBranch.Rows.Remove(tbl_MstBranch.DefaultView(rowIndex).Row)
 
                 ElseIf rowIndex = DgvMstBranch.Rows.Count - 1 Then
                     ' For the last row, the row above is opened first. Its index is not affected
                     ' by the removal.
                     Dim iCurrRow As Integer = rowIndex - 1 : uiMstBranch_OpenRow(iCurrRow)
-                    tbl_MstBranch.Rows.RemoveAt(rowIndex)
+                    tbl_MstBranch.Rows.Remove(tbl_MstBranch.DefaultView(rowIndex).Row)
 
                 Else
                     ' For a middle row, removal comes first so the next row shifts into rowIndex,
                     ' and that index is then opened.
-                    tbl_MstBranch.Rows.RemoveAt(rowIndex)
+                    tbl_MstBranch.Rows.Remove(tbl_MstBranch.DefaultView(rowIndex).Row)
                     uiMstBranch_OpenRow(rowIndex)
                 End If
             Else
@@ -591,7 +591,7 @@ New_Exit:
                 tbl_MstBranch_Temp.Clear()
                 ' For the only row, the Data tab is emptied by clearing the temp table before the
                 ' list row goes.
-                tbl_MstBranch.Rows.RemoveAt(rowIndex)
+                tbl_MstBranch.Rows.Remove(tbl_MstBranch.DefaultView(rowIndex).Row)
             End If
 
         Catch OleEx As OleDb.OleDbException

@@ -782,22 +782,22 @@ Public Class uiMstRegion
                 If rowIndex = 0 Then
                     cal = rowIndex + 1
                     uiMstRegion_OpenRow(cal)
-                    ' RemoveAt uses the grid index as the table index, which holds only while the
-                    ' grid shows tbl_MstRegion rows in table order.
-                    Me.tbl_MstRegion.Rows.RemoveAt(rowIndex)
+                    ' The grid index is used on tbl_MstRegion's view, which the grid shows in its
+                    ' own order, so a sorted grid removes the right row.
+                    Me.tbl_MstRegion.Rows.Remove(Me.tbl_MstRegion.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = Me.DgvMstRegion.Rows.Count - 1 Then
                     cal = rowIndex - 1
                     uiMstRegion_OpenRow(cal)
-                    Me.tbl_MstRegion.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstRegion.Rows.Remove(Me.tbl_MstRegion.DefaultView(rowIndex).Row)
                 Else
-                    Me.tbl_MstRegion.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstRegion.Rows.Remove(Me.tbl_MstRegion.DefaultView(rowIndex).Row)
                     uiMstRegion_OpenRow(rowIndex)
                 End If
             Else
                 ' This is the last remaining record, so the edit row is emptied and the Data tab
                 ' shows nothing.
                 Me.tbl_MstRegion_Temp.Clear()
-                Me.tbl_MstRegion.Rows.RemoveAt(rowIndex)
+                Me.tbl_MstRegion.Rows.Remove(Me.tbl_MstRegion.DefaultView(rowIndex).Row)
             End If
         Catch ex As OleDb.OleDbException
             ' If the delete call fails, the list row is kept.

@@ -590,30 +590,30 @@ Public Class uiMstStrukturunit
             If Not wsDataset.uiMstStrukturunit_DeleteRow(id) Then
                 Throw New Exception("Cannot Delete Data")
             End If
-            ' Grid row indexes are used as table row indexes, which holds only while the list is
-            ' neither sorted nor filtered. The neighbour to show is picked by where the deleted
-            ' row sits.
+            ' Grid row indexes are used on the table's view, which the grid shows in its own
+            ' order, so a sorted list removes the right row. The neighbour to show is picked by
+            ' where the deleted row sits.
             If DgvMstStrukturunit.Rows.Count > 1 Then
                 If rowIndex = 0 Then
                     Dim newIndex As Integer = rowIndex + 1
                     ' For the first row, row 1 is opened before the removal, because removing row
                     ' 0 shifts it to index 0.
                     uiMstStrukturunit_OpenRow(newIndex)
-                    tbl_MstStrukturunit.Rows.RemoveAt(rowIndex)
+                    tbl_MstStrukturunit.Rows.Remove(tbl_MstStrukturunit.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstStrukturunit.Rows.Count - 1 Then
                     Dim newIndex As Integer = rowIndex - 1
                     uiMstStrukturunit_OpenRow(newIndex)
-                    tbl_MstStrukturunit.Rows.RemoveAt(rowIndex)
+                    tbl_MstStrukturunit.Rows.Remove(tbl_MstStrukturunit.DefaultView(rowIndex).Row)
                 Else
                     ' For a middle row, the removal comes first. The following row then moves into
                     ' rowIndex, and that is the one opened.
-                    tbl_MstStrukturunit.Rows.RemoveAt(rowIndex)
+                    tbl_MstStrukturunit.Rows.Remove(tbl_MstStrukturunit.DefaultView(rowIndex).Row)
                     uiMstStrukturunit_OpenRow(rowIndex)
                 End If
             Else
                 ' Deleting the only row leaves no record to show, so the edit table is emptied.
                 tbl_MstStrukturunit_Temp.Clear()
-                tbl_MstStrukturunit.Rows.RemoveAt(rowIndex)
+                tbl_MstStrukturunit.Rows.Remove(tbl_MstStrukturunit.DefaultView(rowIndex).Row)
             End If
         Catch ex As OleDb.OleDbException
             MessageBox.Show(ex.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
