@@ -334,9 +334,9 @@ Partial Public Class uiMstEmployeeabsen
         ' below see them.
         BindingContext(tbl_MstEmployee_Temp).EndCurrentEdit()
         BindingContext(tbl_MstAbsen).EndCurrentEdit()
-        ' The current sizes are compared with the stored sizes. When both match, the move proceeds
-        ' with no prompt and no save.
-        If GetDataTableSize(tbl_MstEmployee_Temp) = tbl_MstEmployee_Temp_Size And GetDataTableSize(tbl_MstAbsen) = tbl_MstEmployeetraining_Size Then
+        ' The current sizes are compared with the stored sizes. When both match and no row is
+        ' modified, the move proceeds with no prompt and no save.
+        If GetDataTableSize(tbl_MstEmployee_Temp) = tbl_MstEmployee_Temp_Size And tbl_MstEmployee_Temp.GetChanges(DataRowState.Modified) Is Nothing And GetDataTableSize(tbl_MstAbsen) = tbl_MstEmployeetraining_Size And tbl_MstAbsen.GetChanges(DataRowState.Modified) Is Nothing Then
             MustRefresh = False
             Return True
         Else

@@ -61,9 +61,9 @@ Partial Public Class uiMstEmployeeinsentif
         Me.BindingContext(tbl_Insentif).EndCurrentEdit()
 
         ' A change is detected by comparing each table's current size against the sizes stored in
-        ' tbl_MstEmployee_Temp_Size and tbl_Insentif_Size. When both match, the move is allowed
-        ' without asking.
-        If clsUtil.GetDataTableSize(tbl_MstEmployee_Temp) = tbl_MstEmployee_Temp_Size And clsUtil.GetDataTableSize(tbl_Insentif) = tbl_Insentif_Size Then
+        ' tbl_MstEmployee_Temp_Size and tbl_Insentif_Size. When both match and no row is modified,
+        ' the move is allowed without asking.
+        If clsUtil.GetDataTableSize(tbl_MstEmployee_Temp) = tbl_MstEmployee_Temp_Size And tbl_MstEmployee_Temp.GetChanges(DataRowState.Modified) Is Nothing And clsUtil.GetDataTableSize(tbl_Insentif) = tbl_Insentif_Size And tbl_Insentif.GetChanges(DataRowState.Modified) Is Nothing Then
             VisibleCtr = False
             Return True
         Else
