@@ -419,15 +419,15 @@ Partial Public Class uiMstIteminventory
         Me.BindingContext(tbl_MstIteminventoryruledisc).EndCurrentEdit()
         Me.BindingContext(tbl_MstIteminventoryassembly).EndCurrentEdit()
 
-        ' Each table's size is compared with its stored _Size value. If all seven match, nothing
-        ' counts as changed and the move goes ahead with no prompt and no GetChanges check.
-        If clsUtil.GetDataTableSize(tbl_MstIteminventory_Temp) = tbl_MstIteminventory_Temp_Size _
-        And clsUtil.GetDataTableSize(tbl_MstIteminventoryprop) = tbl_MstIteminventoryprop_Size _
-         And clsUtil.GetDataTableSize(tbl_MstIteminventoryruleprice) = tbl_MstIteminventoryruleprice_Size _
-         And clsUtil.GetDataTableSize(tbl_MstIteminventoryruledisc) = tbl_MstIteminventoryruledisc_Size _
-         And clsUtil.GetDataTableSize(tbl_MstIteminventorybuffer) = tbl_MstIteminventorybuffer_Size _
-         And clsUtil.GetDataTableSize(tbl_MstIteminventoryBeginBalance) = tbl_MstIteminventoryBeginBalance_Size _
-         And clsUtil.GetDataTableSize(tbl_MstIteminventoryassembly) = tbl_MstIteminventoryassembly_Size _
+        ' Each table's size is compared with its stored _Size value. If all seven match and no row
+        ' is modified, the move goes ahead with no prompt.
+        If clsUtil.GetDataTableSize(tbl_MstIteminventory_Temp) = tbl_MstIteminventory_Temp_Size And tbl_MstIteminventory_Temp.GetChanges(DataRowState.Modified) Is Nothing _
+        And clsUtil.GetDataTableSize(tbl_MstIteminventoryprop) = tbl_MstIteminventoryprop_Size And tbl_MstIteminventoryprop.GetChanges(DataRowState.Modified) Is Nothing _
+         And clsUtil.GetDataTableSize(tbl_MstIteminventoryruleprice) = tbl_MstIteminventoryruleprice_Size And tbl_MstIteminventoryruleprice.GetChanges(DataRowState.Modified) Is Nothing _
+         And clsUtil.GetDataTableSize(tbl_MstIteminventoryruledisc) = tbl_MstIteminventoryruledisc_Size And tbl_MstIteminventoryruledisc.GetChanges(DataRowState.Modified) Is Nothing _
+         And clsUtil.GetDataTableSize(tbl_MstIteminventorybuffer) = tbl_MstIteminventorybuffer_Size And tbl_MstIteminventorybuffer.GetChanges(DataRowState.Modified) Is Nothing _
+         And clsUtil.GetDataTableSize(tbl_MstIteminventoryBeginBalance) = tbl_MstIteminventoryBeginBalance_Size And tbl_MstIteminventoryBeginBalance.GetChanges(DataRowState.Modified) Is Nothing _
+         And clsUtil.GetDataTableSize(tbl_MstIteminventoryassembly) = tbl_MstIteminventoryassembly_Size And tbl_MstIteminventoryassembly.GetChanges(DataRowState.Modified) Is Nothing _
             Then
             dataChanged = False
             Return True

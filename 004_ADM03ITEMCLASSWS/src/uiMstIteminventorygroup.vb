@@ -1297,12 +1297,11 @@ Public Class uiMstIteminventorygroup
 
         ' Change detection here compares each table's current GetDataTableSize with the size
         ' recorded after NewData, FormAfterNew, a successful save, or the budget handler. When all
-        ' four match, the move goes ahead at once with no prompt, and GetChanges is never
-        ' consulted.
-        If clsUtil.GetDataTableSize(tbl_MstIteminventorygroup_Temp) = tbl_MstIteminventorygroup_Temp_Size And _
-       clsUtil.GetDataTableSize(tbl_MstIteminventorysubgroup) = tbl_MstIteminventorysubgroup_Size And _
-       clsUtil.GetDataTableSize(tbl_MstIteminventorygroup_RegionUser) = tbl_MstIteminventorygroup_RegionUser_Size And _
-       clsUtil.GetDataTableSize(tbl_MstIteminventorygroup_Transaksi) = tbl_MstIteminventorygroup_Transaksi_Size Then
+        ' four match and no row is modified, the move goes ahead at once with no prompt.
+        If clsUtil.GetDataTableSize(tbl_MstIteminventorygroup_Temp) = tbl_MstIteminventorygroup_Temp_Size And tbl_MstIteminventorygroup_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+       clsUtil.GetDataTableSize(tbl_MstIteminventorysubgroup) = tbl_MstIteminventorysubgroup_Size And tbl_MstIteminventorysubgroup.GetChanges(DataRowState.Modified) Is Nothing And _
+       clsUtil.GetDataTableSize(tbl_MstIteminventorygroup_RegionUser) = tbl_MstIteminventorygroup_RegionUser_Size And tbl_MstIteminventorygroup_RegionUser.GetChanges(DataRowState.Modified) Is Nothing And _
+       clsUtil.GetDataTableSize(tbl_MstIteminventorygroup_Transaksi) = tbl_MstIteminventorygroup_Transaksi_Size And tbl_MstIteminventorygroup_Transaksi.GetChanges(DataRowState.Modified) Is Nothing Then
             bModified = False
             Return True
         Else

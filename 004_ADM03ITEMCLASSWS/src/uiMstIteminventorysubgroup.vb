@@ -737,8 +737,8 @@ Public Class uiMstIteminventorysubgroup
 
         ' Change detection compares GetDataTableSize against the snapshot in
         ' tbl_MstIteminventorysubgroup_Temp_Size, which NewData and FormAfterNew take. An equal
-        ' size counts as unchanged and returns at once without any prompt.
-        If (GetDataTableSize(tbl_MstIteminventorysubgroup_Temp) = tbl_MstIteminventorysubgroup_Temp_Size) Then
+        ' size with no modified row counts as unchanged and returns at once without any prompt.
+        If (GetDataTableSize(tbl_MstIteminventorysubgroup_Temp) = tbl_MstIteminventorysubgroup_Temp_Size) And tbl_MstIteminventorysubgroup_Temp.GetChanges(DataRowState.Modified) Is Nothing Then
             bolChange = False
             ' DATA HEADER TIDAK DIUBAH
             Return True
