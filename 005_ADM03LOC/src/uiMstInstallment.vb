@@ -962,9 +962,9 @@ Public Class uiMstInstallment
         Me.BindingContext(tbl_MstInstallment_Temp).EndCurrentEdit()
 
         ' When clsUtil.GetDataTableSize gives the same value as the one recorded in
-        ' uiMstSection_NewData, the record counts as unchanged. In that case the method returns
-        ' without asking.
-        If clsUtil.GetDataTableSize(tbl_MstInstallment_Temp) = tbl_MstInstallment_Temp_Size Then
+        ' uiMstSection_NewData and no row is modified, the record counts as unchanged. In that
+        ' case the method returns without asking.
+        If clsUtil.GetDataTableSize(tbl_MstInstallment_Temp) = tbl_MstInstallment_Temp_Size And tbl_MstInstallment_Temp.GetChanges(DataRowState.Modified) Is Nothing Then
             Changed = False
             Return True
         Else
