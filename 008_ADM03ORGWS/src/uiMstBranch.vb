@@ -842,12 +842,12 @@ New_Exit:
         Me.BindingContext(tbl_MstBranchprop).EndCurrentEdit()
         Me.BindingContext(tbl_MstBranchregion).EndCurrentEdit()
 
-        ' Changes are detected by size only. When all three tables measure the same as the
-        ' snapshot sizes, the move goes ahead at once, with no prompt and no GetChanges check. The
-        ' master and property snapshots are taken in uiMstBranch_NewData.
-        If clsUtil.GetDataTableSize(tbl_MstBranch_Temp) = tbl_MstBranch_Temp_Size And _
-            clsUtil.GetDataTableSize(tbl_MstBranchprop) = tbl_MstBranchprop_Size And _
-            clsUtil.GetDataTableSize(tbl_MstBranchregion) = tbl_MstBranchregion_Size Then
+        ' When all three tables measure the same as the snapshot sizes and no row is modified, the
+        ' move goes ahead at once, with no prompt. The master and property snapshots are taken in
+        ' uiMstBranch_NewData.
+        If clsUtil.GetDataTableSize(tbl_MstBranch_Temp) = tbl_MstBranch_Temp_Size And tbl_MstBranch_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_MstBranchprop) = tbl_MstBranchprop_Size And tbl_MstBranchprop.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_MstBranchregion) = tbl_MstBranchregion_Size And tbl_MstBranchregion.GetChanges(DataRowState.Modified) Is Nothing Then
             bChanges = False
             Return True
         Else

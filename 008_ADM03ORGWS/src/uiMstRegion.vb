@@ -1104,11 +1104,11 @@ Public Class uiMstRegion
         Me.BindingContext(Me.tbl_MstRegionprop).EndCurrentEdit()
         Me.BindingContext(Me.tbl_MstRegionbranch).EndCurrentEdit()
 
-        ' Sizes equal to the snapshots count as no change, and the move goes ahead without a
-        ' prompt. When a size differs, the GetChanges checks below still decide whether to ask.
-        If clsUtil.GetDataTableSize(Me.tbl_MstRegion_Temp) = Me.tbl_MstRegion_Temp_Size And _
-            clsUtil.GetDataTableSize(Me.tbl_MstRegionprop) = Me.tbl_MstRegionprop_Size And _
-            clsUtil.GetDataTableSize(Me.tbl_MstRegionbranch) = Me.tbl_MstRegionbranch_Size Then
+        ' Sizes equal to the snapshots, with no row modified, count as no change, and the move goes
+        ' ahead without a prompt. Otherwise the GetChanges checks below still decide whether to ask.
+        If clsUtil.GetDataTableSize(Me.tbl_MstRegion_Temp) = Me.tbl_MstRegion_Temp_Size And Me.tbl_MstRegion_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(Me.tbl_MstRegionprop) = Me.tbl_MstRegionprop_Size And Me.tbl_MstRegionprop.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(Me.tbl_MstRegionbranch) = Me.tbl_MstRegionbranch_Size And Me.tbl_MstRegionbranch.GetChanges(DataRowState.Modified) Is Nothing Then
             SaveConfirmation = False
             Return True
         Else

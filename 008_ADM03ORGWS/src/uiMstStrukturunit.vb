@@ -862,11 +862,11 @@ Public Class uiMstStrukturunit
         Me.BindingContext(tbl_MstStrukturunit_Temp).EndCurrentEdit()
         Me.BindingContext(tbl_MstStrukturunitprop).EndCurrentEdit()
         Me.BindingContext(tbl_MstStrukturunitApproval).EndCurrentEdit()
-        ' Changes are detected only by comparing GetDataTableSize against the sizes recorded in
-        ' NewData. When all three sizes match, this returns True at once and no prompt is shown.
-        If GetDataTableSize(tbl_MstStrukturunit_Temp) = tbl_MstStrukturunit_Temp_Size And _
-            GetDataTableSize(tbl_MstStrukturunitprop) = tbl_MstStrukturunitprop_Size And _
-            GetDataTableSize(tbl_MstStrukturunitApproval) = tbl_MstStrukturunitApproval_Size _
+        ' Changes are detected by comparing GetDataTableSize against the sizes recorded in NewData.
+        ' When all three sizes match and no row is modified, this returns True at once.
+        If GetDataTableSize(tbl_MstStrukturunit_Temp) = tbl_MstStrukturunit_Temp_Size And tbl_MstStrukturunit_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            GetDataTableSize(tbl_MstStrukturunitprop) = tbl_MstStrukturunitprop_Size And tbl_MstStrukturunitprop.GetChanges(DataRowState.Modified) Is Nothing And _
+            GetDataTableSize(tbl_MstStrukturunitApproval) = tbl_MstStrukturunitApproval_Size And tbl_MstStrukturunitApproval.GetChanges(DataRowState.Modified) Is Nothing _
             Then
             'SAMA
             NData = False
