@@ -423,7 +423,7 @@ Partial Public Class uiMstAbsenceperiod
                     ' That row is removed before the merge, so the saved copy ends up at the end
                     ' of the list.
                     rowIndex = Me.BindingContext(tbl_MstAbsencePeriod).Position
-                    tbl_MstAbsencePeriod.Rows.RemoveAt(rowIndex)
+                    tbl_MstAbsencePeriod.Rows.Remove(tbl_MstAbsencePeriod.DefaultView(rowIndex).Row)
                     tbl_MstAbsencePeriod.Merge(tbl_MstAbsencePeriod_Temp)
                     Me.BindingContext(tbl_MstAbsencePeriod).Position = Me.BindingContext(tbl_MstAbsencePeriod).Count
                 End If
@@ -539,24 +539,24 @@ Partial Public Class uiMstAbsenceperiod
             wsDataset.uiMstAbsencePeriod_DeleteRow(AbsencePeriod_id)
 
             ' The grid is bound to tbl_MstAbsencePeriod and cannot add rows, so grid indexes equal
-            ' table indexes. The order of OpenRow and RemoveAt keeps the index pointing at the
+            ' indexes of its DefaultView. The order of OpenRow and Remove keeps the index pointing at the
             ' right neighbour. For the first row, the next row (index 1) is opened before row 0 is
             ' removed. For the last row, the previous row is opened before removal. For a middle
             ' row, removal comes first, so rowIndex then points at the row that followed.
             If DgvMstAbsencePeriod.Rows.Count > 1 Then
                 If rowIndex = 0 Then
                     uiMstAbsencePeriod_OpenRow(rowIndex + 1)
-                    tbl_MstAbsencePeriod.Rows.RemoveAt(rowIndex)
+                    tbl_MstAbsencePeriod.Rows.Remove(tbl_MstAbsencePeriod.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstAbsencePeriod.Rows.Count - 1 Then
                     uiMstAbsencePeriod_OpenRow(rowIndex - 1)
-                    tbl_MstAbsencePeriod.Rows.RemoveAt(rowIndex)
+                    tbl_MstAbsencePeriod.Rows.Remove(tbl_MstAbsencePeriod.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstAbsencePeriod.Rows.RemoveAt(rowIndex)
+                    tbl_MstAbsencePeriod.Rows.Remove(tbl_MstAbsencePeriod.DefaultView(rowIndex).Row)
                     uiMstAbsencePeriod_OpenRow(rowIndex)
                 End If
             Else
                 tbl_MstAbsencePeriod_Temp.Clear()
-                tbl_MstAbsencePeriod.Rows.RemoveAt(rowIndex)
+                tbl_MstAbsencePeriod.Rows.Remove(tbl_MstAbsencePeriod.DefaultView(rowIndex).Row)
             End If
         Catch ex As OleDb.OleDbException
             MessageBox.Show(ex.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -815,7 +815,7 @@ Partial Public Class uiMstAbsenceperiod
                                 Me.BindingContext(tbl_MstAbsencePeriod).Position = Me.BindingContext(tbl_MstAbsencePeriod).Count
                             ElseIf state = DataRowState.Modified Then
                                 rowIndex = Me.BindingContext(tbl_MstAbsencePeriod).Position
-                                tbl_MstAbsencePeriod.Rows.RemoveAt(rowIndex)
+                                tbl_MstAbsencePeriod.Rows.Remove(tbl_MstAbsencePeriod.DefaultView(rowIndex).Row)
                                 tbl_MstAbsencePeriod.Merge(tbl_MstAbsencePeriod_Temp)
                                 Me.BindingContext(tbl_MstAbsencePeriod).Position = Me.BindingContext(tbl_MstAbsencePeriod).Count
                             End If

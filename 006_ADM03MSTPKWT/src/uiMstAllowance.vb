@@ -502,7 +502,7 @@ CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "allowance_modifydate", 
 
                     Dim irowaktif As Integer
                     irowaktif = Me.BindingContext.Item(tbl_MstAllowance).Position
-                    tbl_MstAllowance.Rows.RemoveAt(irowaktif)
+                    tbl_MstAllowance.Rows.Remove(tbl_MstAllowance.DefaultView(irowaktif).Row)
                     tbl_MstAllowance.Merge(tbl_MstAllowance_Temp)
                     Me.BindingContext.Item(tbl_MstAllowance).Position = Me.BindingContext.Item(tbl_MstAllowance).Count
                 Else
@@ -994,7 +994,7 @@ CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "allowance_modifydate", 
 
                                 Dim irowaktif As Integer
                                 irowaktif = Me.BindingContext.Item(tbl_MstAllowance).Position
-                                tbl_MstAllowance.Rows.RemoveAt(irowaktif)
+                                tbl_MstAllowance.Rows.Remove(tbl_MstAllowance.DefaultView(irowaktif).Row)
                                 tbl_MstAllowance.Merge(tbl_MstAllowance_Temp)
                                 Me.BindingContext.Item(tbl_MstAllowance).Position = Me.BindingContext.Item(tbl_MstAllowance).Count
                             Else

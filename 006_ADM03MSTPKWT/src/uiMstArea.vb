@@ -464,7 +464,7 @@ Public Class uiMstArea
                         intPosition = Me.BindingContext(tbl_MstArea).Position
                         ' Removes the list row at the current binding position, so that position
                         ' must still point at the record opened in the form.
-                        tbl_MstArea.Rows.RemoveAt(intPosition)
+                        tbl_MstArea.Rows.Remove(tbl_MstArea.DefaultView(intPosition).Row)
                         tbl_MstArea.Merge(tbl_MstArea_Temp)
                         Me.BindingContext(tbl_MstArea).Position = Me.BindingContext(tbl_MstArea).Count
                     End If
@@ -586,21 +586,21 @@ Public Class uiMstArea
                 If rowIndex = 0 Then
                     SelectRow = rowIndex + 1
                     uiMstArea_OpenRow(SelectRow)
-                    tbl_MstArea.Rows.RemoveAt(rowIndex)
+                    tbl_MstArea.Rows.Remove(tbl_MstArea.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstArea.Rows.Count - 1 Then
                     SelectRow = rowIndex - 1
                     uiMstArea_OpenRow(SelectRow)
-                    tbl_MstArea.Rows.RemoveAt(rowIndex)
+                    tbl_MstArea.Rows.Remove(tbl_MstArea.DefaultView(rowIndex).Row)
                 Else
                     ' For a middle row, removing first lets rowIndex name the row that followed
                     ' the deleted one.
-                    tbl_MstArea.Rows.RemoveAt(rowIndex)
+                    tbl_MstArea.Rows.Remove(tbl_MstArea.DefaultView(rowIndex).Row)
                     uiMstArea_OpenRow(rowIndex)    'retrieve the latest data of selected row
                 End If
             Else
                 ' Deleting the only row leaves the form empty.
                 tbl_MstArea_Temp.Clear()
-                tbl_MstArea.Rows.RemoveAt(rowIndex)
+                tbl_MstArea.Rows.Remove(tbl_MstArea.DefaultView(rowIndex).Row)
             End If
 
         Catch odbcex As OleDb.OleDbException
@@ -841,7 +841,7 @@ Public Class uiMstArea
                                 If tbl_MstArea_Temp_State = DataRowState.Modified Then
                                     Dim intPosition As Integer
                                     intPosition = Me.BindingContext(tbl_MstArea).Position
-                                    tbl_MstArea.Rows.RemoveAt(intPosition)
+                                    tbl_MstArea.Rows.Remove(tbl_MstArea.DefaultView(intPosition).Row)
                                     tbl_MstArea.Merge(tbl_MstArea_Temp)
                                     Me.BindingContext(tbl_MstArea).Position = Me.BindingContext(tbl_MstArea).Count
                                 End If

@@ -509,7 +509,7 @@ Public Class uiMstDepartment
                     Me.BindingContext(tbl_MstDepartment).Position = Me.BindingContext(tbl_MstDepartment).Count
                 ElseIf MasterDataState = DataRowState.Modified Then 'Old data
                     i = Me.BindingContext(tbl_MstDepartment).Position()
-                    tbl_MstDepartment.Rows.RemoveAt(i)
+                    tbl_MstDepartment.Rows.Remove(tbl_MstDepartment.DefaultView(i).Row)
                     tbl_MstDepartment.Merge(tbl_MstDepartment_Temp)
                     Me.BindingContext(tbl_MstDepartment).Position = Me.BindingContext(tbl_MstDepartment).Count
                 End If
@@ -731,18 +731,18 @@ Public Class uiMstDepartment
                 If rowIndex = 0 Then
                     i = rowIndex + 1
                     uiMstDepartment_OpenRow(i)
-                    tbl_MstDepartment.Rows.RemoveAt(rowIndex)
+                    tbl_MstDepartment.Rows.Remove(tbl_MstDepartment.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstDepartment.Rows.Count - 1 Then
                     i = rowIndex - 1
                     uiMstDepartment_OpenRow(i)
-                    tbl_MstDepartment.Rows.RemoveAt(rowIndex)
+                    tbl_MstDepartment.Rows.Remove(tbl_MstDepartment.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstDepartment.Rows.RemoveAt(rowIndex)
+                    tbl_MstDepartment.Rows.Remove(tbl_MstDepartment.DefaultView(rowIndex).Row)
                     uiMstDepartment_OpenRow(rowIndex)
                 End If
             Else
                 tbl_MstDepartment_Temp.Clear()
-                tbl_MstDepartment.Rows.RemoveAt(rowIndex)
+                tbl_MstDepartment.Rows.Remove(tbl_MstDepartment.DefaultView(rowIndex).Row)
             End If
 
         Catch exOLE As OleDb.OleDbException

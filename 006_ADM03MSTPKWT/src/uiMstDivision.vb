@@ -559,7 +559,7 @@ Public Class uiMstDivision
                 ElseIf TblMstDivisionTemp_State = DataRowState.Modified Then
 
                     Dim rowPos As Integer = BindingContext(tbl_MstDivision).Position
-                    tbl_MstDivision.Rows.RemoveAt(rowPos)
+                    tbl_MstDivision.Rows.Remove(tbl_MstDivision.DefaultView(rowPos).Row)
                     tbl_MstDivision.Merge(tbl_MstDivision_Temp)
                     BindingContext(tbl_MstDivision).Position = _
                     BindingContext(tbl_MstDivision).Count
@@ -700,18 +700,18 @@ Public Class uiMstDivision
                 If rowIndex = 0 Then
                     PreviousRowIndex = rowIndex + 1
                     uiMstDivision_OpenRow(PreviousRowIndex)
-                    tbl_MstDivision.Rows.RemoveAt(rowIndex)
+                    tbl_MstDivision.Rows.Remove(tbl_MstDivision.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstDivision.Rows.Count - 1 Then
                     PreviousRowIndex = rowIndex - 1
                     uiMstDivision_OpenRow(PreviousRowIndex)
-                    tbl_MstDivision.Rows.RemoveAt(rowIndex)
+                    tbl_MstDivision.Rows.Remove(tbl_MstDivision.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstDivision.Rows.RemoveAt(rowIndex)
+                    tbl_MstDivision.Rows.Remove(tbl_MstDivision.DefaultView(rowIndex).Row)
                     uiMstDivision_OpenRow(rowIndex)
                 End If
             Else
                 tbl_MstDivision_Temp.Clear()
-                tbl_MstDivision.Rows.RemoveAt(rowIndex)
+                tbl_MstDivision.Rows.Remove(tbl_MstDivision.DefaultView(rowIndex).Row)
             End If
 
         Catch oleExcept As OleDb.OleDbException
@@ -1060,7 +1060,7 @@ Public Class uiMstDivision
                             ElseIf TblMstDivisionTemp_State = DataRowState.Modified Then
 
                                 Dim i As Integer = BindingContext(tbl_MstDivision).Position
-                                tbl_MstDivision.Rows.RemoveAt(i)
+                                tbl_MstDivision.Rows.Remove(tbl_MstDivision.DefaultView(i).Row)
                                 tbl_MstDivision.Merge(tbl_MstDivision_Temp)
                                 BindingContext(tbl_MstDivision).Position = _
                                 BindingContext(tbl_MstDivision).Count

@@ -496,7 +496,7 @@ L_NewData:
                     ' the saved copy is merged back in. This relies on the list position still
                     ' pointing at the opened record.
                     Dim rowindex As Integer = Me.BindingContext(tbl_MstEmployeetype).Position
-                    tbl_MstEmployeetype.Rows.RemoveAt(rowindex)
+                    tbl_MstEmployeetype.Rows.Remove(tbl_MstEmployeetype.DefaultView(rowindex).Row)
                     tbl_MstEmployeetype.Merge(tbl_MstEmployeetype_Temp)
                     Me.BindingContext(tbl_MstEmployeetype).Position = Me.BindingContext(tbl_MstEmployeetype).Count
                 End If
@@ -676,19 +676,19 @@ L_NewData:
                 If rowIndex = 0 Then
                     iRowIndex = rowIndex + 1
                     uiMstEmployeetype_OpenRow(iRowIndex)
-                    tbl_MstEmployeetype.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployeetype.Rows.Remove(tbl_MstEmployeetype.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstEmployeetype.Rows.Count - 1 Then
                     iRowIndex = rowIndex - 1
                     uiMstEmployeetype_OpenRow(iRowIndex)
-                    tbl_MstEmployeetype.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployeetype.Rows.Remove(tbl_MstEmployeetype.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstEmployeetype.Rows.RemoveAt(rowIndex)
+                    tbl_MstEmployeetype.Rows.Remove(tbl_MstEmployeetype.DefaultView(rowIndex).Row)
                     uiMstEmployeetype_OpenRow(rowIndex)
                 End If
             Else
                 ' Deleting the only row also clears the record shown on the data tab.
                 tbl_MstEmployeetype_Temp.Clear()
-                tbl_MstEmployeetype.Rows.RemoveAt(rowIndex)
+                tbl_MstEmployeetype.Rows.Remove(tbl_MstEmployeetype.DefaultView(rowIndex).Row)
             End If
 
         Catch errOle As OleDbException

@@ -598,7 +598,7 @@ Partial Public Class uiMstGrade
                     Me.BindingContext(tbl_MstGrade).Position = Me.BindingContext(tbl_MstGrade).Count
                 ElseIf rowstate = DataRowState.Modified Then
                     Dim RowIndex As Integer = Me.BindingContext(tbl_MstGrade).Position
-                    tbl_MstGrade.Rows.RemoveAt(RowIndex)
+                    tbl_MstGrade.Rows.Remove(tbl_MstGrade.DefaultView(RowIndex).Row)
                     tbl_MstGrade.Merge(tbl_MstGrade_Temp)
                     Me.BindingContext(tbl_MstGrade).Position = Me.BindingContext(tbl_MstGrade).Count
                 End If
@@ -826,15 +826,15 @@ Partial Public Class uiMstGrade
 
                     row = rowIndex + 1
                     Call uiMstGrade_OpenRow(row)
-                    Me.tbl_MstGrade.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstGrade.Rows.Remove(Me.tbl_MstGrade.DefaultView(rowIndex).Row)
 
                 ElseIf rowIndex = DgvMstGrade.Rows.Count - 1 Then 'baris terakhir > 1
 
                     row = rowIndex - 1
                     Call uiMstGrade_OpenRow(row)
-                    Me.tbl_MstGrade.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstGrade.Rows.Remove(Me.tbl_MstGrade.DefaultView(rowIndex).Row)
                 Else 'baris tengah > 2
-                    Me.tbl_MstGrade.Rows.RemoveAt(rowIndex)
+                    Me.tbl_MstGrade.Rows.Remove(Me.tbl_MstGrade.DefaultView(rowIndex).Row)
                     Call uiMstGrade_OpenRow(rowIndex)
 
                 End If
@@ -842,7 +842,7 @@ Partial Public Class uiMstGrade
                 ' The only row is gone, so the record page is emptied instead of opening another
                 ' row.
                 Me.tbl_MstGrade_Temp.Clear()
-                Me.tbl_MstGrade.Rows.RemoveAt(rowIndex)
+                Me.tbl_MstGrade.Rows.Remove(Me.tbl_MstGrade.DefaultView(rowIndex).Row)
             End If
         Catch oleExc As OleDb.OleDbException
             MessageBox.Show(oleExc.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1212,11 +1212,10 @@ Partial Public Class uiMstGrade
 
                             ElseIf rowstate = DataRowState.Modified Then
                                 ' An edited grade is removed at the current list position and
-                                ' merged back, so it moves to the end of the list. This relies on
-                                ' Position matching the row index, which holds only while the list
-                                ' is unsorted.
+                                ' merged back, so it moves to the end of the list. Position counts
+                                ' rows of the list's sorted view, so the row is taken from that view.
                                 Dim RowIndex As Integer = Me.BindingContext(tbl_MstGrade).Position
-                                tbl_MstGrade.Rows.RemoveAt(RowIndex)
+                                tbl_MstGrade.Rows.Remove(tbl_MstGrade.DefaultView(RowIndex).Row)
 
                                 tbl_MstGrade.Merge(tbl_MstGrade_Temp)
                                 Me.BindingContext(tbl_MstGrade).Position = Me.BindingContext(tbl_MstGrade).Count

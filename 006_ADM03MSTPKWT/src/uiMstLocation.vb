@@ -858,7 +858,7 @@ Public Class uiMstLocation
                             ElseIf tbl_MstLocation_TempState = DataRowState.Modified Then
                                 Dim SelectedCel As Integer
                                 SelectedCel = Me.BindingContext(Me.tbl_MstLocation).Position
-                                Me.tbl_MstLocation.Rows.RemoveAt(SelectedCel)
+                                Me.tbl_MstLocation.Rows.Remove(Me.tbl_MstLocation.DefaultView(SelectedCel).Row)
                                 Me.tbl_MstLocation.Merge(tbl_MstLocation_Temp)
                                 Me.BindingContext(Me.tbl_MstLocation).Position = Me.BindingContext(Me.tbl_MstLocation).Count
                             End If

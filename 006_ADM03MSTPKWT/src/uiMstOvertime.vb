@@ -549,7 +549,7 @@ Public Class uiMstOvertime
                     ' Row Barudi selonjorin ke GRID
                     Dim index As New Integer
                     index = Me.BindingContext(tbl_MstOvertime).Position
-                    tbl_MstOvertime.Rows.RemoveAt(index)
+                    tbl_MstOvertime.Rows.Remove(tbl_MstOvertime.DefaultView(index).Row)
                     tbl_MstOvertime.Merge(tbl_MstOvertime_Temp)
                     Me.BindingContext(tbl_MstOvertime).Position = Me.BindingContext(tbl_MstOvertime).Count
                 End If
@@ -741,18 +741,18 @@ Public Class uiMstOvertime
                 If rowIndex = 0 Then
                     loadIndex = rowIndex + 1
                     uiMstOvertime_OpenRow(loadIndex)
-                    tbl_MstOvertime.Rows.RemoveAt(rowIndex)
+                    tbl_MstOvertime.Rows.Remove(tbl_MstOvertime.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstOvertime.Rows.Count - 1 Then
                     loadIndex = rowIndex - 1
                     uiMstOvertime_OpenRow(loadIndex)
-                    tbl_MstOvertime.Rows.RemoveAt(rowIndex)
+                    tbl_MstOvertime.Rows.Remove(tbl_MstOvertime.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstOvertime.Rows.RemoveAt(rowIndex)
+                    tbl_MstOvertime.Rows.Remove(tbl_MstOvertime.DefaultView(rowIndex).Row)
                     uiMstOvertime_OpenRow(rowIndex)
                 End If
             Else
                 tbl_MstOvertime_Temp.Clear()
-                tbl_MstOvertime.Rows.RemoveAt(rowIndex)
+                tbl_MstOvertime.Rows.Remove(tbl_MstOvertime.DefaultView(rowIndex).Row)
             End If
 
         Catch oleExcept As OleDbException
@@ -1057,7 +1057,7 @@ Public Class uiMstOvertime
                                 ' Row Barudi selonjorin ke GRID
                                 Dim index As New Integer
                                 index = Me.BindingContext(tbl_MstOvertime).Position
-                                tbl_MstOvertime.Rows.RemoveAt(index)
+                                tbl_MstOvertime.Rows.Remove(tbl_MstOvertime.DefaultView(index).Row)
                                 tbl_MstOvertime.Merge(tbl_MstOvertime_Temp)
                                 Me.BindingContext(tbl_MstOvertime).Position = Me.BindingContext(tbl_MstOvertime).Count
 
