@@ -758,10 +758,10 @@ Partial Public Class uiMstAbsenceperiod
         Me.BindingContext(tbl_MstAbsencePerioddetail).EndCurrentEdit()
 
         ' Compares the current byte sizes against the snapshots taken in
-        ' uiMstAbsencePeriod_NewData. When both sizes match, the record counts as unchanged and
-        ' the move goes ahead with no prompt.
-        If clsUtil.GetDataTableSize(tbl_MstAbsencePeriod_Temp) = tbl_MstAbsencePeriod_Temp_Size And _
-            clsUtil.GetDataTableSize(tbl_MstAbsencePerioddetail) = tbl_MstAbsencePerioddetail_Size Then
+        ' uiMstAbsencePeriod_NewData. When both sizes match and no row is Modified, the record
+        ' counts as unchanged and the move goes ahead with no prompt.
+        If clsUtil.GetDataTableSize(tbl_MstAbsencePeriod_Temp) = tbl_MstAbsencePeriod_Temp_Size And tbl_MstAbsencePeriod_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_MstAbsencePerioddetail) = tbl_MstAbsencePerioddetail_Size And tbl_MstAbsencePerioddetail.GetChanges(DataRowState.Modified) Is Nothing Then
             EventFlag = False
             Return True
         Else

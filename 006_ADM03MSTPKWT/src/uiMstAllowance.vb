@@ -927,8 +927,8 @@ CreateDataGridViewColumn(New DataGridViewTextBoxColumn, "allowance_modifydate", 
         Me.BindingContext.Item(tbl_MstAllowance_Temp).EndCurrentEdit()
         Me.BindingContext.Item(tbl_MstAllowancedetail).EndCurrentEdit()
 
-        If (clsUtil.GetDataTableSize(tbl_MstAllowance_Temp) = tbl_MstAllowance_Temp_Size) And _
-        (clsUtil.GetDataTableSize(tbl_MstAllowancedetail) = tbl_MstAllowancedetail_Size) Then
+        If (clsUtil.GetDataTableSize(tbl_MstAllowance_Temp) = tbl_MstAllowance_Temp_Size) And tbl_MstAllowance_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+        (clsUtil.GetDataTableSize(tbl_MstAllowancedetail) = tbl_MstAllowancedetail_Size) And tbl_MstAllowancedetail.GetChanges(DataRowState.Modified) Is Nothing Then
             bolWillBeSaved = False
             Return True
 

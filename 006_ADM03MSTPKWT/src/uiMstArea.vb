@@ -790,9 +790,10 @@ Public Class uiMstArea
         Me.BindingContext(tbl_MstArea_Temp).EndCurrentEdit()
         Me.BindingContext(tbl_MstAreadetail).EndCurrentEdit()
         ' Change detection compares GetDataTableSize with the snapshots taken in
-        ' uiMstArea_NewData, the only place here that sets them. Equal sizes count as unchanged,
-        ' and the move goes ahead without a prompt.
-        If GetDataTableSize(tbl_MstArea_Temp) = tbl_MstArea_Temp_Size And GetDataTableSize(tbl_MstAreadetail) = tbl_MstAreadetail_Size Then
+        ' uiMstArea_NewData, the only place here that sets them. Equal sizes with no Modified row
+        ' count as unchanged, and the move goes ahead without a prompt.
+        If GetDataTableSize(tbl_MstArea_Temp) = tbl_MstArea_Temp_Size And tbl_MstArea_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            GetDataTableSize(tbl_MstAreadetail) = tbl_MstAreadetail_Size And tbl_MstAreadetail.GetChanges(DataRowState.Modified) Is Nothing Then
             bolChange = False
             Return True
         Else

@@ -961,7 +961,8 @@ Public Class uiMstDepartment
         Me.BindingContext(tbl_MstUnit).EndCurrentEdit()
 
 
-        If clsUtil.GetDataTableSize(tbl_MstDepartment_Temp) = tbl_MstDepartment_Temp_Size And clsUtil.GetDataTableSize(tbl_MstUnit) = tbl_MstUnit_Size Then
+        If clsUtil.GetDataTableSize(tbl_MstDepartment_Temp) = tbl_MstDepartment_Temp_Size And tbl_MstDepartment_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_MstUnit) = tbl_MstUnit_Size And tbl_MstUnit.GetChanges(DataRowState.Modified) Is Nothing Then
             bolchanged = False
             Return True
         End If

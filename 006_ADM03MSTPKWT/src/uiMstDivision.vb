@@ -977,8 +977,8 @@ Public Class uiMstDivision
         BindingContext(tbl_MstDivision_Temp).EndCurrentEdit()
         BindingContext(tbl_MstDepartment).EndCurrentEdit()
 
-        If clsUtil.GetDataTableSize(tbl_MstDivision_Temp) = tbl_MstDivision_Temp_Size And _
-           clsUtil.GetDataTableSize(tbl_MstDepartment) = tbl_MstDepartment_Size _
+        If clsUtil.GetDataTableSize(tbl_MstDivision_Temp) = tbl_MstDivision_Temp_Size And tbl_MstDivision_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+           clsUtil.GetDataTableSize(tbl_MstDepartment) = tbl_MstDepartment_Size And tbl_MstDepartment.GetChanges(DataRowState.Modified) Is Nothing _
         Then
             DATA_IS_CHANGED = False
             Return True

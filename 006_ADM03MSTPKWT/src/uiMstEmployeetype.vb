@@ -888,7 +888,8 @@ L_NewData:
         Me.BindingContext(tbl_MstEmployeetypedetail).EndCurrentEdit()
 
         ' ketemu metode lain untuk deteksi changes pada dataset
-        If clsUtil.GetDataTableSize(tbl_MstEmployeetype_Temp) = tbl_MstEmployeetype_Temp_Size And clsUtil.GetDataTableSize(tbl_MstEmployeetypedetail) = tbl_MstEmployeetypedetail_Size Then
+        If clsUtil.GetDataTableSize(tbl_MstEmployeetype_Temp) = tbl_MstEmployeetype_Temp_Size And tbl_MstEmployeetype_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_MstEmployeetypedetail) = tbl_MstEmployeetypedetail_Size And tbl_MstEmployeetypedetail.GetChanges(DataRowState.Modified) Is Nothing Then
             DataIsChanged = False
             Return True
         Else

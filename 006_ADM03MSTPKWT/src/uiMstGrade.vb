@@ -1114,10 +1114,10 @@ Partial Public Class uiMstGrade
         'save Master Detil 
         Me.BindingContext(tbl_MstGrade_Temp).EndCurrentEdit()
         Me.BindingContext(tbl_MstPosition).EndCurrentEdit()
-        ' The sizes are compared with the snapshots taken in uiMstGrade_NewData. When both match,
-        ' this counts as no change and returns without asking.
-        If clsUtil.GetDataTableSize(tbl_MstGrade_Temp) = tbl_MstGrade_Temp_Size And _
-        clsUtil.GetDataTableSize(tbl_MstPosition) = tbl_MstPosition_Size Then
+        ' The sizes are compared with the snapshots taken in uiMstGrade_NewData. When both match
+        ' and no row is Modified, this counts as no change and returns without asking.
+        If clsUtil.GetDataTableSize(tbl_MstGrade_Temp) = tbl_MstGrade_Temp_Size And tbl_MstGrade_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+        clsUtil.GetDataTableSize(tbl_MstPosition) = tbl_MstPosition_Size And tbl_MstPosition.GetChanges(DataRowState.Modified) Is Nothing Then
             boolValidateIsChanges = False
             Return True
         Else

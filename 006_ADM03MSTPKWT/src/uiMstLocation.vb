@@ -800,8 +800,8 @@ Public Class uiMstLocation
         sizetbl_MstLocation_Temp = clsUtil.GetDataTableSize(tbl_MstLocation_Temp)
         sizetbl_MstLocationdetail = clsUtil.GetDataTableSize(tbl_MstLocationdetail)
 
-        If sizetbl_MstLocation_Temp = Me.tbl_MstLocation_Temp_Size And _
-            sizetbl_MstLocationdetail = Me.tbl_MstLocationdetail_Size Then
+        If sizetbl_MstLocation_Temp = Me.tbl_MstLocation_Temp_Size And Me.tbl_MstLocation_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            sizetbl_MstLocationdetail = Me.tbl_MstLocationdetail_Size And Me.tbl_MstLocationdetail.GetChanges(DataRowState.Modified) Is Nothing Then
             'tbl_MstLocation_Temp object are not changed
             bolChanged = False
 

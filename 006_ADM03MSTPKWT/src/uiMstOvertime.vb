@@ -979,7 +979,8 @@ Public Class uiMstOvertime
         Me.BindingContext(tbl_MstOvertime_Temp).EndCurrentEdit()
         Me.BindingContext(tbl_MstOvertimedetail).EndCurrentEdit()
 
-        If GetDataTableSize(tbl_MstOvertime_Temp) = tbl_MstOvertime_Temp_Size And GetDataTableSize(tbl_MstOvertimedetail) = tbl_MstOvertimedetail_Size Then
+        If GetDataTableSize(tbl_MstOvertime_Temp) = tbl_MstOvertime_Temp_Size And tbl_MstOvertime_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            GetDataTableSize(tbl_MstOvertimedetail) = tbl_MstOvertimedetail_Size And tbl_MstOvertimedetail.GetChanges(DataRowState.Modified) Is Nothing Then
             '   Do nothing
             TransChanged = False
             Return True

@@ -881,11 +881,10 @@ Public Class uiMstPkp
         'check if data has been changed or not
         'because BindingContext.EndCurrentEdit sometime is not good enough
         'to detect changes ??
-        If clsUtil.GetDataTableSize(tbl_MstPkp_Temp) = tbl_MstPkp_Temp_Size And _
-                clsUtil.GetDataTableSize(tbl_MstPkpdetail) = tbl_MstPkpdetail_Size Then
-            ' Both sizes still match the baseline taken in uiMstPkp_NewData, so the move goes
-            ' ahead with no prompt and nothing is saved. An edit that leaves both sizes unchanged
-            ' is never offered for saving.
+        If clsUtil.GetDataTableSize(tbl_MstPkp_Temp) = tbl_MstPkp_Temp_Size And tbl_MstPkp_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+                clsUtil.GetDataTableSize(tbl_MstPkpdetail) = tbl_MstPkpdetail_Size And tbl_MstPkpdetail.GetChanges(DataRowState.Modified) Is Nothing Then
+            ' Both sizes still match the baseline taken in uiMstPkp_NewData and no row is
+            ' Modified, so the move goes ahead with no prompt and nothing is saved.
             detilChanged = False
             Return True
         Else
