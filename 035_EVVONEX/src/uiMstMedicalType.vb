@@ -374,7 +374,7 @@ Public Class uiMstMedicalType
                     ' The old copy at the current binding position is removed before the edited
                     ' copy is merged back. This relies on the position still pointing at the row
                     ' that was opened.
-                    Me.tbl_MstMedicaltype.Rows.RemoveAt(RowIndex)
+                    Me.tbl_MstMedicaltype.Rows.Remove(Me.tbl_MstMedicaltype.DefaultView(RowIndex).Row)
                     Me.tbl_MstMedicaltype.Merge(Me.tbl_MstMedicaltype_Temp)
                     Me.BindingContext.Item(Me.tbl_MstMedicaltype).Position = Me.BindingContext.Item(Me.tbl_MstMedicaltype).Count
                 End If
@@ -522,14 +522,14 @@ Public Class uiMstMedicalType
             If rowIndex = 0 Then 'jika data pertama dihapus, tampilkan data pertama
                 Dim rowIdx As Integer = rowIndex + 1
                 Me.tcfMstMedicalType_OpenRow(rowIdx)
-                Me.tbl_MstMedicaltype.Rows.RemoveAt(rowIndex)
+                Me.tbl_MstMedicaltype.Rows.Remove(Me.tbl_MstMedicaltype.DefaultView(rowIndex).Row)
             ElseIf rowIndex = Me.DgvMstMedicaltype.Rows.Count - 1 Then  'jika data terakhir dihapus , tampilkan data terakhir
                 Dim rowIdx As Integer = rowIndex - 1
                 Me.tcfMstMedicalType_OpenRow(rowIdx)
-                Me.tbl_MstMedicaltype.Rows.RemoveAt(rowIndex)
+                Me.tbl_MstMedicaltype.Rows.Remove(Me.tbl_MstMedicaltype.DefaultView(rowIndex).Row)
             Else
                 'delete
-                Me.tbl_MstMedicaltype.Rows.RemoveAt(rowIndex)
+                Me.tbl_MstMedicaltype.Rows.Remove(Me.tbl_MstMedicaltype.DefaultView(rowIndex).Row)
 
                 Me.tcfMstMedicalType_OpenRow(rowIndex)
             End If
@@ -538,7 +538,7 @@ Public Class uiMstMedicalType
             ' This was the only row, so the data tab's record is cleared along with it.
             Me.tbl_MstMedicaltype_Temp.Clear()
 
-            Me.tbl_MstMedicaltype.Rows.RemoveAt(rowIndex)
+            Me.tbl_MstMedicaltype.Rows.Remove(Me.tbl_MstMedicaltype.DefaultView(rowIndex).Row)
 
         End If
     End Function
@@ -826,7 +826,7 @@ Public Class uiMstMedicalType
                             ElseIf (MasterDataState = DataRowState.Modified) Then
                                 RowIdx = Me.BindingContext.Item(Me.tbl_MstMedicaltype).Position
 
-                                Me.tbl_MstMedicaltype.Rows.RemoveAt(RowIdx)
+                                Me.tbl_MstMedicaltype.Rows.Remove(Me.tbl_MstMedicaltype.DefaultView(RowIdx).Row)
                                 Me.tbl_MstMedicaltype.Merge(Me.tbl_MstMedicaltype_Temp)
                                 Me.BindingContext.Item(Me.tbl_MstMedicaltype).Position = Me.BindingContext.Item(Me.tbl_MstMedicaltype).Count
 

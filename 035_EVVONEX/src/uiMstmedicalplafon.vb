@@ -355,7 +355,7 @@ Public Class uiMstmedicalplafon
                     ' The old copy is removed at the current list position and the saved copy is
                     ' merged back in, so an edited record moves to the end of the list. For
                     ' example, editing row 2 of 5 leaves it as row 5.
-                    tbl_MstMedicalplafon.Rows.RemoveAt(rowposition)
+                    tbl_MstMedicalplafon.Rows.Remove(tbl_MstMedicalplafon.DefaultView(rowposition).Row)
                     tbl_MstMedicalplafon.Merge(tbl_MstMedicalplafon_Temp)
                     Me.BindingContext(tbl_MstMedicalplafon).Position = Me.BindingContext(tbl_MstMedicalplafon).Count
                 End If
@@ -488,23 +488,23 @@ Public Class uiMstmedicalplafon
             If rowIndex = 0 Then
                 newCurrentRow = rowIndex + 1
                 Call uiMstmedicalplafon_OpenRow(newCurrentRow)
-                tbl_MstMedicalplafon.Rows.RemoveAt(rowIndex)
+                tbl_MstMedicalplafon.Rows.Remove(tbl_MstMedicalplafon.DefaultView(rowIndex).Row)
             ElseIf rowIndex = DgvMstMedicalplafon.Rows.Count - 1 Then
                 newCurrentRow = rowIndex - 1
                 Call uiMstmedicalplafon_OpenRow(newCurrentRow)
-                tbl_MstMedicalplafon.Rows.RemoveAt(rowIndex)
+                tbl_MstMedicalplafon.Rows.Remove(tbl_MstMedicalplafon.DefaultView(rowIndex).Row)
             Else
                 ' In the middle case the row is removed first, so the same index now holds the
                 ' next record. For example, deleting index 2 of 5 opens the record that was at
                 ' index 3.
-                tbl_MstMedicalplafon.Rows.RemoveAt(rowIndex)
+                tbl_MstMedicalplafon.Rows.Remove(tbl_MstMedicalplafon.DefaultView(rowIndex).Row)
                 Call uiMstmedicalplafon_OpenRow(rowIndex)
             End If
         Else
             ' With only one record left there is nothing to open, so the edit table is emptied as
             ' well.
             tbl_MstMedicalplafon_Temp.Clear()
-            tbl_MstMedicalplafon.Rows.RemoveAt(rowIndex)
+            tbl_MstMedicalplafon.Rows.Remove(tbl_MstMedicalplafon.DefaultView(rowIndex).Row)
         End If
     End Function
 
@@ -734,7 +734,7 @@ Public Class uiMstmedicalplafon
                                 Me.BindingContext(tbl_MstMedicalplafon).Position = Me.BindingContext(tbl_MstMedicalplafon).Count
                             ElseIf tblDataState = DataRowState.Modified Then
                                 rowposition = Me.BindingContext(tbl_MstMedicalplafon).Position
-                                tbl_MstMedicalplafon.Rows.RemoveAt(rowposition)
+                                tbl_MstMedicalplafon.Rows.Remove(tbl_MstMedicalplafon.DefaultView(rowposition).Row)
                                 tbl_MstMedicalplafon.Merge(tbl_MstMedicalplafon_Temp)
                                 Me.BindingContext(tbl_MstMedicalplafon).Position = Me.BindingContext(tbl_MstMedicalplafon).Count
                             End If
