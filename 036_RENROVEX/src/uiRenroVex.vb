@@ -492,7 +492,7 @@ Public Class uiRenroVex
                     ' opened for editing. That row is removed and the saved header merged in its
                     ' place.
                     nCurrrow = Me.BindingContext(Me.tbl_RenroVex).Position
-                    Me.tbl_RenroVex.Rows.RemoveAt(nCurrrow)
+                    Me.tbl_RenroVex.Rows.Remove(Me.tbl_RenroVex.DefaultView(nCurrrow).Row)
                     Me.tbl_RenroVex.Merge(Me.tbl_RenroVex_Temp)
                     Me.BindingContext(Me.tbl_RenroVex).Position = Me.BindingContext(Me.tbl_RenroVex).Count
                 End If
@@ -533,8 +533,8 @@ Public Class uiRenroVex
         If Not DgvPasal.CurrentRow Is Nothing Then
             oResponse = MessageBox.Show("Are you sure want to delete data ?", mUiName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If oResponse = MsgBoxResult.Yes Then
-                ' The grid row index is used as the table row index, which assumes the grid order
-                ' matches the table order.
+                ' The grid row index is a position in the table's DefaultView, which the grid
+                ' follows, also when it is sorted by a column header.
                 nCurrrow = Me.DgvPasal.CurrentRow.Index
                 Me.uiRenroVex_DeleteRow(nCurrrow)
             End If
@@ -559,23 +559,23 @@ Public Class uiRenroVex
                     ' neighbour then moves up to index 0.
                     currentRow = rowIndex + 1
                     Me.uiRenroVex_OpenRow(currentRow)
-                    Me.tbl_RenroVex.Rows.RemoveAt(rowIndex)
+                    Me.tbl_RenroVex.Rows.Remove(Me.tbl_RenroVex.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvPasal.Rows.Count - 1 Then
                     currentRow = rowIndex - 1
                     Me.uiRenroVex_OpenRow(currentRow)
-                    Me.tbl_RenroVex.Rows.RemoveAt(rowIndex)
+                    Me.tbl_RenroVex.Rows.Remove(Me.tbl_RenroVex.DefaultView(rowIndex).Row)
                 Else
                     ' For a middle row, the row is removed first, so rowIndex now points at the
                     ' following record. For example, with 5 rows, deleting index 2 opens the
                     ' record that was at index 3.
-                    Me.tbl_RenroVex.Rows.RemoveAt(rowIndex)
+                    Me.tbl_RenroVex.Rows.Remove(Me.tbl_RenroVex.DefaultView(rowIndex).Row)
                     Me.uiRenroVex_OpenRow(rowIndex)
                 End If
                 Exit Try
             End If
             ' This is the last remaining row, so the edit buffer is emptied and nothing is opened.
             Me.tbl_RenroVex_Temp.Clear()
-            Me.tbl_RenroVex.Rows.RemoveAt(rowIndex)
+            Me.tbl_RenroVex.Rows.Remove(Me.tbl_RenroVex.DefaultView(rowIndex).Row)
         Catch dbExcept As OleDb.OleDbException
             MessageBox.Show(dbExcept.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
