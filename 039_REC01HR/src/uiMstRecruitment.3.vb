@@ -248,7 +248,7 @@ Partial Public Class uiMstRecruitment
                     Me.BindingContext(tbl_MstRecruitment).Position = Me.BindingContext(tbl_MstRecruitment).Count
                 ElseIf RowState = DataRowState.Modified Then
                     row1stpos = Me.BindingContext(tbl_MstRecruitment).Position
-                    tbl_MstRecruitment.Rows.RemoveAt(row1stpos)
+                    tbl_MstRecruitment.Rows.Remove(tbl_MstRecruitment.DefaultView(row1stpos).Row)
                     tbl_MstRecruitment.Merge(tbl_MstRecruitment_Temp)
                     Me.BindingContext(tbl_MstRecruitment).Position = Me.BindingContext(tbl_MstRecruitment).Count
                 End If

@@ -301,20 +301,20 @@ Partial Public Class uiMstRecruitment
                 If rowIndex = 0 Then
                     myIndex = rowIndex + 1
                     uiMstRecruitment_OpenRow(myIndex)
-                    tbl_MstRecruitment.Rows.RemoveAt(rowIndex)
+                    tbl_MstRecruitment.Rows.Remove(tbl_MstRecruitment.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstRecruitment.Rows.Count - 1 Then
                     myIndex = rowIndex - 1
                     uiMstRecruitment_OpenRow(myIndex)
-                    tbl_MstRecruitment.Rows.RemoveAt(rowIndex)
+                    tbl_MstRecruitment.Rows.Remove(tbl_MstRecruitment.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstRecruitment.Rows.RemoveAt(rowIndex)
+                    tbl_MstRecruitment.Rows.Remove(tbl_MstRecruitment.DefaultView(rowIndex).Row)
                     uiMstRecruitment_OpenRow(rowIndex)
                 End If
             Else
                 ' With only one row left there is no neighbour to open, so the temp table is
                 ' emptied instead.
                 tbl_MstRecruitment_Temp.Clear()
-                tbl_MstRecruitment.Rows.RemoveAt(rowIndex)
+                tbl_MstRecruitment.Rows.Remove(tbl_MstRecruitment.DefaultView(rowIndex).Row)
             End If
 
         Catch OleDBe As OleDbException

@@ -111,14 +111,14 @@ Partial Public Class uiMstRecruitment
                 If (rowIndex = 0) Then
                     i = rowIndex + 1
                     uiMstRecruitment_OpenRow(i)
-                    tbl_MstRecruitment.Rows.RemoveAt(rowIndex)
+                    tbl_MstRecruitment.Rows.Remove(tbl_MstRecruitment.DefaultView(rowIndex).Row)
                 Else
                     If (rowIndex = DgvMstRecruitment.Rows.Count - 1) Then
                         i = rowIndex - 1
                         uiMstRecruitment_OpenRow(i)
-                        tbl_MstRecruitment.Rows.RemoveAt(rowIndex)
+                        tbl_MstRecruitment.Rows.Remove(tbl_MstRecruitment.DefaultView(rowIndex).Row)
                     Else
-                        tbl_MstRecruitment.Rows.RemoveAt(rowIndex)
+                        tbl_MstRecruitment.Rows.Remove(tbl_MstRecruitment.DefaultView(rowIndex).Row)
                         uiMstRecruitment_OpenRow(rowIndex)
                     End If
                 End If
@@ -126,7 +126,7 @@ Partial Public Class uiMstRecruitment
                 ' With one applicant left there is no neighbour to open, so the temp table is
                 ' cleared and the detail tables are left as they were.
                 tbl_MstRecruitment_Temp.Clear()
-                tbl_MstRecruitment.Rows.RemoveAt(rowIndex)
+                tbl_MstRecruitment.Rows.Remove(tbl_MstRecruitment.DefaultView(rowIndex).Row)
             End If
         Catch oleExcept As OleDb.OleDbException
             MessageBox.Show(oleExcept.Message, "OLE DB Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
