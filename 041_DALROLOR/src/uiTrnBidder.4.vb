@@ -152,25 +152,25 @@ Partial Public Class uiTrnBidder
                     ' that record sits at index 0.
                     myRowMove = rowIndex + 1
                     uiTrnBidder_OpenRow(myRowMove)
-                    tbl_TrnBidder.Rows.RemoveAt(rowIndex)
+                    tbl_TrnBidder.Rows.Remove(tbl_TrnBidder.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvTrnBidder.Rows.Count - 1 Then
                     ' For the last row the previous record is opened before removal, because after
                     ' removal rowIndex would point past the end. Example: with 5 rows, deleting
                     ' index 4 opens index 3.
                     myRowMove = rowIndex - 1
                     uiTrnBidder_OpenRow(myRowMove)
-                    tbl_TrnBidder.Rows.RemoveAt(rowIndex)
+                    tbl_TrnBidder.Rows.Remove(tbl_TrnBidder.DefaultView(rowIndex).Row)
                 Else
                     ' The following record slides into rowIndex. Example: with 5 rows, deleting
                     ' index 2 moves old index 3 to index 2, and that record is opened.
-                    tbl_TrnBidder.Rows.RemoveAt(rowIndex)
+                    tbl_TrnBidder.Rows.Remove(tbl_TrnBidder.DefaultView(rowIndex).Row)
                     uiTrnBidder_OpenRow(rowIndex)
                 End If
             Else                                                                          '---------Delete row when Last one
                 ' When the only row is deleted, the form is emptied instead of opening another
                 ' record.
                 tbl_TrnBidder_Temp.Clear()
-                tbl_TrnBidder.Rows.RemoveAt(rowIndex)
+                tbl_TrnBidder.Rows.Remove(tbl_TrnBidder.DefaultView(rowIndex).Row)
             End If
 
         Catch Ex As OleDb.OleDbException
