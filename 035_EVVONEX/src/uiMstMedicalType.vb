@@ -764,7 +764,7 @@ Public Class uiMstMedicalType
         Me.BindingContext.Item(Me.tbl_MstMedicaltype_Temp).EndCurrentEdit()
 
         'dianggap jika data tidak berubah, hanya berpindahtab tanpa ada reaksi user-nya.
-        If clsUtil.GetDataTableSize(Me.tbl_MstMedicaltype_Temp) = Me.tbl_MstMedicaltype_Temp_Size Then
+        If clsUtil.GetDataTableSize(Me.tbl_MstMedicaltype_Temp) = Me.tbl_MstMedicaltype_Temp_Size And Me.tbl_MstMedicaltype_Temp.GetChanges(DataRowState.Modified) Is Nothing Then
             DataIsChanged = False
             Return True
         Else

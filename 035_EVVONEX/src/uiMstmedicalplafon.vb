@@ -672,9 +672,9 @@ Public Class uiMstmedicalplafon
         'Make sure the unsaved data hasn't been saved
         Me.BindingContext(tbl_MstMedicalplafon_Temp).EndCurrentEdit()
         ' The temp table's size is compared with the baseline taken in NewData. An equal size
-        ' means no edits, so this returns True at once without asking or saving. In this class the
-        ' baseline is set only at its declaration and in NewData.
-        If clsUtil.GetDataTableSize(tbl_MstMedicalplafon_Temp) = tbl_MstMedicalplafon_Temp_Size Then
+        ' with no modified row means no edits, so this returns True at once without asking or
+        ' saving. In this class the baseline is set only at its declaration and in NewData.
+        If clsUtil.GetDataTableSize(tbl_MstMedicalplafon_Temp) = tbl_MstMedicalplafon_Temp_Size And tbl_MstMedicalplafon_Temp.GetChanges(DataRowState.Modified) Is Nothing Then
             myMustSave = False
             Return True
         Else
