@@ -796,10 +796,10 @@ Public Class uiRenroVex
         Dim result As uiBase.FormSaveResult
         ' get the current size
         Me.BindingContext(Me.tbl_RenroVex_Temp).EndCurrentEdit()
-        ' Changes are detected only by comparing the header table's size with the snapshot taken
-        ' in uiRenrovex_NewData. An equal size returns True at once, so the move goes ahead
-        ' without a prompt. Detail rows are not compared here.
-        If clsUtil.GetDataTableSize(Me.tbl_RenroVex_Temp) = Me.tbl_RenroVex_Temp_Size Then
+        ' Changes are detected by comparing the header table's size with the snapshot taken
+        ' in uiRenrovex_NewData and by its modified rows. An equal size with none modified returns
+        ' True at once, so the move goes ahead without a prompt. Detail rows are not compared here.
+        If clsUtil.GetDataTableSize(Me.tbl_RenroVex_Temp) = Me.tbl_RenroVex_Temp_Size And Me.tbl_RenroVex_Temp.GetChanges(DataRowState.Modified) Is Nothing Then
             bolok = False
             Return True
         Else
