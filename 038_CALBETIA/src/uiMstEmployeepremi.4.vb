@@ -346,7 +346,7 @@ Partial Public Class uiMstEmployeepremi
         BindingContext(tbl_MstEmployee_Temp).EndCurrentEdit()
         DgvMstItemPajak.EndEdit()
         BindingContext(tbl_MstItempajak).EndCurrentEdit()
-        If GetDataTableSize(tbl_MstEmployee_Temp) = tbl_MstEmployee_Temp_Size And GetDataTableSize(tbl_MstItempajak) = tbl_MstItempajak_Temp_Size Then Return True
+        If GetDataTableSize(tbl_MstEmployee_Temp) = tbl_MstEmployee_Temp_Size And tbl_MstEmployee_Temp.GetChanges(DataRowState.Modified) Is Nothing And GetDataTableSize(tbl_MstItempajak) = tbl_MstItempajak_Temp_Size And tbl_MstItempajak.GetChanges(DataRowState.Modified) Is Nothing Then Return True
         If tbl_MstItempajak.GetChanges() Is Nothing Then Return True
         Select Case MessageBox.Show(Message, mUiName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             Case DialogResult.Yes
