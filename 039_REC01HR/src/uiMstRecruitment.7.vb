@@ -53,14 +53,14 @@ Partial Public Class uiMstRecruitment
         Me.BindingContext(tbl_MstRecruitmentrelation).EndCurrentEdit()
 
 
-        ' When every table's size still matches its stored size, nothing counts as changed and the
-        ' user is not asked at all.
-        If clsUtil.GetDataTableSize(tbl_MstRecruitment_Temp) = tbl_MstRecruitment_Temp_Size And _
-            clsUtil.GetDataTableSize(tbl_MstRecruitmenteducation) = tbl_MstRecruitmenteducation_Size And _
-            clsUtil.GetDataTableSize(tbl_MstRecruitmenttrainingexp) = tbl_MstRecruitmenttrainingexp_Size And _
-            clsUtil.GetDataTableSize(tbl_MstRecruitmentfamily) = tbl_MstRecruitmentfamily_Size And _
-            clsUtil.GetDataTableSize(tbl_MstRecruitmentworkexp) = tbl_MstRecruitmentworkexp_Size And _
-            clsUtil.GetDataTableSize(tbl_MstRecruitmentrelation) = tbl_MstRecruitmentrelation_Size Then
+        ' When every table's size still matches its stored size and no row is modified, nothing
+        ' counts as changed and the user is not asked at all.
+        If clsUtil.GetDataTableSize(tbl_MstRecruitment_Temp) = tbl_MstRecruitment_Temp_Size And tbl_MstRecruitment_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_MstRecruitmenteducation) = tbl_MstRecruitmenteducation_Size And tbl_MstRecruitmenteducation.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_MstRecruitmenttrainingexp) = tbl_MstRecruitmenttrainingexp_Size And tbl_MstRecruitmenttrainingexp.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_MstRecruitmentfamily) = tbl_MstRecruitmentfamily_Size And tbl_MstRecruitmentfamily.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_MstRecruitmentworkexp) = tbl_MstRecruitmentworkexp_Size And tbl_MstRecruitmentworkexp.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_MstRecruitmentrelation) = tbl_MstRecruitmentrelation_Size And tbl_MstRecruitmentrelation.GetChanges(DataRowState.Modified) Is Nothing Then
 
             isInputValid = False
 
