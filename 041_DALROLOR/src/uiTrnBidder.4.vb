@@ -473,7 +473,7 @@ Partial Public Class uiTrnBidder
         BindingContext(tbl_TrnBidder_Temp).EndCurrentEdit()                     'Ensure that any changes take can be work on Temporary Table
         BindingContext(tbl_TrnBidderdetil).EndCurrentEdit()
 
-        If clsUtil.GetDataTableSize(tbl_TrnBidder_Temp) = tbl_TrnBidder_Temp_Size And clsUtil.GetDataTableSize(tbl_TrnBidderdetil) = tbl_TrnBidderdetil_Size Then
+        If clsUtil.GetDataTableSize(tbl_TrnBidder_Temp) = tbl_TrnBidder_Temp_Size And tbl_TrnBidder_Temp.GetChanges(DataRowState.Modified) Is Nothing And clsUtil.GetDataTableSize(tbl_TrnBidderdetil) = tbl_TrnBidderdetil_Size And tbl_TrnBidderdetil.GetChanges(DataRowState.Modified) Is Nothing Then
             myNeedtoSave = False
             '-------------------------------------------------------------- To Compare current data with origin data. To determine that there are any changes. then assign to Save Condition
             Return True
