@@ -453,7 +453,7 @@ Public Class uiMstPkwt
                     Me.BindingContext(tbl_MstPkwt).Position = Me.BindingContext(tbl_MstPkwt).Count
                 ElseIf rowStateTMP = DataRowState.Modified Then
                     Dim currRowPos As Integer = Me.BindingContext(tbl_MstPkwt).Position
-                    tbl_MstPkwt.Rows.RemoveAt(currRowPos)
+                    tbl_MstPkwt.Rows.Remove(tbl_MstPkwt.DefaultView(currRowPos).Row)
                     tbl_MstPkwt.Merge(tbl_MstPkwt_Temp)
                     Me.BindingContext(tbl_MstPkwt).Position = Me.BindingContext(tbl_MstPkwt).Count
                 End If
@@ -571,19 +571,19 @@ Public Class uiMstPkwt
                     tmpRowIndex = rowIndex + 1
                     uiMstPKWT_OpenRow(tmpRowIndex)
 
-                    tbl_MstPkwt.Rows.RemoveAt(rowIndex)
+                    tbl_MstPkwt.Rows.Remove(tbl_MstPkwt.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstPkwt.Rows.Count - 1 Then
                     tmpRowIndex = rowIndex - 1
                     uiMstPKWT_OpenRow(tmpRowIndex)
 
-                    tbl_MstPkwt.Rows.RemoveAt(rowIndex)
+                    tbl_MstPkwt.Rows.Remove(tbl_MstPkwt.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstPkwt.Rows.RemoveAt(rowIndex)
+                    tbl_MstPkwt.Rows.Remove(tbl_MstPkwt.DefaultView(rowIndex).Row)
                     uiMstPKWT_OpenRow(rowIndex)
                 End If
             Else
                 tbl_MstPkwt_Temp.Clear()
-                tbl_MstPkwt.Rows.RemoveAt(rowIndex)
+                tbl_MstPkwt.Rows.Remove(tbl_MstPkwt.DefaultView(rowIndex).Row)
             End If
 
         Catch dbExc As OleDb.OleDbException
@@ -790,7 +790,7 @@ Public Class uiMstPkwt
                                 Me.BindingContext(tbl_MstPkwt).Position = Me.BindingContext(tbl_MstPkwt).Count
                             ElseIf rowStateTMP = DataRowState.Modified Then
                                 Dim currRowPos As Integer = Me.BindingContext(tbl_MstPkwt).Position
-                                tbl_MstPkwt.Rows.RemoveAt(currRowPos)
+                                tbl_MstPkwt.Rows.Remove(tbl_MstPkwt.DefaultView(currRowPos).Row)
                                 tbl_MstPkwt.Merge(tbl_MstPkwt_Temp)
                                 Me.BindingContext(tbl_MstPkwt).Position = Me.BindingContext(tbl_MstPkwt).Count
                             End If

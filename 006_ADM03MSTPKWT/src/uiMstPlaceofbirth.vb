@@ -400,7 +400,7 @@ Public Class uiMstPlaceofbirth
                 ElseIf dstate = DataRowState.Modified Then
                     'update header
                     Dim row_index As Integer = Me.BindingContext(tbl_MstPlaceofbirth).Position
-                    tbl_MstPlaceofbirth.Rows.RemoveAt(row_index)
+                    tbl_MstPlaceofbirth.Rows.Remove(tbl_MstPlaceofbirth.DefaultView(row_index).Row)
                     tbl_MstPlaceofbirth.Merge(tbl_MstPlaceofbirth_Temp)
                     Me.BindingContext(tbl_MstPlaceofbirth).Position = Me.BindingContext(tbl_MstPlaceofbirth).Count
                 End If
@@ -512,19 +512,19 @@ Public Class uiMstPlaceofbirth
                 If rowIndex = 0 Then
                     LastPos = rowIndex + 1
                     uiMstPlaceofbirth_OpenRow(LastPos)
-                    tbl_MstPlaceofbirth.Rows.RemoveAt(rowIndex)
+                    tbl_MstPlaceofbirth.Rows.Remove(tbl_MstPlaceofbirth.DefaultView(rowIndex).Row)
 
                 ElseIf rowIndex = DgvMstPlaceofbirth.Rows.Count - 1 Then
                     LastPos = rowIndex - 1
                     uiMstPlaceofbirth_OpenRow(LastPos)
-                    tbl_MstPlaceofbirth.Rows.RemoveAt(rowIndex)
+                    tbl_MstPlaceofbirth.Rows.Remove(tbl_MstPlaceofbirth.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstPlaceofbirth.Rows.RemoveAt(rowIndex)
+                    tbl_MstPlaceofbirth.Rows.Remove(tbl_MstPlaceofbirth.DefaultView(rowIndex).Row)
                     uiMstPlaceofbirth_OpenRow(rowIndex)
                 End If
             Else
                 tbl_MstPlaceofbirth_Temp.Clear()
-                tbl_MstPlaceofbirth.Rows.RemoveAt(rowIndex)
+                tbl_MstPlaceofbirth.Rows.Remove(tbl_MstPlaceofbirth.DefaultView(rowIndex).Row)
             End If
 
         Catch exOleDb As OleDbException
@@ -735,7 +735,7 @@ Public Class uiMstPlaceofbirth
                             ElseIf masterDataState = DataRowState.Modified Then
                                 'update header
                                 Dim row_index As Integer = Me.BindingContext(tbl_MstPlaceofbirth).Position
-                                tbl_MstPlaceofbirth.Rows.RemoveAt(row_index)
+                                tbl_MstPlaceofbirth.Rows.Remove(tbl_MstPlaceofbirth.DefaultView(row_index).Row)
                                 tbl_MstPlaceofbirth.Merge(tbl_MstPlaceofbirth_Temp)
                                 Me.BindingContext(tbl_MstPlaceofbirth).Position = Me.BindingContext(tbl_MstPlaceofbirth).Count
                             End If

@@ -402,7 +402,7 @@ Public Class uiMstPtkp
                     Me.BindingContext(tbl_MstPtkp).Position = Me.BindingContext(tbl_MstPtkp).Count
                 ElseIf ChangeMasterRowsState = DataRowState.Modified Then
                     Dim ChangedRowidx As Integer = Me.BindingContext(tbl_MstPtkp).Position
-                    tbl_MstPtkp.Rows.RemoveAt(ChangedRowidx)
+                    tbl_MstPtkp.Rows.Remove(tbl_MstPtkp.DefaultView(ChangedRowidx).Row)
                     tbl_MstPtkp.Merge(tbl_MstPtkp_Temp)
                     Me.BindingContext(tbl_MstPtkp).Position = Me.BindingContext(tbl_MstPtkp).Count
                 End If
@@ -513,21 +513,21 @@ Public Class uiMstPtkp
                 If rowIndex = 0 Then
                     newSelectedRowNum = rowIndex + 1
                     uiMstPtkp_OpenRow(newSelectedRowNum) ' the next row (index 1) becomes the selected row
-                    tbl_MstPtkp.Rows.RemoveAt(rowIndex)
+                    tbl_MstPtkp.Rows.Remove(tbl_MstPtkp.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstPtkp.Rows.Count - 1 Then
 
                     newSelectedRowNum = rowIndex - 1
                     uiMstPtkp_OpenRow(newSelectedRowNum)
-                    tbl_MstPtkp.Rows.RemoveAt(rowIndex)
+                    tbl_MstPtkp.Rows.Remove(tbl_MstPtkp.DefaultView(rowIndex).Row)
                 Else ' rowindex = > 1
-                    tbl_MstPtkp.Rows.RemoveAt(rowIndex)
+                    tbl_MstPtkp.Rows.Remove(tbl_MstPtkp.DefaultView(rowIndex).Row)
                     uiMstPtkp_OpenRow(rowIndex)
 
 
                 End If
             Else
                 tbl_MstPtkp_Temp.Clear()
-                tbl_MstPtkp.Rows.RemoveAt(rowIndex)
+                tbl_MstPtkp.Rows.Remove(tbl_MstPtkp.DefaultView(rowIndex).Row)
             End If
 
         Catch ex As OleDb.OleDbException
@@ -775,7 +775,7 @@ Public Class uiMstPtkp
                                 Me.BindingContext(tbl_MstPtkp).Position = Me.BindingContext(tbl_MstPtkp).Count
                             ElseIf ChangeMasterRowsState = DataRowState.Modified Then
                                 Dim ChangedRowidx As Integer = Me.BindingContext(tbl_MstPtkp).Position
-                                tbl_MstPtkp.Rows.RemoveAt(ChangedRowidx)
+                                tbl_MstPtkp.Rows.Remove(tbl_MstPtkp.DefaultView(ChangedRowidx).Row)
                                 tbl_MstPtkp.Merge(tbl_MstPtkp_Temp)
                                 Me.BindingContext(tbl_MstPtkp).Position = Me.BindingContext(tbl_MstPtkp).Count
                             End If

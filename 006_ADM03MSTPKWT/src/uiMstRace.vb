@@ -396,7 +396,7 @@ Public Class uiMstRace
                     Me.BindingContext(tbl_MstRace).Position = Me.BindingContext(tbl_MstRace).Count
                 ElseIf DtState = DataRowState.Modified Then
                     iIDX = Me.BindingContext(tbl_MstRace).Position
-                    tbl_MstRace.Rows.RemoveAt(iIDX)
+                    tbl_MstRace.Rows.Remove(tbl_MstRace.DefaultView(iIDX).Row)
 
                     tbl_MstRace.Merge(tbl_MstRace_Temp)
                     Me.BindingContext(tbl_MstRace).Position = Me.BindingContext(tbl_MstRace).Count
@@ -504,18 +504,18 @@ Public Class uiMstRace
                 If rowIndex = 0 Then
                     iNextIDX = rowIndex + 1
                     uiMstRace_OpenRow(iNextIDX)
-                    tbl_MstRace.Rows.RemoveAt(rowIndex)
+                    tbl_MstRace.Rows.Remove(tbl_MstRace.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstRace.Rows.Count - 1 Then
                     iNextIDX = rowIndex - 1
                     uiMstRace_OpenRow(iNextIDX)
-                    tbl_MstRace.Rows.RemoveAt(rowIndex)
+                    tbl_MstRace.Rows.Remove(tbl_MstRace.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstRace.Rows.RemoveAt(rowIndex)
+                    tbl_MstRace.Rows.Remove(tbl_MstRace.DefaultView(rowIndex).Row)
                     uiMstRace_OpenRow(rowIndex)
                 End If
             Else
                 tbl_MstRace_Temp.Clear()
-                tbl_MstRace.Rows.RemoveAt(rowIndex)
+                tbl_MstRace.Rows.Remove(tbl_MstRace.DefaultView(rowIndex).Row)
             End If
 
         Catch ex2 As OleDb.OleDbException
@@ -732,7 +732,7 @@ Public Class uiMstRace
                                 Me.BindingContext(tbl_MstRace).Position = Me.BindingContext(tbl_MstRace).Count
                             ElseIf DtState = DataRowState.Modified Then
                                 iIDX = Me.BindingContext(tbl_MstRace).Position
-                                tbl_MstRace.Rows.RemoveAt(iIDX)
+                                tbl_MstRace.Rows.Remove(tbl_MstRace.DefaultView(iIDX).Row)
                                 tbl_MstRace.Merge(tbl_MstRace_Temp)
                                 Me.BindingContext(tbl_MstRace).Position = Me.BindingContext(tbl_MstRace).Count
                             End If

@@ -400,7 +400,7 @@ Public Class uiMstSalaryperiod
                     BindingContext(tbl_MstSalaryperiod).Position = BindingContext(tbl_MstSalaryperiod).Count
                 ElseIf MasterDataState = DataRowState.Modified Then
                     Dim currRow As Integer = BindingContext(tbl_MstSalaryperiod).Position
-                    tbl_MstSalaryperiod.Rows.RemoveAt(currRow)
+                    tbl_MstSalaryperiod.Rows.Remove(tbl_MstSalaryperiod.DefaultView(currRow).Row)
 
                     tbl_MstSalaryperiod.Merge(tbl_MstSalaryperiod_Temp)
                     BindingContext(tbl_MstSalaryperiod).Position = BindingContext(tbl_MstSalaryperiod).Count
@@ -513,18 +513,18 @@ Public Class uiMstSalaryperiod
                 If rowIndex = 0 Then
                     NewRowIndex = rowIndex + 1
                     Me.uiMstSalaryperiod_OpenRow(NewRowIndex)
-                    tbl_MstSalaryperiod.Rows.RemoveAt(rowIndex)
+                    tbl_MstSalaryperiod.Rows.Remove(tbl_MstSalaryperiod.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = Me.DgvMstSalaryperiod.Rows.Count - 1 Then
                     NewRowIndex = rowIndex - 1
                     Me.uiMstSalaryperiod_OpenRow(NewRowIndex)
-                    tbl_MstSalaryperiod.Rows.RemoveAt(rowIndex)
+                    tbl_MstSalaryperiod.Rows.Remove(tbl_MstSalaryperiod.DefaultView(rowIndex).Row)
                 Else
-                    tbl_MstSalaryperiod.Rows.RemoveAt(rowIndex)
+                    tbl_MstSalaryperiod.Rows.Remove(tbl_MstSalaryperiod.DefaultView(rowIndex).Row)
                     Me.uiMstSalaryperiod_OpenRow(rowIndex)
                 End If
             Else
                 tbl_MstSalaryperiod_Temp.Clear()
-                tbl_MstSalaryperiod.Rows.RemoveAt(rowIndex)
+                tbl_MstSalaryperiod.Rows.Remove(tbl_MstSalaryperiod.DefaultView(rowIndex).Row)
             End If
 
 
@@ -748,7 +748,7 @@ Public Class uiMstSalaryperiod
                                 BindingContext(tbl_MstSalaryperiod).Position = BindingContext(tbl_MstSalaryperiod).Count
                             ElseIf MasterDataState = DataRowState.Modified Then
                                 Dim currRow As Integer = BindingContext(tbl_MstSalaryperiod).Position
-                                tbl_MstSalaryperiod.Rows.RemoveAt(currRow)
+                                tbl_MstSalaryperiod.Rows.Remove(tbl_MstSalaryperiod.DefaultView(currRow).Row)
 
                                 tbl_MstSalaryperiod.Merge(tbl_MstSalaryperiod_Temp)
                                 BindingContext(tbl_MstSalaryperiod).Position = BindingContext(tbl_MstSalaryperiod).Count

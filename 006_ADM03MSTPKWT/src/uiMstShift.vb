@@ -533,7 +533,7 @@ Public Class uiMstShift
                     ' This removes the row at the list's current position, so it relies on that
                     ' position still being the record opened for editing. The saved copy is then
                     ' merged in.
-                    tbl_MstShift.Rows.RemoveAt(lrPosition)
+                    tbl_MstShift.Rows.Remove(tbl_MstShift.DefaultView(lrPosition).Row)
                     tbl_MstShift.Merge(tbl_MstShift_Temp)
                     Me.BindingContext.Item(tbl_MstShift).Position = Me.BindingContext.Item(tbl_MstShift).Count
 
@@ -665,8 +665,8 @@ Public Class uiMstShift
 
     Private Function uiMstShift_DeleteRow(ByVal rowIndex As Integer) As Boolean
         Dim rowDeletedIndex As Integer
-        ' The grid row index is used as the tbl_MstShift row index, which holds while the grid
-        ' shows rows in table order.
+        ' The grid row index is used as an index into tbl_MstShift's view, which the grid shows
+        ' in its own sort order.
         Dim strDeletedID As String = DgvMstShift.Rows(rowIndex).Cells("Shift_id").Value
 
         Try
@@ -682,23 +682,23 @@ Public Class uiMstShift
                     rowDeletedIndex = rowIndex + 1
 
                     Call uiMstShift_OpenRow(rowDeletedIndex)
-                    tbl_MstShift.Rows.RemoveAt(rowIndex)
+                    tbl_MstShift.Rows.Remove(tbl_MstShift.DefaultView(rowIndex).Row)
 
                 ElseIf rowIndex = Me.DgvMstShift.Rows.Count - 1 Then
                     rowDeletedIndex = rowIndex - 1
 
                     Call uiMstShift_OpenRow(rowDeletedIndex)
-                    tbl_MstShift.Rows.RemoveAt(rowIndex)
+                    tbl_MstShift.Rows.Remove(tbl_MstShift.DefaultView(rowIndex).Row)
 
                 Else
-                    tbl_MstShift.Rows.RemoveAt(rowIndex)
+                    tbl_MstShift.Rows.Remove(tbl_MstShift.DefaultView(rowIndex).Row)
                     Call uiMstShift_OpenRow(rowIndex)
                 End If
             Else
                 ' Deleting the only row leaves no record to show, so the edit record is cleared
                 ' too.
                 tbl_MstShift_Temp.Clear()
-                tbl_MstShift.Rows.RemoveAt(rowIndex)
+                tbl_MstShift.Rows.Remove(tbl_MstShift.DefaultView(rowIndex).Row)
             End If
 
         Catch dbExc As OleDb.OleDbException
@@ -975,7 +975,7 @@ Public Class uiMstShift
 
                                 Dim lrPosition As Integer = Me.BindingContext.Item(tbl_MstShift).Position
 
-                                tbl_MstShift.Rows.RemoveAt(lrPosition)
+                                tbl_MstShift.Rows.Remove(tbl_MstShift.DefaultView(lrPosition).Row)
 
                                 tbl_MstShift.Merge(tbl_MstShift_Temp)
                                 Me.BindingContext.Item(tbl_MstShift).Position = Me.BindingContext.Item(tbl_MstShift).Count

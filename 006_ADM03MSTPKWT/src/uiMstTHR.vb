@@ -472,7 +472,7 @@ Partial Public Class uiMstThr
                     ' The list position must still point at the edited record, because that row is
                     ' removed and replaced by the saved copy.
                     intPosition = Me.BindingContext(tbl_MstThr).Position
-                    tbl_MstThr.Rows.RemoveAt(intPosition)
+                    tbl_MstThr.Rows.Remove(tbl_MstThr.DefaultView(intPosition).Row)
                     tbl_MstThr.Merge(tbl_MstThr_Temp)
                     Me.BindingContext(tbl_MstThr).Position = Me.BindingContext(tbl_MstThr).Count
                 End If
@@ -590,31 +590,31 @@ Partial Public Class uiMstThr
         Try
             wsDataset.uiMstTHR_DeleteRow(thr_id)
 
-            ' Grid row indexes are used as indexes into tbl_MstThr, which holds only while the
-            ' grid shows the table rows in their own order. The local row is removed only after
-            ' the service call returns, so a failed delete leaves the list as it was.
+            ' Grid row indexes are used as indexes into tbl_MstThr's view, which the grid shows in
+            ' its own sort order. The local row is removed only after the service call returns, so
+            ' a failed delete leaves the list as it was.
             If DgvMstThr.Rows.Count > 1 Then
                 ' For the first row, the next record is opened while it is still at index 1, and
                 ' only then is row 0 removed.
                 If rowIndex = 0 Then
                     intPosition = rowIndex + 1
                     uiMsThr_OpenRow(intPosition)
-                    tbl_MstThr.Rows.RemoveAt(rowIndex)
+                    tbl_MstThr.Rows.Remove(tbl_MstThr.DefaultView(rowIndex).Row)
                 ElseIf rowIndex = DgvMstThr.Rows.Count - 1 Then
                     intPosition = rowIndex - 1
                     uiMsThr_OpenRow(intPosition)
-                    tbl_MstThr.Rows.RemoveAt(rowIndex)
+                    tbl_MstThr.Rows.Remove(tbl_MstThr.DefaultView(rowIndex).Row)
                 Else
                     ' For a middle row the removal comes first, so the same index then points at
                     ' the following record.
-                    tbl_MstThr.Rows.RemoveAt(rowIndex)
+                    tbl_MstThr.Rows.Remove(tbl_MstThr.DefaultView(rowIndex).Row)
                     uiMsThr_OpenRow(rowIndex)
                 End If
             Else
                 ' With the last remaining record gone, the edit table is emptied so the Data tab
                 ' shows no leftover values.
                 tbl_MstThr_Temp.Clear()
-                tbl_MstThr.Rows.RemoveAt(rowIndex)
+                tbl_MstThr.Rows.Remove(tbl_MstThr.DefaultView(rowIndex).Row)
             End If
 
         Catch dbExcept As OleDbException
@@ -865,7 +865,7 @@ Partial Public Class uiMstThr
                         ElseIf rsMasterState = DataRowState.Modified Then
 
                             intPosition = Me.BindingContext(tbl_MstThr).Position
-                            tbl_MstThr.Rows.RemoveAt(intPosition)
+                            tbl_MstThr.Rows.Remove(tbl_MstThr.DefaultView(intPosition).Row)
                             tbl_MstThr.Merge(tbl_MstThr_Temp)
                             Me.BindingContext(tbl_MstThr).Position = Me.BindingContext(tbl_MstThr).Count
 

@@ -649,7 +649,7 @@ Public Class uiMstTraining
                                 BindingContext.Item(tbl_MstTrainingtype).Position = BindingContext.Item(tbl_MstTrainingtype).Count
                             ElseIf MasterDataState = DataRowState.Modified Then
                                 Dim rowIndex As Integer = BindingContext.Item(tbl_MstTrainingtype).Position
-                                tbl_MstTrainingtype.Rows.RemoveAt(rowIndex)
+                                tbl_MstTrainingtype.Rows.Remove(tbl_MstTrainingtype.DefaultView(rowIndex).Row)
                                 tbl_MstTrainingtype.Merge(tbl_MstTrainingtype_Temp)
                                 BindingContext.Item(tbl_MstTrainingtype).Position = BindingContext.Item(tbl_MstTrainingtype).Count
                             End If

@@ -574,7 +574,7 @@ Public Class uiMstWorkSchemaMonth
                     Me.BindingContext(tbl_MstWorkschemamonth).Position = Me.BindingContext(tbl_MstWorkschemamonth).Count
                 ElseIf rowstatus = DataRowState.Modified Then
                     hfPK = Me.BindingContext(tbl_MstWorkschemamonth).Position
-                    tbl_MstWorkschemamonth.Rows.RemoveAt(hfPK)
+                    tbl_MstWorkschemamonth.Rows.Remove(tbl_MstWorkschemamonth.DefaultView(hfPK).Row)
                     tbl_MstWorkschemamonth.Merge(tbl_MstWorkschemamonth_Temp)
                     Me.BindingContext(tbl_MstWorkschemamonth).Position = Me.BindingContext(tbl_MstWorkschemamonth).Count
                 End If
@@ -786,7 +786,7 @@ Public Class uiMstWorkSchemaMonth
                     ' while index 1 still points at the following row.
                     rowPosition = rowIndex + 1
                     Call uiMstWorkSchemaMonth_OpenRow(rowPosition)
-                    tbl_MstWorkschemamonth.Rows.RemoveAt(rowIndex)
+                    tbl_MstWorkschemamonth.Rows.Remove(tbl_MstWorkschemamonth.DefaultView(rowIndex).Row)
 
                     'LAST if delete row in last order
                 ElseIf rowIndex = DgvMstWorkschemamonth.Rows.Count - 1 Then
@@ -794,11 +794,11 @@ Public Class uiMstWorkSchemaMonth
                     ' refers to it.
                     rowPosition = rowIndex - 1
                     Call uiMstWorkSchemaMonth_OpenRow(rowPosition)
-                    tbl_MstWorkschemamonth.Rows.RemoveAt(rowIndex)
+                    tbl_MstWorkschemamonth.Rows.Remove(tbl_MstWorkschemamonth.DefaultView(rowIndex).Row)
 
                 Else
                     'MIDDLE if delete row in middle order
-                    tbl_MstWorkschemamonth.Rows.RemoveAt(rowIndex)
+                    tbl_MstWorkschemamonth.Rows.Remove(tbl_MstWorkschemamonth.DefaultView(rowIndex).Row)
                     ' The removal above has shifted the following row into rowIndex, so this opens
                     ' the row after the deleted one.
                     Call uiMstWorkSchemaMonth_OpenRow(rowIndex)
@@ -807,7 +807,7 @@ Public Class uiMstWorkSchemaMonth
                 ' With only one row left, the temp table is cleared so the data tab shows no
                 ' record.
                 tbl_MstWorkschemamonth_Temp.Clear()
-                tbl_MstWorkschemamonth.Rows.RemoveAt(rowIndex)
+                tbl_MstWorkschemamonth.Rows.Remove(tbl_MstWorkschemamonth.DefaultView(rowIndex).Row)
             End If
 
         Catch exOleDb As OleDb.OleDbException
@@ -1227,7 +1227,7 @@ Public Class uiMstWorkSchemaMonth
                                 Me.BindingContext(tbl_MstWorkschemamonth).Position = Me.BindingContext(tbl_MstWorkschemamonth).Count
                             ElseIf rowstatus = DataRowState.Modified Then
                                 hfPK = Me.BindingContext(tbl_MstWorkschemamonth).Position
-                                tbl_MstWorkschemamonth.Rows.RemoveAt(hfPK)
+                                tbl_MstWorkschemamonth.Rows.Remove(tbl_MstWorkschemamonth.DefaultView(hfPK).Row)
                                 tbl_MstWorkschemamonth.Merge(tbl_MstWorkschemamonth_Temp)
                                 Me.BindingContext(tbl_MstWorkschemamonth).Position = Me.BindingContext(tbl_MstWorkschemamonth).Count
                             End If
