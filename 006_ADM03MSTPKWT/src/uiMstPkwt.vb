@@ -744,7 +744,7 @@ Public Class uiMstPkwt
 
         Me.BindingContext(tbl_MstPkwt_Temp).EndCurrentEdit()
 
-        If GetDataTableSize(tbl_MstPkwt_Temp) = tbl_MstPkwt_Temp_Size Then
+        If GetDataTableSize(tbl_MstPkwt_Temp) = tbl_MstPkwt_Temp_Size AndAlso tbl_MstPkwt_Temp.GetChanges(DataRowState.Modified) Is Nothing Then
             mChanged = False
             Return True
         Else

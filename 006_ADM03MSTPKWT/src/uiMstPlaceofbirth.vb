@@ -686,8 +686,8 @@ Public Class uiMstPlaceofbirth
         Me.BindingContext(tbl_MstPlaceofbirth_Temp).EndCurrentEdit()
         Me.BindingContext(tbl_MstPlaceofbirthdetail).EndCurrentEdit()
 
-        If clsUtil.GetDataTableSize(tbl_MstPlaceofbirth_Temp) = tbl_MstPlaceofbirth_Temp_Size And _
-            clsUtil.GetDataTableSize(tbl_MstPlaceofbirthdetail) = tbl_MstPlaceofbirthdetail_Size Then
+        If clsUtil.GetDataTableSize(tbl_MstPlaceofbirth_Temp) = tbl_MstPlaceofbirth_Temp_Size And tbl_MstPlaceofbirth_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            clsUtil.GetDataTableSize(tbl_MstPlaceofbirthdetail) = tbl_MstPlaceofbirthdetail_Size And tbl_MstPlaceofbirthdetail.GetChanges(DataRowState.Modified) Is Nothing Then
 
             bolConfirmDetail = False
             Return True

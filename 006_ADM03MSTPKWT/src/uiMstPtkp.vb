@@ -720,7 +720,7 @@ Public Class uiMstPtkp
         Me.BindingContext(tbl_MstPtkp_Temp).EndCurrentEdit()
         Me.BindingContext(tbl_MstPtkpdetail).EndCurrentEdit()
 
-        If clsUtil.GetDataTableSize(tbl_MstPtkp_Temp) = tbl_MstPtkp_Temp_Size And clsUtil.GetDataTableSize(tbl_MstPtkpdetail) = tbl_MstPtkpdetail_Size Then
+        If clsUtil.GetDataTableSize(tbl_MstPtkp_Temp) = tbl_MstPtkp_Temp_Size And tbl_MstPtkp_Temp.GetChanges(DataRowState.Modified) Is Nothing And clsUtil.GetDataTableSize(tbl_MstPtkpdetail) = tbl_MstPtkpdetail_Size And tbl_MstPtkpdetail.GetChanges(DataRowState.Modified) Is Nothing Then
             IsDataSaveFinish = False
             Return True
         End If

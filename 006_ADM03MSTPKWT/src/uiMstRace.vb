@@ -684,8 +684,8 @@ Public Class uiMstRace
         Me.BindingContext(tbl_MstRace_Temp).EndCurrentEdit()
         Me.BindingContext(tbl_MstRacedetail).EndCurrentEdit()
 
-        If (GetDataTableSize(tbl_MstRace_Temp) = tbl_MstRace_Temp_Size And _
-            GetDataTableSize(tbl_MstRacedetail) = tbl_MstRacedetail_Size) = True Then
+        If (GetDataTableSize(tbl_MstRace_Temp) = tbl_MstRace_Temp_Size And tbl_MstRace_Temp.GetChanges(DataRowState.Modified) Is Nothing And _
+            GetDataTableSize(tbl_MstRacedetail) = tbl_MstRacedetail_Size And tbl_MstRacedetail.GetChanges(DataRowState.Modified) Is Nothing) = True Then
             strAction = False
             Return True
         Else

@@ -698,7 +698,7 @@ Public Class uiMstSalaryperiod
 
         BindingContext(tbl_MstSalaryperiod_Temp).EndCurrentEdit()
         BindingContext(tbl_MstSalaryperioddetail).EndCurrentEdit()
-        If clsUtil.GetDataTableSize(tbl_MstSalaryperiod_Temp) = tbl_MstSalaryperiod_Temp_Size And clsUtil.GetDataTableSize(tbl_MstSalaryperioddetail) = tbl_MstSalaryperioddetail_Size Then
+        If clsUtil.GetDataTableSize(tbl_MstSalaryperiod_Temp) = tbl_MstSalaryperiod_Temp_Size And tbl_MstSalaryperiod_Temp.GetChanges(DataRowState.Modified) Is Nothing And clsUtil.GetDataTableSize(tbl_MstSalaryperioddetail) = tbl_MstSalaryperioddetail_Size And tbl_MstSalaryperioddetail.GetChanges(DataRowState.Modified) Is Nothing Then
             IsChanged = False
             Return True
         Else

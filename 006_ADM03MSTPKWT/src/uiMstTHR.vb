@@ -814,9 +814,9 @@ Partial Public Class uiMstThr
 
         Me.BindingContext(tbl_MstThr_Temp).EndCurrentEdit()
         Me.BindingContext(tbl_MstThrdetail).EndCurrentEdit()
-        ' Sizes equal to the baseline taken in uiMsThr_NewData count as no edit, and the move goes
-        ' ahead without a prompt.
-        If ((clsUtil.GetDataTableSize(tbl_MstThr_Temp) = tbl_MstThr_Temp_Size) And (clsUtil.GetDataTableSize(tbl_MstThrdetail) = tbl_MstThrdetail_Size)) Then
+        ' Sizes equal to the baseline taken in uiMsThr_NewData, with no modified row, count as no
+        ' edit, and the move goes ahead without a prompt.
+        If ((clsUtil.GetDataTableSize(tbl_MstThr_Temp) = tbl_MstThr_Temp_Size) And (tbl_MstThr_Temp.GetChanges(DataRowState.Modified) Is Nothing) And (clsUtil.GetDataTableSize(tbl_MstThrdetail) = tbl_MstThrdetail_Size) And (tbl_MstThrdetail.GetChanges(DataRowState.Modified) Is Nothing)) Then
             bolModify = False
             Return True
         End If

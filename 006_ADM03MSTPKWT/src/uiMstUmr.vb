@@ -692,7 +692,7 @@ Partial Public Class uiMstUmr
         Me.BindingContext(tbl_MstUmrdetail).EndCurrentEdit()
 
         'BlnRowChanged membuat dapat masuk pada IF statement DataChanges untuk tab1 atau header tanpa ada perubahan pada datagrid
-        If (clsUtil.GetDataTableSize(tbl_MstUmr_Temp) = tbl_MstUmr_Temp_Size) And (clsUtil.GetDataTableSize(tbl_MstUmrdetail) = tbl_MstUmrdetail_Size) Then
+        If (clsUtil.GetDataTableSize(tbl_MstUmr_Temp) = tbl_MstUmr_Temp_Size) And (tbl_MstUmr_Temp.GetChanges(DataRowState.Modified) Is Nothing) And (clsUtil.GetDataTableSize(tbl_MstUmrdetail) = tbl_MstUmrdetail_Size) And (tbl_MstUmrdetail.GetChanges(DataRowState.Modified) Is Nothing) Then
             blnRowChanged = False
             Return True
         Else
