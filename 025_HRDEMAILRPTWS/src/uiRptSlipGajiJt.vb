@@ -40,8 +40,25 @@ Public Class uiRptSlipGajiJt
     Dim dp As DataView
     Private obj_clspdf As New clsSlipGaji
     ''' <summary>
-    ''' Builds the preview rows for the selected period and filter. A failure inside is passed on
-    ''' to the caller.
+    ''' The filter of whichever of division, department and unit are chosen, for the combinations
+    ''' that the actions' own branches don't name.
+    ''' </summary>
+    Private Function CriteriaOfChosenUnits() As String
+        Dim filter As String = ""
+        If obj_division_id.SelectedValue <> "0" Then filter = "division_id='" & obj_division_id.SelectedValue & "'"
+        If obj_department.SelectedValue <> "0" Then
+            If filter <> "" Then filter &= " and "
+            filter &= "department_id='" & obj_department.SelectedValue & "'"
+        End If
+        If obj_Unit_id.SelectedValue <> "0" Then
+            If filter <> "" Then filter &= " and "
+            filter &= "unit_id ='" & obj_Unit_id.SelectedValue & "'"
+        End If
+        Return filter
+    End Function
+    ''' <summary>
+    ''' Builds the preview rows for the selected period and filter. A failure inside is shown in a
+    ''' message.
     ''' </summary>
     Public Overrides Function RetrieveReport() As ArrayList
         Dim DataList As New ArrayList
@@ -78,16 +95,7 @@ Public Class uiRptSlipGajiJt
         ElseIf obj_division_id.SelectedValue = "0" And obj_department.SelectedValue = "0" And obj_Unit_id.SelectedValue = "0" And (txt_NIK.Text <> "0" Or txt_NIK.Text <> "") Then
             criteria = ""
         Else
-            criteria = ""
-            If obj_division_id.SelectedValue <> "0" Then criteria = "division_id='" & obj_division_id.SelectedValue & "'"
-            If obj_department.SelectedValue <> "0" Then
-                If criteria <> "" Then criteria &= " and "
-                criteria &= "department_id='" & obj_department.SelectedValue & "'"
-            End If
-            If obj_Unit_id.SelectedValue <> "0" Then
-                If criteria <> "" Then criteria &= " and "
-                criteria &= "unit_id ='" & obj_Unit_id.SelectedValue & "'"
-            End If
+            criteria = CriteriaOfChosenUnits()
         End If
 
         fLoadingIndicator.Show()
@@ -285,16 +293,7 @@ Public Class uiRptSlipGajiJt
         ElseIf obj_division_id.SelectedValue = "0" And obj_department.SelectedValue = "0" And obj_Unit_id.SelectedValue = "0" And (txt_NIK.Text <> "0" Or txt_NIK.Text <> "") Then
             criteria = ""
         Else
-            criteria = ""
-            If obj_division_id.SelectedValue <> "0" Then criteria = "division_id='" & obj_division_id.SelectedValue & "'"
-            If obj_department.SelectedValue <> "0" Then
-                If criteria <> "" Then criteria &= " and "
-                criteria &= "department_id='" & obj_department.SelectedValue & "'"
-            End If
-            If obj_Unit_id.SelectedValue <> "0" Then
-                If criteria <> "" Then criteria &= " and "
-                criteria &= "unit_id ='" & obj_Unit_id.SelectedValue & "'"
-            End If
+            criteria = CriteriaOfChosenUnits()
         End If
 
         ' start_bulan shows the month before the selected one. For example, a selected value of 5
@@ -620,16 +619,7 @@ Public Class uiRptSlipGajiJt
         ElseIf obj_division_id.SelectedValue = "0" And obj_department.SelectedValue = "0" And obj_Unit_id.SelectedValue = "0" And (txt_NIK.Text <> "0" Or txt_NIK.Text <> "") Then
             criteria = ""
         Else
-            criteria = ""
-            If obj_division_id.SelectedValue <> "0" Then criteria = "division_id='" & obj_division_id.SelectedValue & "'"
-            If obj_department.SelectedValue <> "0" Then
-                If criteria <> "" Then criteria &= " and "
-                criteria &= "department_id='" & obj_department.SelectedValue & "'"
-            End If
-            If obj_Unit_id.SelectedValue <> "0" Then
-                If criteria <> "" Then criteria &= " and "
-                criteria &= "unit_id ='" & obj_Unit_id.SelectedValue & "'"
-            End If
+            criteria = CriteriaOfChosenUnits()
         End If
 
         fLoadingIndicator.Show()
