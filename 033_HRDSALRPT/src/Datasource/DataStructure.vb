@@ -849,7 +849,7 @@ Public Class clsRekapHOComplete
     ''' written against clsRekapComplete cannot use them.
     ''' </summary>
     Private m_rowid As Integer
-    Private m_payroll_type As String
+    Private m_payroll_type As Integer
     ''' <summary>
     ''' jumlah_employee is stored per row. Nothing here counts instances, so any count must be
     ''' computed by the filler and repeated on each row it applies to.
