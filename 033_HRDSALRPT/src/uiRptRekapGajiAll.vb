@@ -37,7 +37,7 @@ Public Class uiRptRekapGajiAll
         fLoadingIndicator.Show()
         fLoadingIndicator.SetMessage("")
         fLoadingIndicator.Refresh()
-        ' Any failure here, including the one rethrown below, is caught and discarded. The caller
+        ' Any failure here, including the one rethrown below, is caught and shown to the user. The caller
         ' gets the rows added so far, possibly none, and the loading form is hidden either way.
         Try
 
@@ -147,7 +147,7 @@ Public Class uiRptRekapGajiAll
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {Rptparamdate})
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(" Failed to Load Report " & vbNewLine & " Message : " & ex.Message, "Failed", Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
         Finally
             fLoadingIndicator.Hide()
         End Try
@@ -229,6 +229,10 @@ Public Class uiRptRekapGajiAll
                 Try
                     Cursor = Cursors.WaitCursor
                     status = clsUtil.ConvertToCsv(ds, pathCvs)
+                    If Not status Then
+                        System.Windows.Forms.MessageBox.Show(" Failed to Export ", "Failed", Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
+                        Return False
+                    End If
 
                     System.Windows.Forms.MessageBox.Show("Data Has Been Exported.")
                 Catch ex As Exception
