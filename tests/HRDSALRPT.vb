@@ -6,7 +6,7 @@ Public Class HRDSALRPT
     Private WithEvents SaveTimer As Timer
     Private SavePath As String
 
-    ''' <summary>Opens the recap (answering Div's leftover box) and picks the month and year.</summary>
+    ''' <summary>Opens the recap (answering any box) and picks the month and year.</summary>
     Private Shared Function OpenFor(ByVal program As String, ByVal month As String) As Form
         Answer()
         Dim screen As Form = Open(program)
@@ -103,7 +103,7 @@ Public Class HRDSALRPT
     <Fact>
     Public Sub DivLoadsTheMonthsRowsOfTheDivisionAndExportsThem()
         Dim screen As Form = OpenFor("uiRptRekapGajiDiv", "1")
-        Assert.Equal("test1", Messages.Single)
+        Assert.Empty(Messages)
         Dim rows As ArrayList = Load(screen, "DIV1")
         Assert.Equal(1, rows.Count)
         Assert.Equal("Budi Santoso", CStr(rows(0).employee_name))

@@ -189,7 +189,6 @@ Public Class uiRptRekapGajiDiv
 
     Private Sub uiRptSlipGaji_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
-        MessageBox.Show("test1")
         rptRdlcName = "HRDSALRPT.rptRekapGajiDivisi.rdlc"
         DataSourceName = "HRDSALRPT_Datasource_clsSalsummary"
 
@@ -256,6 +255,7 @@ Public Class uiRptRekapGajiDiv
             End If
         End If
         ' Callers get True in every case, including cancel and failure.
+        sdl.Dispose()
         Return True
     End Function
 
