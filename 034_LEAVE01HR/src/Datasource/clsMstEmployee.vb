@@ -948,10 +948,10 @@ Namespace Datasource
 
         Public Property jml_cuti() As Integer
             Get
-                Return msisa_cuti
+                Return mjml_cuti
             End Get
             Set(ByVal Value As Integer)
-                msisa_cuti = Value
+                mjml_cuti = Value
             End Set
         End Property
 
