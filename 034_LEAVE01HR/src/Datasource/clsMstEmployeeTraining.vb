@@ -19,7 +19,7 @@ Public Class clsMstEmployeeTraining
     Private m_employeetraining_vendor As String
     Private m_employeetraining_trainer As String
     Private m_employeetraining_materitraining As String
-    Private m_employeetraining_place As Date
+    Private m_employeetraining_place As String
     Private m_employeetraining_location As String
     ''' <summary>
     ''' The start and end dates default to Date.MinValue when unset. Nothing checks that the end
