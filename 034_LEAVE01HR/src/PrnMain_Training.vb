@@ -120,7 +120,7 @@ Public Class PrnMain_Training
         report.LoadReportDefinition(assembly.GetManifestResourceStream(reportName))
         report.EnableExternalImages = True
         report.EnableHyperlinks = True
-        report.SetParameters(New ReportParameter())
+        report.SetParameters(New ReportParameter() {})
         ' Clearing first leaves exactly one data source under that name.
         report.DataSources.Clear()
         report.DataSources.Add(report_data)
@@ -178,6 +178,7 @@ Public Class PrnMain_Training
         form1.StartPosition = FormStartPosition.CenterScreen
         form1.ShowInTaskbar = False
         form1.ShowDialog(FRMui)
+        form1.Dispose()
     End Sub
 
     Public Function ProcessSelectedData(ByVal rows As DataGridViewSelectedRowCollection) As Collection
