@@ -341,7 +341,10 @@ Public Class dlg_Employee
         'bikin variabel yang nampung datagrid yang di check
         Dim checkrow As Integer
         ' When several rows are ticked, the last one wins. When none is ticked, checkrow keeps its
-        ' default 0 and the first row is returned. With no rows loaded, Rows(0) throws.
+        ' default 0 and the first row is returned. With no rows loaded, the dialog stays open.
+        If DgvEmployee.RowCount = 0 Then
+            Exit Sub
+        End If
         For baris = 0 To DgvEmployee.RowCount - 1
             ' Comparing with = True is late-bound. A cell that was never ticked holds Nothing,
             ' which compares as False.
