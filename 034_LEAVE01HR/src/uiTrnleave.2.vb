@@ -426,6 +426,7 @@ Partial Public Class uiTrnleave
                     End If
                 Next
                 tbl_Leavedetil.AcceptChanges()
+                tbl_LeaveApproval.AcceptChanges()
                 '----------------------------------------------------------
                 'update DataGrid, changes row state saved
                 If currentRowState = DataRowState.Added Then
