@@ -785,9 +785,11 @@ Partial Public Class uiTrnleave
 
         Try
 
-            ' CBool throws on DBNull. The exception is caught and its message is shown. Approved
+            ' A null approval value is shown white. Approved
             ' rows are green and the others pink.
-            If CBool(aRow.Cells("leave_isapproval").Value) = True Then
+            If IsDBNull(aRow.Cells("leave_isapproval").Value) OrElse aRow.Cells("leave_isapproval").Value Is Nothing Then
+                aRow.DefaultCellStyle.BackColor = Color.White
+            ElseIf CBool(aRow.Cells("leave_isapproval").Value) = True Then
                 aRow.DefaultCellStyle.BackColor = Color.PaleGreen
             ElseIf CBool(aRow.Cells("leave_isapproval").Value) = False Then
                 aRow.DefaultCellStyle.BackColor = Color.MistyRose
