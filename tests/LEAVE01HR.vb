@@ -214,6 +214,24 @@ Public Class LEAVE01HR
     End Sub
 
     <Fact>
+    Public Sub ApproverApprovesEverySelectedRequest()
+        Dim ids As Integer() = {NewRequest(), NewRequest()}
+        For Each id As Integer In ids
+            Query("INSERT INTO Transaction_leaveApproval (employee_leaveid, Leaveapproval_line, Leaveapproval_username) VALUES (?::int, 1, 'admin') RETURNING 1", id)
+        Next
+        Dim screen As Form = OpenList("uiTrnleaveApproval")
+        Dim dgv As DataGridView = Grid(screen, "DgvTrnleave")
+        dgv.ClearSelection()
+        For Each row As DataGridViewRow In dgv.Rows
+            row.Selected = ids.Contains(CInt(row.Cells("employee_leaveid").Value))
+        Next
+        Answer()
+        Invoke(screen, "btnApprove_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(2, CInt(Query("SELECT count(*) FROM transaction_leave WHERE leave_isapproval AND employee_leaveid IN (?::int, ?::int)", ids(0), ids(1)).Rows(0)(0)))
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub NewRequestStoresTheDateItsPickerShows()
         Dim screen As Form = OpenList("uiTrnleave")
         PickEmployee("2015.001")

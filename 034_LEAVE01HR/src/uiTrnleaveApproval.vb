@@ -23,12 +23,13 @@ Public Class uiTrnleaveApproval
         Try
             Dim intc As Integer = 0
             ' Runs once per selected row; with no selected rows nothing is sent.
+            If DgvTrnleave.SelectedRows.Count = 0 Then Exit Sub
             For intc = 0 To DgvTrnleave.SelectedRows.Count - 1
-                wsDataset.uiTrnleave_Approval(CStr(DgvTrnleave.Rows(DgvTrnleave.CurrentRow.Index).Cells.Item("employee_leaveid").Value), UserName, True)
-                MessageBox.Show("ID(s) has been Approved.", "Approved", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                uiTrnleave_Retrieve()
-                ftabMain.SelectedIndex = 0
+                wsDataset.uiTrnleave_Approval(CStr(DgvTrnleave.SelectedRows(intc).Cells.Item("employee_leaveid").Value), UserName, True)
             Next
+            MessageBox.Show("ID(s) has been Approved.", "Approved", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            uiTrnleave_Retrieve()
+            ftabMain.SelectedIndex = 0
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Approved", MessageBoxButtons.OK, MessageBoxIcon.Error)
