@@ -282,7 +282,7 @@ Partial Public Class uiTrnleaveBersama : Inherits uiBase
             Dim _empId As String
             Dim _temp As Integer
 
-            _tahun = obj_Cuti_id.SelectedValue
+            _tahun = obj_Leave_id.SelectedValue
             _empId = obj_employee_id.Text
             ' GetLeaveexpired returns a Boolean, and VB turns True into -1 and False into 0, so
             ' any expired year gives a nonzero value here.
@@ -544,9 +544,10 @@ Partial Public Class uiTrnleaveBersama : Inherits uiBase
 
     Private Sub bnMoveNextItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The button is disabled while the page loads so a double click cannot skip a page.
-        ' Finally turns it back on even if the load fails, and errors are dropped without a
-        ' message.
+        ' Finally turns it back on even if the load fails; a failed load restores the page
+        ' number and shows the error.
         bnMoveNextItem.Enabled = False
+        Dim oldPage As String = Me.bnpage.Text
         Try
             ' Paging stops at the total page count; past that, the click does nothing.
             If CInt(Me.bnpage.Text) < CInt(Me.bntotalPages.Text) Then
@@ -554,7 +555,8 @@ Partial Public Class uiTrnleaveBersama : Inherits uiBase
                 uiTrnleave_Retrieve()
             End If
         Catch ex As Exception
-
+            Me.bnpage.Text = oldPage
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             bnMoveNextItem.Enabled = True
         End Try
