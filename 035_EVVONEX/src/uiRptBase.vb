@@ -58,6 +58,8 @@ Public Class uiRptBase
         Cursor = Cursors.Arrow
         tbtnPrev.Enabled = False
         tbtnFirst.Enabled = False
+        tbtnNext.Enabled = ReportViewer1.LocalReport.GetTotalPages > 1
+        tbtnLast.Enabled = tbtnNext.Enabled
 
         Return MyBase.btnLoad_Click()
     End Function
@@ -194,6 +196,7 @@ Public Class uiRptBase
         ' new one added. Dock is set again because the new viewer is created undocked.
         Panel1.SuspendLayout()
         Panel1.Controls.Remove(ReportViewer1)
+        ReportViewer1.Dispose()
         ReportViewer1 = Nothing
         ReportViewer1 = objReportViewer
         Panel1.Controls.Add(ReportViewer1)
