@@ -91,9 +91,9 @@ Public Class uiRptMedical
                     .employee_name = CStr(clsUtil.IsDbNull(dtv(i).Item("employee_name"), ""))
                     .medicaltype_name = CStr(clsUtil.IsDbNull(dtv(i).Item("medicaltype_name"), ""))
                     .employeemedical_year = CStr(clsUtil.IsDbNull(dtv(i).Item("employeemedical_year"), ""))
-                    .employeemedical_amount = CDbl(clsUtil.IsDbNull(dtv(i).Item("employeemedical_amount"), ""))
-                    .medicalreimbursement_totaluse = CDbl(clsUtil.IsDbNull(dtv(i).Item("medicalreimbursement_totaluse"), ""))
-                    .medicalreimbursement_sisa = CDbl(clsUtil.IsDbNull(dtv(i).Item("medicalreimbursement_sisa"), ""))
+                    .employeemedical_amount = CDbl(clsUtil.IsDbNull(dtv(i).Item("employeemedical_amount"), 0))
+                    .medicalreimbursement_totaluse = CDbl(clsUtil.IsDbNull(dtv(i).Item("medicalreimbursement_totaluse"), 0))
+                    .medicalreimbursement_sisa = CDbl(clsUtil.IsDbNull(dtv(i).Item("medicalreimbursement_sisa"), 0))
                 End With
 
                 collReportSource.Add(clsDataSource)
@@ -101,6 +101,8 @@ Public Class uiRptMedical
         Catch ex As Exception
             ' Only the message survives; the original exception type and stack trace are lost.
             Throw New Exception(ex.Message)
+        Finally
+            oConn.Dispose()
         End Try
 
         Return collReportSource
@@ -137,7 +139,9 @@ Public Class uiRptMedical
         '
         '  STEP 4 : Load Report Definition into objRefportViewer Object
         '
-        objReportViewer.LocalReport.LoadReportDefinition(strAssembly.GetManifestResourceStream(rptRdlcName))
+        Using rdlcStream As IO.Stream = strAssembly.GetManifestResourceStream(rptRdlcName)
+            objReportViewer.LocalReport.LoadReportDefinition(rdlcStream)
+        End Using
 
         '
         ' STEP 5 : Call Retrieve Report on Filed Code
@@ -154,6 +158,7 @@ Public Class uiRptMedical
         objReportViewer.RefreshReport()
         Panel1.SuspendLayout()
         Panel1.Controls.Remove(ReportViewer1)
+        If ReportViewer1 IsNot Nothing Then ReportViewer1.Dispose()
         ReportViewer1 = Nothing
         ReportViewer1 = objReportViewer
         Panel1.Controls.Add(ReportViewer1)
