@@ -112,6 +112,7 @@ Public Class PrnPasal
         strReportPathName = ""
         Ids = ProcessSelectedData(DataRows)
         reportCollection = ProcessFromQuery(Ids)
+        If reportCollection Is Nothing Then Exit Sub
         ' The embedded resource name is the default namespace plus the file name. It must match
         ' exactly, or the stream is Nothing and loading fails.
         strReportPathName = "RENROVEX.rptpasal.rdlc"
@@ -154,10 +155,17 @@ Public Class PrnPasal
         strReportPathName = ""
         Ids = ProcessSelectedData(DataRows)
         reportCollection = ProcessFromQuery(Ids)
+        If reportCollection Is Nothing Then
+            reportViewer1.Dispose()
+            rFORM.Dispose()
+            Exit Sub
+        End If
         strReportPathName = "RENROVEX.rptpasal.rdlc"
         reportDataSource.Name = "RENROVEX_Datasource_clsRptwarningletter"
         reportDataSource.Value = reportCollection
-        reportViewer1.LocalReport.LoadReportDefinition(MenuAssembly.GetManifestResourceStream(strReportPathName))
+        Using rptStream As System.IO.Stream = MenuAssembly.GetManifestResourceStream(strReportPathName)
+            reportViewer1.LocalReport.LoadReportDefinition(rptStream)
+        End Using
         reportViewer1.LocalReport.EnableExternalImages = True
         reportViewer1.LocalReport.EnableHyperlinks = True
         reportViewer1.LocalReport.SetParameters(New ReportParameter() {pkkuwt_by_name_left, pkkuwt_position_left})
@@ -181,7 +189,11 @@ Public Class PrnPasal
         rFORM.ShowInTaskbar = False
         ' Modal with FRMui as owner. It blocks until the preview window is closed and keeps the
         ' window out of the taskbar.
-        rFORM.ShowDialog(FRMui)
+        Try
+            rFORM.ShowDialog(FRMui)
+        Finally
+            rFORM.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -213,6 +225,7 @@ Public Class PrnPasal
         Try
 
 
+            Me.tbl_Trnwarning.Clear()
             ' A VB Collection is 1-based, so the loop runs from 1 to Count.
             For i = 1 To ids.Count
                 DataFill(tbl_Trnwarning, "trnpasal_SelectPrint", CStr(ids.Item(i)), "")
@@ -266,9 +279,10 @@ Public Class PrnPasal
 
             Next
         Catch ex As Exception
-            ' Any failure while filling or mapping shows a message and falls through. The rows
-            ' built so far are still returned and printed.
+            ' Any failure while filling or mapping shows a message and returns Nothing, so no
+            ' partial list is printed.
             MessageBox.Show(ex.Message, "Print Pasal ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return Nothing
         End Try
 
         Return reportCollection
