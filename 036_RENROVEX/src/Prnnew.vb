@@ -162,6 +162,7 @@ Public Class Prnnew
         ' The dialog is modal with FRMui as owner, so this call returns only after the preview
         ' window closes.
         form.ShowDialog(FRMui)
+        form.Dispose()
     End Sub
 
 
@@ -190,6 +191,7 @@ Public Class Prnnew
         Dim temp_id As String = ""
         Dim i As Integer
         Try
+            tbl_Trnpkwtdetail.Clear()
             ' ids is a VB Collection, which is 1-based, so the loop runs from 1 to Count.
             For idx = 1 To ids.Count
                 ' tblTmp is reused for every id and its rows are merged into tbl_Trnpkwtdetail, so
@@ -216,20 +218,19 @@ Public Class Prnnew
                     .employee_Name = CType(clsUtil.IsDbNull(tbl_Trnpkwtdetail.Rows(idx)("employee_name"), ""), String)
                     .welviren_id2 = CType(clsUtil.IsDbNull(tbl_Trnpkwtdetail.Rows(idx)("welviren_id2"), ""), String)
                     .welviren_id = CType(clsUtil.IsDbNull(tbl_Trnpkwtdetail.Rows(idx)("welviren_id"), ""), String)
-                    ' A NULL column comes back as "", and "" cannot be cast to Date. The exception
-                    ' falls to the Catch below, so the list returned holds only the rows built
-                    ' before it.
-                    .tglkkuwt2 = CType(clsUtil.IsDbNull(tbl_Trnpkwtdetail.Rows(idx)("tglkkuwt2"), ""), Date)
+                    ' A NULL column comes back as Nothing, which casts to the default Date, and its
+                    ' text is left empty.
+                    .tglkkuwt2 = CType(clsUtil.IsDbNull(tbl_Trnpkwtdetail.Rows(idx)("tglkkuwt2"), Nothing), Date)
                     ' The day is not zero padded and two spaces separate the parts. Day 5 of month
                     ' 3 gives "5", two spaces, the name month2bulan returns for 3, two spaces,
                     ' then the year.
-                    .tglkkuwt21 = .tglkkuwt2.Day & "  " & clsUtil.month2bulan(.tglkkuwt2.Month) & "  " & .tglkkuwt2.Year
-                    .tglkontrak1 = CType(clsUtil.IsDbNull(tbl_Trnpkwtdetail.Rows(idx)("tglkontrak1"), ""), Date)
-                    .tglktrk1 = .tglkontrak1.Day & "  " & clsUtil.month2bulan(.tglkontrak1.Month) & "  " & .tglkontrak1.Year
-                    .startdate = CType(clsUtil.IsDbNull(tbl_Trnpkwtdetail.Rows(idx)("startdate"), ""), Date)
-                    .startdate1 = .startdate.Day & "  " & clsUtil.month2bulan(.startdate.Month) & "  " & .startdate.Year
-                    .enddate = CType(clsUtil.IsDbNull(tbl_Trnpkwtdetail.Rows(idx)("enddate"), ""), Date)
-                    .enddate1 = .enddate.Day & "  " & clsUtil.month2bulan(.enddate.Month) & "  " & .enddate.Year
+                    .tglkkuwt21 = If(.tglkkuwt2 = Date.MinValue, "", .tglkkuwt2.Day & "  " & clsUtil.month2bulan(.tglkkuwt2.Month) & "  " & .tglkkuwt2.Year)
+                    .tglkontrak1 = CType(clsUtil.IsDbNull(tbl_Trnpkwtdetail.Rows(idx)("tglkontrak1"), Nothing), Date)
+                    .tglktrk1 = If(.tglkontrak1 = Date.MinValue, "", .tglkontrak1.Day & "  " & clsUtil.month2bulan(.tglkontrak1.Month) & "  " & .tglkontrak1.Year)
+                    .startdate = CType(clsUtil.IsDbNull(tbl_Trnpkwtdetail.Rows(idx)("startdate"), Nothing), Date)
+                    .startdate1 = If(.startdate = Date.MinValue, "", .startdate.Day & "  " & clsUtil.month2bulan(.startdate.Month) & "  " & .startdate.Year)
+                    .enddate = CType(clsUtil.IsDbNull(tbl_Trnpkwtdetail.Rows(idx)("enddate"), Nothing), Date)
+                    .enddate1 = If(.enddate = Date.MinValue, "", .enddate.Day & "  " & clsUtil.month2bulan(.enddate.Month) & "  " & .enddate.Year)
 
                 End With
                 temp_id = CType(clsUtil.IsDbNull(tbl_Trnpkwtdetail.Rows(idx)("employee_id"), ""), String)
