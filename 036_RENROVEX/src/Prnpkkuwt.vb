@@ -111,7 +111,7 @@ Public Class Prnpkkuwt
         rpt.LoadReportDefinition(asm.GetManifestResourceStream(rptname))
         rpt.EnableExternalImages = True
         rpt.EnableHyperlinks = True
-        rpt.SetParameters(New ReportParameter())
+        rpt.SetParameters(New ReportParameter() {})
         rpt.DataSources.Clear()
         rpt.DataSources.Add(reportds)
 
@@ -160,6 +160,7 @@ Public Class Prnpkkuwt
         frm.ShowInTaskbar = False
         ' Modal with FRMui as owner, so the handler returns only after the preview window closes.
         frm.ShowDialog(FRMui)
+        frm.Dispose()
 
     End Sub
 
@@ -196,6 +197,7 @@ Public Class Prnpkkuwt
         Dim prv_dom As String = ""
 
         Try
+            tbl_Trnpkwtdetail.Clear()
             ' Collection items start at index 1.
             For i = 1 To ids.Count
                 DataFill(prv_table, "pkkuwt_SelectPrint", CStr(ids.Item(i)), "")
