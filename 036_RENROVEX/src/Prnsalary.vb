@@ -217,6 +217,7 @@ Public Class Prnsalary : Inherits clsPrintForm
         frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowInTaskbar = False
         frm.ShowDialog(FRMui)
+        frm.Dispose()
     End Sub
     ''' <summary>
     ''' Returns a 1-based Collection with one welviren_id per selected grid row. No key is given,
@@ -247,6 +248,7 @@ Public Class Prnsalary : Inherits clsPrintForm
         ProcessFromQuery = New ArrayList
         prevHeader = ""
         Try
+            tbl_Trnkkuwtdetail.Clear()
             ' Collection indexes start at 1, so this runs from 1 to Count.
             For i = 1 To ids.Count
                 DataFill(dt_employee, "welviren_SelectPrint", CStr(ids(i)), "")
@@ -263,8 +265,8 @@ Public Class Prnsalary : Inherits clsPrintForm
                     .welviren_id = CStr(tbl_Trnkkuwtdetail.Rows(i)("welviren_id"))
                     .employee_id = CStr(clsUtil.IsDbNull(tbl_Trnkkuwtdetail.Rows(i)("employee_id"), ""))
                     .employee_Name = CStr(clsUtil.IsDbNull(tbl_Trnkkuwtdetail.Rows(i)("employee_name"), ""))
-                    .date_in = CDate(clsUtil.IsDbNull(tbl_Trnkkuwtdetail.Rows(i)("date_in"), ""))
-                    .date_out = CDate(clsUtil.IsDbNull(tbl_Trnkkuwtdetail.Rows(i)("date_out"), ""))
+                    .date_in = If(Convert.IsDBNull(tbl_Trnkkuwtdetail.Rows(i)("date_in")), Nothing, CDate(tbl_Trnkkuwtdetail.Rows(i)("date_in")))
+                    .date_out = If(Convert.IsDBNull(tbl_Trnkkuwtdetail.Rows(i)("date_out")), Nothing, CDate(tbl_Trnkkuwtdetail.Rows(i)("date_out")))
                     .employee_religion = CStr(clsUtil.IsDbNull(tbl_Trnkkuwtdetail.Rows(i)("employee_religion"), ""))
                     .position_name = CStr(clsUtil.IsDbNull(tbl_Trnkkuwtdetail.Rows(i)("position_name"), ""))
                     .employee_personalid = CStr(clsUtil.IsDbNull(tbl_Trnkkuwtdetail.Rows(i)("employee_personalid"), ""))
@@ -276,8 +278,8 @@ Public Class Prnsalary : Inherits clsPrintForm
                     ' 5 March 1990 this gives "5  " + month2bulan(3) + "  1990", with no
                     ' padding on the day.
                     .welviren_sdate = CType(.employee_dateofbirth.Day, String) + "  " + clsUtil.month2bulan(.employee_dateofbirth.Month) + "  " + CType(.employee_dateofbirth.Year, String)
-                    .welviren_datestart = CType(.date_in.Day, String) + "  " + clsUtil.month2bulan(.date_in.Month) + "  " + CType(.date_in.Year, String)
-                    .welviren_dateend = CType(.date_out.Day, String) + "  " + clsUtil.month2bulan(.date_out.Month) + "  " + CType(.date_out.Year, String)
+                    .welviren_datestart = If(.date_in = Date.MinValue, "", CType(.date_in.Day, String) + "  " + clsUtil.month2bulan(.date_in.Month) + "  " + CType(.date_in.Year, String))
+                    .welviren_dateend = If(.date_out = Date.MinValue, "", CType(.date_out.Day, String) + "  " + clsUtil.month2bulan(.date_out.Month) + "  " + CType(.date_out.Year, String))
                 End With
                 ' Holds the current id so the next row can be compared against it.
                 prevHeader = CStr(clsUtil.IsDbNull(tbl_Trnkkuwtdetail.Rows(i)("welviren_id"), ""))
