@@ -152,6 +152,22 @@ Public Class RENROVEX
         screen.Close()
     End Sub
 
+    <Fact>
+    Public Sub EmployeePickerTakesAColumnHeaderClick()
+        Dim screen As Form = Open("uiRenroVex")
+        Dim dlg As Form = CType(Activator.CreateInstance(screen.GetType.Assembly.GetType("RENROVEX.dlgSelect_Employee")), Form)
+        CallByName(dlg, "frmUI", CallType.Let, screen)
+        dlg.Show()
+        CType(Member(dlg, "txtdept_id"), TextBox).Text = "DEP2"
+        CType(Member(dlg, "btn_load"), Button).PerformClick()
+        Dim dgv As DataGridView = Grid(dlg, "DgvEmployee")
+        Assert.NotEqual(0, dgv.Rows.Count)
+        Invoke(dlg, "DgvEmployee_CellClick", dgv, New DataGridViewCellEventArgs(1, -1))
+        Assert.True(dgv.Rows.Cast(Of DataGridViewRow).All(Function(r) Not CBool(If(r.Cells("check").Value, False))))
+        dlg.Close()
+        screen.Close()
+    End Sub
+
     ''' <summary>One row a page: the page count is the table's row count, Next shows the second row, the data tab opens it.</summary>
     Friend Shared Sub ListPagesAndOpensTheCurrentRow(ByVal program As String, ByVal table As String, ByVal column As String, ByVal grid As String, ByVal field As String)
         Dim screen As Form = Open(program)

@@ -118,6 +118,7 @@ Public Class dlgSelect_Employee
 
     Private Sub DgvEmployee_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvEmployee.CellClick
         Dim i As Integer
+        If e.RowIndex < 0 Then Exit Sub
         For i = 0 To DgvEmployee.Rows.Count - 1
             DgvEmployee.Rows(e.RowIndex).Cells("check").Value = True
         Next
