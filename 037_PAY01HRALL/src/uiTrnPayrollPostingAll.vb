@@ -276,6 +276,7 @@ Public Class uiTrnPayrollPostingAll
             If (Not (Browser Is Nothing) And Me.Name = "MainControl") Or (Browser Is Nothing And Not (Application.ProductName = "TransBrowser")) Then
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -474,7 +475,6 @@ Public Class uiTrnPayrollPostingAll
                 xint += 1
                 employee_id = tbl_Payroll.Rows(intLoop)("employee_id").ToString
 
-                MessageBox.Show(employee_id)
                 intStatus = wsDataset.uiTrnPayroll_PostingInsert(bulan, tahun, employee_id)
 
                 ' A failed insert throws and ends the whole run at that employee. Employees sent
