@@ -261,7 +261,8 @@ Partial Public Class uiMstRecruitment
             tbl_MstRecruitmentworkexp_Size = clsUtil.GetDataTableSize(tbl_MstRecruitmentworkexp)
             tbl_MstRecruitmentrelation_Size = clsUtil.GetDataTableSize(tbl_MstRecruitmentrelation)
         Catch ex As Exception
-            MessageBox.Show(ex.Source)
+            MessageBox.Show(ex.Message)
+            Return False
         End Try
         RaiseEvent FormAfterNew()
     End Function
@@ -340,7 +341,6 @@ Partial Public Class uiMstRecruitment
                 If zfilter = "" Then zfilter = " (" + strFilter + ") " Else zfilter = _
                 zfilter + " AND  (" + strFilter + ") "
             End If
-            srcC = zfilter
             If chkAdvSearch.Checked Then
                 If Trim(txtAdvSearch.Text) <> "" Then
                     strFilter = " " + txtAdvSearch.Text + " "
@@ -348,6 +348,7 @@ Partial Public Class uiMstRecruitment
                     zfilter + " AND  (" + strFilter + ") "
                 End If
             End If
+            srcC = zfilter
 
             DataFillPage(tbl_MstRecruitment, "empMstRecruitment_SelectWS", zfilter, CInt(bnpage.Text), Page, _CHANNEL)
 
