@@ -266,10 +266,11 @@ Partial Public Class uiMstRecruitment
             ' MessageBox.Show's result is stored as text and compared with vbYes. This matches
             ' because DialogResult.Yes and vbYes are both 6.
             If myResut = vbYes Then
-                uiMstRecruitment_DeleteRow(DgvMstRecruitment.CurrentRow.Index)
-                ' DeleteRow shows its own errors and does not rethrow, so this also runs after a
-                ' failed web service delete.
-                uiMstRecruitment_RowDetilDelete()
+                ' DeleteRow shows its own errors and does not rethrow. It returns True once the
+                ' web service delete succeeds, and only then are the detail rows cleared.
+                If uiMstRecruitment_DeleteRow(DgvMstRecruitment.CurrentRow.Index) Then
+                    uiMstRecruitment_RowDetilDelete()
+                End If
             End If
         End If
 
@@ -293,6 +294,7 @@ Partial Public Class uiMstRecruitment
             ' Local rows change only after this call returns. If it throws, the grid,
             ' tbl_MstRecruitment and the open record stay as they were.
             wsDataset.uiMstRecruitment_DeleteRow(myRecruitment_id)
+            uiMstRecruitment_DeleteRow = True
 
             If DgvMstRecruitment.Rows.Count > 1 Then
                 ' For the first row, the neighbour is opened before the removal so that index 1
