@@ -123,6 +123,7 @@ Partial Public Class uiMstRecruitment
                         RaiseEvent FormBeforeSave(masterID)
 
                         '----- User mengklik Yes, simpan data
+                        Conn.Open()
                         Trans = Conn.BeginTransaction()
 
                         Try
@@ -273,6 +274,7 @@ Partial Public Class uiMstRecruitment
 
                         Finally
 
+                            Conn.Close()
 
                         End Try
 
@@ -673,21 +675,24 @@ Partial Public Class uiMstRecruitment
     End Sub
 
     ''' <summary>
-    ''' Runs after every save attempt, failed ones included, and uploads whenever a path is present,
-    ''' keyed by the record id. Upload errors are swallowed, so a failed upload gives no message.
+    ''' Runs after every save attempt and uploads only after a successful save when a path is present,
+    ''' keyed by the record id. A failed upload is reported in a message box.
     ''' </summary>
     Private Sub uiMstRecruitment_FormAfterSave(ByRef id As Object, ByVal result As uiBase.FormSaveResult) Handles Me.FormAfterSave
         Me.Cursor = Cursors.WaitCursor
         Try
-            If obj_Recruitment_photo.Text <> "" Then
+            If result = uiBase.FormSaveResult.SaveSuccess AndAlso obj_Recruitment_photo.Text <> "" Then
 
                 My.Computer.Network.UploadFile( _
                 obj_Recruitment_photo.Text, _
                  "http://localhost/Image/imagesupload.php?id=" & id)
 
+                obj_Recruitment_photo.Text = ""
 
             End If
         Catch ex As Exception
+
+            MessageBox.Show("Photo Cannot Be Uploaded" & vbCrLf & ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
         Me.Cursor = Cursors.Arrow
@@ -721,12 +726,16 @@ Partial Public Class uiMstRecruitment
         ' The output is a fixed 96 x 100 with no aspect-ratio check. For example, a 960 x 1200
         ' source is scaled by 0.1 across and by 1/12 down.
         Dim bm_out As New Bitmap(96, 100)
-        Dim grphx As Graphics = Graphics.FromImage(bm_out)
-        grphx.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-        grphx.DrawImage(bm, 0, 0, 96, 100)
-        ' Dispose of the Bitmap objects.
-        bm.Dispose()
-        bm_out.Dispose()
+        Try
+            Using grphx As Graphics = Graphics.FromImage(bm_out)
+                grphx.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+                grphx.DrawImage(bm, 0, 0, 96, 100)
+            End Using
+        Finally
+            ' Dispose of the Bitmap objects.
+            bm.Dispose()
+            bm_out.Dispose()
+        End Try
     End Sub
 
     Private Sub btn_placeofbirth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_placeofbirth.Click
