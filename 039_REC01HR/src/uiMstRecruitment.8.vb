@@ -346,6 +346,7 @@ Partial Public Class uiMstRecruitment
         ' The button is disabled while the page loads so a second click cannot start another
         ' retrieve.
         Me.bnMoveNextItem.Enabled = False
+        Dim oldPage As String = bnpage.Text
         Try
             ' Moves forward only while below the total; on page 5 of 5 a click does nothing.
             If CInt(bnpage.Text) < CInt(bntotalPages.Text) Then
@@ -353,6 +354,8 @@ Partial Public Class uiMstRecruitment
                 uiMstRecruitment_Retrieve()
             End If
         Catch ex As Exception
+            bnpage.Text = oldPage
+            MessageBox.Show(Me, ex.Message)
         Finally
             Me.bnMoveNextItem.Enabled = True
         End Try
@@ -360,6 +363,7 @@ Partial Public Class uiMstRecruitment
 
     Private Sub bnMovePreviousItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMovePreviousItem.Click
         Me.bnMovePreviousItem.Enabled = False
+        Dim oldPage As String = bnpage.Text
         Try
             ' Never goes below page 1.
             If CInt(bnpage.Text) > 1 Then
@@ -367,6 +371,8 @@ Partial Public Class uiMstRecruitment
                 uiMstRecruitment_Retrieve()
             End If
         Catch ex As Exception
+            bnpage.Text = oldPage
+            MessageBox.Show(Me, ex.Message)
         Finally
             Me.bnMovePreviousItem.Enabled = True
         End Try
@@ -374,11 +380,14 @@ Partial Public Class uiMstRecruitment
 
     Private Sub bnMoveLastItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMoveLastItem.Click
         Me.bnMoveLastItem.Enabled = False
+        Dim oldPage As String = bnpage.Text
         Try
             ' Jumps straight to the total page count and reloads even when already on that page.
             bnpage.Text = CInt(bntotalPages.Text)
             uiMstRecruitment_Retrieve()
         Catch ex As Exception
+            bnpage.Text = oldPage
+            MessageBox.Show(Me, ex.Message)
         Finally
             Me.bnMoveLastItem.Enabled = True
         End Try
@@ -386,11 +395,14 @@ Partial Public Class uiMstRecruitment
 
     Private Sub bnMoveFirstItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnMoveFirstItem.Click
         Me.bnMoveFirstItem.Enabled = False
+        Dim oldPage As String = bnpage.Text
         Try
             ' Always reloads page 1, even when it is already shown.
             bnpage.Text = 1
             uiMstRecruitment_Retrieve()
         Catch ex As Exception
+            bnpage.Text = oldPage
+            MessageBox.Show(Me, ex.Message)
         Finally
             Me.bnMoveFirstItem.Enabled = True
         End Try
