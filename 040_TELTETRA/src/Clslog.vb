@@ -7,6 +7,7 @@ Imports C1.C1Zip
 ''' </summary>
 Public Class Clslog
     Private sLogPath, sLogFileName As String
+    Private Shared ReadOnly writeLock As New Object
     Public Sub New(ByVal LogPath As String)
         If System.IO.Directory.Exists(LogPath) = False Then
             System.IO.Directory.CreateDirectory(LogPath)
@@ -25,13 +26,14 @@ Public Class Clslog
         Dim time As Date
         time = New Date(dt.Ticks)
 
-        SyncLock log
+        SyncLock writeLock
             ' Moving to the end makes each write an append, because OpenOrCreate positions the
             ' stream at the start.
             log.BaseStream.Seek(0, SeekOrigin.End)
             ' Hours, minutes and seconds are padded to two digits. Milliseconds are not padded, so
             ' 7 ms prints as ".7".
             log.WriteLine(time.Date & " " & time.Hour.ToString.PadLeft(2, "0"c) & ":" & time.Minute.ToString.PadLeft(2, "0"c) & ":" & time.Second.ToString.PadLeft(2, "0"c) & "." & time.Millisecond & vbTab & "  " & ":" & "  " & sMessage)
+            log.Flush()
         End SyncLock
 
         ' Closing the writer also closes fs.
@@ -48,10 +50,11 @@ Public Class Clslog
         Try
             writer = New C1ZStreamWriter(fs)
             ds.WriteXml(writer, XmlWriteMode.WriteSchema)
+            writer.Close()
         Catch ex As Exception
             Throw
         Finally
-            fs.Flush()
+            If fs.CanWrite Then fs.Flush()
             fs.Close()
             fs.Dispose()
         End Try
@@ -90,6 +93,8 @@ Public Class Clslog
         Dim b(1024) As Byte
         Dim sData As String = ""
         Dim temp As New UTF8Encoding(True)
+        Dim dec As Decoder = temp.GetDecoder()
+        Dim c(temp.GetMaxCharCount(b.Length)) As Char
         Dim sLogFileName As String
         sLogFileName = path
         Try
@@ -97,7 +102,8 @@ Public Class Clslog
             Do While (nRead > 0)
                 ' Each chunk gets a leading space, so the result starts with a space and a space
                 ' is inserted every 1025 bytes.
-                sData = sData + " " + temp.GetString(b, 0, nRead)
+                Dim nChars As Integer = dec.GetChars(b, 0, nRead, c, 0)
+                sData = sData + " " + New String(c, 0, nChars)
                 nRead = fs.Read(b, 0, b.Length)
             Loop
             sMessage = sData
