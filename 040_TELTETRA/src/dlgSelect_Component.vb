@@ -138,18 +138,19 @@ Public Class dlgSelect_Component
     Private Function dlgComponent_Accept() As Boolean
         Dim coldata As Collection = New Collection
         Dim a As Integer
-        Dim b As Integer
+        Dim b As Integer = -1
         Dim salaryId As String = ""
         Dim salaryname As String = ""
 
-        ' Keeps the last checked row. If no row is checked, b stays 0 and the first row is
-        ' returned.
+        ' Keeps the last checked row. If no row is checked, b stays -1 and the dialog stays
+        ' open.
         For a = 0 To DgvComponent.RowCount - 1
             If DgvComponent.Rows(a).Cells("check").Value = True Then
                 b = a
             End If
         Next
-        ' With an empty grid, Rows(0) throws here, and OK_Button_Click shows the message.
+        ' An empty grid has no checked row, so it is handled here as well.
+        If b < 0 Then Exit Function
         salaryId = DgvComponent.Rows(b).Cells("salary_id").Value
         coldata.Add(salaryId, "salary_id")
 
