@@ -168,7 +168,7 @@ Public Class uiRptAbsen
             objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {rp2})
             objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {rp3})
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             ' The loading form is hidden whether the build succeeded or failed.
             fLoadingIndicator.Hide()
