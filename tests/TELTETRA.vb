@@ -58,6 +58,15 @@ Public Class TELTETRA
     End Sub
 
     <Fact>
+    Public Sub InsentifFiltersTheChosenLevelsWhenOfficeIsLeftOut()
+        Dim screen As Form = OpenMarch("uiRptInsentif")
+        Choose(screen, "cboCompany", "C01")
+        Choose(screen, "cboDivision", "DIV2")
+        Assert.Equal("Siti Rahayu", CStr(Load(screen).Cast(Of Object).Single.employee_name))
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub InsentifListsNarrowDownTheChosenOrganisation()
         Dim screen As Form = OpenMarch("uiRptInsentif")
         Choose(screen, "cboCompany", "C01")

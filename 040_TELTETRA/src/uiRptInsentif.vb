@@ -47,8 +47,7 @@ Public Class uiRptInsentif
         Dim strSortExpresion As String = ""
         Count = 1
         ' Each branch filters on one more level only when every level above it is chosen; "0"
-        ' means not chosen. criteria is a field, so a combination that matches no branch keeps the
-        ' value from the last run.
+        ' means not chosen. Any other combination filters on each level that is chosen.
         If cboCompany.SelectedValue <> "0" And cboOffice.SelectedValue <> "0" And cboDivision.SelectedValue <> "0" And obj_department.SelectedValue <> "0" And cboUnit.SelectedValue <> "0" Then
             criteria = "company_id='" & cboCompany.SelectedValue & "' and office_id ='" & cboOffice.SelectedValue & "' and division_id ='" & cboDivision.SelectedValue & " ' and department_id ='" & obj_department.SelectedValue & "' and unit_id ='" & cboUnit.SelectedValue & "'"
       
@@ -70,6 +69,14 @@ Public Class uiRptInsentif
             ' The empty string is what gets sent when no company, office, division or department
             ' is chosen.
             criteria = ""
+        Else
+            criteria = ""
+            If cboCompany.SelectedValue <> "0" Then criteria &= " and company_id='" & cboCompany.SelectedValue & "'"
+            If cboOffice.SelectedValue <> "0" Then criteria &= " and office_id ='" & cboOffice.SelectedValue & "'"
+            If cboDivision.SelectedValue <> "0" Then criteria &= " and division_id ='" & cboDivision.SelectedValue & "'"
+            If obj_department.SelectedValue <> "0" Then criteria &= " and department_id ='" & obj_department.SelectedValue & "'"
+            If cboUnit.SelectedValue <> "0" Then criteria &= " and unit_id ='" & cboUnit.SelectedValue & "'"
+            criteria = criteria.Substring(5)
         End If
         
 
@@ -127,7 +134,7 @@ Public Class uiRptInsentif
 
 
             Catch ex As Exception
-                ' Only the message is kept. The outer Catch takes it, so the caller gets whatever
+                ' Only the message is kept. The outer Catch shows it, so the caller gets whatever
                 ' rows were built before the error.
                 Throw New Exception(ex.Message)
             End Try
@@ -168,7 +175,7 @@ Public Class uiRptInsentif
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {oReportParameter})
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
 
             ' Runs on success and on error, so the loading form is always hidden.
