@@ -600,6 +600,7 @@ Public Class dlgSelect_ItemInventory
     End Sub
 
     Private Sub chkItemType_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkItemType.CheckedChanged
+        If chkItemType.Checked Then
         chkID.Checked = False
         chkFilter.Checked = False
         cmbFilter.Enabled = False
@@ -610,6 +611,7 @@ Public Class dlgSelect_ItemInventory
         txtAdvFilter.Text = ""
         txtAdvFilter.Enabled = False
         txtAdvFilter.BackColor = Color.Gainsboro
+        End If
         chkChecked(chkItemType, cmbItemType)
     End Sub
 
