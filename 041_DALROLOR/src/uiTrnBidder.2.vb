@@ -270,7 +270,7 @@ Partial Public Class uiTrnBidder
 
         Me.Cursor = Cursors.Arrow
 
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowAdd_Click()
     End Function
 
     Public Overrides Function btnRowDel_Click() As Boolean
@@ -280,7 +280,7 @@ Partial Public Class uiTrnBidder
 
         Me.Cursor = Cursors.Arrow
 
-        Return MyBase.btnFirst_Click()
+        Return MyBase.btnRowDel_Click()
     End Function
 
     Public Overrides Function btnFirst_Click() As Boolean
