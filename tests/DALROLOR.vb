@@ -274,6 +274,17 @@ Public Class DALROLOR
         screen.Close()
     End Sub
 
+    <Fact>
+    Public Sub LoadWithTheRowLimitClearedStillListsTheProposals()
+        Dim screen As Form = Open("uiTrnBidder")
+        CType(Member(screen, "bnrow"), ToolStripTextBox).Text = ""
+        Answer()
+        Click(screen, "tbtnLoad")
+        Assert.StartsWith("Batasan hanya bisa diisi bilangan bulat", Messages.Single)
+        Assert.NotEqual(0, Grid(screen).Rows.Count)
+        screen.Close()
+    End Sub
+
     ''' <summary>First/Prev/Next/Last on an opened proposal open the list row they move to.</summary>
     <Theory>
     <InlineData("tbtnFirst")>

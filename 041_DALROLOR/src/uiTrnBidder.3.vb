@@ -15,6 +15,7 @@ Partial Public Class uiTrnBidder
                 Call uiTrnBidder_Retrieve()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             bnMovePreviousItem.Enabled = True
         End Try
@@ -391,16 +392,16 @@ Partial Public Class uiTrnBidder
         End If
         vl_criteria = vl_where
 
-        If (CInt(bnrow.Text) > 0) Then
-            Try
+        Try
+            If (CInt(bnrow.Text) > 0) Then
                 xLimit = CInt(bnrow.Text)
-            Catch exc As Exception
-                MessageBox.Show("Batasan hanya bisa diisi bilangan bulat. Misalnya 1 s/d 1000" & vbCrLf & exc.Message, _
-                mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End Try
-        Else
-            xLimit = 0
-        End If
+            Else
+                xLimit = 0
+            End If
+        Catch exc As Exception
+            MessageBox.Show("Batasan hanya bisa diisi bilangan bulat. Misalnya 1 s/d 1000" & vbCrLf & exc.Message, _
+            mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
 
         'clear grid
         tbl_TrnBidder.Clear()
