@@ -57,8 +57,8 @@ Partial Public Class uiTrnBidder
 
         cbo = New ComboBox
 
-        ' Every step of Load runs inside this Try with an empty Catch, so a failure at any step
-        ' silently skips all later steps, including the toolbar and channel setup.
+        ' Every step of Load runs inside this Try, so a failure at any step skips all later steps,
+        ' including the toolbar and channel setup, and the Catch reports the error.
         Try
             ' Parameters are read only when hosted in a browser; otherwise the channel flags keep
             ' their default False and the ids stay Nothing.
@@ -133,6 +133,7 @@ Partial Public Class uiTrnBidder
             Me.cboSearchChannel.SelectedValue = _CHANNEL
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -429,8 +430,8 @@ Partial Public Class uiTrnBidder
         Dim txt As TextBox = Me.obj_Rekanan_id
         Dim strValue As String = ""
         Dim objRekananeval As New DataTable
-        ' The reset raises lblRating_TextChanged. A failed lookup or no rows leaves 0, which shows
-        ' "Negative".
+        ' The reset raises lblRating_TextChanged. No rows leaves 0, which shows "Negative"; a
+        ' failed lookup is reported and clears lblValue.
         Me.lblRating.Text = 0
 
         If Not txt.Text Is Nothing Then
@@ -443,6 +444,8 @@ Partial Public Class uiTrnBidder
                 Call DataFill(objRekananeval, "adm03_MstRekananevaluation_SelectForBidder", strValue, "", "")
 
             Catch ex As Exception
+                Me.lblValue.Text = ""
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
             If objRekananeval.Rows.Count > 0 Then
