@@ -111,6 +111,20 @@ Public Class LEAVE01HR
         screen.Close()
     End Sub
 
+    <Fact>
+    Public Sub ExpiryDateBeingEditedIsSavedOnMovingOn()
+        Dim screen As Form = OpenList("uiMstleave")
+        OpenRecord(screen, "DgvMstEmployeeleave", "leave_id", 2, "DgvMstWorkschemamonth_CellDoubleClick")
+        Dim dgv As DataGridView = Grid(screen, "DgvMstEmployeeleaveyear")
+        dgv.CurrentCell = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("employee_id").Value).Trim = "E0002").Cells("expired_date")
+        dgv.BeginEdit(False)
+        CType(dgv.EditingControl, DateTimePicker).Value = #2024-11-30#
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnNext")
+        Assert.Equal(#2024-11-30#, CDate(Query("SELECT expired_date FROM master_employeeleaveyear WHERE leave_id = 2 AND employee_id = 'E0002'").Rows(0)(0)))
+        screen.Close()
+    End Sub
+
     ' ---- uiTrnleave
     <Fact>
     Public Sub RequestsAreSearchedByNik()

@@ -827,7 +827,7 @@ Partial Public Class uiMstleave
     ''' </summary>
     Private Function uiMstleave_RefreshPosition() As Boolean
         Dim tabidx As Integer = ftabMain.SelectedIndex
-        If tabidx = 1 Then uiMstleave_OpenRow(DgvMstEmployeeleave.CurrentRow.Index)
+        If tabidx = 1 AndAlso Not DgvMstEmployeeleave.CurrentRow Is Nothing Then uiMstleave_OpenRow(DgvMstEmployeeleave.CurrentRow.Index)
 
     End Function
     ''' <summary>
@@ -872,7 +872,7 @@ Partial Public Class uiMstleave
             Me.BindingContext(tbl_MstEmployeeleave_Temp).EndCurrentEdit()
             objTblEmployee_Changes = tbl_MstEmployeeleave_Temp.GetChanges
 
-            Me.DgvMstEmployeeleave.EndEdit()
+            Me.DgvMstEmployeeleaveyear.EndEdit()
             Me.BindingContext(tbl_MstEmployeeleaveyear).EndCurrentEdit()
             objTblEmployee_Retrieve = tbl_MstEmployeeleaveyear.GetChanges
 
