@@ -284,6 +284,9 @@ Public Class dlgSelect_Employee
         Dim ptkp_id As String = ""
         Dim employeetypedetail_id As String = ""
         Dim i As Integer
+        If DgvEmployee.RowCount = 0 Then
+            Exit Sub
+        End If
         For i = 0 To DgvEmployee.RowCount - 1
             If DgvEmployee.Rows(i).Cells("check").Value = True Then
                 id_column = i
