@@ -630,9 +630,10 @@ Partial Public Class uiTrnleaveBersama : Inherits uiBase
         Dim row As DataGridViewRow = CType(dgRow.Rows(e.RowIndex), DataGridViewRow)
 
         Try
-            ' Approved rows are green and all others white. A DBNull value cannot be cast to
-            ' Boolean; the cast throws, and the error is shown in a message box.
-            If CType(row.Cells("leave_isapproval").Value, Boolean) Then
+            ' Approved rows are green and all others white, a DBNull value too.
+            If IsDBNull(row.Cells("leave_isapproval").Value) Then
+                row.DefaultCellStyle.BackColor = Color.White
+            ElseIf CType(row.Cells("leave_isapproval").Value, Boolean) Then
                 row.DefaultCellStyle.BackColor = Color.PaleGreen
             Else
                 If CType(row.Cells("leave_isapproval").Value, Boolean) = True Then
