@@ -616,6 +616,7 @@ Public Class dlgSelect_ItemInventory
     End Sub
 
     Private Sub chkItemGroup_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkItemGroup.CheckedChanged
+        If chkItemGroup.Checked Then
         chkID.Checked = False
         chkFilter.Checked = False
         cmbFilter.Enabled = False
@@ -626,10 +627,12 @@ Public Class dlgSelect_ItemInventory
         txtAdvFilter.Text = ""
         txtAdvFilter.Enabled = False
         txtAdvFilter.BackColor = Color.Gainsboro
+        End If
         chkChecked(chkItemGroup, cmbItemGroup)
     End Sub
 
     Private Sub chkItemSubGroup_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkItemSubGroup.CheckedChanged
+        If chkItemSubGroup.Checked Then
         chkID.Checked = False
         chkFilter.Checked = False
         cmbFilter.Enabled = False
@@ -641,6 +644,7 @@ Public Class dlgSelect_ItemInventory
         txtAdvFilter.Text = ""
         txtAdvFilter.Enabled = False
         txtAdvFilter.BackColor = Color.Gainsboro
+        End If
         chkChecked(chkItemSubGroup, cmbItemSubGroup)
 
     End Sub
