@@ -39,7 +39,7 @@ Public Class dlgPage
                 dlg_Load()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         Finally
             bnMovePreviousItem.Enabled = True
 
@@ -67,7 +67,7 @@ Public Class dlgPage
                 dlg_Load()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         Finally
             bnMoveNextItem.Enabled = True
 

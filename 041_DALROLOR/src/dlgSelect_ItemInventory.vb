@@ -747,6 +747,7 @@ Public Class dlgSelect_ItemInventory
             bnpage.Text = CInt(bnpage.Text) + 1
             btnLoadFilter_Click(sender, e)
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             bnMoveNextItem.Enabled = True
         End Try
@@ -771,6 +772,7 @@ Public Class dlgSelect_ItemInventory
             bnpage.Text = CInt(bnpage.Text) - 1
             btnLoadFilter_Click(sender, e)
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             bnMovePreviousItem.Enabled = True
         End Try

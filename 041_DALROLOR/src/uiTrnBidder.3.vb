@@ -47,6 +47,7 @@ Partial Public Class uiTrnBidder
                 Call uiTrnBidder_Retrieve()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mUiName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             bnMoveNextItem.Enabled = True
         End Try
