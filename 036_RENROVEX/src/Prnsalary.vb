@@ -167,8 +167,7 @@ Public Class Prnsalary : Inherits clsPrintForm
         lcReport.LoadReportDefinition(a.GetManifestResourceStream(AssemblyName))
         lcReport.EnableExternalImages = True
         lcReport.EnableHyperlinks = True
-        Dim RptParameter As New ReportParameter
-        lcReport.SetParameters(RptParameter)
+        lcReport.SetParameters(New ReportParameter() {})
         ' Clearing first leaves exactly one data source bound under that name.
         lcReport.DataSources.Clear()
         lcReport.DataSources.Add(reportdatasource)
