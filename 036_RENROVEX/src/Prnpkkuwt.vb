@@ -214,15 +214,15 @@ Public Class Prnpkkuwt
                     .pkwt_id = tbl_Trnpkwtdetail.Rows(i).Item("pkwt_id")
                     .employee_name = IsDbNull(tbl_Trnpkwtdetail.Rows(i).Item("employee_name"), "")
                     .welviren_id = IsDbNull(tbl_Trnpkwtdetail.Rows(i).Item("welviren_id"), "")
-                    .start_date = IsDbNull(tbl_Trnpkwtdetail.Rows(i).Item("start_date"), "")
-                    .end_date = IsDbNull(tbl_Trnpkwtdetail.Rows(i).Item("end_date"), "")
+                    .start_date = IsDbNull(tbl_Trnpkwtdetail.Rows(i).Item("start_date"), Nothing)
+                    .end_date = IsDbNull(tbl_Trnpkwtdetail.Rows(i).Item("end_date"), Nothing)
                     ' Day, month name and year separated by two spaces, e.g. day 5, month 3, year
                     ' 2024 gives "5  " & month2bulan(3) & "  2024".
-                    .tglkkuwt1 = .start_date.Day & "  " & month2bulan(.start_date.Month) & "  " & .start_date.Year
-                    .end_date = IsDbNull(tbl_Trnpkwtdetail.Rows(i).Item("end_date"), "")
-                    .tglkkuwt2 = .end_date.Day & "  " & month2bulan(.end_date.Month) & "  " & .end_date.Year
-                    .pkwt_date = IsDbNull(tbl_Trnpkwtdetail.Rows(i).Item("pkwt_date"), "")
-                    .tglpkwt = .pkwt_date.Day & "  " & month2bulan(.pkwt_date.Month) & "  " & .pkwt_date.Year
+                    .tglkkuwt1 = If(.start_date = Date.MinValue, "", .start_date.Day & "  " & month2bulan(.start_date.Month) & "  " & .start_date.Year)
+                    .end_date = IsDbNull(tbl_Trnpkwtdetail.Rows(i).Item("end_date"), Nothing)
+                    .tglkkuwt2 = If(.end_date = Date.MinValue, "", .end_date.Day & "  " & month2bulan(.end_date.Month) & "  " & .end_date.Year)
+                    .pkwt_date = IsDbNull(tbl_Trnpkwtdetail.Rows(i).Item("pkwt_date"), Nothing)
+                    .tglpkwt = If(.pkwt_date = Date.MinValue, "", .pkwt_date.Day & "  " & month2bulan(.pkwt_date.Month) & "  " & .pkwt_date.Year)
                 End With
 
                 prv_dom = IsDbNull(tbl_Trnpkwtdetail.Rows(i).Item("employee_id"), "")
