@@ -250,11 +250,11 @@ Public Class PrnPasal
                     .employee_pasalid = IsDbNull(Me.tbl_Trnwarning.Rows(i).Item("employee_pasalid"), "")
                     .employee_personalid = IsDbNull(Me.tbl_Trnwarning.Rows(i).Item("employee_personalid"), "")
                     .employee_name = IsDbNull(Me.tbl_Trnwarning.Rows(i).Item("employee_name"), "")
-                    .employee_pasaldate = IsDbNull(Me.tbl_Trnwarning.Rows(i).Item("employee_pasaldate"), "")
+                    .employee_pasaldate = IsDbNull(Me.tbl_Trnwarning.Rows(i).Item("employee_pasaldate"), Nothing)
                     ' Text date is the day, the month name from month2bulan and the year, joined
                     ' by two spaces each.
-                    .start_date = CStr(.employee_pasaldate.Day) & "  " & month2bulan(.employee_pasaldate.Month) & "  " & .employee_pasaldate.Year
-                    .employee_enddate = IsDbNull(Me.tbl_Trnwarning.Rows(i).Item("employee_enddate"), "")
+                    .start_date = If(.employee_pasaldate = Date.MinValue, "", CStr(.employee_pasaldate.Day) & "  " & month2bulan(.employee_pasaldate.Month) & "  " & .employee_pasaldate.Year)
+                    .employee_enddate = IsDbNull(Me.tbl_Trnwarning.Rows(i).Item("employee_enddate"), Nothing)
                     .pasal_huruf = IsDbNull(Me.tbl_Trnwarning.Rows(i).Item("pasal_huruf"), "")
                     .position_name = IsDbNull(Me.tbl_Trnwarning.Rows(i).Item("position_name"), "")
                     .pasal_name = IsDbNull(Me.tbl_Trnwarning.Rows(i).Item("pasal_name"), "")
