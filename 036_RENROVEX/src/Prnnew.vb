@@ -102,6 +102,7 @@ Public Class Prnnew
         PrintCollection = ProcessSelectedData(DataRows)
         ' eksekusi query ke database berdasarkan parameter
         arrDatasource = ProcessFromQuery(PrintCollection)
+        If arrDatasource Is Nothing Then Exit Sub
 
         reportpath = "ZALTEBEX.rptpkwt.rdlc"
         ' This name must match the dataset name declared inside the loaded .rdlc layout, or the
@@ -136,6 +137,7 @@ Public Class Prnnew
         PrintCollection = ProcessSelectedData(DataRows)
         ' eksekusi query ke database berdasarkan parameter
         arrDatasource = ProcessFromQuery(PrintCollection)
+        If arrDatasource Is Nothing Then Exit Sub
         reportpath = "ZALTEBEX.rptpkwtnew.rdlc"
         ' The preview binds under the same data source name as Print, so both layouts must declare
         ' this dataset name.
@@ -180,7 +182,7 @@ Public Class Prnnew
 
     ''' <summary>
     ''' Builds one clsRptpkwtnewsp per detail row for the report. Any failure shows a message box
-    ''' instead of throwing, and the list built so far is returned, possibly empty.
+    ''' instead of throwing and returns Nothing, so no partial list is printed.
     ''' </summary>
     Public Function ProcessFromQuery(ByVal ids As Collection) As ArrayList
         Dim datasets As New ArrayList
@@ -241,6 +243,7 @@ Public Class Prnnew
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Print pkwt ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return Nothing
 
         End Try
         Return datasets

@@ -99,6 +99,7 @@ Public Class Prnpkkuwt
         asm = Me.GetType.Assembly
         ids = ProcessSelectedData(DataRows)
         ChangeBuff = ProcessFromQuery(ids)
+        If ChangeBuff Is Nothing Then Exit Sub
 
         rptname = "ZALTEBEX.rptpkwt.rdlc"
         ' This name must match the dataset name in the report definition, or the report cannot
@@ -134,6 +135,7 @@ Public Class Prnpkkuwt
         asm = Me.GetType.Assembly
         ids = ProcessSelectedData(DataRows)
         ChangeBuff = ProcessFromQuery(ids)
+        If ChangeBuff Is Nothing Then Exit Sub
 
         rptname = "PKWTCONTRACT.rptpkwtnew.rdlc"
         reportds.Name = "PKWTCONTRACT_Datasource_clspkkuwt"
@@ -180,8 +182,8 @@ Public Class Prnpkkuwt
         Return col
     End Function
     ''' <summary>
-    ''' Any exception stops the loop, shows the message and returns the letters built so far, so the
-    ''' report may hold fewer letters than were picked.
+    ''' Any exception stops the loop, shows the message and returns Nothing, so no partial list
+    ''' is printed.
     ''' </summary>
     Function ProcessFromQuery(ByVal ids As Collection) As ArrayList
         Dim pkwt_datasource As ArrayList = New ArrayList
@@ -233,6 +235,7 @@ Public Class Prnpkkuwt
             test = 1
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Print pkwt ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return Nothing
         End Try
         Return pkwt_datasource
     End Function

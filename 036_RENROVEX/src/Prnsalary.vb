@@ -156,6 +156,7 @@ Public Class Prnsalary : Inherits clsPrintForm
 
         X = ProcessSelectedData(DataRows)
         Ds = ProcessFromQuery(X)
+        If Ds Is Nothing Then Exit Sub
 
         ' The resource name has to match the embedded .rdlc exactly, or
         ' GetManifestResourceStream returns Nothing and the report cannot load.
@@ -193,6 +194,7 @@ Public Class Prnsalary : Inherits clsPrintForm
 
         X = ProcessSelectedData(DataRows)
         Ds = ProcessFromQuery(X)
+        If Ds Is Nothing Then Exit Sub
 
         ' The resource and data source names are separate strings from the ones in the Print
         ' handler. Each has to match its own embedded report.
@@ -234,8 +236,7 @@ Public Class Prnsalary : Inherits clsPrintForm
     End Function
     ''' <summary>
     ''' Loads each selected record and turns every row into a report object. Any exception is
-    ''' shown in a message box, and the list is returned with the objects built up to that
-    ''' point, so the report can come out partial.
+    ''' shown in a message box and Nothing is returned, so no partial list is printed.
     ''' </summary>
     Public Function ProcessFromQuery(ByVal ids As Collection) As ArrayList
         Dim i As Integer
@@ -286,6 +287,7 @@ Public Class Prnsalary : Inherits clsPrintForm
             Next i
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Print welviren ", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Return Nothing
         End Try
     End Function
 End Class
