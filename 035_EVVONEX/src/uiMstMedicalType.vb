@@ -297,7 +297,7 @@ Public Class uiMstMedicalType
             Me.tbl_MstMedicaltype_Temp_Size = clsUtil.GetDataTableSize(Me.tbl_MstMedicaltype_Temp)
 
         Catch ex As Exception
-            MessageBox.Show(ex.Source)
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 

@@ -286,8 +286,7 @@ Public Class uiMstmedicalplafon
             ' does not trigger the save prompt.
             tbl_MstMedicalplafon_Temp_Size = clsUtil.GetDataTableSize(tbl_MstMedicalplafon_Temp)
         Catch Exp As System.Exception
-            ' Only the exception's Source is shown, not its Message.
-            MessageBox.Show(Exp.Source)
+            MessageBox.Show(Exp.Message)
         End Try
     End Function
 
