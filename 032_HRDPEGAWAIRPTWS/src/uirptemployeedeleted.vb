@@ -109,6 +109,9 @@ Public Class uiRptEmployeeDeleted
             If Me.cboCompany.SelectedValue <> "0" And Me.cboOffice.SelectedValue <> "0" _
                And Me.cboSearchDivision.SelectedValue <> "0" And Me.obj_department.SelectedValue <> "0" Then
                 criteria = Search & " and b.company_id='" & cboCompany.SelectedValue & "' and b.office_id ='" & cboOffice.SelectedValue & "' and b.division_id ='" & cboSearchDivision.SelectedValue & " 'and b.department_id ='" & obj_department.SelectedValue & "'"
+                If Me.obj_cabang_id.SelectedValue <> "0" Then
+                    criteria &= " and b.unit_id ='" & obj_cabang_id.SelectedValue & "'"
+                End If
             ElseIf Me.cboCompany.SelectedValue <> "0" And Me.cboOffice.SelectedValue <> "0" _
                And Me.cboSearchDivision.SelectedValue <> "0" And Me.obj_department.SelectedValue = "0" Then
                 criteria = Search & " and b.company_id='" & cboCompany.SelectedValue & "' and b.office_id ='" & cboOffice.SelectedValue & "' and b.division_id ='" & cboSearchDivision.SelectedValue & "'"
@@ -124,6 +127,9 @@ Public Class uiRptEmployeeDeleted
                        And Me.cboSearchDivision.SelectedValue = "0" And Me.obj_department.SelectedValue = "0" Then
                 criteria = Search
 
+            End If
+            If Search = "" AndAlso criteria IsNot Nothing AndAlso criteria.StartsWith(" and ") Then
+                criteria = criteria.Substring(5)
             End If
 
         End If
@@ -222,10 +228,16 @@ Public Class uiRptEmployeeDeleted
 
             nmReportTitle = New Microsoft.Reporting.WinForms.ReportParameter("ReportTitle", "LAPORAN DATA KARYAWAN")
             objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {nmReportTitle})
-            objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {Reportparam})
-            objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {rp})
+            If Not String.IsNullOrEmpty(Reportparam.Name) Then
+                objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {Reportparam})
+            End If
+            If Not String.IsNullOrEmpty(rp.Name) Then
+                objReportViewer.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() {rp})
+            End If
 
         Catch ex As Exception
+            alReport.Clear()
+            MessageBox.Show(ex.Message)
         Finally
             fLoadingIndicator.Hide()
         End Try

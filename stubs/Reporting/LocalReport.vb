@@ -17,7 +17,7 @@ Imports PdfSharp.Pdf
 Namespace Microsoft.Reporting.WinForms
 
     Public Class ReportParameter
-        Friend ReadOnly Name As String
+        Public ReadOnly Name As String
         Friend ReadOnly Value As String
 
         Public Sub New()
