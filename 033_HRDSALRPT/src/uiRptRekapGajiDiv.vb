@@ -168,6 +168,7 @@ Public Class uiRptRekapGajiDiv
             objReportViewer.LocalReport.SetParameters(New ReportParameter() {RptParam_periode})
 
         Catch ex As Exception
+            MessageBox.Show(" Failed to Load Report " & vbCrLf & " Message : " & ex.Message, "Failed", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             fLoadingIndicator.Hide()
         End Try
