@@ -231,6 +231,7 @@ Public Class uiRptRekapGajiAll
                     status = clsUtil.ConvertToCsv(ds, pathCvs)
                     If Not status Then
                         System.Windows.Forms.MessageBox.Show(" Failed to Export ", "Failed", Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
+                        dlg.Dispose()
                         Return False
                     End If
 
@@ -244,6 +245,7 @@ Public Class uiRptRekapGajiAll
             End If
         End If
 
+        dlg.Dispose()
         Return True
     End Function
 
