@@ -87,7 +87,9 @@ Public Class HRDPEGAWAIRPTWS
         Assert.Equal({"Bambang Prakoso"}, Load(screen, "cboCompany", "C01", "cboOffice", "HO", "cboSearchDivision", "DIV2"))
         Assert.Equal("admin", CStr(Rows(0).deleted_by))
         Assert.Empty(Load(screen, "cboSearchDivision", "DIV1"))
+        Assert.Equal({"Bambang Prakoso"}, Load(screen, "cboOffice", "0", "cboSearchDivision", "0", "chkCategories", True))
         Assert.Equal({"Bambang Prakoso"}, Load(screen, "cboCompany", "0", "cboOffice", "0", "cboSearchDivision", "0", "chkCategories", True, "cboCategories", "NAME", "txtSearch", "Prakoso"))
+        Assert.Empty(Load(screen, "cboCompany", "C01", "cboOffice", "HO", "cboSearchDivision", "DIV2", "obj_department", "DEP2", "obj_cabang_id", "UNT1"))
         screen.Close()
     End Sub
 End Class
