@@ -170,7 +170,9 @@ Public Class uiRptBase
         '
         '  STEP 4 : Load Report Definition into objRefportViewer Object
         '
-        objReportViewer.LocalReport.LoadReportDefinition(strAssembly.GetManifestResourceStream(rptRdlcName))
+        Using rdlcStream As IO.Stream = strAssembly.GetManifestResourceStream(rptRdlcName)
+            objReportViewer.LocalReport.LoadReportDefinition(rdlcStream)
+        End Using
 
         '
         ' STEP 5 : Call Retrieve Report on Filed Code
