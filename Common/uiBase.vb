@@ -142,7 +142,7 @@ Partial Public Class uiBase
     ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Dim grids As New List(Of DataGridView)
-        MonoMends(Me, grids)
+        AdaptToMono(Me, grids)
         MyBase.OnLoad(e)
         For Each grid As DataGridView In grids
             If grid.Columns.Count = 0 Then grid.AutoGenerateColumns = True
@@ -159,7 +159,7 @@ Partial Public Class uiBase
         Next
     End Sub
 
-    Private Sub MonoMends(ByVal parent As Control, ByVal grids As List(Of DataGridView))
+    Private Sub AdaptToMono(ByVal parent As Control, ByVal grids As List(Of DataGridView))
         For Each c As Control In parent.Controls
             Dim nav As BindingNavigator = TryCast(c, BindingNavigator)
             If nav IsNot Nothing AndAlso nav.BindingSource Is Nothing Then
@@ -186,7 +186,7 @@ Partial Public Class uiBase
                 grid.AutoGenerateColumns = False
                 grids.Add(grid)
             End If
-            MonoMends(c, grids)
+            AdaptToMono(c, grids)
         Next
     End Sub
 
@@ -521,7 +521,7 @@ Partial Public Class uiBase
         Dim ws As New wsBase
         ws.Url = ServiceUrl
         If proxy <> "noproxy" Then
-            Dim proxyObject As New WebProxy(proxyip, CInt(proxyport))
+            Dim proxyObject As New WebProxy(proxyip, proxyport)
             proxyObject.BypassProxyOnLocal = True
             ws.Proxy = proxyObject
         End If
