@@ -1,5 +1,5 @@
 ' The completion arguments of wsHRMSdtl's asynchronous calls that Reference.vb lacks (its
-' delegates in Reference.2.vb name them), in the generated shape: Result is the call's return value.
+' delegates in Reference.EventHandlers.vb name them), in the generated shape: Result is the call's return value.
 Option Strict Off
 Option Explicit On
 
