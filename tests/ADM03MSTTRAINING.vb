@@ -48,7 +48,7 @@ Public Class ADM03MSTTRAINING
         Assert.Equal("Manager", Text(screen, "obj_GroupSchema_name"))
         Dim lines As DataGridView = CType(Member(screen, "DgvMstGroupSchemadetail"), DataGridView)
         Assert.Equal(2, lines.Rows.Count)
-        ' Yes on a move saves the edited line (it saved nothing before the mend).
+        ' Yes on a move saves the edited line.
         lines.Rows(1).Cells("groupschemadetil_amount").Value = 3000000D
         Answer(DialogResult.Yes)
         Click(screen, "tbtnPrev")
