@@ -423,7 +423,7 @@ Public Class uiMstGroupSchema
                 If True Then
                     MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
-                'refresh open row detail (a new header has its id from the save now)
+                'refresh open row detail (a new header has its id from the save)
                 GroupSchema_id = tbl_MstGroupSchema_Temp.Rows(0)("GroupSchema_id")
                 If DgvMstGroupSchemadetail.Rows.Count > 0 Or Not tbl_MstGroupSchemadetail_Changes Is Nothing Then
                     uiMstGroupSchema_OpenRowDetil(GroupSchema_id, dbConn)
