@@ -1,6 +1,6 @@
-' The members of uiMstIteminventory that its other pieces call and none holds, written as the
-' group screen (uiMstIteminventorygroup) has them: construction and event joins, the toolbar
-' overrides, layout, bindings, list retrieve, open, new, save and delete, and the two dialogs.
+' uiMstIteminventory's construction and event joins, the toolbar overrides, layout, bindings,
+' list retrieve, open, new, save and delete, and the two dialogs, as the group screen
+' (uiMstIteminventorygroup) has them.
 Imports System.Net
 
 Partial Public Class uiMstIteminventory
