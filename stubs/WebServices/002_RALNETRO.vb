@@ -28,7 +28,6 @@ Partial Public Class ws
         Return dataset
     End Function
 
-    ''' <summary>Stamps the audit columns (prefix_createby ...) of the added and modified rows.</summary>
     <WebMethod()>
     Public Function uiMstAbsen_OpenRowHeader(ByRef dataset As DataSet, ByVal Employee_id As String, ByVal username As String, ByVal usernameweb As String, ByVal user_password As String) As Boolean
         dataset = EmployeeHeader(Employee_id)
