@@ -37,7 +37,7 @@ Partial Public Class ws
         Next
     End Sub
 
-    ''' <summary>Stamps createby/date on Added rows and modifyby/date on Modified rows of a master table.</summary>
+    ''' <summary>Runs sql with values as @p0, @p1 ...; the number of rows it touched.</summary>
     Private Shared Function ExecuteItemSql(ByVal sql As String, ParamArray values() As Object) As Integer
         Using connection As NpgsqlConnection = Connect(), command As New NpgsqlCommand(sql, connection)
             For i As Integer = 0 To values.Length - 1
