@@ -1,8 +1,8 @@
 Imports System.Data.OleDb
 
 ''' <summary>
-''' The unposting screen's handlers and what they call, copied from uiTrnPayrollPosting (same
-''' designer): the year/month/department tree, its paging and search panel; the department's
+''' The unposting screen's handlers and what they call, as uiTrnPayrollPosting has them on the
+''' same designer: the year/month/department tree, its paging and search panel; the department's
 ''' button (column 6) unposts a posted department.
 ''' </summary>
 Partial Public Class uiTrnPayrollUnposting

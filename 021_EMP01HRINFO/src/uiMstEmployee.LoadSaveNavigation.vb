@@ -1,6 +1,5 @@
-' The pieces of uiMstEmployee that its other files call and no file of the part holds: the form
-' events' delegates, Load and the list/tab handlers, and the save, delete, print and navigation
-' methods, written after the same screen's lineage in 027_EMPMUTASI (uiMstEmpUpdate.3/.4/.5.vb).
+' uiMstEmployee's form events' delegates, Load and the list/tab handlers, and the save, delete,
+' print and navigation methods.
 Imports System.Data.OleDb
 Partial Public Class uiMstEmployee
     Inherits uiBase

@@ -1,5 +1,4 @@
-' The proxy method uiMstEmployee.5.vb calls and no piece of the wsHRMS02 proxy holds, written in
-' the generated form of its sibling uiMstEmployee_OpenRow* methods.
+' The proxy method that uiMstEmployee.DetailRows.vb calls, in the generated form of its sibling uiMstEmployee_OpenRow* methods.
 Option Strict Off
 Option Explicit On
 

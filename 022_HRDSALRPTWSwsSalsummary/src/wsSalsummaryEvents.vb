@@ -1,5 +1,5 @@
-' The proxy's completion delegates and EventArgs, which wsSalsummary.vb names and no file holds:
-' written in the generated form (results(0) the call's return value, results(1) the DataSet sent back).
+' The proxy's completion delegates and EventArgs, which wsSalsummary.vb names, in the generated
+' form (results(0) the call's return value, results(1) the DataSet sent back).
 Option Strict Off
 Option Explicit On
 

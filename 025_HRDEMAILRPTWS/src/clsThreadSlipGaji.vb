@@ -1,5 +1,5 @@
-' The two workers of uiRptSlipGajiJt, moved here unchanged from HRDEMAILRPTWS.vb (whose other
-' workers serve screens of other parts and stay out of the build), and clsThreadSlipGajiemail.
+' The workers of uiRptSlipGajiJt: clsThreadSlipGajiJt, clsThreadSlipGajipdf and
+' clsThreadSlipGajiemail.
 Imports System.Threading
 Imports System.Net
 

@@ -1,5 +1,5 @@
-' The proxy's EventArgs classes that the delegates in Reference.3.vb name and no file of this part
-' holds, in the generated form of Reference.vb: Result, and the ByRef DataSet where the call has one.
+' The proxy's EventArgs classes that the delegates in Reference.Delegates.vb name, in the
+' generated form of Reference.vb: Result, and the ByRef DataSet where the call has one.
 Option Strict Off
 Option Explicit On
 

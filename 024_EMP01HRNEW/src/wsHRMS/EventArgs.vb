@@ -1,6 +1,5 @@
-' The proxy's EventArgs classes that no file of the wsHRMS set holds (its delegates in
-' 021_EMP01HRINFO/src/wsHRMS/Reference.4.vb name them): copied from the other parts' proxies
-' (015, 016, 039, 007, 006, 017, 013); the ones found in none written in the same generated form.
+' The wsHRMS proxy's EventArgs classes that its delegates (in
+' 021_EMP01HRINFO/src/wsHRMS/Reference.Delegates*.vb) name, in the generated form.
 Option Strict Off
 Option Explicit On
 

@@ -4,8 +4,8 @@ Imports System.Web.Services.Protocols
 Namespace wsSlipGaji02
 
     ''' <summary>
-    ''' SOAP client of the payslip report service (written like the parts' generated proxies, with
-    ''' the methods that uiRptSlipGajiJt's workers call). The callers set Url.
+    ''' SOAP client of the payslip report service, with the methods that uiRptSlipGajiJt's workers
+    ''' call. The callers set Url.
     ''' </summary>
     <System.Diagnostics.DebuggerStepThroughAttribute(), _
      System.ComponentModel.DesignerCategoryAttribute("code"), _
