@@ -1,4 +1,0 @@
-Partial Class uiMstEmployeepremi
-    Inherits CALBETIA.uiBase
-
-End Class
