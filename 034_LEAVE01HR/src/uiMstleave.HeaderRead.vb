@@ -1,5 +1,5 @@
 ''' <summary>
-''' The header read of uiMstleave's OpenRow, which no piece holds.
+''' The header read of uiMstleave's OpenRow.
 ''' </summary>
 Partial Public Class uiMstleave
     ''' <summary>Reads the leave year's header into tbl_MstEmployeeleave_Temp, which the header controls show

@@ -1,6 +1,6 @@
 ''' <summary>
-''' The members of uiTrnleave that its pieces use and no piece declares (uiTrnleaveBersama holds the
-''' same set), its constructor, the joins of its unwired handlers and the header read of OpenRow.
+''' The fields of uiTrnleave (uiTrnleaveBersama holds the same set), its constructor with the joins
+''' of its unwired handlers, and the header read of OpenRow.
 ''' </summary>
 Partial Public Class uiTrnleave
     Private Const mUiName As String = "Master Transaction Leave"

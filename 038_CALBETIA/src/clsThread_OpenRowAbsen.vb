@@ -1,7 +1,7 @@
 Imports System.Threading
 ''' <summary>
 ''' Fetches the employee header for one ID through uiMstPremi_OpenRowHeader in the background and
-''' hands the DataSet back to the uiMstEmployeepremi screen (written after 002's class of this name).
+''' hands the DataSet back to the uiMstEmployeepremi screen.
 ''' </summary>
 Public Class clsThread_OpenRowAbsen
     Private m_MainWindow As uiMstEmployeepremi

@@ -1,7 +1,7 @@
 Imports CALBETIA.clsUtil
 ''' <summary>
-''' The helpers, event handlers and delegates of the premi screen, written after 002's
-''' uiMstEmployeeabsen (.3-.7) on the uiMstPremi_* web methods of the wsDalvoRio service.
+''' The helpers, event handlers and delegates of the premi screen, on the uiMstPremi_* web methods
+''' of the wsDalvoRio service.
 ''' </summary>
 Partial Public Class uiMstEmployeepremi
     Inherits uiBase
