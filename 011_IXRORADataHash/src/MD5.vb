@@ -21,7 +21,6 @@ Public Class MD5
         Dim Result As String
         Dim RndString As String
         Dim Junk As String = ""
-        Dim PosOfJunk As String
 
         Do While Junk.Length <= 3
             Junk = Junk & NextRandom(0, 9)
@@ -40,8 +39,7 @@ Public Class MD5
             RndString = "0" + RndString
         End If
 
-        PosOfJunk = Result.Insert(3, RndString)
-        Result = PosOfJunk
+        Result = Result.Insert(3, RndString)
 
         Return Result
     End Function
