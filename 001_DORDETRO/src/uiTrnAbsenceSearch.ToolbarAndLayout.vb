@@ -297,10 +297,10 @@ Partial Class uiTrnAbsenceSearch
         ' Anchor is first set to Bottom and the other sides are added to it, so the tab control
         ' stretches with the form on all four sides. Adding works like Or here only because each
         ' flag is added once.
-        CType(ftabMain, FlatTabControl.FlatTabControl).Anchor = AnchorStyles.Bottom
-        CType(ftabMain, FlatTabControl.FlatTabControl).Anchor += AnchorStyles.Top
-        CType(ftabMain, FlatTabControl.FlatTabControl).Anchor += AnchorStyles.Right
-        CType(ftabMain, FlatTabControl.FlatTabControl).Anchor += AnchorStyles.Left
+        ftabMain.Anchor = AnchorStyles.Bottom
+        ftabMain.Anchor += AnchorStyles.Top
+        ftabMain.Anchor += AnchorStyles.Right
+        ftabMain.Anchor += AnchorStyles.Left
 
         ' The search panel is docked to the top and the main panel fills the rest, so the search
         ' fields stay above the grid.
