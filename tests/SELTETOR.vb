@@ -343,7 +343,7 @@ Public Class SELTETOR
 
     ''' <summary>
     ''' A contact typed into the new row (a click, then text and Tab) is saved, on the partner opened with a row above its
-    ''' last one current and on the partner moved to with "<" (issue 50 item 3).
+    ''' last one current and on the partner moved to with "<".
     ''' </summary>
     <Fact>
     Public Sub ContactTypedIntoTheNewRowIsSavedAfterMovingToAnotherPartner()
@@ -365,7 +365,7 @@ Public Class SELTETOR
         screen.Close()
     End Sub
 
-    ''' <summary>A user renamed and saved keeps his group, program, region, branch and unit rows under the new name (issue 56 item 2a).</summary>
+    ''' <summary>A user renamed and saved keeps his group, program, region, branch and unit rows under the new name.</summary>
     <Fact>
     Public Sub RenamedUserKeepsTheRowsThatNameHim()
         Query("INSERT INTO master_user (username, user_fullname) VALUES ('dedi', 'Dedi') RETURNING 1")
@@ -395,7 +395,7 @@ Public Class SELTETOR
 
     ''' <summary>
     ''' In a group's grids, a program's ID and a user's name edited and saved take the program's grants and the user's
-    ''' membership and programs with them (issue 56 item 2b).
+    ''' membership and programs with them.
     ''' </summary>
     <Fact>
     Public Sub ProgramIdAndUserNameEditedInTheGroupGridsKeepTheirRows()
@@ -426,7 +426,7 @@ Public Class SELTETOR
         screen.Close()
     End Sub
 
-    ''' <summary>An opened group's ID edited to one already taken is refused as for a new group: neither group changes (issue 56 item 2c).</summary>
+    ''' <summary>An opened group's ID edited to one already taken is refused as for a new group: neither group changes.</summary>
     <Fact>
     Public Sub GroupIdEditedToATakenOneIsRefused()
         Dim screen As Form = Open("uiMstGroup")
