@@ -383,7 +383,7 @@ Partial Public Class uiMstEmployeeExit
     End Function
 #End Region
 
-#Region "Search and paging (as 014 wrote them for this screen)"
+#Region "Search and paging"
     Private Sub chkID_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkID.CheckedChanged
         chkCheckedWithTextbox(chkID, cmbFilter, txtFilter)
     End Sub
