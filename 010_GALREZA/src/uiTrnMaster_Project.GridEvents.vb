@@ -23,16 +23,16 @@ Partial Public Class uiTrnMaster_Project
 
         DgvMstProject.Rows.InsertNode(srow, level)
 
-        DgvMstProject(srow, 1) = mproject_id
-        DgvMstProject(srow, 3) = drow("projecttemplate_idext")
-        DgvMstProject(srow, 2) = drow("projecttemplate_date")
-        DgvMstProject(srow, 0) = drow("projecttemplate_name")
-        DgvMstProject(srow, 4) = drow("projecttemplate_descr")
-        DgvMstProject(srow, 5) = drow("projecttemplate_createdate")
-        DgvMstProject(srow, 6) = drow("projecttemplate_createby")
-        DgvMstProject(srow, 7) = drow("projecttemplate_modifydate")
-        DgvMstProject(srow, 8) = drow("projecttemplate_modifyby")
-        DgvMstProject(srow, 9) = drow("projecttemplate_isclosed")
+        DgvMstProject(srow, col_ID) = mproject_id
+        DgvMstProject(srow, col_IDExt) = drow("projecttemplate_idext")
+        DgvMstProject(srow, col_project_date) = drow("projecttemplate_date")
+        DgvMstProject(srow, col_Name) = drow("projecttemplate_name")
+        DgvMstProject(srow, col_project_descr) = drow("projecttemplate_descr")
+        DgvMstProject(srow, col_project_createdate) = drow("projecttemplate_createdate")
+        DgvMstProject(srow, col_project_createby) = drow("projecttemplate_createby")
+        DgvMstProject(srow, col_project_modifydate) = drow("projecttemplate_modifydate")
+        DgvMstProject(srow, col_project_modifyby) = drow("projecttemplate_modifyby")
+        DgvMstProject(srow, col_project_isclosed) = drow("projecttemplate_isclosed")
         DgvMstProject(srow, col_project_isgroup) = drow("projecttemplate_isgroup")
         DgvMstProject(srow, col_Start) = Now
         DgvMstProject(srow, col_Duration) = drow("projecttemplate_duration")
@@ -201,13 +201,13 @@ Partial Public Class uiTrnMaster_Project
 
         Try
             Select Case e.Col
-                Case 0
+                Case col_Name
                     o = Open_Prod_Item()
 
                     If Not o Is Nothing Then
                         mcol = o
                         tblItem = CType(mcol("tblItem"), DataTable)
-                        vflexGrid(e.Row, 0) = tblItem.Rows(0).Item("iteminventory_name")
+                        vflexGrid(e.Row, col_Name) = tblItem.Rows(0).Item("iteminventory_name")
                     End If
                     ' The row is marked "update" even when the item dialog is cancelled.
                     If vflexGrid(e.Row, col_flag) <> "new" Then
@@ -232,7 +232,7 @@ Partial Public Class uiTrnMaster_Project
                     Finish_dateCalculate(e.Row)
                 Case col_Progress
                     ' Column 1 holds the row's project ID.
-                    Dim projectid As String = CStr(vflexGrid.Item(e.Row, 1))
+                    Dim projectid As String = CStr(vflexGrid.Item(e.Row, col_ID))
                     Load_ProjectProgress(projectid)
                 Case col_currency_id
                     mresult = dlg_Open(id, mname, "adm03_MstCurrency_Select", "username='" + UserName + "'", _

@@ -88,8 +88,8 @@ Partial Public Class uiTrnMaster_Project
 
     Public Overridable Sub Editable(ByVal col As Integer)
         Select Case col
-            Case 1
-                DgvMstProject.Cols(1).AllowEditing = False
+            Case col_ID
+                DgvMstProject.Cols(col_ID).AllowEditing = False
         End Select
     End Sub
 
@@ -207,19 +207,19 @@ Partial Public Class uiTrnMaster_Project
 
                         currrow = dtupdate.NewRow
 
-                        currrow("project_id") = clsUtil.IsDbNull(DgvMstProject.Item(j, 1), "")
+                        currrow("project_id") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_ID), "")
                         ' A missing external id defaults to 1. Most other numeric fields default
                         ' to 0.
-                        currrow("project_idext") = clsUtil.IsDbNull(DgvMstProject.Item(j, 3), 1)
-                        currrow("project_date") = clsUtil.IsDbNull(DgvMstProject.Item(j, 2), DBNull.Value)
-                        currrow("project_name") = clsUtil.IsDbNull(DgvMstProject.Item(j, 0), "")
-                        currrow("project_descr") = clsUtil.IsDbNull(DgvMstProject.Item(j, 4), "")
+                        currrow("project_idext") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_IDExt), 1)
+                        currrow("project_date") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_project_date), DBNull.Value)
+                        currrow("project_name") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_Name), "")
+                        currrow("project_descr") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_project_descr), "")
                         ' A row with no create date gets the client's current time.
-                        currrow("project_createdate") = clsUtil.IsDbNull(DgvMstProject.Item(j, 5), Now())
-                        currrow("project_createby") = clsUtil.IsDbNull(DgvMstProject.Item(j, 6), "")
-                        currrow("project_modifydate") = clsUtil.IsDbNull(DgvMstProject.Item(j, 7), DBNull.Value)
-                        currrow("project_modifyby") = clsUtil.IsDbNull(DgvMstProject.Item(j, 8), "")
-                        currrow("project_isclosed") = clsUtil.IsDbNull(DgvMstProject.Item(j, 9), 0)
+                        currrow("project_createdate") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_project_createdate), Now())
+                        currrow("project_createby") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_project_createby), "")
+                        currrow("project_modifydate") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_project_modifydate), DBNull.Value)
+                        currrow("project_modifyby") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_project_modifyby), "")
+                        currrow("project_isclosed") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_project_isclosed), 0)
                         currrow("project_isgroup") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_project_isgroup), 0)
                         currrow("project_datestart") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_Start), DBNull.Value)
                         currrow("project_weight") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_project_weight), DBNull.Value)
@@ -242,7 +242,7 @@ Partial Public Class uiTrnMaster_Project
                         currrow("project_unitid") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_Unit), "")
                         currrow("projectprogress_percentage") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_Progress), 0)
                         ' A row with no progress date takes the project date from column 2.
-                        currrow("projectprogress_date") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_ProgressDate), DgvMstProject.Item(j, 2))
+                        currrow("projectprogress_date") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_ProgressDate), DgvMstProject.Item(j, col_project_date))
                         currrow("project_idr_rev1") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_IdrRev1), 0)
                         currrow("project_foreign_rev1") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_ForeignRev1), 0)
                         currrow("project_foreignrate_rev1") = clsUtil.IsDbNull(DgvMstProject.Item(j, col_RateRev1), 0)

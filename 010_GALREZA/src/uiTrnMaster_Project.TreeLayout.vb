@@ -14,7 +14,7 @@ Partial Public Class uiTrnMaster_Project
     ''' </summary>
     Public Overridable Sub format_DgvTree()
         With DgvMstProject
-            .Tree.Column = 0
+            .Tree.Column = col_Name
             ' A count of 1 keeps only the fixed header row and drops every data row, so any loaded
             ' tasks must be added again after this call.
             .Rows.Count = 1
@@ -22,16 +22,16 @@ Partial Public Class uiTrnMaster_Project
             ' columns cover indexes 0 through 42.
             .Cols.Count = 43
             .Rows(0).Height = col_region_id
-            .Cols(1).Caption = "ID"
-            .Cols(3).Caption = "ID Ext"
-            .Cols(2).Caption = "project_date"
-            .Cols(0).Caption = "Name"
-            .Cols(4).Caption = "project_descr"
-            .Cols(5).Caption = "project_createdate"
-            .Cols(6).Caption = "project_createby"
-            .Cols(7).Caption = "project_modifydate"
-            .Cols(8).Caption = "project_modifyby"
-            .Cols(9).Caption = "project_isclosed"
+            .Cols(col_ID).Caption = "ID"
+            .Cols(col_IDExt).Caption = "ID Ext"
+            .Cols(col_project_date).Caption = "project_date"
+            .Cols(col_Name).Caption = "Name"
+            .Cols(col_project_descr).Caption = "project_descr"
+            .Cols(col_project_createdate).Caption = "project_createdate"
+            .Cols(col_project_createby).Caption = "project_createby"
+            .Cols(col_project_modifydate).Caption = "project_modifydate"
+            .Cols(col_project_modifyby).Caption = "project_modifyby"
+            .Cols(col_project_isclosed).Caption = "project_isclosed"
             .Cols(col_project_isgroup).Caption = "project_isgroup"
             .Cols(col_project_weight).Caption = "project_weight"
             .Cols(col_Start).Caption = "Start"
@@ -85,17 +85,17 @@ Partial Public Class uiTrnMaster_Project
             .Cols(col_Progress).Format = "#,##0.00"
             ' "|..." makes the cell editable as text and adds an ellipsis button, which is where a
             ' picker for the name, requirement or progress can be opened.
-            .Cols(0).ComboList = "|..."
+            .Cols(col_Name).ComboList = "|..."
             .Cols(col_RequirementName).ComboList = "|..."
             .Cols(col_Progress).ComboList = "|..."
 
-            .Cols(1).Width = 0
+            .Cols(col_ID).Width = 0
             ' Only Name, Start, Finish, Lead Time, Progress, Progress Date and Requirement Name
             ' get a visible width here. Columns given no width, such as weight, duration, unit and
             ' progress description, keep the grid default and stay visible.
-            .Cols(0).Width = 300
+            .Cols(col_Name).Width = 300
             .Cols(col_Finish).Width = 80
-            .Cols(3).Width = 0
+            .Cols(col_IDExt).Width = 0
             .Cols(col_Start).Width = 80
             .Cols(col_LeadTime).Width = 60
             .Cols(col_Progress).Width = 70
@@ -104,15 +104,15 @@ Partial Public Class uiTrnMaster_Project
             .Cols(col_flag).Width = 0
             .Cols(col_project_type).Width = 0
 
-            .Cols(4).Width = 0
-            .Cols(2).Width = 0
-            .Cols(6).Width = 0
+            .Cols(col_project_descr).Width = 0
+            .Cols(col_project_date).Width = 0
+            .Cols(col_project_createby).Width = 0
 
-            .Cols(5).Width = 0
-            .Cols(7).Width = 0
-            .Cols(8).Width = 0
+            .Cols(col_project_createdate).Width = 0
+            .Cols(col_project_modifydate).Width = 0
+            .Cols(col_project_modifyby).Width = 0
 
-            .Cols(9).Width = 0
+            .Cols(col_project_isclosed).Width = 0
             .Cols(col_project_isgroup).Width = 0
             .Cols(col_project_idr).Width = 0
 
@@ -149,7 +149,7 @@ Partial Public Class uiTrnMaster_Project
             .BackColor = Color.White
             ' Column 1 is hidden at width 0, so this gray background only shows if its width is
             ' later raised.
-            .Cols(1).StyleNew.BackColor = Color.Gainsboro
+            .Cols(col_ID).StyleNew.BackColor = Color.Gainsboro
 
         End With
     End Sub
@@ -160,21 +160,21 @@ Partial Public Class uiTrnMaster_Project
     ''' </summary>
     Public Overridable Sub format_DgvTree1()
         With DgvMstProject
-            .Tree.Column = 0
+            .Tree.Column = col_Name
             .Rows.Count = 1
             ' col_Approved + 1 = 43, the same count format_DgvTree sets as a literal.
             .Cols.Count = col_Approved + 1
             .Rows(0).Height = col_region_id
-            .Cols(1).Caption = "ID"
-            .Cols(3).Caption = "ID Ext"
-            .Cols(2).Caption = "project_date"
-            .Cols(0).Caption = "Name"
-            .Cols(4).Caption = "project_descr"
-            .Cols(5).Caption = "project_createdate"
-            .Cols(6).Caption = "project_createby"
-            .Cols(7).Caption = "project_modifydate"
-            .Cols(8).Caption = "project_modifyby"
-            .Cols(9).Caption = "project_isclosed"
+            .Cols(col_ID).Caption = "ID"
+            .Cols(col_IDExt).Caption = "ID Ext"
+            .Cols(col_project_date).Caption = "project_date"
+            .Cols(col_Name).Caption = "Name"
+            .Cols(col_project_descr).Caption = "project_descr"
+            .Cols(col_project_createdate).Caption = "project_createdate"
+            .Cols(col_project_createby).Caption = "project_createby"
+            .Cols(col_project_modifydate).Caption = "project_modifydate"
+            .Cols(col_project_modifyby).Caption = "project_modifyby"
+            .Cols(col_project_isclosed).Caption = "project_isclosed"
             .Cols(col_project_isgroup).Caption = "project_isgroup"
             .Cols(col_Start).Caption = "Start"
             .Cols(col_Duration).Caption = "Duration"
@@ -220,14 +220,14 @@ Partial Public Class uiTrnMaster_Project
             .Cols(col_Qty).Format = "#,##0.00"
             .Cols(col_Price).Format = "#,##0.00"
             .Cols(col_Progress).Format = "#,##0.00"
-            .Cols(0).ComboList = "|..."
+            .Cols(col_Name).ComboList = "|..."
             .Cols(col_RequirementName).ComboList = "|..."
             .Cols(col_Progress).ComboList = "|..."
 
-            .Cols(1).Width = 0
-            .Cols(0).Width = 300
+            .Cols(col_ID).Width = 0
+            .Cols(col_Name).Width = 300
             .Cols(col_Finish).Width = 80
-            .Cols(3).Width = 0
+            .Cols(col_IDExt).Width = 0
             .Cols(col_Start).Width = 80
             .Cols(col_LeadTime).Width = 60
             .Cols(col_Progress).Width = 70
@@ -236,15 +236,15 @@ Partial Public Class uiTrnMaster_Project
             .Cols(col_flag).Width = 0
             .Cols(col_project_type).Width = 0
 
-            .Cols(4).Width = 0
-            .Cols(2).Width = 0
-            .Cols(6).Width = 0
+            .Cols(col_project_descr).Width = 0
+            .Cols(col_project_date).Width = 0
+            .Cols(col_project_createby).Width = 0
 
-            .Cols(5).Width = 0
-            .Cols(7).Width = 0
-            .Cols(8).Width = 0
+            .Cols(col_project_createdate).Width = 0
+            .Cols(col_project_modifydate).Width = 0
+            .Cols(col_project_modifyby).Width = 0
 
-            .Cols(9).Width = 0
+            .Cols(col_project_isclosed).Width = 0
             .Cols(col_project_isgroup).Width = 0
             .Cols(col_project_idr).Width = 0
 
@@ -278,7 +278,7 @@ Partial Public Class uiTrnMaster_Project
             .Tree.LineStyle = System.Drawing.Drawing2D.DashStyle.Solid
             .Tree.LineColor = Color.DarkGray
             .BackColor = Color.White
-            .Cols(1).StyleNew.BackColor = Color.Gainsboro
+            .Cols(col_ID).StyleNew.BackColor = Color.Gainsboro
 
         End With
     End Sub

@@ -36,7 +36,7 @@ Partial Public Class uiTrnMaster_Project
         rowcount = DgvMstProject.Rows.Count - 1
         rowselect = DgvMstProject.Row + 1
 
-        parent = DgvMstProject(rowparent, 1)
+        parent = DgvMstProject(rowparent, col_ID)
 
         If rowparent = 0 Then
             projectid = ""
@@ -52,16 +52,16 @@ Partial Public Class uiTrnMaster_Project
             DgvMstProject.Row = DgvMstProject.Row + 1
         End If
 
-        DgvMstProject(DgvMstProject.Row, 1) = ""
-        DgvMstProject(DgvMstProject.Row, 3) = ""
-        DgvMstProject(DgvMstProject.Row, 2) = Now
-        DgvMstProject(DgvMstProject.Row, 0) = project_name
-        DgvMstProject(DgvMstProject.Row, 4) = ""
-        DgvMstProject(DgvMstProject.Row, 5) = Now
-        DgvMstProject(DgvMstProject.Row, 6) = ""
-        DgvMstProject(DgvMstProject.Row, 7) = Now
-        DgvMstProject(DgvMstProject.Row, 8) = ""
-        DgvMstProject(DgvMstProject.Row, 9) = 0
+        DgvMstProject(DgvMstProject.Row, col_ID) = ""
+        DgvMstProject(DgvMstProject.Row, col_IDExt) = ""
+        DgvMstProject(DgvMstProject.Row, col_project_date) = Now
+        DgvMstProject(DgvMstProject.Row, col_Name) = project_name
+        DgvMstProject(DgvMstProject.Row, col_project_descr) = ""
+        DgvMstProject(DgvMstProject.Row, col_project_createdate) = Now
+        DgvMstProject(DgvMstProject.Row, col_project_createby) = ""
+        DgvMstProject(DgvMstProject.Row, col_project_modifydate) = Now
+        DgvMstProject(DgvMstProject.Row, col_project_modifyby) = ""
+        DgvMstProject(DgvMstProject.Row, col_project_isclosed) = 0
         DgvMstProject(DgvMstProject.Row, col_project_isgroup) = 0
         DgvMstProject(DgvMstProject.Row, col_Start) = Now
         DgvMstProject(DgvMstProject.Row, col_Duration) = 0
@@ -101,10 +101,10 @@ Partial Public Class uiTrnMaster_Project
         ' The path is the parent's path with the new id appended, so each path holds the full
         ' chain of ids from the top.
         Dim id As String = Get_ProjectID()
-        DgvMstProject(DgvMstProject.Row, 1) = id
+        DgvMstProject(DgvMstProject.Row, col_ID) = id
         DgvMstProject(DgvMstProject.Row, col_project_path) = projectid & id
         ' Index starts at 0; SortIndex_Parent below raises it and every later sibling by one.
-        DgvMstProject(DgvMstProject.Row, 3) = 0
+        DgvMstProject(DgvMstProject.Row, col_IDExt) = 0
         DgvMstProject(DgvMstProject.Row, col_flag) = "new"
 
         SortIndex_Parent(parent, 1)
@@ -183,7 +183,7 @@ Partial Public Class uiTrnMaster_Project
             dr = dv(i).Row
             ' The parent id is read from column 1 of the grid row just above srow, not taken from
             ' the template data.
-            parent = DgvMstProject(srow - 1, 1)
+            parent = DgvMstProject(srow - 1, col_ID)
             uiTrnMaster_Project_NodeLoadTemplate(srow, parent, dr, lvl)
 
             DgvMstProject.Rows(srow).Height = 30
@@ -265,7 +265,7 @@ Partial Public Class uiTrnMaster_Project
         Try
             For icols As Integer = 1 To DgvMstProject.Rows.Count - 1
                 For i As Integer = 0 To alines.Length - 1
-                    If DgvMstProject(icols, 1) = alines(i) Then
+                    If DgvMstProject(icols, col_ID) = alines(i) Then
                         sStarddate = DgvMstProject(icols, col_Start)
                     End If
                 Next i
@@ -290,16 +290,16 @@ Partial Public Class uiTrnMaster_Project
 
         DgvMstProject.Rows.InsertNode(row, level)
 
-        DgvMstProject(row, 1) = drow("project_id")
-        DgvMstProject(row, 3) = drow("project_idext")
-        DgvMstProject(row, 2) = drow("project_date")
-        DgvMstProject(row, 0) = drow("project_name")
-        DgvMstProject(row, 4) = drow("project_descr")
-        DgvMstProject(row, 5) = drow("project_createdate")
-        DgvMstProject(row, 6) = drow("project_createby")
-        DgvMstProject(row, 7) = drow("project_modifydate")
-        DgvMstProject(row, 8) = drow("project_modifyby")
-        DgvMstProject(row, 9) = drow("project_isclosed")
+        DgvMstProject(row, col_ID) = drow("project_id")
+        DgvMstProject(row, col_IDExt) = drow("project_idext")
+        DgvMstProject(row, col_project_date) = drow("project_date")
+        DgvMstProject(row, col_Name) = drow("project_name")
+        DgvMstProject(row, col_project_descr) = drow("project_descr")
+        DgvMstProject(row, col_project_createdate) = drow("project_createdate")
+        DgvMstProject(row, col_project_createby) = drow("project_createby")
+        DgvMstProject(row, col_project_modifydate) = drow("project_modifydate")
+        DgvMstProject(row, col_project_modifyby) = drow("project_modifyby")
+        DgvMstProject(row, col_project_isclosed) = drow("project_isclosed")
         DgvMstProject(row, col_project_isgroup) = drow("project_isgroup")
         DgvMstProject(row, col_Start) = drow("project_datestart")
         DgvMstProject(row, col_Duration) = drow("project_duration")

@@ -144,9 +144,9 @@ Partial Public Class uiTrnMaster_Project
             If obj.Item(i, col_project_parent) = __parent Then
                 ' Swaps the column 3 values of the two siblings before the rows are moved, so each
                 ' value stays with its position.
-                t = obj.Item(index, 3)
-                obj.Item(index, 3) = obj.Item(i, 3)
-                obj.Item(i, 3) = t
+                t = obj.Item(index, col_IDExt)
+                obj.Item(index, col_IDExt) = obj.Item(i, col_IDExt)
+                obj.Item(i, col_IDExt) = t
                 If obj.Item(index, col_flag) <> "new" Then obj.Item(index, col_flag) = "update"
                 If obj.Item(i, col_flag) <> "new" Then obj.Item(i, col_flag) = "update"
                 ' Moves the counted block so it starts at the sibling's row. For example,
@@ -164,7 +164,7 @@ Partial Public Class uiTrnMaster_Project
         Dim objRpt As Object = Nothing
         Dim tReportfileName As String = ""
         Dim lLoad As Boolean = False
-        Dim __Project_id As String = DgvMstProject.Item(DgvMstProject.Row, 1)
+        Dim __Project_id As String = DgvMstProject.Item(DgvMstProject.Row, col_ID)
         ' The report assembly is loaded only while ObjPrintForm is Nothing. If the load or the
         ' instance creation fails, clsPrintForm is used instead.
         If ObjPrintForm Is Nothing Then
@@ -242,7 +242,7 @@ Partial Public Class uiTrnMaster_Project
                     nextRow = 0
                 Else
                     parentlevel = DgvMstProject.Item(DgvMstProject.Row, col_level) + 1
-                    parentaccount = DgvMstProject.Item(DgvMstProject.Row, 1)
+                    parentaccount = DgvMstProject.Item(DgvMstProject.Row, col_ID)
                     nextRow = nextRow + DgvMstProject.Row
                 End If
                 row = tdv.Item(i).Row
