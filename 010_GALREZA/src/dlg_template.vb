@@ -354,7 +354,7 @@ Public Class dlg_template
     Private Sub format_DgvTree()
         With Me.DgvMstProject
             ' The tree lines are drawn in column 0, which is col_Name.
-            .Tree.Column = 0
+            .Tree.Column = col_Name
             .Rows.Count = 1
             ' There are 41 columns, indices 0 to 40, so every col_ constant must stay below 41.
             .Cols.Count = 41
