@@ -406,7 +406,7 @@ End Function
   End Function
 
   Public Function uiTrnpkwtdetail_Retrieve() As Boolean
-    Dim ErrorMsg As String = ""
+    Dim criteria As String = ""
     Dim ALLRow As Integer = 0
     Dim stringSpl As String = ""
     Dim strid As String
@@ -417,7 +417,7 @@ End Function
     ' clause.
     strid = cboCategories.SelectedItem
 
-    ErrorMsg = tmp_criteria
+    criteria = tmp_criteria
 
     tbl_Trnpkwt.Clear()
 
@@ -473,10 +473,10 @@ End Function
 
       ' The fixed prefix goes in front of the collected clauses, joined by AND, and the combined
       ' text goes to the service as the criteria.
-      ErrorMsg = "tipe_mail=3" + IIf(tmp_criteria = "", "", " AND ") + tmp_criteria
+      criteria = "tipe_mail=3" + IIf(tmp_criteria = "", "", " AND ") + tmp_criteria
 
       ' bnpage.Text is passed as the current page number and Page as the rows per page.
-      DataFillPage(tbl_Trnpkwt, "pkwt_SelectWS", ErrorMsg, bnpage.Text, Page, _CHANNEL)
+      DataFillPage(tbl_Trnpkwt, "pkwt_SelectWS", criteria, bnpage.Text, Page, _CHANNEL)
 
       If tbl_Trnpkwt.Rows.Count > 0 Then
         ' The total number of matching rows is read from the "rows" column of the first returned
