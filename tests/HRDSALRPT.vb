@@ -15,9 +15,9 @@ Public Class HRDSALRPT
         Return screen
     End Function
 
-    ''' <summary>Clicks Load with the department (or division) chosen; the rows the viewer was given.</summary>
-    Private Shared Function Load(ByVal screen As Form, ByVal department As String) As ArrayList
-        CType(Member(screen, "obj_department"), ComboBox).SelectedValue = department
+    ''' <summary>Clicks Load with value chosen in the department (or division) combo; the rows the viewer was given.</summary>
+    Private Shared Function Load(ByVal screen As Form, ByVal combo As String, ByVal value As String) As ArrayList
+        CType(Member(screen, combo), ComboBox).SelectedValue = value
         Click(screen, "tbtnLoad")
         Return CType(Member(screen, "ReportViewer1").LocalReport.DataSources(0).Value, ArrayList)
     End Function
@@ -52,8 +52,8 @@ Public Class HRDSALRPT
     <Fact>
     Public Sub AllLoadsTheMonthsRowsFilteredByDepartment()
         Dim screen As Form = OpenFor("uiRptRekapGajiAll", "2")
-        Assert.Equal(2, Load(screen, "0").Count)
-        Dim rows As ArrayList = Load(screen, "DEP2")
+        Assert.Equal(2, Load(screen, "obj_department", "0").Count)
+        Dim rows As ArrayList = Load(screen, "obj_department", "DEP2")
         Assert.Equal("Siti Rahayu", CStr(rows(0).employee_name))
         Assert.Equal(9000000D, CDec(rows(0).Gaji_pokok))
         Assert.Equal(440000D, CDec(rows(0).Uang_makan))
@@ -75,7 +75,7 @@ Public Class HRDSALRPT
     <Fact>
     Public Sub AllPagesThroughTheLoadedReport()
         Dim screen As Form = OpenFor("uiRptRekapGajiAll", "1")
-        Load(screen, "0")
+        Load(screen, "obj_department", "0")
         Assert.False(CType(Member(screen, "tbtnFirst"), ToolStripItem).Enabled)
         Click(screen, "tbtnLast")
         Assert.False(CType(Member(screen, "tbtnNext"), ToolStripItem).Enabled)
@@ -91,7 +91,7 @@ Public Class HRDSALRPT
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "rekapall.csv")
         Assert.Empty(Export(screen, path))
         Assert.False(File.Exists(path))
-        Load(screen, "DEP1")
+        Load(screen, "obj_department", "DEP1")
         Assert.Equal("Data Has Been Exported.", Export(screen, path).Single)
         Dim lines() As String = File.ReadAllLines(path)
         Assert.StartsWith("employee_personalid,employee_name,", lines(0))
@@ -104,7 +104,7 @@ Public Class HRDSALRPT
     Public Sub DivLoadsTheMonthsRowsOfTheDivisionAndExportsThem()
         Dim screen As Form = OpenFor("uiRptRekapGajiDiv", "1")
         Assert.Empty(Messages)
-        Dim rows As ArrayList = Load(screen, "DIV1")
+        Dim rows As ArrayList = Load(screen, "obj_division", "DIV1")
         Assert.Equal(1, rows.Count)
         Assert.Equal("Budi Santoso", CStr(rows(0).employee_name))
         Assert.Equal(6000000D, CDec(rows(0).Gaji_pokok))

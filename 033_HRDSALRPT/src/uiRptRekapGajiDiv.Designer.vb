@@ -19,7 +19,7 @@ Partial Class uiRptRekapGajiDiv
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.obj_department = New System.Windows.Forms.ComboBox()
+        Me.obj_division = New System.Windows.Forms.ComboBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
@@ -30,13 +30,13 @@ Partial Class uiRptRekapGajiDiv
         CType(Me.tbl_MstSettingProgram, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'obj_department
+        'obj_division
         '
-        Me.obj_department.FormattingEnabled = True
-        Me.obj_department.Location = New System.Drawing.Point(356, 58)
-        Me.obj_department.Name = "obj_department"
-        Me.obj_department.Size = New System.Drawing.Size(147, 21)
-        Me.obj_department.TabIndex = 27
+        Me.obj_division.FormattingEnabled = True
+        Me.obj_division.Location = New System.Drawing.Point(356, 58)
+        Me.obj_division.Name = "obj_division"
+        Me.obj_division.Size = New System.Drawing.Size(147, 21)
+        Me.obj_division.TabIndex = 27
         '
         'Label1
         '
@@ -99,11 +99,11 @@ Partial Class uiRptRekapGajiDiv
         Me.Controls.Add(Me.obj_Month)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.obj_department)
+        Me.Controls.Add(Me.obj_division)
         Me.Controls.Add(Me.Label1)
         Me.Name = "uiRptRekapGajiDiv"
         Me.Controls.SetChildIndex(Me.Label1, 0)
-        Me.Controls.SetChildIndex(Me.obj_department, 0)
+        Me.Controls.SetChildIndex(Me.obj_division, 0)
         Me.Controls.SetChildIndex(Me.Label2, 0)
         Me.Controls.SetChildIndex(Me.Label3, 0)
         Me.Controls.SetChildIndex(Me.obj_Month, 0)
@@ -115,7 +115,7 @@ Partial Class uiRptRekapGajiDiv
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents obj_department As System.Windows.Forms.ComboBox
+    Friend WithEvents obj_division As System.Windows.Forms.ComboBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label

@@ -19,7 +19,7 @@ Public Class uiRptRekapGajiDiv
     Public finish As Boolean = False
 
     Dim tbl_MstMonth As New DataTable
-    Dim tbl_Department As New DataTable
+    Dim tbl_Division As New DataTable
     Dim tbl_Unit As New DataTable
     Dim tbl_Export As New DataTable
     Public Overrides Function RetrieveReport() As ArrayList
@@ -53,7 +53,7 @@ Public Class uiRptRekapGajiDiv
                                                     ds, _
                                                     wsDataset.Url, _
                                                     Me, _
-                                                    obj_department.SelectedValue, _
+                                                    obj_division.SelectedValue, _
                                                     obj_Month.SelectedValue, _
                                                     obj_Year.Text, _
                                                     _CHANNEL, _
@@ -200,10 +200,10 @@ Public Class uiRptRekapGajiDiv
         If (Not Browser Is Nothing And Me.Name = "MainControl") Or _
             (Browser Is Nothing And Application.ProductName <> "TransBrowser") Then
             DataFillFromCache(tbl_MstMonth, "gcMstGeneral_Select", "general_type = 'Month_name'", "")
-            DataFillFromCache(tbl_Department, "gcMstDivision_Select", "", "")
+            DataFillFromCache(tbl_Division, "gcMstDivision_Select", "", "")
 
             ComboLink(obj_Month, "general_code", "general_name", tbl_MstMonth, True)
-            ComboLink(obj_department, "division_id", "division_name", tbl_Department, True)
+            ComboLink(obj_division, "division_id", "division_name", tbl_Division, True)
 
         End If
         obj_Year.Items.Clear()
