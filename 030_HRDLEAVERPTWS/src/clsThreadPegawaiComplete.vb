@@ -3,7 +3,7 @@ Imports System.Threading
 
 ''' <summary>
 ''' Worker that fetches the leave summary of a year and returns the filled DataSet to its
-''' uiRptEmployeeLeave window (written from its caller, like 029's clsThreadAbsensi).
+''' uiRptEmployeeLeave window.
 ''' </summary>
 Public Class clsThreadPegawaiComplete
     Private m_MainWindow As uiRptEmployeeLeave

@@ -3,7 +3,7 @@ Imports System.Threading
 
 ''' <summary>
 ''' Worker that fetches the leave of a year per employee and leave type and returns the filled DataSet to its
-''' uiRptEmpLeavedetil window (written from its caller, like 029's clsThreadAbsensi).
+''' uiRptEmpLeavedetil window.
 ''' </summary>
 Public Class clsThreadPegawaicutidetil
     Private m_MainWindow As uiRptEmpLeavedetil

@@ -4,8 +4,8 @@ Option Explicit On
 Namespace wsReportAbs
 
     ' The completion delegates and results of wsAbsensi's async calls (one per Public Event of the
-    ' proxy), written from the proxy's RaiseEvent lines: results(0) is the call's return value,
-    ' results(1) the ByRef DataSet where the call has one.
+    ' proxy): results(0) is the call's return value, results(1) the ByRef DataSet where the call
+    ' has one.
     Public Delegate Sub HelloWorldCompletedEventHandler(ByVal sender As Object, ByVal e As HelloWorldCompletedEventArgs)
     Public Delegate Sub DataFillCompletedEventHandler(ByVal sender As Object, ByVal e As DataFillCompletedEventArgs)
     Public Delegate Sub DataFillLimitCompletedEventHandler(ByVal sender As Object, ByVal e As DataFillLimitCompletedEventArgs)

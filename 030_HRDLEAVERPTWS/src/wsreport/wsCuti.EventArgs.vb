@@ -1,5 +1,5 @@
-' The wsCuti proxy's completion delegates and EventArgs, which its generated file lacks: written in the
-' generated form, one pair per operation, holding only what the proxy's async calls construct.
+' The wsCuti proxy's completion delegates and EventArgs, one pair per operation, holding only what
+' the proxy's async calls construct.
 Option Strict Off
 Option Explicit On
 

@@ -1,5 +1,4 @@
-' The delegates and EventArgs of the wsPegawai proxy (Reference.vb declares their events without
-' them), in the form the proxy generator writes.
+' The delegates and EventArgs of the events that the wsPegawai proxy (Reference.vb) declares.
 Option Strict Off
 Option Explicit On
 

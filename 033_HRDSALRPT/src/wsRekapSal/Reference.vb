@@ -3,8 +3,7 @@ Imports System.Web.Services.Protocols
 
 Namespace wsRekapSal
     ''' <summary>
-    ''' SOAP client for the salary recap service (written like the parts' generated proxies, with
-    ''' just the methods the recap workers call).
+    ''' SOAP client for the salary recap service, with the methods the recap workers call.
     ''' </summary>
     <System.Diagnostics.DebuggerStepThroughAttribute(), _
      System.ComponentModel.DesignerCategoryAttribute("code"), _

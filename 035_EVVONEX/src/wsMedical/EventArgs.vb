@@ -1,5 +1,5 @@
-' The wsMedical proxy's delegates, EventArgs and DataRowState enum, which the generated file names
-' and does not hold; written in the generated form (each EventArgs gives the call's result).
+' The delegates, EventArgs and DataRowState enum that the wsMedical proxy names (each EventArgs
+' gives the call's result).
 Option Strict Off
 Option Explicit On
 
