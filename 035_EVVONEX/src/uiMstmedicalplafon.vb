@@ -460,7 +460,7 @@ Public Class uiMstmedicalplafon
             ReturnValue = MessageBox.Show("Are you sure want to delete data ?", mUiName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             ' MessageBox.Show returns a DialogResult. Its value 6 is DialogResult.Yes, and Option
             ' Strict Off lets it pass through the String variable here.
-            If ReturnValue = 6 Then
+            If ReturnValue = Windows.Forms.DialogResult.Yes Then
                 Call uiMstmedicalplafon_DeleteRow(DgvMstMedicalplafon.CurrentRow.Index)
             End If
         End If
