@@ -1,5 +1,5 @@
 ' Stand-in server side of part 038_CALBETIA (uiMstEmployeepremi): the employee header and the
-' premium lines (master_itempajak) of an employee. EmployeeHeader, MonthRows and RalStamp are 002's.
+' premium lines (master_itempajak) of an employee. EmployeeHeader and MonthRows are 002's.
 Imports System.Web.Services
 
 Partial Public Class ws
