@@ -93,6 +93,29 @@ Public Class ADM03ITEMCLASSWS
         screen.Close()
     End Sub
 
+    ''' <summary>A group saved after a subgroup edit alone records who changed it, and moving on does not ask to save again.</summary>
+    <Fact>
+    Public Sub GroupSavedAfterASubgroupEditRecordsTheEditorAndMovesOnWithoutAsking()
+        Dim screen As Form = Open("uiMstIteminventorygroup")
+        Click(screen, "tbtnLoad")
+        OpenRecord(screen, "DgvMstIteminventorygroup", "DgvMstIteminventorygroup_CellDoubleClick", "iteminventorygroup_id", "PRN")
+        Dim subgroups As DataGridView = Grid(screen, "DgvMstIteminventorysubgroup")
+        subgroups.CurrentCell = subgroups.Rows(0).Cells("iteminventorysubgroup_descr")
+        subgroups.CurrentCell.Value = "Office"
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", Messages.Single)
+        Answer()
+        Click(screen, "tbtnNext")
+        Dim editor As String = Query("SELECT iteminventorygroup_modifyby FROM master_iteminventorygroup WHERE iteminventorygroup_id = 'PRN'").Rows(0)(0).ToString.Trim
+        Query("UPDATE master_iteminventorygroup SET iteminventorygroup_modifyby = NULL, iteminventorygroup_modifydate = NULL WHERE iteminventorygroup_id = 'PRN' RETURNING 1")
+        Query("UPDATE master_iteminventorysubgroup SET iteminventorysubgroup_descr = NULL, iteminventorysubgroup_modifyby = NULL, iteminventorysubgroup_modifydate = NULL " &
+              "WHERE iteminventorysubgroup_id = 'PRNLASER' RETURNING 1")
+        Assert.Empty(Messages)
+        Assert.Equal("admin", editor)
+        screen.Close()
+    End Sub
+
     <Fact>
     Public Sub EditedSubgroupIsSaved()
         Dim screen As Form = Open("uiMstIteminventorysubgroup")

@@ -783,6 +783,7 @@ Public Class uiMstIteminventorygroup
             ' alone.
             If tbl_MstIteminventorygroup_Temp.Rows(0).RowState() <> DataRowState.Added Then
                 tbl_MstIteminventorygroup_Temp.Rows(0)("iteminventorygroup_modifyby") = UserName
+                dtGroupChanges = tbl_MstIteminventorygroup_Temp.GetChanges()
             End If
         End If
 
@@ -812,6 +813,7 @@ Public Class uiMstIteminventorygroup
                     Next
 
                     'add value to dtSubGroupChanges
+                    dtSubGroupChanges = tbl_MstIteminventorysubgroup.GetChanges()
                     dataSet.Tables.Add(dtSubGroupChanges)
                     'set dataSet.Table name
                     dataSet.Tables(dataSet.Tables.Count - 1).TableName = "tbl_MstIteminventorysubgroup"
