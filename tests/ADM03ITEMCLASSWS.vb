@@ -229,7 +229,8 @@ Public Class ADM03ITEMCLASSWS
         Assert.Equal("Data Saved", Messages.Single)
         Dim row As DataRow = Query("SELECT * FROM master_iteminventorygroup WHERE iteminventorygroup_id = ?", "NET").Rows(0)
         Assert.Equal("AST ASTGAHRD R01", row("iteminventorytype_id").ToString.Trim & " " & row("iteminventorysubtype_id").ToString.Trim & " " & row("region_id").ToString.Trim)
-        Assert.Equal("NET0", Query("SELECT iteminventorysubgroup_id FROM master_iteminventorysubgroup WHERE iteminventorygroup_id = ?", "NET").Rows.Cast(Of DataRow).Single()(0).ToString.Trim)
+        ' The subgroup added after the group's region was chosen takes that region.
+        Assert.Equal("NET0 R01", Query("SELECT iteminventorysubgroup_id || ' ' || region_id FROM master_iteminventorysubgroup WHERE iteminventorygroup_id = ?", "NET").Rows.Cast(Of DataRow).Single()(0).ToString.Trim)
         Assert.Equal(Count("SELECT count(*) FROM master_region"), Count("SELECT count(*) FROM master_iteminventorygroupregion WHERE iteminventorygroup_id = ?", "NET"))
         ' The group's region (Def) is stored as the default one.
         Assert.Equal("R01", Query("SELECT region_id FROM master_iteminventorygroupregion WHERE iteminventorygroup_id = ? AND iteminventorygroupregion_default", "NET").Rows.Cast(Of DataRow).Single()(0).ToString.Trim)

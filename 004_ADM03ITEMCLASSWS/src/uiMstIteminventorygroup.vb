@@ -2020,6 +2020,7 @@ Public Class uiMstIteminventorygroup
 
                     ' Every subgroup row takes the master region. Exactly the region-user rows
                     ' whose region_id matches are then marked default.
+                    uiMstIteminventorygroup_SetDefaultValuedetil(sender, "region_id")
                     For i As Integer = 0 To DgvMstIteminventorysubgroup.Rows.Count - 1
                         DgvMstIteminventorysubgroup.Rows(i).Cells("region_id").Value = str_temp
                     Next
