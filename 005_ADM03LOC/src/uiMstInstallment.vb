@@ -1,8 +1,7 @@
 Imports System.Data.OleDb
 ''' <summary>
 ''' Two-tab screen: List has the paged, searchable grid and Data edits one record. uiMstSection_Save
-''' uploads through wsUmr. The save prompt used when moving away writes through an OleDb
-''' transaction.
+''' uploads through wsUmr, both for Save and for the save prompt used when moving away.
 ''' </summary>
 Public Class uiMstInstallment
     Inherits uiBase
