@@ -532,6 +532,28 @@ Public Class ADM03MSTPKWT
         screen.Close()
     End Sub
 
+    ' A new area refused by the service (its ID is taken) stays new: with the ID corrected, Save adds it
+    ' and leaves the area that holds the first ID as it was.
+    <Fact>
+    Public Sub RefusedNewAreaIsAddedOnTheNextSave()
+        Copy("master_area", "area_id", "9010")
+        Dim name As String = Query("SELECT area_name FROM master_area WHERE area_id = '9010'").Rows(0)(0).ToString
+        Dim screen As Form = Open("uiMstArea")
+        Click(screen, "tbtnNew")
+        Click(screen, "tbtnNew")
+        Fill(screen, "obj_Area_id=9010|obj_Area_name=Bali")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.StartsWith("Data Cannot Be Saved", Messages.Single)
+        Fill(screen, "obj_Area_id=9011")
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim saved As DataTable = Query("DELETE FROM master_area WHERE area_id IN ('9010', '9011') RETURNING area_id, area_name")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal({"9010=" & name, "9011=Bali"}, From r As DataRow In saved.Rows Order By r(0).ToString Select r(0).ToString.Trim & "=" & r(1).ToString)
+        screen.Close()
+    End Sub
+
     ' A letter typed into Amount (bound on each change) is refused, and the record keeps its amount.
     <Fact>
     Public Sub LetterTypedIntoAmountIsRefused()

@@ -432,13 +432,12 @@ Public Class uiMstArea
                     dbDset.Tables.Add(tbl_MstArea_Temp_Changes)
                     ' This name must match the lookup in the Merge below.
                     dbDset.Tables(dbDset.Tables.Count - 1).TableName = "tbl_MstArea_Temp"
-                    ' From here the temp table reports no pending changes; the only pending copy
-                    ' travels in dbDset.
-                    tbl_MstArea_Temp.AcceptChanges()
                 End If
 
                 result = wsDataset.uiMstArea_Save(dbDset, area_id, UserName)
                 If Not result Then Throw New Exception("Cannot Save Data")
+                ' From here the temp table reports no pending changes; a refused save keeps them.
+                tbl_MstArea_Temp.AcceptChanges()
                 If Not tbl_MstArea_Temp_Changes Is Nothing Then
                     tbl_MstArea_Temp.Clear()
                     ' Reload the form record from dbDset, so whatever that table holds after the
