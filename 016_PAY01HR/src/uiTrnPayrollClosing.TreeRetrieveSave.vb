@@ -20,7 +20,7 @@ Partial Public Class uiTrnPayrollClosing
         t = New TreeNode
 
         thNama = ""
-        Me.DataFillPage(tbl_TrnPayrollPostingBulan, "TrnPayrollClosingBulan_SelectWS", thNama, Me.bnpage.Text, Me.Page, _CHANNEL)
+        Me.DataFill(tbl_TrnPayrollPostingBulan, "TrnPayrollClosingBulan_SelectWS", thNama, _CHANNEL)
         Me.DgvTrnPayrollPosting.DataSource = tbl_TrnPayrollPostingBulan
 
         tbl_TrnPayrollPostingBulan.DefaultView.RowFilter = "payroll_year='" & parent & "' "
