@@ -131,6 +131,30 @@ Public Class EMP01HR
     End Sub
 
     <Fact>
+    Public Sub ShiftPickedAfterANewRostersSaveIsSavedAsWell()
+        Dim screen As Form = Open("uiMstEmployeeShift")
+        Click(screen, "tbtnNew")
+        Enter(screen, "obj_Month", Sub(c) CType(c, ComboBox).SelectedValue = "8")
+        Enter(screen, "obj_Year", Sub(c) c.Text = "2013")
+        Enter(screen, "DgvMstEmployeeShiftDetil", Sub(c) c.Select())
+        OnDialogs(Pick("DgvEmployee", "employee_id", "E0001"))
+        Click(screen, "tbtnRowAdd")
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim detil As DataGridView = Grid(screen, "DgvMstEmployeeShiftDetil")
+        OnDialogs(Pick("DgvShift", "Shift_id", "P"))
+        Invoke(screen, "DgvMstEmployeeShiftDetil_CellClick", detil, New DataGridViewCellEventArgs(detil.Columns("employeeShift_1").Index, 0))
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim saved = (From r As DataRow In Query("SELECT employee_id, employeeshift_1 FROM master_employeeshiftdetil WHERE employeeshift_year = '2013' AND employeeshift_month = '8'").Rows Select CStr(r(0)).Trim & " " & Convert.ToString(r(1)).Trim).ToList
+        Query("DELETE FROM master_employeeshiftdetil WHERE employeeshift_year = '2013' RETURNING 1")
+        Query("DELETE FROM master_employeeshift WHERE employeeshift_year = '2013' RETURNING 1")
+        Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal({"E0001 P"}, saved)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub ReminderListsContractsEndingSoonAndOpensOne()
         Dim screen As Form = Open("uiMstEmployeeReminder")
         Click(screen, "tbtnLoad")

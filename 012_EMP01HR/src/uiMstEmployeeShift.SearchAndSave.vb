@@ -194,6 +194,8 @@ Partial Public Class uiMstEmployeeShift
                 End If
                 uiMstEmployeeShift_Save_ = FormSaveResult.SaveSuccess
                 If uiMstEmployeeShift_Save_ = FormSaveResult.SaveSuccess Then MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                uiMstEmployeeShift_OpenRowMaster(MonthBuffer, YearBuffer, Nothing)
+                uiMstEmployeeShift_OpenRowDetil(MonthBuffer, YearBuffer, Nothing)
 
             Catch ex As Exception
                 uiMstEmployeeShift_Save_ = FormSaveResult.SaveError
