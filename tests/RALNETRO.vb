@@ -225,4 +225,20 @@ Public Class RALNETRO
         Assert.Contains(shown.Rows.Cast(Of DataRow), Function(r) CStr(r(0)).Trim = "E0002")
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub InsentifMonthOfAnEmployeePickedBeforeAnyLoadIsSavedOnce()
+        Dim screen As Form = Open("uiMstEmployeeinsentif")
+        ClickPicking(screen, "tbtnNew", "2018.002")
+        AddMonth(screen, "tbl_Insentif", "2024", "6", "insentif", 6)
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", String.Join("|", Messages))
+        Assert.Equal("Siti Rahayu", CType(Member(screen, "obj_Employee_name"), TextBox).Text)
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("Data Saved", String.Join("|", Messages))
+        Assert.Equal(1, Query("DELETE FROM master_insentif WHERE employee_id = ? AND tahun = '2024' AND bulan = '6' AND insentif = 6 RETURNING 1", "E0002").Rows.Count)
+        screen.Close()
+    End Sub
 End Class

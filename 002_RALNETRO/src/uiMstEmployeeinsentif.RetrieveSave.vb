@@ -156,6 +156,7 @@ Partial Public Class uiMstEmployeeinsentif
                 retStr = wsDataset.uiMstinsentif_Save(ds, aFieldStr, UserName)
 
                 If Not retStr Then Throw New Exception("Cannot Save Data")
+                tbl_Insentif.AcceptChanges()
 
                 CurrState = FormSaveResult.SaveSuccess
                 MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -169,7 +170,7 @@ Partial Public Class uiMstEmployeeinsentif
             CurrState = FormSaveResult.Nochanges
             MessageBox.Show("All changes has been saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
-        uiMstinsentif_RefreshPosition()
+        If newCrewState <> DataRowState.Added Then uiMstinsentif_RefreshPosition()
         RaiseEvent FormAfterSave(aFieldStr, CurrState)
         Me.Cursor = Cursors.Arrow
     End Function
