@@ -195,6 +195,23 @@ Public Class PAY01HR
         screen.Close()
     End Sub
 
+    ''' <summary>Every month of a year with more periods than the page setting (10) counts is a node.</summary>
+    <Fact>
+    Public Sub EveryMonthOfAYearIsANodeThoughThereAreMoreThanAPage()
+        Query("INSERT INTO trn_payroll (payroll_year, payroll_month, department_id) SELECT '2027', m::text, 'DEP1' FROM generate_series(1, 11) m RETURNING 1")
+        Try
+            Dim screen As Form = Open("uiTrnPayrollPosting")
+            Answer()
+            Click(screen, "tbtnLoad")
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Tree(screen)
+            Dim months As Integer = Enumerable.Range(1, grid.Rows.Count - 1).Count(Function(r) Convert.ToString(grid.Item(r, 2)).Trim <> "")
+            Assert.Equal(Query("SELECT DISTINCT payroll_year, payroll_month FROM trn_payroll").Rows.Count, months)
+            screen.Close()
+        Finally
+            Query("DELETE FROM trn_payroll WHERE payroll_year = '2027' RETURNING 1")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DeleteRightAfterSavingANewPeriodDeletesIt()
         Dim others As Integer = Query("SELECT * FROM trn_payroll WHERE NOT (payroll_year = '2026' AND payroll_month = '3')").Rows.Count

@@ -29,7 +29,7 @@ Partial Public Class uiTrnPayrollPosting
         'Call this method recursive to create the child nodes of each child
 
         filter = "payroll_year='" & Replace(parent, "'", "''") & "' "
-        DataFillPage(tbl_TrnPayrollPostingBulan, "TrnPayrollPostingBulan_SelectWS", filter, bnpage.Text, Page, _CHANNEL)
+        DataFill(tbl_TrnPayrollPostingBulan, "TrnPayrollPostingBulan_SelectWS", filter, _CHANNEL)
         DgvTrnPayrollPosting.DataSource = tbl_TrnPayrollPostingBulan
         View = tbl_TrnPayrollPostingBulan.DefaultView
         Dim i As Integer
