@@ -330,4 +330,25 @@ Public Class DALROLOR
         screen.Close()
         Query("DELETE FROM transaksi_bidderdetil WHERE bidder_id = 'BD-TEST-LN'; DELETE FROM transaksi_bidder WHERE bidder_id = 'BD-TEST-LN' RETURNING bidder_id")
     End Sub
+
+    ''' <summary>A row ticked after the item picker's ticks were cleared is the one picked.</summary>
+    <Fact>
+    Public Sub ItemTickedAfterTheTicksWereClearedIsPicked()
+        Dim screen As Form = OpenProposal("uiTrnBidder", "BD-SEED-2")
+        Dim lines As DataGridView = CType(Member(screen, "DgvTrnBidderdetil"), DataGridView)
+        OnDialog("dlgSelect_ItemInventory", Sub(f)
+                                                Invoke(f, "btnLoadFilter_Click", Nothing, EventArgs.Empty)
+                                                Dim dgv As DataGridView = CType(Member(f, "DgvMstItemInventory"), DataGridView)
+                                                Invoke(f, "DgvMstItemInventory_CellClick", dgv, New DataGridViewCellEventArgs(0, RowOf(dgv, "iteminventory_id", "IT001")))
+                                                Invoke(f, "LinkClearheader_LinkClicked", Nothing, Nothing)
+                                                Invoke(f, "DgvMstItemInventory_CellClick", dgv, New DataGridViewCellEventArgs(0, RowOf(dgv, "iteminventory_id", "IT002")))
+                                                Invoke(f, "btnOK_Click", Member(f, "btnOK"), EventArgs.Empty)
+                                            End Sub, Function(f) Not CType(Member(f, "DgvMstItemInventory"), DataGridView).AutoGenerateColumns AndAlso Not CType(Member(f, "cmbItemType"), ComboBox).Enabled)
+        Dim row As Integer = RowOf(lines, "bidderdetil_line", "10")
+        Invoke(screen, "DgvTrnBidderdetil_CellClick", lines, New DataGridViewCellEventArgs(lines.Columns("btn_iteminventory_id").Index, row))
+        AssertDialogDone()
+        Assert.Equal("Besi 12mm", CStr(lines.Rows(row).Cells("bidderdetil_descr").Value))
+        Answer()
+        screen.Close()
+    End Sub
 End Class

@@ -704,7 +704,7 @@ Public Class dlgSelect_ItemInventory
 
     Private Sub LinkClearheader_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkClearheader.LinkClicked
         For x As Integer = 0 To DgvMstItemInventory.Rows.Count - 1
-            DgvMstItemInventory.Rows(x).Cells("cPilih").Value = Nothing
+            DgvMstItemInventory.Rows(x).Cells("cPilih").Value = False
         Next
 
     End Sub
