@@ -125,6 +125,22 @@ Public Class ADM03MSTPKWT
         screen.Close()
     End Sub
 
+    ' An opened record renamed to a name of the same length is offered for saving on a move, and Yes saves it.
+    <Theory>
+    <InlineData("uiMstEmployeetype", "master_employeetype", "employeetype_id", "obj_Employeetype_name", "employeetype_name")>
+    <InlineData("uiMstPkp", "master_pkp", "pkp_id", "obj_Pkp_name", "pkp_name")>
+    Public Sub OpenedRecordEditedSameSizeIsSavedOnMove(ByVal program As String, ByVal table As String, ByVal key As String, ByVal field As String, ByVal column As String)
+        Copy(table, key, "9009")
+        Query("UPDATE " & table & " SET " & column & " = 'Copy A' WHERE " & key & " = '9009' RETURNING 1")
+        Dim screen As Form = OpenRecord(program, key, "9009")
+        Enter(screen, field, Sub(c) c.Text = "Copy B")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnFirst")
+        Assert.Contains("Data Saved", Messages)
+        Assert.Equal(1, Query("DELETE FROM " & table & " WHERE " & key & " = '9009' AND " & column & " = 'Copy B' RETURNING 1").Rows.Count)
+        screen.Close()
+    End Sub
+
     <Theory>
     <InlineData("uiMstAbsenceperiod", "master_absenceperiod", "absenceperiod_id")>
     <InlineData("uiMstAllowance", "master_allowance", "allowance_id")>
