@@ -904,7 +904,7 @@ L_NewData:
             Dim tbl_MstEmployeetypedetail_Changes As DataTable = tbl_MstEmployeetypedetail.GetChanges
 
             If tbl_MstEmployeetype_Changes IsNot Nothing Or tbl_MstEmployeetypedetail_Changes IsNot Nothing Then
-                ' Yes raises FormBeforeSave and FormAfterSave and leaves B True, so the move
+                ' Yes saves through uiMstEmployeetype_Save and leaves B True, so the move
                 ' continues. No also continues. Cancel returns False, and every caller then stays
                 ' on the current record. The other results leave B True.
                 Dim Result As DialogResult = MessageBox.Show(Message, mUiName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
