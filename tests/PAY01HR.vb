@@ -195,12 +195,14 @@ Public Class PAY01HR
         screen.Close()
     End Sub
 
-    ''' <summary>Every month of a year with more periods than the page setting (10) counts is a node.</summary>
-    <Fact>
-    Public Sub EveryMonthOfAYearIsANodeThoughThereAreMoreThanAPage()
+    ''' <summary>Every period is a month node, also with more periods in a year than the page setting (10) counts.</summary>
+    <Theory>
+    <InlineData("uiTrnPayrollClosing")>
+    <InlineData("uiTrnPayrollPosting")>
+    Public Sub EveryPeriodIsAMonthNodeThoughThereAreMoreThanAPage(ByVal program As String)
         Query("INSERT INTO trn_payroll (payroll_year, payroll_month, department_id) SELECT '2027', m::text, 'DEP1' FROM generate_series(1, 11) m RETURNING 1")
         Try
-            Dim screen As Form = Open("uiTrnPayrollPosting")
+            Dim screen As Form = Open(program)
             Answer()
             Click(screen, "tbtnLoad")
             Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Tree(screen)
@@ -241,23 +243,5 @@ Public Class PAY01HR
         Assert.Empty(Messages)
         Assert.Equal(nodes, Tree(screen).Rows.Count)
         screen.Close()
-    End Sub
-
-    ''' <summary>A month of every period is a node, also with more periods than the page setting (10) counts.</summary>
-    <Fact>
-    Public Sub EveryPeriodIsAMonthNodeThoughThereAreMoreThanAPage()
-        Query("INSERT INTO trn_payroll (payroll_year, payroll_month, department_id) VALUES ('2027', '1', 'DEP1'), ('2027', '2', 'DEP1'), ('2027', '3', 'DEP1'), ('2027', '4', 'DEP1') RETURNING 1")
-        Try
-            Dim periods = From r As DataRow In Query("SELECT DISTINCT payroll_year, payroll_month FROM trn_payroll").Rows Select CStr(r(0)).Trim & "/" & CStr(r(1)).Trim
-            Dim screen As Form = Open("uiTrnPayrollClosing")
-            Answer()
-            Click(screen, "tbtnLoad")
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Tree(screen)
-            Dim months = From r In Enumerable.Range(1, grid.Rows.Count - 1) Where Convert.ToString(grid.Item(r, 2)).Trim <> "" Select Convert.ToString(grid.Item(r, 3)).Trim & "/" & Convert.ToString(grid.Item(r, 2)).Trim
-            Assert.Equal(periods.OrderBy(Function(x) x), months.OrderBy(Function(x) x))
-            screen.Close()
-        Finally
-            Query("DELETE FROM trn_payroll WHERE payroll_year = '2027' RETURNING 1")
-        End Try
     End Sub
 End Class
