@@ -442,4 +442,34 @@ Public Class SELTETOR
         Assert.Equal(1, Rows("master_group", "group_id = ? AND group_name = 'Staff'", id))
         screen.Close()
     End Sub
+
+    ''' <summary>Moving off an edited group, or off a user's edited program ticks, asks; Yes saves and moves on.</summary>
+    <Fact>
+    Public Sub EditedGroupIsSavedOnMoveWhenAnsweredYes()
+        Dim screen As Form = Open("uiMstGroup")
+        Click(screen, "tbtnLoad")
+        OpenRow(screen, "DgvMain", Grid(screen, "DgvMain").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("group_name").Value) = "Staff").Index)
+        Type(screen, "txtDescr", "HR staff team")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnFirst")
+        Assert.Equal(1, Rows("master_group", "group_name = 'Staff' AND group_description = 'HR staff team'"))
+        Assert.Equal("Administrator", CType(Member(screen, "txtName"), TextBox).Text)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UntickedProgramIsSavedOnMoveWhenAnsweredYes()
+        Dim screen As Form = Open("uiMstUserProgram")
+        Click(screen, "tbtnLoad")
+        OpenUser(screen, "admin")
+        CType(Member(screen, "tblUserProgram"), DataTable).Select("program_title = 'Master Sub 2'")(0)("selected") = False
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnLast")
+        Dim saved As Integer = Rows("master_userprogram u JOIN master_program p USING (program_id)", "username = 'admin' AND program_title = 'Master Sub 2'")
+        Query("INSERT INTO master_userprogram SELECT 'admin', 1, program_id FROM master_program WHERE program_title = 'Master Sub 2' ON CONFLICT DO NOTHING RETURNING 1")
+        Assert.Equal(0, saved)
+        Dim g As DataGridView = Grid(screen, "DgvMain")
+        Assert.Equal(CStr(g.Rows(g.Rows.Count - 1).Cells("username").Value).Trim, CType(Member(screen, "txtUsername"), TextBox).Text.Trim)
+        screen.Close()
+    End Sub
 End Class

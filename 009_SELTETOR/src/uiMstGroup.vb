@@ -716,6 +716,7 @@ Public Class uiMstGroup
                             If Not success Then
                                 Throw New Exception("Cannot Save Data")
                             End If
+                            CanMoveRecord = True
 
                             MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
 

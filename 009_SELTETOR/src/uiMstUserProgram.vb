@@ -576,6 +576,7 @@ Public Class uiMstUserProgram
                             result = wsDataset.uiMstUserProgram_Save(ds, txtUsername.Text, cboGroup.SelectedValue)
 
                             If result = False Then Throw New Exception("Cannot Save Data")
+                            retval = True
 
                             If SHOW_SAVE_CONFIRMATION Then
                                 MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)
