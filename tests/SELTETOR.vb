@@ -100,6 +100,27 @@ Public Class SELTETOR
         screen.Close()
     End Sub
 
+    ''' <summary>Delete while a new, unsaved record is shown deletes nothing: the record opened before stays.</summary>
+    <Theory>
+    <InlineData("Channel")>
+    <InlineData("Costcenter")>
+    <InlineData("Currency")>
+    <InlineData("Rekanantype")>
+    <InlineData("Strukturlevel")>
+    <InlineData("Sub1")>
+    <InlineData("Sub2")>
+    Public Sub DeleteOnANewRecordDeletesNothing(ByVal x As String)
+        Dim screen As Form = Open("uiMst" & x)
+        Click(screen, "tbtnLoad")
+        Dim count As Integer = Query("SELECT * FROM master_" & x.ToLower).Rows.Count
+        OpenRow(screen, "DgvMst" & x, 0)
+        Click(screen, "tbtnNew")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnDel")
+        Assert.Equal(count, Query("SELECT * FROM master_" & x.ToLower).Rows.Count)
+        screen.Close()
+    End Sub
+
     <Fact>
     Public Sub RekananSearchByTypeAndReset()
         Dim screen As Form = Open("uiMstRekanan")

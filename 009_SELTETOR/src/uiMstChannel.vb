@@ -386,7 +386,7 @@ Public Class uiMstChannel
         Me.Cursor = Cursors.WaitCursor
         RaiseEvent FormBeforeDelete(ID)
         Me.Cursor = Cursors.WaitCursor
-        If Not DgvMstChannel.CurrentRow Is Nothing Then
+        If Not DgvMstChannel.CurrentRow Is Nothing AndAlso Not (tbl_MstChannel_Temp.Rows.Count = 0 OrElse tbl_MstChannel_Temp.Rows(0).RowState = DataRowState.Added) Then
             IDNo = MessageBox.Show("Are you sure want to delete data ?", mUiName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If IDNo = vbYes Then
                 uiMstChannel_DeleteRow(DgvMstChannel.CurrentRow.Index)

@@ -309,7 +309,7 @@ Public Class uiMstCostcenter
         Me.Cursor = Cursors.WaitCursor
         RaiseEvent FormBeforeDelete(ID)
         Me.Cursor = Cursors.WaitCursor
-        If (Not Me.DgvMstCostcenter.CurrentRow Is Nothing) Then
+        If (Not Me.DgvMstCostcenter.CurrentRow Is Nothing) AndAlso Not (Me.tbl_MstCostcenter_Temp.Rows.Count = 0 OrElse Me.tbl_MstCostcenter_Temp.Rows(0).RowState = DataRowState.Added) Then
             ans = MessageBox.Show("Are you sure want to delete data ?", mUiName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If ans = vbYes Then
                 ' DeleteRow reads the id from this grid row, not from the Data tab.

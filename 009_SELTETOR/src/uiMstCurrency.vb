@@ -432,7 +432,7 @@ Public Class uiMstCurrency
         Me.Cursor = Cursors.WaitCursor
         ' Nothing is asked or deleted without a current grid row; FormAfterDelete fires either
         ' way.
-        If Not Me.DgvMstCurrency.CurrentRow Is Nothing Then
+        If Not Me.DgvMstCurrency.CurrentRow Is Nothing AndAlso Not (Me.tbl_MstCurrency_Temp.Rows.Count = 0 OrElse Me.tbl_MstCurrency_Temp.Rows(0).RowState = DataRowState.Added) Then
             msg = MessageBox.Show("Are you sure want to delete data ?", mUiName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If msg = vbYes Then
                 Call uiMstCurrency_DeleteRow(Me.DgvMstCurrency.CurrentRow.Index)

@@ -276,9 +276,9 @@ Public Class uiMstRekanantype
         RaiseEvent FormBeforeDelete(SenderID)
         Me.Cursor = Cursors.WaitCursor
 
-        ' Nothing happens without a current grid row. The confirmation is asked only in that case,
-        ' but the Before/After delete events are raised either way.
-        If Not DgvMstRekanantype.CurrentRow Is Nothing Then
+        ' Nothing happens without a current grid row or while an unsaved new record is shown. The
+        ' confirmation is asked only otherwise, but the Before/After delete events are raised either way.
+        If Not DgvMstRekanantype.CurrentRow Is Nothing AndAlso Not (tbl_MstRekanantype_Temp.Rows.Count = 0 OrElse tbl_MstRekanantype_Temp.Rows(0).RowState = DataRowState.Added) Then
 
             Message = MessageBox.Show("Are you sure want to delete data ?", mUiName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 

@@ -361,7 +361,7 @@ Public Class uiMstStrukturlevel
 
         Me.Cursor = Cursors.WaitCursor
 
-        If Not DgvMstStrukturlevel.CurrentRow Is Nothing AndAlso Not (tbl_MstStrukturlevel_Temp.Rows.Count > 0 AndAlso tbl_MstStrukturlevel_Temp.Rows(0).RowState = DataRowState.Added) Then
+        If Not DgvMstStrukturlevel.CurrentRow Is Nothing AndAlso Not (tbl_MstStrukturlevel_Temp.Rows.Count = 0 OrElse tbl_MstStrukturlevel_Temp.Rows(0).RowState = DataRowState.Added) Then
             DeleteResponse = MessageBox.Show("Are you sure want to delete data ?", mUiName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
             If DeleteResponse = vbYes Then

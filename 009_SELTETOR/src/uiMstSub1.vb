@@ -519,7 +519,7 @@ Public Class uiMstSub1
         RaiseEvent FormBeforeDelete(objID)
 
         Me.Cursor = Cursors.WaitCursor
-        If Not (DgvMstSub1.CurrentRow Is Nothing) Then
+        If Not (DgvMstSub1.CurrentRow Is Nothing) AndAlso Not (tbl_MstSub1_Temp.Rows.Count = 0 OrElse tbl_MstSub1_Temp.Rows(0).RowState = DataRowState.Added) Then
             DlgRes = MessageBox.Show("Are you sure want to delete data ?", mUiName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
             If DlgRes = vbYes Then

@@ -573,7 +573,7 @@ Public Class uiMstSub2
 
         Me.Cursor = Cursors.WaitCursor
         ' Define Open Dialog Message
-        If Not DgvMstSub2.CurrentRow Is Nothing AndAlso Not (tbl_MstSub2_Temp.Rows.Count > 0 AndAlso tbl_MstSub2_Temp.Rows(0).RowState = DataRowState.Added) Then
+        If Not DgvMstSub2.CurrentRow Is Nothing AndAlso Not (tbl_MstSub2_Temp.Rows.Count = 0 OrElse tbl_MstSub2_Temp.Rows(0).RowState = DataRowState.Added) Then
             ' Without a current grid row, or while an unsaved new record is shown, there is no
             ' prompt and nothing is deleted.
             Message = MessageBox.Show("Are you sure want to delete data ?", mUiName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
