@@ -214,6 +214,27 @@ Public Class PAY01HR
         End Try
     End Sub
 
+    ''' <summary>Every department of a month, and every employee of an opened department, is a node, also with more of them than the page setting (10) counts.</summary>
+    <Fact>
+    Public Sub EveryDepartmentAndEmployeeIsANodeThoughThereAreMoreThanAPage()
+        Query("INSERT INTO trn_payroll (payroll_year, payroll_month, department_id) SELECT '2027', '1', 'D' || d FROM generate_series(1, 10) d UNION ALL SELECT '2027', '1', 'DEP1' RETURNING 1")
+        Query("INSERT INTO master_employee (employee_id, employee_name, department_id) SELECT 'X' || e, 'Extra ' || e, 'DEP1' FROM generate_series(1, 10) e RETURNING 1")
+        Try
+            Dim screen As Form = Open("uiTrnPayrollPosting")
+            Answer()
+            Click(screen, "tbtnLoad")
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Tree(screen)
+            Assert.Equal(11, Enumerable.Range(1, grid.Rows.Count - 1).Count(Function(r) Convert.ToString(grid.Item(r, 7)).Trim = "2027" AndAlso Convert.ToString(grid.Item(r, 3)).Trim <> ""))
+            Answer()
+            ClickNode(screen, 0, 3, "DEP1", 7, "2027", 8, "1")
+            Assert.Equal(Query("SELECT employee_id FROM master_employee WHERE department_id = 'DEP1' AND NOT coalesce(employee_deleted, false)").Rows.Count, Enumerable.Range(1, grid.Rows.Count - 1).Count(Function(r) Convert.ToString(grid.Item(r, 10)).Trim <> ""))
+            screen.Close()
+        Finally
+            Query("DELETE FROM trn_payroll WHERE payroll_year = '2027' RETURNING 1")
+            Query("DELETE FROM master_employee WHERE employee_id LIKE 'X%' RETURNING 1")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DeleteRightAfterSavingANewPeriodDeletesIt()
         Dim others As Integer = Query("SELECT * FROM trn_payroll WHERE NOT (payroll_year = '2026' AND payroll_month = '3')").Rows.Count

@@ -72,7 +72,7 @@ Partial Public Class uiTrnPayrollPosting
         'Call this method recursive to create the child nodes of each child
 
         filter = "payroll_month='" & Replace(parent, "'", "''") & "' and payroll_year='" & Replace(Year, "'", "''") & "' "
-        DataFillPage(tbl_TrnPayrollPosting, "TrnPayrollPosting_SelectWS", filter, bnpage.Text, Page, _CHANNEL)
+        DataFill(tbl_TrnPayrollPosting, "TrnPayrollPosting_SelectWS", filter, _CHANNEL)
         DgvTrnPayrollPosting.DataSource = tbl_TrnPayrollPosting
         ' This narrows the default view to the month being expanded. View is iterated right after,
         ' so the filter decides which department nodes appear.
@@ -120,7 +120,7 @@ Partial Public Class uiTrnPayrollPosting
 
         filter = ""
         filter = " department_id = '" + DepID + "'"
-        DataFillPage(tbl_TrnPayrollEmployee, "payemployeesalary_load", filter & " and payroll_month = '" & month & "' and payroll_year = '" & year & "'", 1, Page, _CHANNEL)
+        DataFill(tbl_TrnPayrollEmployee, "payemployeesalary_load", filter & " and payroll_month = '" & month & "' and payroll_year = '" & year & "'", _CHANNEL)
         DgvTrnPayrollPosting.DataSource = tbl_TrnPayrollEmployee
         View = tbl_TrnPayrollEmployee.DefaultView
         Dim i As Integer
