@@ -344,7 +344,7 @@ Partial Public Class uiTrnMaster_Project
                 ' This scans the rows below the parent and stops at the first row shallower than
                 ' the child level. The highest direct child suffix plus one is the next sequence,
                 ' and 1 is used when the parent has no children.
-                For i As Integer = rowparent + 1 To mflex.Rows.Count - 2
+                For i As Integer = rowparent To mflex.Rows.Count - 2
                     If mparent_level + 1 = mflex(i + 1, col_level) Then
                         mparent = mflex(i + 1, 1)
                         If mvalue <= CInt(Mid(mparent, mparent_level + 2 - 1, mparent_level + 2)) Then
