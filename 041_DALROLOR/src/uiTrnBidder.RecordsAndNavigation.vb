@@ -55,6 +55,7 @@ Partial Public Class uiTrnBidder
                             tbl_TrnBidderdetil.Rows(rowIndex).Item("bidder_id") = myId
                         End If
                     Next
+                    dtCheck_detil = tbl_TrnBidderdetil.GetChanges
                     dsCud.Tables.Add(dtCheck_detil)
                     dsCud.Tables(dsCud.Tables.Count - 1).TableName = "tbl_TrnBidderdetil"
                 End If
@@ -520,6 +521,7 @@ Partial Public Class uiTrnBidder
                                         tbl_TrnBidderdetil.Rows(rowIndex).Item("bidder_id") = myId
                                     End If
                                 Next
+                                dtCheck_detil = tbl_TrnBidderdetil.GetChanges
                                 dsCud.Tables.Add(dtCheck_detil)
                                 dsCud.Tables(dsCud.Tables.Count - 1).TableName = "tbl_TrnBidderdetil"
 
