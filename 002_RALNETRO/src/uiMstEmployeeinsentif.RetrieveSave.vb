@@ -270,7 +270,9 @@ Partial Public Class uiMstEmployeeinsentif
             tbl_MstEmployee_Temp.Clear()
             tbl_MstEmployee_Temp.Merge(objTbl)
         Catch ex As OleDbException
+            Throw New Exception("Error Saving Data at Me.uiMstEmployeeTraining_SaveMaster(tbl_MstEmployee_Changes)" & vbCrLf & "OLE DB Error: " & ex.Message, ex)
         Catch ex As Exception
+            Throw New Exception("Error Saving Data at Me.uiMstEmployeeTraining_SaveMaster(tbl_MstEmployee_Changes)" & vbCrLf & ex.Message, ex)
         End Try
         Return True
     End Function
