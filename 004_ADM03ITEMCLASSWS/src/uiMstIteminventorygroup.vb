@@ -828,6 +828,7 @@ Public Class uiMstIteminventorygroup
                     Next
 
                     'add value to dtUserChanges
+                    dtUserChanges = tbl_MstIteminventorygroup_RegionUser.GetChanges()
                     dataSet.Tables.Add(dtUserChanges)
                     'set dataSet.Table name
                     dataSet.Tables(dataSet.Tables.Count - 1).TableName = "tbl_MstIteminventorygroup_RegionUser"
@@ -841,6 +842,7 @@ Public Class uiMstIteminventorygroup
                     Next
 
                     'add value to dtTransaksiChanges
+                    dtTransaksiChanges = tbl_MstIteminventorygroup_Transaksi.GetChanges()
                     dataSet.Tables.Add(dtTransaksiChanges)
                     'set dataSet.Table name
                     dataSet.Tables(dataSet.Tables.Count - 1).TableName = "tbl_MstIteminventorygroup_Transaksi"
