@@ -115,4 +115,13 @@ Public Class HRDSALRPT
         Assert.Equal(2, File.ReadAllLines(path).Length)
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub DivLoadedWithNoYearSaysWhyItFailed()
+        Dim screen As Form = OpenFor("uiRptRekapGajiDiv", "1")
+        CType(Member(screen, "obj_Year"), ComboBox).Text = ""
+        Assert.Empty(Load(screen, "obj_division", "DIV1"))
+        Assert.StartsWith(" Failed to Load Report ", Messages.Single)
+        screen.Close()
+    End Sub
 End Class
