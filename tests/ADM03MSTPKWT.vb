@@ -286,6 +286,10 @@ Public Class ADM03MSTPKWT
         ' A day edited and saved reopens in its place: the days in date order.
         CType(Member(screen, "DgvMstWorkschemamonthdetail"), DataGridView).Rows(2).Cells("workschemamonthdetail_description").Value = "Rapat"
         Click(screen, "tbtnSave")
+        ' Saved once, the day is not sent again.
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("All changes has been saved", Messages.Single)
         Dim id As String = CType(Member(screen, "obj_Workschemamonth_id"), Control).Text
         screen.Close()
         screen = OpenRecord("uiMstWorkSchemaMonth", "workschemamonth_id", id)

@@ -565,6 +565,8 @@ Public Class uiMstWorkSchemaMonth
                     tbl_MstWorkschemamonth_Temp.Merge(ds.Tables("tbl_MstWorkschemamonth_Temp"))
                     tbl_MstWorkschemamonth_Temp.AcceptChanges()
                 End If
+                ' The detail rows were stored too; accepted, they are not sent again.
+                tbl_MstWorkschemamonthdetail.AcceptChanges()
 
                 ' A new record is merged into the list. A modified one replaces the list row at
                 ' the current binding position, which must be the row that was opened.
