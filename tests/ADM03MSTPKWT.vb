@@ -513,6 +513,26 @@ Public Class ADM03MSTPKWT
         screen.Close()
     End Sub
 
+    ' The unit dialog's Ok closes it; its grid has no pick column, so it hands back no unit.
+    <Fact>
+    Public Sub UnitDialogOkClosesWithNoUnitPicked()
+        Dim screen As Form = OpenRecord("uiMstDivision", "division_id", "DIV1")
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Name = "dlgTrnuom" AndAlso f.Visible AndAlso f.Modal)
+                                   If dlg Is Nothing OrElse CType(Member(dlg, "DgvMstUnit"), DataGridView).DataSource Is Nothing Then Return
+                                   timer.Stop()
+                                   Try
+                                       CType(Member(dlg, "btnclose"), Button).PerformClick()
+                                   Catch ex As Exception
+                                       dlg.Close()
+                                   End Try
+                               End Sub
+        timer.Start()
+        Assert.Equal("", Invoke(screen, "dlgMstUnit_Open", "DEP1"))
+        screen.Close()
+    End Sub
+
     ' A department renamed alone is saved when the user moves on and answers Yes.
     <Fact>
     Public Sub DivisionDepartmentEditIsSavedOnMove()

@@ -179,10 +179,10 @@ Public Class dlgTrnuom
 
             Dim strTmp As String = ""
 
-            ' If several rows are checked, the last one wins; if none is, an empty string is still
-            ' returned.
+            ' If several rows are checked, the last one wins; if none is (the unit grid has no
+            ' cPilih column), an empty string is still returned.
             For i As Integer = 0 To DgvMstUnit.Rows.Count - 1
-                If DgvMstUnit.Rows(i).Cells("cPilih").Value = True Then
+                If DgvMstUnit.Columns.Contains("cPilih") AndAlso DgvMstUnit.Rows(i).Cells("cPilih").Value = True Then
 
                     strTmp = DgvMstUnit.Rows(i).Cells("iteminventoryunit_id").Value
                 End If
