@@ -511,6 +511,7 @@ Public Class uiMstShift
                     ds.Tables(ds.Tables.Count - 1).TableName = "tbl_Shift_Temp"
                 End If
                 isOK = wsDataset.uiMstShift_Save(ds, key, UserName)
+                If Not isOK Then Throw New Exception("Cannot Save Data")
 
                 If Not (tbl_MstShift_Temp_Changes Is Nothing) Then
                     tbl_MstShift_Temp.Clear()
