@@ -165,6 +165,8 @@ Public Class ADM03MSTPKWT
         Copy(table, key, id)
         Dim screen As Form = OpenRecord(program, key, id)
         Assert.Equal(id, CType(Member(screen, "obj_" & key), Control).Text.Trim)
+        ' The loading window is hidden again once the record is open.
+        Assert.False(CType(Member(screen, "fLoadingIndicator"), Form).Visible)
         Answer(DialogResult.Yes)
         Click(screen, "tbtnDel")
         Assert.Equal(0, Query("SELECT * FROM " & table & " WHERE " & key & " = ?", id).Rows.Count)
