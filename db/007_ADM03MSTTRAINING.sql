@@ -27,15 +27,21 @@ CREATE OR REPLACE FUNCTION gcMstComponent_Select(criteria text) RETURNS SETOF gc
 BEGIN
     RETURN QUERY EXECUTE 'SELECT * FROM gcMstComponent_SelectWS WHERE ' || coalesce(nullif(criteria, ''), 'true');
 END $$;
-CREATE OR REPLACE FUNCTION gcMstComponent_Insert(p_id bigint, p_name varchar, p_istax boolean, p_isplus boolean)
+CREATE OR REPLACE FUNCTION gcMstComponent_Insert(p_id bigint, p_name varchar, p_istax boolean, p_isplus boolean,
+        p_istemp boolean, p_isfix boolean, p_isjamsostek boolean, p_isovertime boolean, p_isdaily boolean, p_isprint boolean)
     RETURNS SETOF master_component LANGUAGE sql AS $$
-    INSERT INTO master_component (component_id, component_name, component_istax, component_isplus, component_createdate)
-    VALUES (coalesce(nullif(p_id, 0), nextval(pg_get_serial_sequence('master_component', 'component_id'))), p_name, p_istax, p_isplus, now())
+    INSERT INTO master_component (component_id, component_name, component_istax, component_isplus, component_istemp, component_isfix,
+           component_isjamsostek, component_isovertime, component_isdaily, component_isprint, component_createdate)
+    VALUES (coalesce(nullif(p_id, 0), nextval(pg_get_serial_sequence('master_component', 'component_id'))), p_name, p_istax, p_isplus,
+           p_istemp, p_isfix, p_isjamsostek, p_isovertime, p_isdaily, p_isprint, now())
     RETURNING *
 $$;
-CREATE OR REPLACE FUNCTION gcMstComponent_Update(p_id bigint, p_name varchar, p_istax boolean, p_isplus boolean)
+CREATE OR REPLACE FUNCTION gcMstComponent_Update(p_id bigint, p_name varchar, p_istax boolean, p_isplus boolean,
+        p_istemp boolean, p_isfix boolean, p_isjamsostek boolean, p_isovertime boolean, p_isdaily boolean, p_isprint boolean)
     RETURNS SETOF master_component LANGUAGE sql AS $$
     UPDATE master_component SET component_name = p_name, component_istax = p_istax, component_isplus = p_isplus,
+           component_istemp = p_istemp, component_isfix = p_isfix, component_isjamsostek = p_isjamsostek,
+           component_isovertime = p_isovertime, component_isdaily = p_isdaily, component_isprint = p_isprint,
            component_modifydate = now()
     WHERE component_id = p_id RETURNING *
 $$;

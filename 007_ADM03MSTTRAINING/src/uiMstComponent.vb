@@ -391,6 +391,12 @@ Public Class uiMstComponent
         insertCmd.Parameters.Add(New OleDbParameter("@component_name", OleDbType.VarWChar, 100, "component_name"))
         insertCmd.Parameters.Add(New OleDbParameter("@component_istax", OleDbType.Boolean, 1, "component_istax"))
         insertCmd.Parameters.Add(New OleDbParameter("@component_isplus", OleDbType.Boolean, 1, "component_isplus"))
+        insertCmd.Parameters.Add(New OleDbParameter("@component_istemp", OleDbType.Boolean, 1, "component_istemp"))
+        insertCmd.Parameters.Add(New OleDbParameter("@component_isfix", OleDbType.Boolean, 1, "component_isfix"))
+        insertCmd.Parameters.Add(New OleDbParameter("@component_isjamsostek", OleDbType.Boolean, 1, "component_isjamsostek"))
+        insertCmd.Parameters.Add(New OleDbParameter("@component_isovertime", OleDbType.Boolean, 1, "component_isovertime"))
+        insertCmd.Parameters.Add(New OleDbParameter("@component_isdaily", OleDbType.Boolean, 1, "component_isdaily"))
+        insertCmd.Parameters.Add(New OleDbParameter("@component_isprint", OleDbType.Boolean, 1, "component_isprint"))
 
         Dim updateCmd As OleDbCommand = New OleDbCommand("gcMstComponent_Update", dbConn)
         updateCmd.CommandType = CommandType.StoredProcedure
@@ -398,6 +404,12 @@ Public Class uiMstComponent
         updateCmd.Parameters.Add(New OleDbParameter("@component_name", OleDbType.VarWChar, 100, "component_name"))
         updateCmd.Parameters.Add(New OleDbParameter("@component_istax", OleDbType.Boolean, 1, "component_istax"))
         updateCmd.Parameters.Add(New OleDbParameter("@component_isplus", OleDbType.Boolean, 1, "component_isplus"))
+        updateCmd.Parameters.Add(New OleDbParameter("@component_istemp", OleDbType.Boolean, 1, "component_istemp"))
+        updateCmd.Parameters.Add(New OleDbParameter("@component_isfix", OleDbType.Boolean, 1, "component_isfix"))
+        updateCmd.Parameters.Add(New OleDbParameter("@component_isjamsostek", OleDbType.Boolean, 1, "component_isjamsostek"))
+        updateCmd.Parameters.Add(New OleDbParameter("@component_isovertime", OleDbType.Boolean, 1, "component_isovertime"))
+        updateCmd.Parameters.Add(New OleDbParameter("@component_isdaily", OleDbType.Boolean, 1, "component_isdaily"))
+        updateCmd.Parameters.Add(New OleDbParameter("@component_isprint", OleDbType.Boolean, 1, "component_isprint"))
 
         insertCmd.Transaction = dbTrans
         updateCmd.Transaction = dbTrans

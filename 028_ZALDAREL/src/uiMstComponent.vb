@@ -615,6 +615,12 @@ Public Class uiMstComponent
         dbInsertCmd.Parameters.Add(New OleDb.OleDbParameter("@component_name", OleDb.OleDbType.VarWChar, 100, "component_name"))
         dbInsertCmd.Parameters.Add(New OleDb.OleDbParameter("@component_istax", OleDb.OleDbType.Boolean, 1, "component_istax"))
         dbInsertCmd.Parameters.Add(New OleDb.OleDbParameter("@component_isplus", OleDb.OleDbType.Boolean, 1, "component_isplus"))
+        dbInsertCmd.Parameters.Add(New OleDb.OleDbParameter("@component_istemp", OleDb.OleDbType.Boolean, 1, "component_istemp"))
+        dbInsertCmd.Parameters.Add(New OleDb.OleDbParameter("@component_isfix", OleDb.OleDbType.Boolean, 1, "component_isfix"))
+        dbInsertCmd.Parameters.Add(New OleDb.OleDbParameter("@component_isjamsostek", OleDb.OleDbType.Boolean, 1, "component_isjamsostek"))
+        dbInsertCmd.Parameters.Add(New OleDb.OleDbParameter("@component_isovertime", OleDb.OleDbType.Boolean, 1, "component_isovertime"))
+        dbInsertCmd.Parameters.Add(New OleDb.OleDbParameter("@component_isdaily", OleDb.OleDbType.Boolean, 1, "component_isdaily"))
+        dbInsertCmd.Parameters.Add(New OleDb.OleDbParameter("@component_isprint", OleDb.OleDbType.Boolean, 1, "component_isprint"))
 
         '----- Update -----'
         Dim dbUpdateCmd As New OleDb.OleDbCommand("gcMstComponent_Update", dbConn)
@@ -624,6 +630,12 @@ Public Class uiMstComponent
         dbUpdateCmd.Parameters.Add(New OleDb.OleDbParameter("@component_name", OleDb.OleDbType.VarWChar, 100, "component_name"))
         dbUpdateCmd.Parameters.Add(New OleDb.OleDbParameter("@component_istax", OleDb.OleDbType.Boolean, 1, "component_istax"))
         dbUpdateCmd.Parameters.Add(New OleDb.OleDbParameter("@component_isplus", OleDb.OleDbType.Boolean, 1, "component_isplus"))
+        dbUpdateCmd.Parameters.Add(New OleDb.OleDbParameter("@component_istemp", OleDb.OleDbType.Boolean, 1, "component_istemp"))
+        dbUpdateCmd.Parameters.Add(New OleDb.OleDbParameter("@component_isfix", OleDb.OleDbType.Boolean, 1, "component_isfix"))
+        dbUpdateCmd.Parameters.Add(New OleDb.OleDbParameter("@component_isjamsostek", OleDb.OleDbType.Boolean, 1, "component_isjamsostek"))
+        dbUpdateCmd.Parameters.Add(New OleDb.OleDbParameter("@component_isovertime", OleDb.OleDbType.Boolean, 1, "component_isovertime"))
+        dbUpdateCmd.Parameters.Add(New OleDb.OleDbParameter("@component_isdaily", OleDb.OleDbType.Boolean, 1, "component_isdaily"))
+        dbUpdateCmd.Parameters.Add(New OleDb.OleDbParameter("@component_isprint", OleDb.OleDbType.Boolean, 1, "component_isprint"))
 
         '----- Define DataAdapter -----'
         dbInsertCmd.Transaction = dbTrans
