@@ -200,6 +200,7 @@ Partial Public Class uiMstEmpUpdate
         Try
             ' The grid and table are changed only after the procedure returns; if it throws, the
             ' catch below leaves every row in place.
+            objDbConn.Open()
             objDbCmd.ExecuteNonQuery()
             If DgvMstEmployee.Rows.Count > 1 Then
 
@@ -231,6 +232,7 @@ Partial Public Class uiMstEmpUpdate
             MessageBox.Show(Except.Message)
             Exit Function
         Finally
+            objDbConn.Close()
         End Try
 
     End Function
