@@ -210,6 +210,11 @@ Public Class LEAVE01HR
         Invoke(screen, "btnSave_Click")
         Assert.Equal("Data sudah di Approve  !!!", Messages.Single)
         Assert.True(IsDBNull(Query("SELECT name_job1 FROM transaction_leave WHERE employee_leaveid = 2").Rows(0)(0)))
+        ' Yes on the move prompt is refused the same way.
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnFirst")
+        Assert.Equal("Data sudah di Approve  !!!", Messages.Last)
+        Assert.True(IsDBNull(Query("SELECT name_job1 FROM transaction_leave WHERE employee_leaveid = 2").Rows(0)(0)))
         screen.Close()
     End Sub
 

@@ -232,6 +232,7 @@ Partial Public Class uiTrnleave
                 Select Case Result
                     Case DialogResult.Yes
                         ' Yes saves through the screen's own save, as the toolbar's Save does.
+                        If uiTrnleave_FormError() Then Return False
                         uiTrnleave_Save()
                         Return True
                         RaiseEvent FormBeforeSave(Id)
