@@ -86,6 +86,18 @@ Public Class LEAVE01HR
     End Sub
 
     <Fact>
+    Public Sub NewLeaveYearWithoutItsYearIsRefusedOnMovingOn()
+        Dim screen As Form = OpenList("uiMstleave")
+        Click(screen, "tbtnNew")
+        Enter(screen, "isclosed", Sub(c) CType(c, CheckBox).Checked = True)
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnFirst")
+        Assert.Equal("Tahun harus diisi  !!!", Messages.Last)
+        Assert.Equal(0, Query("SELECT * FROM master_employeeleave WHERE coalesce(leave_year, '') = ''").Rows.Count)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub EmployeeAddedToALeaveYearIsSaved()
         Dim id As Integer = NewYear("2032")
         Dim screen As Form = OpenList("uiMstleave")

@@ -890,6 +890,7 @@ Partial Public Class uiMstleave
                         confirmMoveRecord = True
                     Case MsgBoxResult.Yes
                         ' Yes saves through the screen's own save, as the toolbar's Save does.
+                        If Me.uiMstleave_FormError Then Return False
                         uiMstleave_Save()
                         Return True
                         RaiseEvent FormBeforeSave(leave_id)
