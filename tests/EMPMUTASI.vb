@@ -158,6 +158,26 @@ Public Class EMPMUTASI
         screen.Close()
     End Sub
 
+    ''' <summary>A transfer or a contract added from the dialog and not saved is asked about on moving on.</summary>
+    <Fact>
+    Public Sub AddedTransferOrContractAsksBeforeMovingOn()
+        Dim screen As Form = OpenEmployee("employee_id LIKE 'M%'")
+        OnDialog(Fill("SK/027/A", #3/25/2026#, #12/31/2026#, "obj_mutation", "Mutasi", "obj_Office_id", "JKT", "obj_Unit_id", "UNT1", "obj_Grade_id", "G2"))
+        Click(screen, "tbtnRowAdd")
+        Answer(DialogResult.Cancel)
+        Click(screen, "tbtnNext")
+        Assert.Equal("M0001|1", Shown(screen) & "|" & Messages.Count)
+        Answer(DialogResult.No)
+        Click(screen, "tbtnNext")
+        CType(Member(screen, "ftabDataDetil"), TabControl).SelectedIndex = 1
+        OnDialog(Fill("PKWT/027/A", #2/1/2026#, #1/31/2028#, "obj_mutation", "Permanent", "obj_status_id", "1", "obj_statusdetail_id", "TD1"))
+        Click(screen, "tbtnRowAdd")
+        Answer(DialogResult.Cancel)
+        Click(screen, "tbtnPrev")
+        Assert.Equal("M0002|1", Shown(screen) & "|" & Messages.Count)
+        screen.Close()
+    End Sub
+
     ''' <summary>A picked photo is uploaded on Save; the record reopened after it keeps its photo, so moving on asks nothing.</summary>
     <Fact>
     Public Sub PickedPhotoIsUploadedOnSave()

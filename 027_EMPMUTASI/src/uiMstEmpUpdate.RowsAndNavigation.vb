@@ -551,10 +551,12 @@ Partial Public Class uiMstEmpUpdate
         Me.BindingContext(tbl_MstEmployee_Temp).EndCurrentEdit()
         Me.BindingContext(tbl_MstEmployeemutation).EndCurrentEdit()
 
-        ' Fast path: if both tables still match their stored sizes and hold no modified row, nothing
-        ' is compared further and the move is allowed.
+        ' Fast path: if both tables still match their stored sizes, the employee holds no modified
+        ' row and the transfers and contracts no change (a row the dialog added keeps the size the
+        ' dialog stored), nothing is compared further and the move is allowed.
         If clsUtil.GetDataTableSize(tbl_MstEmployee_Temp) = tbl_MstEmployee_Temp_Size And tbl_MstEmployee_Temp.GetChanges(DataRowState.Modified) Is Nothing _
-        And clsUtil.GetDataTableSize(tbl_MstEmployeemutation) = TBL_MstEmployeemutation_Size And tbl_MstEmployeemutation.GetChanges(DataRowState.Modified) Is Nothing Then
+        And clsUtil.GetDataTableSize(tbl_MstEmployeemutation) = TBL_MstEmployeemutation_Size And tbl_MstEmployeemutation.GetChanges() Is Nothing _
+        And tbl_MstEmployeecontract.GetChanges() Is Nothing Then
             isDataChanged = False
             Return True
         Else
@@ -576,7 +578,8 @@ Partial Public Class uiMstEmpUpdate
 
             ''=================================================
             If ChangesDatatable_MstEmployee IsNot Nothing _
-            Or ChangesDatatable_MstEmploymutation IsNot Nothing Then
+            Or ChangesDatatable_MstEmploymutation IsNot Nothing _
+            Or tbl_MstEmployeecontract.GetChanges() IsNot Nothing Then
                 'Data Changed
                 dialogRes = MessageBox.Show(Message, mUiName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
 
