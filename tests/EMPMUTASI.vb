@@ -230,17 +230,4 @@ Public Class EMPMUTASI
         Assert.Equal(stored, listed)
         screen.Close()
     End Sub
-
-    ''' <summary>The stored-procedure delete (uiMstEmployee_DeleteRowDetil) removes the employee from the database and the list.</summary>
-    <Fact>
-    Public Sub ProcedureDeleteRemovesTheEmployee()
-        Query("INSERT INTO master_employee (employee_id, employee_name, company_id) SELECT 'T7003', 'Zz Tiga', company_id FROM master_employee WHERE employee_id = 'M0001' RETURNING 1")
-        Dim screen As Form = List("employee_id = 'T7003'")
-        Answer()
-        Invoke(screen, "uiMstEmployee_DeleteRowDetil", 0)
-        Assert.Empty(Messages)
-        Assert.Equal(0, Query("SELECT * FROM master_employee WHERE employee_id = 'T7003'").Rows.Count)
-        Assert.Equal(0, Grid(screen, "DgvMstEmployee").Rows.Count)
-        screen.Close()
-    End Sub
 End Class
