@@ -78,22 +78,7 @@ Public Class ADM03ITEMCLASSWS
         screen.Close()
     End Sub
 
-    <Fact>
-    Public Sub GroupKeepsItsSubgroupsAfterOneIsEdited()
-        Dim screen As Form = Open("uiMstIteminventorygroup")
-        Click(screen, "tbtnLoad")
-        OpenRecord(screen, "DgvMstIteminventorygroup", "DgvMstIteminventorygroup_CellDoubleClick", "iteminventorygroup_id", "PC")
-        Dim subgroups As DataGridView = Grid(screen, "DgvMstIteminventorysubgroup")
-        subgroups.CurrentCell = subgroups.Rows(0).Cells("iteminventorysubgroup_descr")
-        subgroups.CurrentCell.Value = "Edited"
-        Answer()
-        Click(screen, "tbtnSave")
-        Assert.Equal("Data Saved", Messages.Single)
-        Assert.Equal(Count("SELECT count(*) FROM master_iteminventorysubgroup WHERE iteminventorygroup_id = 'PC'"), subgroups.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-        screen.Close()
-    End Sub
-
-    ''' <summary>A group saved after a subgroup edit alone records who changed it, and moving on does not ask to save again.</summary>
+    ''' <summary>A group saved after a subgroup edit alone keeps its subgroups, records who changed it, and moving on does not ask to save again.</summary>
     <Fact>
     Public Sub GroupSavedAfterASubgroupEditRecordsTheEditorAndMovesOnWithoutAsking()
         Dim screen As Form = Open("uiMstIteminventorygroup")
@@ -105,6 +90,7 @@ Public Class ADM03ITEMCLASSWS
         Answer()
         Click(screen, "tbtnSave")
         Assert.Equal("Data Saved", Messages.Single)
+        Assert.Equal(Count("SELECT count(*) FROM master_iteminventorysubgroup WHERE iteminventorygroup_id = 'PRN'"), subgroups.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         Answer()
         Click(screen, "tbtnNext")
         Dim editor As String = Query("SELECT iteminventorygroup_modifyby FROM master_iteminventorygroup WHERE iteminventorygroup_id = 'PRN'").Rows(0)(0).ToString.Trim

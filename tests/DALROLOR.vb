@@ -213,6 +213,7 @@ Public Class DALROLOR
         Assert.Equal(False, Query("SELECT bidder_iswinner FROM transaksi_bidder WHERE bidder_id = ?", "BD-SEED-2").Rows(0)(0))
     End Sub
 
+    ''' <summary>The item ticked in the picker names the line; a tick cleared before it doesn't count.</summary>
     <Fact>
     Public Sub ItemPickedForALineNamesIt()
         Dim screen As Form = OpenProposal("uiTrnBidder", "BD-SEED-2")
@@ -220,9 +221,11 @@ Public Class DALROLOR
         OnDialog("dlgSelect_ItemInventory", Sub(f)
                                                 Invoke(f, "btnLoadFilter_Click", Nothing, EventArgs.Empty)
                                                 Dim dgv As DataGridView = CType(Member(f, "DgvMstItemInventory"), DataGridView)
+                                                Invoke(f, "DgvMstItemInventory_CellClick", dgv, New DataGridViewCellEventArgs(0, RowOf(dgv, "iteminventory_id", "IT001")))
+                                                Invoke(f, "LinkClearheader_LinkClicked", Nothing, Nothing)
                                                 Invoke(f, "DgvMstItemInventory_CellClick", dgv, New DataGridViewCellEventArgs(0, RowOf(dgv, "iteminventory_id", "IT002")))
                                                 Invoke(f, "btnOK_Click", Member(f, "btnOK"), EventArgs.Empty)
-                                            End Sub, Function(f) Not CType(Member(f, "cmbItemType"), ComboBox).Enabled)
+                                            End Sub, Function(f) Not CType(Member(f, "DgvMstItemInventory"), DataGridView).AutoGenerateColumns AndAlso Not CType(Member(f, "cmbItemType"), ComboBox).Enabled)
         Dim row As Integer = RowOf(lines, "bidderdetil_line", "10")
         Invoke(screen, "DgvTrnBidderdetil_CellClick", lines, New DataGridViewCellEventArgs(lines.Columns("btn_iteminventory_id").Index, row))
         AssertDialogDone()
@@ -329,26 +332,5 @@ Public Class DALROLOR
         Assert.Equal({"Rangka 1", "Genteng 5"}, From r As DataGridViewRow In lines.Rows Select CStr(r.Cells("bidderdetil_descr").Value) & " " & CInt(r.Cells("bidderdetil_qty").Value))
         screen.Close()
         Query("DELETE FROM transaksi_bidderdetil WHERE bidder_id = 'BD-TEST-LN'; DELETE FROM transaksi_bidder WHERE bidder_id = 'BD-TEST-LN' RETURNING bidder_id")
-    End Sub
-
-    ''' <summary>A row ticked after the item picker's ticks were cleared is the one picked.</summary>
-    <Fact>
-    Public Sub ItemTickedAfterTheTicksWereClearedIsPicked()
-        Dim screen As Form = OpenProposal("uiTrnBidder", "BD-SEED-2")
-        Dim lines As DataGridView = CType(Member(screen, "DgvTrnBidderdetil"), DataGridView)
-        OnDialog("dlgSelect_ItemInventory", Sub(f)
-                                                Invoke(f, "btnLoadFilter_Click", Nothing, EventArgs.Empty)
-                                                Dim dgv As DataGridView = CType(Member(f, "DgvMstItemInventory"), DataGridView)
-                                                Invoke(f, "DgvMstItemInventory_CellClick", dgv, New DataGridViewCellEventArgs(0, RowOf(dgv, "iteminventory_id", "IT001")))
-                                                Invoke(f, "LinkClearheader_LinkClicked", Nothing, Nothing)
-                                                Invoke(f, "DgvMstItemInventory_CellClick", dgv, New DataGridViewCellEventArgs(0, RowOf(dgv, "iteminventory_id", "IT002")))
-                                                Invoke(f, "btnOK_Click", Member(f, "btnOK"), EventArgs.Empty)
-                                            End Sub, Function(f) Not CType(Member(f, "DgvMstItemInventory"), DataGridView).AutoGenerateColumns AndAlso Not CType(Member(f, "cmbItemType"), ComboBox).Enabled)
-        Dim row As Integer = RowOf(lines, "bidderdetil_line", "10")
-        Invoke(screen, "DgvTrnBidderdetil_CellClick", lines, New DataGridViewCellEventArgs(lines.Columns("btn_iteminventory_id").Index, row))
-        AssertDialogDone()
-        Assert.Equal("Besi 12mm", CStr(lines.Rows(row).Cells("bidderdetil_descr").Value))
-        Answer()
-        screen.Close()
     End Sub
 End Class
