@@ -716,15 +716,15 @@ Partial Public Class uiMstleave
         Try
             ' SelectedCells(0) throws when nothing is selected, and the Catch leaves without
             ' removing anything.
-            If DgvMstEmployeeleave.SelectedCells(0) Is Nothing Then Exit Try
+            If DgvMstEmployeeleaveyear.SelectedCells(0) Is Nothing Then Exit Try
 
         Catch ex As Exception
             Exit Function
         End Try
 
-        If Not DgvMstEmployeeleave.CurrentRow Is Nothing Then
-            If DgvMstEmployeeleave.CurrentRow.IsNewRow = False Then
-                DgvMstEmployeeleave.Rows.Remove(DgvMstEmployeeleave.CurrentRow)
+        If Not DgvMstEmployeeleaveyear.CurrentRow Is Nothing Then
+            If DgvMstEmployeeleaveyear.CurrentRow.IsNewRow = False Then
+                DgvMstEmployeeleaveyear.Rows.Remove(DgvMstEmployeeleaveyear.CurrentRow)
             End If
         End If
     End Function
