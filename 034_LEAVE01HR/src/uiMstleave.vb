@@ -411,6 +411,7 @@ Partial Public Class uiMstleave
                             tbl_MstEmployeeleaveyear.Rows(i)("leave_id") = leave_id
                         End If
                     Next
+                    objTblEmployee_Retrieve = tbl_MstEmployeeleaveyear.GetChanges
                     dtsRet.Tables.Add(objTblEmployee_Retrieve)
                     dtsRet.Tables(dtsRet.Tables.Count - 1).TableName = "tbl_MstEmployeeleaveyear_Temp"
                 End If

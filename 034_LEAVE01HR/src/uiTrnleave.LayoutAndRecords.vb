@@ -393,6 +393,7 @@ Partial Public Class uiTrnleave
                             tbl_Leavedetil.Rows(top).Item("employee_leaveid") = objResult
                         End If
                     Next
+                    tblChanges_tbl_Leavedetil = tbl_Leavedetil.GetChanges
                     objDs.Tables.Add(tblChanges_tbl_Leavedetil)
                     objDs.Tables(objDs.Tables.Count - 1).TableName = "tbl_Leavedetil"
                 End If
@@ -404,6 +405,7 @@ Partial Public Class uiTrnleave
                         End If
                     Next
 
+                    tblChanges_tbl_LeaveApproval = tbl_LeaveApproval.GetChanges
                     objDs.Tables.Add(tblChanges_tbl_LeaveApproval)
                     objDs.Tables(objDs.Tables.Count - 1).TableName = "tbl_LeaveApproval_Temp"
                 End If
