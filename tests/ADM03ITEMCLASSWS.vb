@@ -279,11 +279,12 @@ Public Class ADM03ITEMCLASSWS
         EditAndMoveNext("uiMstIteminventorysubgroup", "DgvMstIteminventorysubgroup", "DgvMstIteminventorysubgroup_CellDoubleClick", "iteminventorysubgroup_id", "master_iteminventorysubgroup")
     End Sub
 
-    ''' <summary>Deletes the list row holding id, answering Yes.</summary>
-    Private Shared Sub DeleteListed(ByVal screen As Form, ByVal gridName As String, ByVal column As String, ByVal id As String)
+    ''' <summary>Deletes the list row holding id, answering Yes; with sortBy, the list is first sorted by that column, descending, as a click on its header does.</summary>
+    Private Shared Sub DeleteListed(ByVal screen As Form, ByVal gridName As String, ByVal column As String, ByVal id As String, Optional ByVal sortBy As String = Nothing)
         CType(Member(screen, "ftabMain"), TabControl).SelectedIndex = 0
         Click(screen, "tbtnLoad")
         Dim g As DataGridView = Grid(screen, gridName)
+        If sortBy IsNot Nothing Then g.Sort(g.Columns(sortBy), System.ComponentModel.ListSortDirection.Descending)
         g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(column).Value).Trim = id).Cells(column)
         Answer(DialogResult.Yes)
         Click(screen, "tbtnDel")
@@ -302,8 +303,13 @@ Public Class ADM03ITEMCLASSWS
         Assert.Equal("Data Saved", Messages.Single)
         Dim row As DataRow = Query("SELECT * FROM master_iteminventorysubgroup WHERE iteminventorysubgroup_id = ?", "PRNINK").Rows(0)
         Assert.Equal("PRN ASTGAHRD R01", row("iteminventorygroup_id").ToString.Trim & " " & row("iteminventorysubtype_id").ToString.Trim & " " & row("region_id").ToString.Trim)
-        DeleteListed(screen, "DgvMstIteminventorysubgroup", "iteminventorysubgroup_id", "PRNINK")
+        DeleteListed(screen, "DgvMstIteminventorysubgroup", "iteminventorysubgroup_id", "PRNINK", "iteminventorysubgroup_name")
         Assert.Equal(0, Count("SELECT count(*) FROM master_iteminventorysubgroup WHERE iteminventorysubgroup_id = ?", "PRNINK"))
+        ' The sorted list drops the deleted subgroup and keeps every other one, as a fresh load lists them.
+        Dim listed As Func(Of String()) = Function() (From r As DataGridViewRow In Grid(screen, "DgvMstIteminventorysubgroup").Rows Select id = CStr(r.Cells("iteminventorysubgroup_id").Value).Trim Order By id).ToArray
+        Dim shown As String() = listed()
+        Click(screen, "tbtnLoad")
+        Assert.Equal(listed(), shown)
         screen.Close()
     End Sub
 
