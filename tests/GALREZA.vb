@@ -242,6 +242,29 @@ Public Class GALREZA
         Next
     End Sub
 
+    ''' <summary>On a saved US$ line, each stage's foreign amount and rate give the line's IDR, which is saved with the parent's total; a quantity edit is saved too.</summary>
+    <Fact>
+    Public Sub ForeignAmountAndRateEditsAreSavedWithTheirTotals()
+        For Each stage As Object() In {New Object() {"uiTrnMaster_Project_budget", 0, "PJ00000000051", "PJ00000000052", 16, 17, ""},
+                                      New Object() {"uiTrnMaster_project_revisi1", 1, "PJ00000000053", "PJ00000000054", 19, 20, "_rev1"},
+                                      New Object() {"uiTrnMaster_project_revisi2", 2, "PJ00000000055", "PJ00000000056", 22, 23, "_rev2"}}
+            Dim parent As String = CStr(stage(2)), child As String = CStr(stage(3)), suffix As String = CStr(stage(6))
+            AddProjects("('" & parent & "', '1', 'Pembangkit', '" & parent & "', '0', true), ('" & child & "', '1', 'Genset', '" & parent & child & "', '" & parent & "', false)")
+            Query("UPDATE master_project SET project_isclosed = CAST(? AS smallint), currency_id = 'USD' WHERE project_id IN (?, ?)", CStr(stage(1)), parent, child)
+            Dim screen As Form = OpenProject(CStr(stage(0)), parent)
+            Edit(screen, child, CInt(stage(4)), 1000D)
+            Edit(screen, child, CInt(stage(5)), 15000D)
+            Edit(screen, child, 36, 2D)
+            Answer()
+            Click(screen, "tbtnSave")
+            Assert.Equal("Data Saved", Messages.Last)
+            Dim saved As DataTable = Query("SELECT project_id, project_foreign" & suffix & ", project_foreignrate" & suffix & ", project_idr" & suffix & ", project_qty FROM master_project WHERE project_id IN (?, ?) ORDER BY project_id", parent, child)
+            Assert.Equal({1000D, 15000D, 15000000D, 2D}, {CDec(saved.Rows(1)(1)), CDec(saved.Rows(1)(2)), CDec(saved.Rows(1)(3)), CDec(saved.Rows(1)(4))})
+            Assert.Equal(15000000D, CDec(saved.Rows(0)(3)))
+            screen.Close()
+        Next
+    End Sub
+
     ''' <summary>Each stage's Close screen closes its stage and reopens it (UnClose), from stage 1 up to 3 and back to 0.</summary>
     <Fact>
     Public Sub StagesCloseAndUnclose()

@@ -101,18 +101,19 @@ Partial Public Class uiTrnMaster_Project
                 ' Local amount = foreign amount (column 16) × rate. For example, 100 × 15000 =
                 ' 1,500,000. The two revision pairs below follow the same rule.
                 vflexGrid(vflexGrid.Row, col_project_idr) = vflexGrid(vflexGrid.Row, 16) * vflexGrid(vflexGrid.Row, col_project_foreignrate)
+                calculate_subtotal(col_project_idr, e.Row, sender)
             Case col_ForeignRev1, col_RateRev1
                 vflexGrid(vflexGrid.Row, col_IdrRev1) = vflexGrid(vflexGrid.Row, col_ForeignRev1) * vflexGrid(vflexGrid.Row, col_RateRev1)
+                calculate_subtotal(col_IdrRev1, e.Row, sender)
             Case col_ForeignRev2, col_RateRev2
                 vflexGrid(vflexGrid.Row, col_IdrRev2) = vflexGrid(vflexGrid.Row, col_ForeignRev2) * vflexGrid(vflexGrid.Row, col_RateRev2)
-
-            ' Only columns not listed above mark the row as "update". Rows flagged "new" keep that
-            ' flag.
-            Case Else
-                If vflexGrid(vflexGrid.Row, col_flag) <> "new" Then
-                    vflexGrid(vflexGrid.Row, col_flag) = "update"
-                End If
+                calculate_subtotal(col_IdrRev2, e.Row, sender)
         End Select
+
+        ' Every edit marks the row as "update". Rows flagged "new" keep that flag.
+        If vflexGrid(vflexGrid.Row, col_flag) <> "new" Then
+            vflexGrid(vflexGrid.Row, col_flag) = "update"
+        End If
 
         ' A row is a group when the next row sits one level deeper. The last row is never a group.
         ' This uses the grid's current row, not e.Row.

@@ -364,7 +364,8 @@ Public Class uiTrnMaster_project_revisi1
         ' Any exception is swallowed, so a failure partway through leaves the totals written
         ' before it in place.
         Try
-            ' Only the IDR column triggers a roll-up. Changes to Foreign or Rate do not.
+            ' Only the IDR column triggers a roll-up. A Foreign or Rate edit passes the IDR column it
+            ' recomputes.
             If mcol = 18 Then
                 Dim myparentPath As String = ""
                 Dim DgvTree1 As C1.Win.C1FlexGrid.C1FlexGrid = CType(sender, C1.Win.C1FlexGrid.C1FlexGrid)

@@ -357,7 +357,8 @@ Public Class uiTrnMaster_project_revisi2
     End Sub
 
     ''' <summary>
-    ''' Only edits to the visible IDR column 21 trigger a roll-up. The result is never assigned, so
+    ''' Only the visible IDR column 21 triggers a roll-up (a Foreign or Rate edit passes it after
+    ''' recomputing it). The result is never assigned, so
     ''' callers always get False. Any exception is caught and dropped, and sums already written by
     ''' then stay in the grid.
     ''' </summary>
