@@ -493,4 +493,47 @@ Public Class SELTETOR
         Assert.Equal(CStr(g.Rows(g.Rows.Count - 1).Cells("username").Value).Trim, CType(Member(screen, "txtUsername"), TextBox).Text.Trim)
         screen.Close()
     End Sub
+
+    ''' <summary>
+    ''' A new group, or a user's program ticks, saved with Yes where no move follows (Next on the last group, Prev on the
+    ''' first user) is saved once: a second move asks nothing, and Save has nothing left to send.
+    ''' </summary>
+    <Fact>
+    Public Sub GroupAndTicksSavedOnTheMovePromptAreNotSentAgain()
+        Dim screen As Form = Open("uiMstGroup")
+        Click(screen, "tbtnLoad")
+        OpenRow(screen, "DgvMain", Grid(screen, "DgvMain").Rows.Count - 1)
+        Click(screen, "tbtnNew")
+        Type(screen, "txtID", "8")
+        Type(screen, "txtName", "Audit")
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnNext")
+        Dim saved As Integer = Rows("master_group", "group_id = 8 AND group_name = 'Audit'")
+        Answer()
+        Click(screen, "tbtnNext")
+        Dim asked As New List(Of String)(Messages)
+        Answer()
+        Click(screen, "tbtnSave")
+        Dim onSave As New List(Of String)(Messages)
+        Query("DELETE FROM master_group WHERE group_id = 8 RETURNING 1")
+        screen.Close()
+        Assert.Equal(1, saved)
+        Assert.Empty(asked)
+        Assert.Equal({"All changes has been saved"}, onSave)
+
+        screen = Open("uiMstUserProgram")
+        Click(screen, "tbtnLoad")
+        OpenUser(screen, "admin")
+        CType(Member(screen, "tblUserProgram"), DataTable).Select("program_title = 'Master Sub 2'")(0)("selected") = False
+        Answer(DialogResult.Yes)
+        Click(screen, "tbtnPrev")
+        saved = Rows("master_userprogram u JOIN master_program p USING (program_id)", "username = 'admin' AND program_title = 'Master Sub 2'")
+        Answer()
+        Click(screen, "tbtnPrev")
+        asked = New List(Of String)(Messages)
+        Query("INSERT INTO master_userprogram SELECT 'admin', 1, program_id FROM master_program WHERE program_title = 'Master Sub 2' ON CONFLICT DO NOTHING RETURNING 1")
+        screen.Close()
+        Assert.Equal(0, saved)
+        Assert.Empty(asked)
+    End Sub
 End Class

@@ -716,6 +716,9 @@ Public Class uiMstGroup
                             If Not success Then
                                 Throw New Exception("Cannot Save Data")
                             End If
+                            tblGroupTemp.AcceptChanges()
+                            tblGroupUser.AcceptChanges()
+                            tblGroupProgram.AcceptChanges()
                             CanMoveRecord = True
 
                             MessageBox.Show("Data Saved", mUiName, MessageBoxButtons.OK, MessageBoxIcon.Information)

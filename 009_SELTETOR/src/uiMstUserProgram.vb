@@ -576,6 +576,7 @@ Public Class uiMstUserProgram
                             result = wsDataset.uiMstUserProgram_Save(ds, txtUsername.Text, cboGroup.SelectedValue)
 
                             If result = False Then Throw New Exception("Cannot Save Data")
+                            tblUserProgram.AcceptChanges()
                             retval = True
 
                             If SHOW_SAVE_CONFIRMATION Then
