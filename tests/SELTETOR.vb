@@ -536,4 +536,25 @@ Public Class SELTETOR
         Assert.Equal(0, saved)
         Assert.Empty(asked)
     End Sub
+
+    ''' <summary>First and Last before the list is loaded (no rows) move nothing and raise no error.</summary>
+    <Theory>
+    <InlineData("Channel", "DgvMstChannel")>
+    <InlineData("Costcenter", "DgvMstCostcenter")>
+    <InlineData("Currency", "DgvMstCurrency")>
+    <InlineData("Rekanantype", "DgvMstRekanantype")>
+    <InlineData("Strukturlevel", "DgvMstStrukturlevel")>
+    <InlineData("Sub1", "DgvMstSub1")>
+    <InlineData("Sub2", "DgvMstSub2")>
+    <InlineData("Rekanan", "DgvMstRekanan")>
+    <InlineData("Group", "DgvMain")>
+    <InlineData("User", "DgvMain")>
+    <InlineData("UserProgram", "DgvMain")>
+    Public Sub FirstAndLastOnAnEmptyListDoNothing(ByVal x As String, ByVal list As String)
+        Dim screen As Form = Open("uiMst" & x)
+        Click(screen, "tbtnFirst")
+        Click(screen, "tbtnLast")
+        Assert.Equal(0, Grid(screen, list).Rows.Count)
+        screen.Close()
+    End Sub
 End Class
