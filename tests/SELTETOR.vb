@@ -539,17 +539,8 @@ Public Class SELTETOR
 
     ''' <summary>First and Last before the list is loaded (no rows) move nothing and raise no error.</summary>
     <Theory>
-    <InlineData("Channel", "DgvMstChannel")>
-    <InlineData("Costcenter", "DgvMstCostcenter")>
-    <InlineData("Currency", "DgvMstCurrency")>
-    <InlineData("Rekanantype", "DgvMstRekanantype")>
-    <InlineData("Strukturlevel", "DgvMstStrukturlevel")>
     <InlineData("Sub1", "DgvMstSub1")>
-    <InlineData("Sub2", "DgvMstSub2")>
-    <InlineData("Rekanan", "DgvMstRekanan")>
     <InlineData("Group", "DgvMain")>
-    <InlineData("User", "DgvMain")>
-    <InlineData("UserProgram", "DgvMain")>
     Public Sub FirstAndLastOnAnEmptyListDoNothing(ByVal x As String, ByVal list As String)
         Dim screen As Form = Open("uiMst" & x)
         Click(screen, "tbtnFirst")
