@@ -399,6 +399,22 @@ Public Class ADM03MSTPKWT
         screen.Close()
     End Sub
 
+    ' The work schema list filtered with the month left at " -- PILIH -- " keeps every month of the chosen year.
+    <Fact>
+    Public Sub WorkSchemaListFiltersByYearWithAnyMonth()
+        Dim screen As Form = Open("uiMstWorkSchemaMonth")
+        CType(Member(screen, "chkMonth"), CheckBox).Checked = True
+        CType(Member(screen, "cmbMonth"), ComboBox).SelectedValue = "0"
+        CType(Member(screen, "cmbYear"), ComboBox).Text = "2025"
+        Answer()
+        Click(screen, "tbtnLoad")
+        Assert.Empty(Messages)
+        Dim expected As Integer = CInt(Query("SELECT count(*) FROM master_workschemamonth WHERE workschemamonth_year = 2025").Rows(0)(0))
+        Assert.InRange(expected, 1, Integer.MaxValue)
+        Assert.Equal(expected, CType(Member(screen, "DgvMstWorkschemamonth"), DataGridView).Rows.Count)
+        screen.Close()
+    End Sub
+
     ' The Office filter of the PKWT list keeps the contracts of that office's employees (criteria on a.).
     <Fact>
     Public Sub PkwtListFiltersByOffice()

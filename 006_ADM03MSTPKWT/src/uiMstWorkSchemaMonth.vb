@@ -446,11 +446,14 @@ Public Class uiMstWorkSchemaMonth
                 val1.Text = cmbMonth.SelectedValue
                 SecondCriteria = RefParser("workschemamonth_month", val1)
             End If
-            If whereClause = "" Then
-                whereClause = " (" & SecondCriteria & ") "
-            Else
-                whereClause = whereClause & " AND  " & _
-                    " (" & SecondCriteria & ") "
+            ' " -- PILIH -- " (0) leaves the month out of the filter.
+            If SecondCriteria <> "" Then
+                If whereClause = "" Then
+                    whereClause = " (" & SecondCriteria & ") "
+                Else
+                    whereClause = whereClause & " AND  " & _
+                        " (" & SecondCriteria & ") "
+                End If
             End If
             If cmbYear.Text = "0" Then
                 val1.Text = "0"
