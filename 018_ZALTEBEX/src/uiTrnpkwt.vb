@@ -539,6 +539,7 @@ End Function
               tbl_Trnpkwtdetail.Rows(RowIndex).Item("pkwt_id") = id
             End If
           Next RowIndex
+          udtTbltrnpkwtdetail = tbl_Trnpkwtdetail.GetChanges
           ds.Tables.Add(udtTbltrnpkwtdetail)
           ' This is the table name the service receives the detail lines under.
           ds.Tables(ds.Tables.Count - 1).TableName = "tbl_Trnpkwt_detail"
