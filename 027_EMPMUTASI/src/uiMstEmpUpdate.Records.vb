@@ -462,6 +462,7 @@ Partial Public Class uiMstEmpUpdate
                             TBL_MstEmployeemutation.Rows(i)("employee_id") = KeyValue
                         End If
                     Next
+                    objEmployeeMutation = TBL_MstEmployeemutation.GetChanges()
 
 
                     objDs.Tables.Add(objEmployeeMutation)
@@ -475,6 +476,7 @@ Partial Public Class uiMstEmpUpdate
                             TBL_MstEmployeecontract.Rows(i)("employee_id") = KeyValue
                         End If
                     Next
+                    EmployeeContract = TBL_MstEmployeecontract.GetChanges()
 
 
                     objDs.Tables.Add(EmployeeContract)
