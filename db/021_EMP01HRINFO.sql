@@ -96,16 +96,15 @@ CREATE TABLE IF NOT EXISTS master_employeerekening (
     employeerekening_descr varchar
 );
 
--- The paged list (ordered for paging); the place-of-birth and race ids are never NULL, since the
--- screen reads them into strings before opening a record.
+-- The paged list (ordered for paging).
 CREATE OR REPLACE VIEW empMstEmployee_SelectWS AS
     SELECT e.employee_id, e.employee_name, e.employee_personalid, e.employee_entrydate,
-           e.employee_outdate, coalesce(e.employee_placeofbirthid, '') AS employee_placeofbirthid,
+           e.employee_outdate, e.employee_placeofbirthid,
            e.employee_dateofbirth, e.employee_gender, e.employee_religion, e.employee_maritalstatus,
            e.employee_bloodtype, e.employee_citizenship, e.employee_height, e.employee_weight,
            e.employee_jamsostek, e.employee_fingerid, e.employee_idno, e.employee_address1,
            e.employee_address2, e.employee_notelp1, e.employee_notelp2, e.employee_npwp,
-           e.division_id, e.department_id, e.unit_id, e.grade_id, coalesce(e.race_id, '') AS race_id,
+           e.division_id, e.department_id, e.unit_id, e.grade_id, e.race_id,
            e.employee_photo, e.position_id, e.employee_deleted, e.employeetype_id,
            e.employeetypedetail_id, e.ptkp_id, e.office_id, e.company_id, e.status_id,
            e.employee_costcenter, e.employee_jamsostekflag, e.employee_mail, e.service_no,

@@ -187,6 +187,17 @@ Public Class EMP01HRINFO
         screen.Close()
     End Sub
 
+    ''' <summary>An employee stored without place of birth or race opens, with both names empty.</summary>
+    <Fact>
+    Public Sub EmployeeWithoutPlaceOfBirthOrRaceOpens()
+        Assert.Equal(0, Query("SELECT * FROM master_employee WHERE employee_id = 'E0010' AND (race_id IS NOT NULL OR employee_placeofbirthid IS NOT NULL)").Rows.Count)
+        Dim screen As Form = OpenEmployee("E0010")
+        Assert.Equal("Agus Wijaya", Text(screen, "obj_Employee_name"))
+        Assert.Equal("", Text(screen, "obj_Employee_placeofbirthname"))
+        Assert.Equal("", Text(screen, "obj_race_name"))
+        screen.Close()
+    End Sub
+
     ''' <summary>A photo uploaded after the save is the one the host serves to the print (its imageURL).</summary>
     <Fact>
     Public Sub PhotoUploadedAfterTheSaveIsServedToThePrint()

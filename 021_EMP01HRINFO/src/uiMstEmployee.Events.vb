@@ -207,15 +207,14 @@ Partial Public Class uiMstEmployee
         Dim race_id As String
 
         ' The ids are read from the grid row of the employee being opened (after a delete that is
-        ' not the current row), not from the form fields. A DBNull cell value cannot be converted
-        ' to String and throws here. A Nothing value passes and counts as empty on the checks that
-        ' follow.
+        ' not the current row), not from the form fields. A DBNull cell value (no place of birth
+        ' or race stored) is taken as empty, as a Nothing value is on the checks that follow.
         idx = DgvMstEmployee.CurrentRow.Index
         For Each row As DataGridViewRow In DgvMstEmployee.Rows
             If CStr(row.Cells("employee_id").Value) = CStr(id) Then idx = row.Index
         Next
-        placeofbirth_id = DgvMstEmployee.Rows(idx).Cells("employee_placeofbirthid").Value
-        race_id = DgvMstEmployee.Rows(idx).Cells("race_id").Value
+        placeofbirth_id = clsUtil.IsDbNull(DgvMstEmployee.Rows(idx).Cells("employee_placeofbirthid").Value, "")
+        race_id = clsUtil.IsDbNull(DgvMstEmployee.Rows(idx).Cells("race_id").Value, "")
 
         ForPlaceofbirthName(placeofbirth_id)
         ForRaceName(race_id)
