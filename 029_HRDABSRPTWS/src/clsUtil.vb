@@ -347,7 +347,8 @@ Public Class clsUtil
         Dim x As Long
         aversion = version.Split(".")
 
-        x = CLng(aversion(0)) * (100000) + CLng(aversion(1)) * 10000 + CLng(aversion(2)) * 1000
+        ' Five digits for each part after the first, so no part runs into the one above it.
+        x = CLng(aversion(0)) * (1000000000000000) + CLng(aversion(1)) * 10000000000 + CLng(aversion(2)) * 100000 + If(aversion.Length > 3, CLng(aversion(3)), 0)
 
         Return x
     End Function
