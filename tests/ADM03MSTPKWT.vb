@@ -399,6 +399,21 @@ Public Class ADM03MSTPKWT
         screen.Close()
     End Sub
 
+    ' A unit stored without company and division takes the department's on Save.
+    <Fact>
+    Public Sub DepartmentUnitWithoutDivisionTakesTheDepartments()
+        Copy("master_department", "department_id", "9017")
+        Query("INSERT INTO master_unit (department_id, unit_name) VALUES (?, 'Kas') RETURNING unit_id", "9017")
+        Dim screen As Form = OpenRecord("uiMstDepartment", "department_id", "9017")
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Contains("Data Saved", Messages)
+        Assert.Equal(1, Query("SELECT * FROM master_unit u JOIN master_department d USING (department_id) WHERE d.department_id = ? AND u.division_id = d.division_id AND u.company_id = d.company_id", "9017").Rows.Count)
+        Query("DELETE FROM master_unit WHERE department_id = ? RETURNING 1", "9017")
+        Query("DELETE FROM master_department WHERE department_id = ? RETURNING 1", "9017")
+        screen.Close()
+    End Sub
+
     ' The work schema list filtered with the month left at " -- PILIH -- " keeps every month of the chosen year.
     <Fact>
     Public Sub WorkSchemaListFiltersByYearWithAnyMonth()

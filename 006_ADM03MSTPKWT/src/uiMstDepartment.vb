@@ -1055,10 +1055,10 @@ Public Class uiMstDepartment
         Dim i As Integer
         With DgvMstUnit
             For i = 0 To DgvMstUnit.Rows.Count - 1
-                If DgvMstUnit.Rows(i).Cells("division_id").Value = "" Or DgvMstUnit.Rows(i).Cells("division_id").Value = "0" Then
+                If IsDbNull(DgvMstUnit.Rows(i).Cells("division_id").Value, "") = "" OrElse DgvMstUnit.Rows(i).Cells("division_id").Value = "0" Then
                     DgvMstUnit.Rows(i).Cells("division_id").Value = obj_Division_id.SelectedValue
                 End If
-                If DgvMstUnit.Rows(i).Cells("company_id").Value = "" Or DgvMstUnit.Rows(i).Cells("company_id").Value = "0" Then
+                If IsDbNull(DgvMstUnit.Rows(i).Cells("company_id").Value, "") = "" OrElse DgvMstUnit.Rows(i).Cells("company_id").Value = "0" Then
                     DgvMstUnit.Rows(i).Cells("company_id").Value = obj_Company_id.SelectedValue
                 End If
             Next
