@@ -537,13 +537,16 @@ Public Class SELTETOR
         Assert.Empty(asked)
     End Sub
 
-    ''' <summary>First and Last before the list is loaded (no rows) move nothing and raise no error.</summary>
+    ''' <summary>First, Previous, Next and Last before the list is loaded (no rows) move nothing and raise no error.</summary>
     <Theory>
     <InlineData("Sub1", "DgvMstSub1")>
     <InlineData("Group", "DgvMain")>
-    Public Sub FirstAndLastOnAnEmptyListDoNothing(ByVal x As String, ByVal list As String)
+    <InlineData("Currency", "DgvMstCurrency")>
+    Public Sub FirstPrevNextAndLastOnAnEmptyListDoNothing(ByVal x As String, ByVal list As String)
         Dim screen As Form = Open("uiMst" & x)
         Click(screen, "tbtnFirst")
+        Click(screen, "tbtnPrev")
+        Click(screen, "tbtnNext")
         Click(screen, "tbtnLast")
         Assert.Equal(0, Grid(screen, list).Rows.Count)
         screen.Close()
