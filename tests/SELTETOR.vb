@@ -248,6 +248,10 @@ Public Class SELTETOR
         Answer()
         Click(screen, "tbtnSave")
         Assert.Contains("uiMstSub2", Browser().LoadPrograms().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("program_instance"))))
+        ' Saved ticks are not sent again.
+        Answer()
+        Click(screen, "tbtnSave")
+        Assert.Equal("All changes has been saved", Messages.Single)
         ' Another user opened next shows his own groups and none of the previous user's ticks.
         Tab(screen, 0)
         OpenUser(screen, "staff")
